@@ -1,0 +1,6 @@
+''' <summary>
+''' Class File for All URLS
+''' </summary>
+Public Class AllURLS
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class Mainpr
+    Inherits System.Windows.Forms.Form
+
+End Class

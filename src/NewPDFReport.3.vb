@@ -1,0 +1,115 @@
+Imports System.Data.SqlClient
+Imports PdfSharp.Drawing
+Imports System.Windows.Forms.MessageBoxButtons
+Imports System.Windows.Forms.MessageBoxIcon
+Imports PdfSharp.Pdf
+Imports PdfSharp
+Imports System.Math
+Imports System.Reflection
+Imports System.Net.Mail
+
+Partial Module NewPDFReport
+
+    Partial Friend NotInheritable Class ac
+
+        ''' <summary>
+        ''' Appends one A4 cover page to the end of the document. PlanInfo needs at least 14
+        ''' entries, since index 13 holds the title, and the agency array needs at least 7. The
+        ''' shared fonts must be assigned before this is called.
+        ''' </summary>
+        Public Shared Sub AddPageCoverMix(ByVal Acode As String, ByVal PlanInfo() As String, ByRef document As PdfDocument)
+            Dim Agency() As String = Common.GetAgency(Acode)
+            ' Only when the first six characters are exactly "0 Mob." are the leading "0 "
+            ' dropped, so "0 Mob. x" prints as "Mob. x". Shorter values never match and pass
+            ' through unchanged.
+            If Mid(Agency(5), 1, 6) = "0 Mob." Then
+                Agency(5) = Agency(5).Remove(0, 2)
+            End If
+            Dim gfx As XGraphics
+            Dim X, XV As Integer
+            Dim page As PdfPage
+            Dim penp1 As XPen
+            Dim pendot As XPen
+            Dim str(50) As String
+            ' Indexes 2 to 14 hold the heading and description lines, and 15 to 21 the min/max
+            ' ranges.
+            str = Common.PlanDetails(PlanInfo(0))
+            penp1 = New XPen(XColor.FromArgb(Color.Black.R, Color.Black.G, Color.Black.B))
+            pendot = New XPen(XColor.FromArgb(Color.Black.R, Color.Black.G, Color.Black.B))
+            page = document.AddPage()
+            ' The size is set before the graphics object is created, so drawing works on A4
+            ' coordinates of 595 x 842 points.
+            page.Size = PageSize.A4
+            gfx = XGraphics.FromPdfPage(page)
+            ' The background is drawn first, so everything after it paints on top.
+            gfx.DrawImage(images.PicNewCover.Image, 8, 20, 578, 795)
+            gfx.DrawImage(GeneratePresentationSelfMixPlan.PicCover.Image, 40, 95, 507, 179)
+            penp1.Width = 1.5
+            pendot.Width = 1.0
+            ' Same text drawn one point right and down, black last, so a white edge shows behind
+            ' the black title. Swapping the order would hide the black copy.
+            gfx.DrawString(PlanInfo(13), ac.Arial20B, XBrushes.White, New XRect(35, 50, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(PlanInfo(13), ac.Arial20B, XBrushes.Black, New XRect(36, 51, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Presented by", ac.Arial10B, XBrushes.Black, New XRect(22, 700, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(0), ac.Arial11B, XBrushes.Black, New XRect(30, 715, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(1), ac.Arial11R, XBrushes.DarkBlue, New XRect(30, 727, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(2), ac.Arial8R, XBrushes.Black, New XRect(30, 747, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(3), ac.Arial8R, XBrushes.Black, New XRect(30, 759, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(4), ac.Arial8R, XBrushes.Black, New XRect(30, 771, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(5), ac.Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(6), ac.Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawImage(Main.PiclicLogo.Image, 410, 713, 150, 80)
+            ' PlanInfo(5) is the client's name.
+            gfx.DrawString("This Presentation Specially Prepared For : " & PlanInfo(5), ac.Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Plan Parameters", ac.Arial11B, XBrushes.Black, New XRect(82, 333, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Input", ac.Arial11B, XBrushes.Black, New XRect(280, 333, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Summary", ac.Arial11B, XBrushes.Black, New XRect(440, 333, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Parameter", ac.Arial10B, XBrushes.Black, New XRect(35, 360, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Min", ac.Arial10B, XBrushes.Black, New XRect(110, 360, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Max", ac.Arial10B, XBrushes.Black, New XRect(160, 360, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Age", ac.Arial10B, XBrushes.Black, New XRect(35, 390, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(15)), ac.Arial10B, XBrushes.Black, New XRect(110, 390, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(16)), ac.Arial10B, XBrushes.Black, New XRect(160, 390, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Term", ac.Arial10B, XBrushes.Black, New XRect(35, 420, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(17)), ac.Arial10B, XBrushes.Black, New XRect(110, 420, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(18)), ac.Arial10B, XBrushes.Black, New XRect(160, 420, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Sum Assured", ac.Arial10B, XBrushes.Black, New XRect(35, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(19)), ac.Arial10B, XBrushes.Black, New XRect(110, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(20)), ac.Arial10B, XBrushes.Black, New XRect(160, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Modes", ac.Arial10B, XBrushes.Black, New XRect(35, 480, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(21)), ac.Arial10B, XBrushes.Black, New XRect(110, 480, 0, 0), XStringFormats.TopLeft)
+            ' Input rows do not follow PlanInfo order. Index 4 sits on the Age row, then 1 on
+            ' Term, 2 on Sum Assured and 3 on Modes.
+            gfx.DrawString(PlanInfo(4), ac.Arial10R, XBrushes.Black, New XRect(280, 390, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(PlanInfo(1), ac.Arial10R, XBrushes.Black, New XRect(280, 420, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(PlanInfo(2), ac.Arial10R, XBrushes.Black, New XRect(280, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(PlanInfo(3), ac.Arial10R, XBrushes.Black, New XRect(280, 480, 0, 0), XStringFormats.TopLeft)
+            ' Summary lines step down 18 points, from 360 to 468, showing PlanInfo 6 to 12 in
+            ' order.
+            gfx.DrawString("First Year Premium : " & IC(PlanInfo(6)), ac.Arial9B, XBrushes.Black, New XRect(370, 360, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Rest of Year Premium : " & IC(PlanInfo(7)), ac.Arial9B, XBrushes.Black, New XRect(370, 378, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Total Term Premium Paid : " & IC(PlanInfo(8)), ac.Arial9B, XBrushes.Black, New XRect(370, 396, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Acc. Sum Asssured : " & IC(PlanInfo(9)), ac.Arial9B, XBrushes.Black, New XRect(370, 414, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Tax Saved First Year : " & IC(PlanInfo(10)), ac.Arial9B, XBrushes.Black, New XRect(370, 432, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Tax Saved Rest of Year : " & IC(PlanInfo(11)), ac.Arial9B, XBrushes.Black, New XRect(370, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Total Amount Received : " & IC(PlanInfo(12)), ac.Arial9B, XBrushes.Black, New XRect(370, 468, 0, 0), XStringFormats.TopLeft)
+            ' The description lines below use a fixed 10-point step. DrawString does not wrap, so
+            ' each entry must already fit the page width.
+            gfx.DrawString(CStr(str(2)), ac.Arial11B, XBrushes.Black, New XRect(220, 530, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(3)), ac.Arial8R, XBrushes.Black, New XRect(50, 550, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(4)), ac.Arial8R, XBrushes.Black, New XRect(50, 560, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(5)), ac.Arial8R, XBrushes.Black, New XRect(50, 570, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(6)), ac.Arial8R, XBrushes.Black, New XRect(50, 580, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(7)), ac.Arial8R, XBrushes.Black, New XRect(50, 590, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(8)), ac.Arial8R, XBrushes.Black, New XRect(50, 600, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(9)), ac.Arial8R, XBrushes.Black, New XRect(50, 610, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(10)), ac.Arial8R, XBrushes.Black, New XRect(50, 620, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(11)), ac.Arial8R, XBrushes.Black, New XRect(50, 630, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(12)), ac.Arial8R, XBrushes.Black, New XRect(50, 640, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(13)), ac.Arial8R, XBrushes.Black, New XRect(50, 650, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(CStr(str(14)), ac.Arial8R, XBrushes.Black, New XRect(50, 660, 0, 0), XStringFormats.TopLeft)
+        End Sub
+    End Class
+
+
+End Module

@@ -1,0 +1,4 @@
+Partial Class PSAGENTMAIN
+    Inherits System.Windows.Forms.Form
+
+End Class

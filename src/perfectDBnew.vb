@@ -1,0 +1,13 @@
+Partial Module perfectDBnew
+
+    Partial NotInheritable Class ad
+
+        ''' <summary>
+        ''' Jagged array, so rows may differ in length; Nothing until assigned.
+        ''' </summary>
+        Public Shared PlanDetails()() As String
+        Public Shared P() As Boolean
+
+    End Class
+
+End Module

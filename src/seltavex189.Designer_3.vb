@@ -1,0 +1,4 @@
+Partial Class seltavex189
+    Inherits System.Windows.Forms.Form
+
+End Class
