@@ -345,9 +345,9 @@ Public Class Policy_Status
         Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.Desktop) & "\Perfect Plan Presentation\" & PDFFF1)
     End Sub
 #Region "PDF Generate"
-    Dim Arial11 As New XFont("Arial", 11, XFontStyle.Bold)
-    Dim Arial12 As New XFont("Arial", 12, XFontStyle.Bold)
-    Dim Arial13 As New XFont("Arial", 13, XFontStyle.Bold)
+    Dim Arial11 As New XFont("Arial", 11, XFontStyleEx.Bold)
+    Dim Arial12 As New XFont("Arial", 12, XFontStyleEx.Bold)
+    Dim Arial13 As New XFont("Arial", 13, XFontStyleEx.Bold)
     ''' <summary>
     ''' Columns 0 to 4 of the agency query are read by index below, so the select list must keep the
     ''' order name, religion, address, mobile, email. Fill opens and closes the connection itself.
@@ -363,11 +363,11 @@ Public Class Policy_Status
         Dim page As PdfPage = document.AddPage()
         page.Size = PageSize.A4
         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
-        Dim oFont As New XFont("Verdana", 6.5, XFontStyle.Regular)
-        Dim oFontB As New XFont("Verdana", 6.5, XFontStyle.Bold)
-        Dim oFontTi As New XFont("Verdana", 10, XFontStyle.Bold)
-        Dim oFontTL As New XFont("Verdana", 9, XFontStyle.Bold)
-        Dim oFontTi9 As New XFont("Verdana", 9, XFontStyle.Regular)
+        Dim oFont As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        Dim oFontB As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        Dim oFontTi As New XFont("Verdana", 10, XFontStyleEx.Bold)
+        Dim oFontTL As New XFont("Verdana", 9, XFontStyleEx.Bold)
+        Dim oFontTi9 As New XFont("Verdana", 9, XFontStyleEx.Regular)
         ' Every string below is drawn at a fixed point over this background, so a PS.jpg with a
         ' different layout means moving every coordinate.
         gfx.DrawImage(ImageFind("PS"), 10, 50, 571, 718)

@@ -234,7 +234,7 @@ Partial Public Class AllCal
             DOFC = System.Convert.ToInt32(DOC.Substring(6, 4)) + YearCount - 1
             BasePremum = SA
             GSVFactor = 1
-            BonusFact = Module1.m.Bonus2013(Term, Plan)
+            BonusFact = m.Bonus2013(Term, Plan)
             ' Equals is case-sensitive, so this override applies only for exactly "Yes".
             If BonusChange.Equals("Yes") Then
                 BonusFact = Bonus
@@ -244,7 +244,7 @@ Partial Public Class AllCal
             RBR_SA1 = System.Math.Round(RBR_SA1)
             ' YearCount only rises, so before year 15 FAB is still its initial 0.
             If YearCount >= 15 Then
-                FAB = Module1.m.Fab2007(CInt(Fix(BasePremum)), YearCount)
+                FAB = m.Fab2007(CInt(Fix(BasePremum)), YearCount)
             Else
                 FAB2010 = 0
             End If

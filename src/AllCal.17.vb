@@ -111,7 +111,7 @@ Partial Public Class AllCal
             yy = Convert.ToInt32(DOC.Substring(6, 4)) + Amonth - 1
             NewSA = SA
             FRB = 1.25
-            RevBon = Module1.m.Bonus2013(Term, Plan)
+            RevBon = m.Bonus2013(Term, Plan)
             If BonusChange.Equals("Yes") Then
                 RevBon = Bonus
             End If

@@ -237,7 +237,7 @@ Partial Public Class AllCal
 
             YearlySA = SA
             Cash_Flow = 1
-            Bonus1 = Module1.m.Bonus2013(PPT, Plan)
+            Bonus1 = m.Bonus2013(PPT, Plan)
             If BonusChange.Equals("Yes") = True Then
                 Bonus1 = Bonus
             End If
@@ -250,7 +250,7 @@ Partial Public Class AllCal
 
             ' TerminalBonus starts at 0 and is set only from year 15 onward.
             If Year_Cnt >= 15 Then
-                TerminalBonus = Module1.m.Fab2007(Fix(YearlySA), Year_Cnt)
+                TerminalBonus = m.Fab2007(Fix(YearlySA), Year_Cnt)
             Else
                 FAD_Loyal = 0
             End If

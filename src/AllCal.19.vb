@@ -66,7 +66,7 @@ Partial Public Class AllCal
 
             InSA = SA
             Anper = 1
-            IntRate = Module1.m.Bonus2013(PPT, Plan)
+            IntRate = m.Bonus2013(PPT, Plan)
             If BonusChange.Equals("Yes") Then
                 IntRate = Bonus
             End If
@@ -78,7 +78,7 @@ Partial Public Class AllCal
 
             ' Fab48 is only assigned from year 15 on, so it stays 0 in earlier years.
             If EOY >= 15 Then
-                Fab48 = Module1.m.Fab2007(CInt(Fix(InSA)), EOY)
+                Fab48 = m.Fab2007(CInt(Fix(InSA)), EOY)
             Else
                 FIP = 0
             End If

@@ -99,7 +99,7 @@ Partial Public Class AllCal
             DOB = Convert.ToInt32(DOC.Substring(6, 4)) + keyman - 1
             Deductibles = SA
             NeoBonus = 1
-            NEOBonus1 = Module1.m.Bonus2013(Term, Plan)
+            NEOBonus1 = m.Bonus2013(Term, Plan)
             If BonusChange.Equals("Yes") Then
                 NEOBonus1 = Bonus
             End If
@@ -107,7 +107,7 @@ Partial Public Class AllCal
             ' 20000.
             IntrestonSV = Math.Round(NEOBonus1 * Deductibles * keyman / 1000)
             If keyman >= 15 Then
-                GuaranteedAddition = Module1.m.Fab2007(CInt(Fix(Deductibles)), keyman)
+                GuaranteedAddition = m.Fab2007(CInt(Fix(Deductibles)), keyman)
             Else
                 FirYearSV = 0
             End If
@@ -459,10 +459,10 @@ Partial Public Class AllCal
             DOB = Convert.ToInt32(DOC.Substring(6, 4)) + year - 1
             Add = SA
             NeoBonus = 1
-            NeoBonus1 = Module1.m.Bonus2013(Term, Plan)
+            NeoBonus1 = m.Bonus2013(Term, Plan)
             IntrestonSV = Math.Round(NeoBonus1 * Add * year / 1000)
             If year >= 15 Then
-                FAB = Module1.m.Fab2007(CInt(Fix(Add)), year)
+                FAB = m.Fab2007(CInt(Fix(Add)), year)
             Else
                 FirYearSV = 0
             End If

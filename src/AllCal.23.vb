@@ -105,7 +105,7 @@ Partial Public Class AllCal
             basicSA = SA
             Bonu = 1.25
 
-            BonusO = Module1.m.Bonus2013(Term, Plan)
+            BonusO = m.Bonus2013(Term, Plan)
             OriginalPrem = Premium
 
 

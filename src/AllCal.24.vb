@@ -454,7 +454,7 @@ Partial Public Class AllCal
 
             BONUSBase = SA
             Bonus1 = 1.0
-            bsic2014 = Module1.m.Bonus2013(Term, Plan)
+            bsic2014 = m.Bonus2013(Term, Plan)
 
             If BonusChange.Equals("Yes") Then
                 bsic2014 = Bonus
@@ -466,7 +466,7 @@ Partial Public Class AllCal
 
             ' FABBON is fetched only from year 15 on and is 0 before that.
             If (Year >= 15) Then
-                FABBON = Module1.m.Fab2007(CInt(Fix(BONUSBase)), Year)
+                FABBON = m.Fab2007(CInt(Fix(BONUSBase)), Year)
             Else
                 FAB2 = 0
             End If

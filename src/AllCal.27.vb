@@ -90,7 +90,7 @@ Partial Public Class AllCal
         Do While Year < Term
             TRIns = "Y" : Year = Year + 1 : Timer = CStr(Age + Year - 1) : YY = CInt(DOC.Substring(6, 4)) + Year - 1 : InsPremium = SA : Prem = 1.05
             If Year > 5 Then Prem = 1.11
-            If Year >= 15 Then Inflation = Module1.m.FabMoneyBack(CInt(Fix(InsPremium)), Year) Else Inflation = 0
+            If Year >= 15 Then Inflation = m.FabMoneyBack(CInt(Fix(InsPremium)), Year) Else Inflation = 0
             If TRIns.Equals("N") Then Inflation = 0
 
             AB_Rate = Inflation : InsureSumBen = Math.Round(InsPremium * Inflation / 1000) : pkr = 0 : haz = 0

@@ -84,7 +84,7 @@ Partial Public Class AllCal
             Cdob = Convert.ToInt32(DOC.Substring(6, 4)) + Dyear - 1
             BscSA = SA
             FAB1000 = 1
-            BonusRate = Module1.m.Bonus2013(Term, Plan)
+            BonusRate = m.Bonus2013(Term, Plan)
             If BonusChange.Equals("Yes") Then BonusRate = Bonus
             ' Bonusamt is cumulative up to Dyear, and after the loop it holds the final-year value
             ' used at maturity. For example, a rate of 40 on SA 100000 in year 20 gives 80000.
@@ -92,7 +92,7 @@ Partial Public Class AllCal
             If Dyear >= 15 Then
                 ' FabRate is looked up only from year 15 onwards. Before that it keeps its initial
                 ' 0.
-                FabRate = Module1.m.Fab2007(CInt(Fix(BscSA)), Dyear)
+                FabRate = m.Fab2007(CInt(Fix(BscSA)), Dyear)
             End If
             If FabYes.Equals("N") Then FabRate = 0
             FabAmt = Math.Round(BscSA * FabRate / 1000)

@@ -370,18 +370,18 @@ Public Class ArogyaPresentation
         Dim xfont4, xfont14, xfont15, xfont3, xfont5 As XFont
         Dim L1(21) As Integer
         Dim L2(20) As Integer
-        Dim FontCourier6 As New XFont("Arial", 7, XFontStyle.Regular)
-        Dim FontCourier8 As New XFont("Arial", 8, XFontStyle.Regular)
-        Dim FontCourier8B As New XFont("Arial", 8, XFontStyle.Bold)
-        Dim FontCourier9B As New XFont("Arial", 9, XFontStyle.Bold)
-        xfont6 = New XFont("Arial", 10, XFontStyle.Bold)
-        xfont7 = New XFont("Arial", 10, XFontStyle.Regular)
-        xfont9 = New XFont("Arial", 11, XFontStyle.Bold)
-        xfont10 = New XFont("Arial", 12, XFontStyle.Bold)
-        xfont11 = New XFont("Arial", 13, XFontStyle.Bold)
-        xfont12 = New XFont("Arial", 14, XFontStyle.Bold)
-        xfont14 = New XFont("Arial", 15, XFontStyle.Bold)
-        xfont8 = New XFont("Arial", 10, XFontStyle.Regular)
+        Dim FontCourier6 As New XFont("Arial", 7, XFontStyleEx.Regular)
+        Dim FontCourier8 As New XFont("Arial", 8, XFontStyleEx.Regular)
+        Dim FontCourier8B As New XFont("Arial", 8, XFontStyleEx.Bold)
+        Dim FontCourier9B As New XFont("Arial", 9, XFontStyleEx.Bold)
+        xfont6 = New XFont("Arial", 10, XFontStyleEx.Bold)
+        xfont7 = New XFont("Arial", 10, XFontStyleEx.Regular)
+        xfont9 = New XFont("Arial", 11, XFontStyleEx.Bold)
+        xfont10 = New XFont("Arial", 12, XFontStyleEx.Bold)
+        xfont11 = New XFont("Arial", 13, XFontStyleEx.Bold)
+        xfont12 = New XFont("Arial", 14, XFontStyleEx.Bold)
+        xfont14 = New XFont("Arial", 15, XFontStyleEx.Bold)
+        xfont8 = New XFont("Arial", 10, XFontStyleEx.Regular)
         Dim invpen As XPen
         invpen = New XPen(XColor.FromArgb(0, 0, 0))
         Dim outvpen As XPen

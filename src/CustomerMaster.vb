@@ -6,7 +6,7 @@ Public Class CustomerMaster
 
         ' Fills the title list shown in the name-title combo. Fill opens and closes the connection
         ' itself, so it is never opened here.
-        Dim da As New OleDbDataAdapter("SELECT * FROM titlenames", New OleDbConnection(Module1.m.strConnAgent))
+        Dim da As New OleDbDataAdapter("SELECT * FROM titlenames", New OleDbConnection(m.strConnAgent))
         Dim ds As New DataSet
         da.Fill(ds, "Titles")
 
@@ -38,7 +38,7 @@ Public Class CustomerMaster
         ' For example, 3 customers end with RowCount 5.
         Me.DataGridView1.RowCount = 2
 
-        Dim cnLoad As New OleDbConnection(Module1.m.strConnAgent)
+        Dim cnLoad As New OleDbConnection(m.strConnAgent)
 
         Dim sql As String
 
@@ -93,7 +93,7 @@ Public Class CustomerMaster
         Dim rs As OleDbDataReader
         Dim cmd As OleDbCommand
 
-        cn = New OleDbConnection(Module1.m.strConnAgent)
+        cn = New OleDbConnection(m.strConnAgent)
 
         If cn.State = ConnectionState.Closed Then
             cn.Open()
@@ -106,7 +106,7 @@ Public Class CustomerMaster
 
         ' HasRows reports whether the query returned any row, whatever the Read above returned.
         If Not rs.HasRows Then
-            MsgBox("Customer Master does not exist for code=" & Me.txtCustomerCode.Text, MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Customer Master does not exist for code=" & Me.txtCustomerCode.Text, MsgBoxStyle.Information, m.strCompany)
         Else
             Me.ComboNameTitle.Text = rs("CustomerNameTitle")
             If Not IsDBNull(rs("customername")) Then Me.txtName.Text = rs("customername")
@@ -123,7 +123,7 @@ Public Class CustomerMaster
         cn.Dispose()
         cn = Nothing
         ' Runs whether or not the customer was found.
-        Module1.m.TransferNameAndAddresstoForm1()
+        m.TransferNameAndAddresstoForm1()
 
 
         MsgBox("Please click 'Save As Prospect'")
@@ -145,7 +145,7 @@ Public Class CustomerMaster
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         ' Runs before the fields are emptied.
-        Module1.m.TransferNameAndAddresstoForm1()
+        m.TransferNameAndAddresstoForm1()
 
         Me.txtCustomerCode.Text = ""
 
@@ -199,7 +199,7 @@ Public Class CustomerMaster
         ' sides ignores case. Typing "ra" compares ucase(mid(customername,1,2)) with "RA". Empty
         ' text gives length 0, which matches every row.
         strSql = strSql & "FROM CustomerMaster  " & " where ucase(mid(customername,1," & length & "))=?  order by customername"
-        strConString = Module1.m.strConnAgent
+        strConString = m.strConnAgent
         Dim cn As OleDbConnection = New OleDbConnection(strConString)
 
         If cn.State = ConnectionState.Closed Then

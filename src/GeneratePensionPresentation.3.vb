@@ -108,11 +108,11 @@ leav:
 
         gfx = XGraphics.FromPdfPage(Page)
         ' Create a font
-        Dim font8 As New XFont("Verdana", 6.5, XFontStyle.Regular)
-        Dim font8B As New XFont("Verdana", 6.5, XFontStyle.Bold)
-        Dim font12B As New XFont("Verdana", 10, XFontStyle.Bold)
-        Dim font10B As New XFont("Verdana", 9, XFontStyle.Bold)
-        Dim font10N As New XFont("Verdana", 9, XFontStyle.Regular)
+        Dim font8 As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        Dim font8B As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        Dim font12B As New XFont("Verdana", 10, XFontStyleEx.Bold)
+        Dim font10B As New XFont("Verdana", 9, XFontStyleEx.Bold)
+        Dim font10N As New XFont("Verdana", 9, XFontStyleEx.Regular)
 
         ' The background image is drawn first so the text drawn after it appears on top.
         gfx.DrawImage(ImageFind("R4"), 10, 50, 571, 718)
@@ -165,11 +165,11 @@ leav:
 
         gfx = XGraphics.FromPdfPage(Page)
         ' Create a font
-        Dim font8 As New XFont("Verdana", 6.5, XFontStyle.Regular)
-        Dim font8B As New XFont("Verdana", 6.5, XFontStyle.Bold)
-        Dim font12B As New XFont("Verdana", 10, XFontStyle.Bold)
-        Dim font10B As New XFont("Verdana", 9, XFontStyle.Bold)
-        Dim font10N As New XFont("Verdana", 9, XFontStyle.Regular)
+        Dim font8 As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        Dim font8B As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        Dim font12B As New XFont("Verdana", 10, XFontStyleEx.Bold)
+        Dim font10B As New XFont("Verdana", 9, XFontStyleEx.Bold)
+        Dim font10N As New XFont("Verdana", 9, XFontStyleEx.Regular)
 
         gfx.DrawImage(ImageFind("R4A"), 10, 50, 571, 718)
         ' The contact block sits at the top of this page, using the same spacing as the footer of

@@ -72,11 +72,11 @@ Partial Public Class GeneratePensionPresentation
             Dim page12 = document.AddPage
             page12.Size = PdfSharp.PageSize.A4
             Dim gfx12 = PdfSharp.Drawing.XGraphics.FromPdfPage(page12)
-            Dim namef As New XFont("Verdana", 6.5, XFontStyle.Regular)
-            Dim namef1 As New XFont("Verdana", 6.5, XFontStyle.Bold)
-            Dim namef5 As New XFont("Verdana", 10, XFontStyle.Bold)
-            Dim namef2 As New XFont("Verdana", 9, XFontStyle.Bold)
-            Dim namef3 As New XFont("Verdana", 9, XFontStyle.Regular)
+            Dim namef As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            Dim namef1 As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            Dim namef5 As New XFont("Verdana", 10, XFontStyleEx.Bold)
+            Dim namef2 As New XFont("Verdana", 9, XFontStyleEx.Bold)
+            Dim namef3 As New XFont("Verdana", 9, XFontStyleEx.Regular)
 
 
             ' frem is the y of the first data row, and the heading bands are placed relative to

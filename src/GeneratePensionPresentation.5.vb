@@ -71,11 +71,11 @@ Partial Public Class GeneratePensionPresentation
             Dim rowIndex As Integer
             Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
 
-            Dim font7 As XFont = New XFont("Verdana", 6.5, XFontStyle.Regular)
-            Dim font8 As XFont = New XFont("Verdana", 6.5, XFontStyle.Bold)
-            Dim font6 As XFont = New XFont("Verdana", 10, XFontStyle.Bold)
-            Dim font5 As XFont = New XFont("Verdana", 9, XFontStyle.Bold)
-            Dim font4 As XFont = New XFont("Verdana", 9, XFontStyle.Regular)
+            Dim font7 As XFont = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            Dim font8 As XFont = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            Dim font6 As XFont = New XFont("Verdana", 10, XFontStyleEx.Bold)
+            Dim font5 As XFont = New XFont("Verdana", 9, XFontStyleEx.Bold)
+            Dim font4 As XFont = New XFont("Verdana", 9, XFontStyleEx.Regular)
 
             ' z is the top of the first data row. The bands, rules and column headings are placed
             ' relative to z, but the agency and proposer text use fixed coordinates and do not

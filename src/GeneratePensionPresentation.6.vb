@@ -68,11 +68,11 @@ Partial Public Class GeneratePensionPresentation
             Dim page As PdfPage = document.AddPage()
             page.Size = PageSize.A4
             Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
-            Dim font10 As XFont = New XFont("Verdana", 6.5, XFontStyle.Regular)
-            Dim font10bold As XFont = New XFont("Verdana", 6.5, XFontStyle.Bold)
-            Dim font12bold As XFont = New XFont("Verdana", 10, XFontStyle.Bold)
-            Dim fontAgent As XFont = New XFont("Verdana", 9, XFontStyle.Bold)
-            Dim font9 As XFont = New XFont("Verdana", 9, XFontStyle.Regular)
+            Dim font10 As XFont = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            Dim font10bold As XFont = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            Dim font12bold As XFont = New XFont("Verdana", 10, XFontStyleEx.Bold)
+            Dim fontAgent As XFont = New XFont("Verdana", 9, XFontStyleEx.Bold)
+            Dim font9 As XFont = New XFont("Verdana", 9, XFontStyleEx.Regular)
 
             Dim n As Integer
             ' The table's first row is drawn at y 220, and the bands and headings are placed

@@ -14,7 +14,7 @@ Partial Public Class GeneratePresentation
         Dim srcConn As OleDbConnection
         strSQL = "select * from inputtoPresentation " & _
             "where PSRNO1=? and psrno2=? and csrno=?"
-        srcConn = New OleDbConnection(Module1.m.strConnXLDB)
+        srcConn = New OleDbConnection(m.strConnXLDB)
         If srcConn.State = ConnectionState.Closed Then srcConn.Open()
 
         srcCmd = New OleDbCommand(strSQL, srcConn)
@@ -163,7 +163,7 @@ Partial Public Class GeneratePresentation
             Dim ZZxTaxSaver As Double
             Dim ZZxAnnualPremium As Double
 
-            ZZxTaxSaver = Module1.m.TaxSlabSaved
+            ZZxTaxSaver = m.TaxSlabSaved
             ZZxAnnualPremium = 0
 
 

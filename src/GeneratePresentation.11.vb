@@ -9,7 +9,7 @@ Partial Public Class GeneratePresentation
     Private Sub GSF_005(ByVal psrno1 As String, ByVal psrno2 As String, ByVal csrno As Integer)
         Dim strSQL As String
         strSQL = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
-        Dim inputtoPresentationConn As New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        Dim inputtoPresentationConn As New OleDb.OleDbConnection(m.strConnXLDB)
         If inputtoPresentationConn.State = ConnectionState.Closed Then inputtoPresentationConn.Open()
         Dim inputtoPresentationCmd As New OleDb.OleDbCommand(strSQL, inputtoPresentationConn)
         inputtoPresentationCmd.Parameters.AddWithValue("@psrno1", If(psrno1, ""))
@@ -166,7 +166,7 @@ Partial Public Class GeneratePresentation
             xAccidentRiskCover = xaccsa + xNaturalRiskCover
 
             Dim ZZtaxslabSaved As Double
-            ZZtaxslabSaved = Module1.m.TaxSlabSaved
+            ZZtaxslabSaved = m.TaxSlabSaved
 
             ' With a zero annualised premium, SA/0 is infinity, so this test passes, but the
             ' saving still works out to 0.

@@ -9,7 +9,7 @@ Partial Public Class GeneratePresentation
     ''' </summary>
     Private Sub GSF_816(ByVal psrno1 As String, ByVal psrno2 As String, ByVal csrno As Integer)
         Dim code As String = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
-        Dim cn As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim cn As New OleDbConnection(m.strConnXLDB)
 
         If cn.State = ConnectionState.Closed Then cn.Open()
         Dim cm As New OleDbCommand(code, cn)
@@ -111,7 +111,7 @@ Partial Public Class GeneratePresentation
             End If
 
             Dim Taxsaved As Double
-            Taxsaved = Module1.m.TaxSlabSaved
+            Taxsaved = m.TaxSlabSaved
             If Mid(XMode, 1, 1) = "S" Then
                 Taxsaved = 0
             ElseIf cr("PolicyTerm") < 10 Then
@@ -174,7 +174,7 @@ Partial Public Class GeneratePresentation
             0 & "," & 0 & "," & xPolterm & "," & _
             xPrmTerm & ",?)"
 
-        Dim cn2 As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim cn2 As New OleDbConnection(m.strConnXLDB)
         If cn2.State = ConnectionState.Closed Then cn2.Open()
         Dim cm2 As New OleDbCommand(code1, cn2)
         cm2.Parameters.AddWithValue("@xpsr1", xpsrno1)

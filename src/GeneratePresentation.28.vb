@@ -17,7 +17,7 @@ Partial Public Class GeneratePresentation
         Dim aR As OleDbDataReader
         Dim deductibleCost, svCalcMid, taxAblePercentArea, xSamount_TRP As Double
         strSelect = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
-        A0 = New OleDbConnection(Module1.m.strConnXLDB)
+        A0 = New OleDbConnection(m.strConnXLDB)
         With A0
             If .State = ConnectionState.Closed Then .Open()
         End With
@@ -223,7 +223,7 @@ Partial Public Class GeneratePresentation
             xNaturalRiskCover = (xSA * xsaMultiplier) + xTRSA + xBonusAmount + xFABamount
             xAccidentRiskCover = xaccsa + xNaturalRiskCover
 
-            taxAblePercentArea = Module1.m.TaxSlabSaved
+            taxAblePercentArea = m.TaxSlabSaved
 
             ' No tax saving is shown for single premium, for terms under 10 years, or where SA is
             ' less than 10 × the annualised premium. A zero premium makes this Double division
@@ -298,7 +298,7 @@ Partial Public Class GeneratePresentation
         & "?,?," & xcsrno & "," & xAge & "," & xYear & "," & 0 & "," & 0 & "," & 0 & "," _
         & 0 & "," & 0 & "," & 0 & ",0,0," & 0 & "," & 0 & "," & 0 & ",'" & 0 & "'," _
         & 0 & "," & 0 & "," & 0 & "," & 0 & "," & 0 & "," & 0 & "," & xSBMat & "," & 0 & "," & 0 & "," & xPolterm & "," & xPrmTerm & ",?)"
-        cConnXLDB = New OleDbConnection(Module1.m.strConnXLDB)
+        cConnXLDB = New OleDbConnection(m.strConnXLDB)
         With cConnXLDB
             If .State = ConnectionState.Closed Then .Open()
         End With

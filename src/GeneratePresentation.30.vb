@@ -14,7 +14,7 @@ Partial Public Class GeneratePresentation
         Dim dr As OleDbDataReader
         Dim strSelThisPol As String
         strSelThisPol = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=" & csrno
-        conn = New OleDbConnection(Module1.m.strConnXLDB)
+        conn = New OleDbConnection(m.strConnXLDB)
         If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
@@ -138,7 +138,7 @@ Partial Public Class GeneratePresentation
                 If UCase(Mid(xFundType, 1, 1)) = "D" Then
                     xfmcrate = 0.5
                 ElseIf UCase(Mid(xFundType, 1, 1)) <> "M" Then
-                    MsgBox("Fund Type Wrong", MsgBoxStyle.Information, Module1.m.strCompany)
+                    MsgBox("Fund Type Wrong", MsgBoxStyle.Information, m.strCompany)
                     Exit Sub
                 Else
                     xfmcrate = 0.6
@@ -153,7 +153,7 @@ Partial Public Class GeneratePresentation
                 xAccidentRiskCover = xNaturalRiskCover + xaccsa
 
                 Dim taxs As Double
-                taxs = Module1.m.TaxSlabSaved
+                taxs = m.TaxSlabSaved
                 ' No tax saving for mode "S", for terms under 10 years, or where the sum assured
                 ' is under 10 times the yearly premium.
                 If Mid(XMode, 1, 1) = "S" Then
@@ -206,7 +206,7 @@ Partial Public Class GeneratePresentation
                 strInsertIcike = strInsertIcike & xBonusAmount & "," & xFABrate & "," & xFABamount & ",0,0," & xaccsa & "," & xTRSA & "," & xCIRsa & ",?," & xModalPremium & "," & xAnnualisedPremium & "," & ZZtaxSaved & "," & ZZAnnualisedPremiumPT & "," & xSV & "," & xLoan & "," & xSBMat & "," & xNaturalRiskCover & "," & xAccidentRiskCover & "," & xPolterm & "," & xPrmTerm & ",?)"
                 Dim conn2 As OleDbConnection
                 Dim cmd2 As OleDbCommand
-                conn2 = New OleDbConnection(Module1.m.strConnXLDB)
+                conn2 = New OleDbConnection(m.strConnXLDB)
                 If conn2.State = ConnectionState.Closed Then
                     conn2.Open()
                 End If

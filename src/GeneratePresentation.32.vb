@@ -13,7 +13,7 @@ Partial Public Class GeneratePresentation
         Dim ad, cmd As OleDbCommand
         Dim dr As OleDbDataReader
         strsql = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
-        conn = New OleDbConnection(Module1.m.strConnXLDB)
+        conn = New OleDbConnection(m.strConnXLDB)
         If conn.State = ConnectionState.Closed Then conn.Open()
         ad = New OleDbCommand(strsql, conn)
         ad.Parameters.AddWithValue("@psrno1", If(psrno1, ""))
@@ -84,7 +84,7 @@ Partial Public Class GeneratePresentation
             xLoan -= xLoan Mod 250
             xNaturalRiskCover = xNaturalRiskCover
             xAccidentRiskCover = xNaturalRiskCover
-            Dim TSS As Double : TSS = Module1.m.TaxSlabSaved
+            Dim TSS As Double : TSS = m.TaxSlabSaved
             Dim x As Double : x = 0
             ' Tax saved is worked on at most 100000 of annualised premium. For example, with
             ' 120000 and a 30% slab the result is 30000.
@@ -131,7 +131,7 @@ Partial Public Class GeneratePresentation
 
         strCFS = strCFS & 0 & "," & xSBMat & ","
         strCFS = strCFS & 0 & "," & 0 & "," & xPolterm & "," & xPrmTerm & ",?)"
-        conn2 = New OleDbConnection(Module1.m.strConnXLDB)
+        conn2 = New OleDbConnection(m.strConnXLDB)
         If conn2.State = ConnectionState.Closed Then conn2.Open()
         cmd = New OleDbCommand(strCFS, conn2)
         cmd.Parameters.AddWithValue("@xpsr1", If(xpsrno1, ""))
@@ -154,7 +154,7 @@ Partial Public Class GeneratePresentation
         Dim ad As OleDbCommand
         Dim dr As OleDbDataReader
         strsql = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
-        conn = New OleDbConnection(Module1.m.strConnXLDB)
+        conn = New OleDbConnection(m.strConnXLDB)
         If conn.State = ConnectionState.Closed Then conn.Open()
         ad = New OleDbCommand(strsql, conn)
         ad.Parameters.AddWithValue("@psrno1", If(psrno1, ""))
@@ -272,7 +272,7 @@ Partial Public Class GeneratePresentation
             xmult = xsaMultiplier
             xNaturalRiskCover = xSA * xsaMultiplier + xTRSA + xBonusAmount + xFABamount
             xAccidentRiskCover = xaccsa + xNaturalRiskCover
-            Dim TSS As Double : TSS = Module1.m.TaxSlabSaved
+            Dim TSS As Double : TSS = m.TaxSlabSaved
             If Mid(XMode, 1, 1) = "S" Then TSS = 0
             If dr("PolicyTerm") < 10 Then TSS = 0
             ' After the premium term the premium is 0, so this ratio is Infinity and the test

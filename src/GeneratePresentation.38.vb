@@ -16,7 +16,7 @@ Partial Public Class GeneratePresentation
         xTableName = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
         Dim xStr As String
 
-        ConICF = New OleDbConnection(Module1.m.strConnXLDB)
+        ConICF = New OleDbConnection(m.strConnXLDB)
         If ConICF.State = ConnectionState.Closed Then
             ConICF.Open()
         End If
@@ -177,7 +177,7 @@ Partial Public Class GeneratePresentation
             If xyCount < 4 Then xSV = 0
             If xyCount < 4 Then xLoan = 0
 
-            xTaxslabsaved = Module1.m.TaxSlabSaved
+            xTaxslabsaved = m.TaxSlabSaved
             ' No tax saving for mode S, a policy term under 10, or a sum assured under 10× annual
             ' premium (500000 / 60000 ≈ 8.3 gives 0).
             If (Mid(XMode, 1, 1) = "S") Then
@@ -207,7 +207,7 @@ Partial Public Class GeneratePresentation
         cmbInsert = Nothing
         ' The last year's surrender value is kept as xSBMat.
         xSBMat = xySBMat
-        xplan165 = Module1.m.plan165mat
+        xplan165 = m.plan165mat
         ' The maturity row falls one year after the last policy year.
         xAge = xAge + 1
         xYear = xYear + 1
@@ -223,7 +223,7 @@ Partial Public Class GeneratePresentation
         & 0 & "," & 0 & "," & xPolterm & "," & xPrmTerm & ",?)"
         Dim ConInsert As OleDbConnection
         Dim cmdInsert As OleDbCommand
-        ConInsert = New OleDbConnection(Module1.m.strConnXLDB)
+        ConInsert = New OleDbConnection(m.strConnXLDB)
         If ConInsert.State = ConnectionState.Closed Then
             ConInsert.Open()
         End If

@@ -15,7 +15,7 @@ Partial Public Class GeneratePresentation
         Dim xQuery As String
         xQuery = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
 
-        ConnXLDB = New OleDbConnection(Module1.m.strConnXLDB)
+        ConnXLDB = New OleDbConnection(m.strConnXLDB)
         If ConnXLDB.State = ConnectionState.Closed Then ConnXLDB.Open()
 
         cmd = New OleDbCommand(xQuery, ConnXLDB)
@@ -203,7 +203,7 @@ Partial Public Class GeneratePresentation
             xAccidentRiskCover = xaccsa + xNaturalRiskCover
 
 
-            Dim taxRate As Double = Module1.m.TaxSlabSaved
+            Dim taxRate As Double = m.TaxSlabSaved
 
             If Mid$(XMode, 1, 1) = "S" Then
                 taxRate = 0

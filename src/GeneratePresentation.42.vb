@@ -20,7 +20,7 @@ Partial Public Class GeneratePresentation
         Dim strii As String
         strii = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=" & csrno
         Dim OleDbCon As OleDb.OleDbConnection
-        OleDbCon = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        OleDbCon = New OleDb.OleDbConnection(m.strConnXLDB)
         If OleDbCon.State = ConnectionState.Closed Then OleDbCon.Open()
         Dim cmdXL As OleDb.OleDbCommand
         cmdXL = New OleDb.OleDbCommand(strii, OleDbCon)
@@ -227,7 +227,7 @@ Partial Public Class GeneratePresentation
             ' TaxSlabSaved is a percentage, as it is divided by 100 below. It is dropped to 0 for
             ' mode S, for a policy term under 10, or when the sum assured is under 10 times the
             ' annual premium.
-            ZZTemp1 = Module1.m.TaxSlabSaved
+            ZZTemp1 = m.TaxSlabSaved
             If Mid(XMode, 1, 1) = "S" Then
                 ZZTemp1 = 0
             Else
@@ -289,7 +289,7 @@ Partial Public Class GeneratePresentation
          & 0 & ",0,0," & 0 & "," & 0 & "," & xSBMat & "," & 0 & "," & 0 & "," _
          & xPolterm & "," & xPrmTerm & ",?)"
         Dim OleDbCon1 As OleDb.OleDbConnection
-        OleDbCon1 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        OleDbCon1 = New OleDb.OleDbConnection(m.strConnXLDB)
         If OleDbCon1.State = ConnectionState.Closed Then OleDbCon1.Open()
         Dim cmdXL1 As OleDb.OleDbCommand
         cmdXL1 = New OleDb.OleDbCommand(strii, OleDbCon1)

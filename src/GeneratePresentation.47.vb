@@ -17,7 +17,7 @@ Partial Public Class GeneratePresentation
         strSQL = "select * from cashflowsheet order by   xage "
 
         Dim m_dbConnection As OleDbConnection
-        m_dbConnection = New OleDbConnection(Module1.m.strConnXLDB)
+        m_dbConnection = New OleDbConnection(m.strConnXLDB)
 
         If m_dbConnection.State = ConnectionState.Closed Then
             m_dbConnection.Open()
@@ -79,7 +79,7 @@ Partial Public Class GeneratePresentation
                 ' old totals.
                 If SavedXage <> myReader.Item("xage") Then
 
-                    If Module1.m.MultiBit <> "N" Then
+                    If m.MultiBit <> "N" Then
 
 
                         COMBOIncomeTaxSaving = 0
@@ -96,7 +96,7 @@ Partial Public Class GeneratePresentation
                                 xtaxsavable = 100000
                             End If
 
-                            COMBOIncomeTaxSaving = Math.Round((xtaxsavable * Module1.m.TaxSlabSaved) / 100)
+                            COMBOIncomeTaxSaving = Math.Round((xtaxsavable * m.TaxSlabSaved) / 100)
                             COMBONetAnnualisedPremiumAfterTax = Math.Round(savedxAnnualisedPremium - COMBOIncomeTaxSaving)
 
                         End If
@@ -195,7 +195,7 @@ Partial Public Class GeneratePresentation
 
         Loop
 
-        If Module1.m.MultiBit <> "N" Then
+        If m.MultiBit <> "N" Then
 
             COMBOIncomeTaxSaving = 0
             COMBONetAnnualisedPremiumAfterTax = 0

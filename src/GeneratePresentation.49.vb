@@ -32,7 +32,7 @@ Partial Public Class GeneratePresentation
         sql = sql & ",?,?,?,?,?,?,?,?)"
 
         Dim cnn As OleDbConnection
-        cnn = New OleDbConnection(Module1.m.strConnXLDB)
+        cnn = New OleDbConnection(m.strConnXLDB)
         If cnn.State = ConnectionState.Closed Then cnn.Open()
 
         Dim cmd As New OleDbCommand(sql, cnn)
@@ -102,7 +102,7 @@ Partial Public Class GeneratePresentation
         sql = sql & ",?,?,?,?,?,?,?,?)"
 
         Dim cnn As OleDbConnection
-        cnn = New OleDbConnection(Module1.m.strConnXLDB)
+        cnn = New OleDbConnection(m.strConnXLDB)
         If cnn.State = ConnectionState.Closed Then cnn.Open()
 
         Dim cmd As New OleDbCommand(sql, cnn)
@@ -159,7 +159,7 @@ Partial Public Class GeneratePresentation
         sql = sql & ",?,?,?,?,?,?,?,?)"
 
         Dim cnn As OleDbConnection
-        cnn = New OleDbConnection(Module1.m.strConnXLDB)
+        cnn = New OleDbConnection(m.strConnXLDB)
         If cnn.State = ConnectionState.Closed Then cnn.Open()
 
         Dim cmd As New OleDbCommand(sql, cnn)
@@ -227,7 +227,7 @@ Partial Public Class GeneratePresentation
         sql = sql & ",?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
 
         Dim cnn As OleDbConnection
-        cnn = New OleDbConnection(Module1.m.strConnXLDB)
+        cnn = New OleDbConnection(m.strConnXLDB)
         If cnn.State = ConnectionState.Closed Then cnn.Open()
 
         Dim cmd As New OleDbCommand(sql, cnn)

@@ -11,7 +11,7 @@ Partial Public Class GeneratePresentation
         Dim imgCmd As OleDb.OleDbCommand
         Dim IMGstr As String = ""
         IMGstr = "select * from InputtoPresentation where psrno1=? and psrno2=? and csrno=?"
-        Dim vConn As New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        Dim vConn As New OleDb.OleDbConnection(m.strConnXLDB)
         If vConn.State = ConnectionState.Closed Then vConn.Open()
         imgCmd = New OleDb.OleDbCommand(IMGstr, vConn)
         ' OleDb matches "?" markers by position, so these three parameters must stay in the order
@@ -21,7 +21,7 @@ Partial Public Class GeneratePresentation
         imgCmd.Parameters.AddWithValue("?", CDbl(CSRNO))
         dtrCovInfo = imgCmd.ExecuteReader
         dtrCovInfo.Read()
-        Module1.m.NameForCombo = dtrCovInfo.Item("nametitle") & " " & dtrCovInfo.Item("name")
+        m.NameForCombo = dtrCovInfo.Item("nametitle") & " " & dtrCovInfo.Item("name")
         ' Each call adds to the fields, so after the last call they hold the sum across all plans
         ' in the combination.
         CMBBaseSA = CMBBaseSA + dtrCovInfo.Item("BaseSumAssured")
@@ -104,7 +104,7 @@ Partial Public Class GeneratePresentation
     End Sub
     Private Sub FillAgeents()
         Dim Cmd As OleDb.OleDbCommand
-        Dim vConn1 As New OleDb.OleDbConnection(Module1.m.strConnAgent)
+        Dim vConn1 As New OleDb.OleDbConnection(m.strConnAgent)
         Dim dtr2 As OleDb.OleDbDataReader
 
         If vConn1.State = ConnectionState.Closed Then vConn1.Open()
@@ -158,7 +158,7 @@ Partial Public Class GeneratePresentation
         ReDim GoalDefinitions(51)
 
         Dim xDeletecmd As OleDb.OleDbCommand
-        Dim vConn = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        Dim vConn = New OleDb.OleDbConnection(m.strConnXLDB)
         If vConn.State = ConnectionState.Closed Then vConn.Open()
         ' Empties the cash-flow tables completely before the rebuild, so rows from an earlier
         ' presentation do not mix in. This must run before the GenCashFlow loop.
@@ -197,21 +197,21 @@ Partial Public Class GeneratePresentation
         System.Threading.Thread.Sleep(100)
 
         ' The comparison is on strings, so "043" and "43" are listed separately.
-        If Module1.m.PlanCodeinInputToPresentation = "043" Or _
-            Module1.m.PlanCodeinInputToPresentation = "43" Or _
-            Module1.m.PlanCodeinInputToPresentation = "164" Or _
-            Module1.m.PlanCodeinInputToPresentation = "190" Or _
-            Module1.m.PlanCodeinInputToPresentation = "805" Or _
-            Module1.m.PlanCodeinInputToPresentation = "806" Or _
-            Module1.m.PlanCodeinInputToPresentation = "171" Or _
-            Module1.m.PlanCodeinInputToPresentation = "175" Or _
-            Module1.m.PlanCodeinInputToPresentation = "913" Then
+        If m.PlanCodeinInputToPresentation = "043" Or _
+            m.PlanCodeinInputToPresentation = "43" Or _
+            m.PlanCodeinInputToPresentation = "164" Or _
+            m.PlanCodeinInputToPresentation = "190" Or _
+            m.PlanCodeinInputToPresentation = "805" Or _
+            m.PlanCodeinInputToPresentation = "806" Or _
+            m.PlanCodeinInputToPresentation = "171" Or _
+            m.PlanCodeinInputToPresentation = "175" Or _
+            m.PlanCodeinInputToPresentation = "913" Then
             Me.btnwhatHappensif.Visible = True
         End If
 
         ' "N" shows a single-plan presentation built from the cover plan code. Any other value
         ' shows the mixed-plan one.
-        If Module1.m.SCType = "N" Then
+        If m.SCType = "N" Then
             btnwhatHappensif.Enabled = True
             NewPlanName.Visible = False
             Coverimag(xCoverPlanCode)

@@ -12,7 +12,7 @@ Partial Public Class GeneratePresentation
     Private Sub GenPackageCompo(ByVal PSRNO1, ByVal PSRNO2, ByVal CSRNO)
         Dim mystring As String
         mystring = ""
-        Dim myconn As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim myconn As New OleDbConnection(m.strConnXLDB)
         If myconn.State = ConnectionState.Closed Then
             myconn.Open()
         End If
@@ -126,7 +126,7 @@ Partial Public Class GeneratePresentation
             sqlX = sqlX & " xbasesa, xbaseprm,xaccsa, xaccprm, xtrsa, xtrprm, xcirsa, xcirprm,  xtotalprm, xtotalprmannualised)" & _
                           " select  PSRNo1,PSRNo2,CSRNo,PlanCode,PolicyTerm,PremiumTerm,'Single',BaseSumAssured,BaseSinglePremium,AccSumAssured,AccSinglePremium,TermSumAssured,TRSinglePremium,CIRSumAssured,CIRSinglePremium,(BaseSinglePremium+AccSinglePremium+TRSinglePremium+CIRSinglePremium),(BaseSinglePremium+AccSinglePremium+TRSinglePremium+CIRSinglePremium) from inputtopresentation where psrno1 =? and psrno2 =? and csrno=" & xcsrno & ""
 
-            Dim myconSinglePremiumCombos As New OleDbConnection(Module1.m.strConnXLDB)
+            Dim myconSinglePremiumCombos As New OleDbConnection(m.strConnXLDB)
             If myconSinglePremiumCombos.State = ConnectionState.Closed Then
                 myconSinglePremiumCombos.Open()
             End If
@@ -149,7 +149,7 @@ Partial Public Class GeneratePresentation
     Private Sub GetAgentProfile()
         Dim sql As String
         sql = "select * from agentprofile"
-        Dim myconn As New OleDbConnection(Module1.m.strConnAgent)
+        Dim myconn As New OleDbConnection(m.strConnAgent)
         If Not myconn.State = ConnectionState.Open Then
         Else
             myconn.Close()

@@ -177,23 +177,9 @@ Partial Public Class GeneratePresentation
     Dim xpsrno2 As String
     Dim xcsrno As Integer
     Dim xYear As Integer
-    Dim xbonusRate As Double
-    Dim xBonusAmount As Double
-    Dim xFABrate As Double
-    Dim xFABamount As Double
-    Dim xlaRate As Double
-    Dim xlaAmount As Double
-    Dim xaccsa As Double
-    Dim xModalPremium As Double
-    Dim xAnnualisedPremium As Double
     Dim xAnnualisedPremiumForMaturity As Double
     Dim xAnnualisedPremiumPT As Double
     Dim xtaxsaved As Double
-    Dim xSV As Double
-    Dim xLoan As Double
-    Dim xSBMat As Double
-    Dim xNaturalRiskCover As Double
-    Dim xAccidentRiskCover As Double
     Dim xmult As Double
     Dim xprojectedLA As Double
     Dim xFundGrowthRate As Double

@@ -79,18 +79,10 @@ Partial Public Class LSMCalculator
     ''' callers.
     ''' </summary>
     Public VestedBonus As Double
-    Dim DURATIONmm As Integer
-    Dim DurationInYrs As Double
-    Dim DurationInMonths As Integer
 
-    Dim DOCmm As Integer
     Dim DD As String, MM As String, YYYY As String
 
     Dim SVrate As Double
-    Public LV As Double
-    Public MV As Double
-    Public BonuscurrentRate As Double, FABrate As Double
-    Public StatusCode As String
 
     Dim PaidUpFactorMB As Double
 

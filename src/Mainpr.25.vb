@@ -35,7 +35,7 @@ Partial Public Class Mainpr
 
 
         End If
-        Dim CN As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim CN As New OleDbConnection(m.strConnXLDB)
         If CN.State = ConnectionState.Open Then
             CN.Close()
         End If
@@ -72,7 +72,7 @@ Partial Public Class Mainpr
             ppt = 100
         End If
         sql = "select Rate from PWBratesNEW where  age =" & age & " and term=" & PolTerm & " and premterm= " & ppt
-        Dim CN As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim CN As New OleDbConnection(m.strConnXLDB)
         If CN.State = ConnectionState.Open Then
             CN.Close()
         End If
@@ -153,7 +153,7 @@ Partial Public Class Mainpr
                 sql = "select Rate from PWBrate178 where  age =" & age & " and AccumulationPeriod=" & PolTerm & " and premterm= 6"
             End If
         End If
-        Dim CN As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim CN As New OleDbConnection(m.strConnXLDB)
         If CN.State = ConnectionState.Open Then
             CN.Close()
         End If
@@ -236,7 +236,7 @@ Partial Public Class Mainpr
             txtMatAmt.Text = Sum
             txtSA.Text = SA
         Else
-            MsgBox("Pl. Enter Maturity Amount", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Pl. Enter Maturity Amount", MsgBoxStyle.Information, m.strCompany)
             txtMatAmt.Focus()
         End If
         ' For plan 814, an SA under 100000 clears SA, premium and maturity.
@@ -245,7 +245,7 @@ Partial Public Class Mainpr
                 txtSA.Text = "0"
                 txtPrm.Text = "0"
                 txtMatAmt.Text = "0"
-                MsgBox("Maturity Amount Not Valid", MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Maturity Amount Not Valid", MsgBoxStyle.Information, m.strCompany)
                 txtMatAmt.Focus()
             End If
 
@@ -291,7 +291,7 @@ Partial Public Class Mainpr
             txtMatAmt.Text = Sum
             txtSA.Text = SA
         Else
-            MsgBox("Pl. Enter Maturity Amount", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Pl. Enter Maturity Amount", MsgBoxStyle.Information, m.strCompany)
             txtMatAmt.Focus()
         End If
 

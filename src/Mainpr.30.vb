@@ -38,7 +38,7 @@ Partial Public Class Mainpr
         Dim SQL As String
         SQL = "select rate from TPrates where planno=" & Val(PlanCode) & "and term =" & pterm & " and premterm =" & ppt & " and age=" & AgeChristmas & ""
         Dim connection2 As OleDb.OleDbConnection
-        connection2 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        connection2 = New OleDb.OleDbConnection(m.strConnXLDB)
         If connection2.State = ConnectionState.Closed Then connection2.Open()
         Dim command As OleDb.OleDbCommand = New OleDb.OleDbCommand(SQL, connection2)
         Dim reader2 As OleDb.OleDbDataReader = command.ExecuteReader()

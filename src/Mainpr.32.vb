@@ -28,7 +28,7 @@ Partial Public Class Mainpr
         End If
 
         Dim StrSql As String = "select rate from TPrates where planno=? and term =? and premterm =? and age=?"
-        Dim Cn As OleDbConnection = New OleDbConnection(Module1.m.strConnXLDB)
+        Dim Cn As OleDbConnection = New OleDbConnection(m.strConnXLDB)
         If Cn.State = ConnectionState.Closed Then Cn.Open()
         Dim Cmd As OleDbCommand = New OleDbCommand(StrSql, Cn)
         Cmd.Parameters.AddWithValue("@planno", Val(PNo))
@@ -317,7 +317,7 @@ Partial Public Class Mainpr
         End If
 
         Dim StrSql As String = "select rate from TPrates where planno=? and term =? and premterm =? and age=?"
-        Dim Cn As OleDbConnection = New OleDbConnection(Module1.m.strConnXLDB)
+        Dim Cn As OleDbConnection = New OleDbConnection(m.strConnXLDB)
         If Cn.State = ConnectionState.Closed Then Cn.Open()
         Dim Cmd As OleDbCommand = New OleDbCommand(StrSql, Cn)
         Cmd.Parameters.AddWithValue("@planno", Val(PNo))

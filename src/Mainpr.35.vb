@@ -56,7 +56,7 @@ Partial Public Class Mainpr
         strings = {"select rate from TPrates where planno=", Val(plancode), "and term =", PolicyTerm, " and premterm =", PremiumPayingTerm, " and age=", Age}
         sql = String.Concat(strings)
 
-        conn = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        conn = New OleDb.OleDbConnection(m.strConnXLDB)
         If conn.State = ConnectionState.Open Then
             conn.Close()
         End If
@@ -389,7 +389,7 @@ Partial Public Class Mainpr
             ' starts from an empty table.
             str = "Delete from plan165workingsheetNEW"
             Dim dcon As OleDb.OleDbConnection
-            dcon = New OleDb.OleDbConnection(Module1.m.strConnAgent)
+            dcon = New OleDb.OleDbConnection(m.strConnAgent)
             If dcon.State = ConnectionState.Closed Then
                 dcon.Open()
             End If
@@ -411,7 +411,7 @@ Partial Public Class Mainpr
         Else
             ' On a non-numeric rate the sum assured and the checked LA box set above stay as they
             ' are; only the worksheet step is skipped.
-            MsgBox("Loyalty Addition Rate is invalid", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Loyalty Addition Rate is invalid", MsgBoxStyle.Information, m.strCompany)
             txtLArate.Focus()
             Exit Sub
         End If
@@ -444,7 +444,7 @@ Partial Public Class Mainpr
             ' Clears the same plan 165 worksheet table before CalmatVal165 runs.
             str = "Delete from plan165workingsheetNEW"
             Dim dcon As OleDb.OleDbConnection
-            dcon = New OleDb.OleDbConnection(Module1.m.strConnAgent)
+            dcon = New OleDb.OleDbConnection(m.strConnAgent)
             If dcon.State = ConnectionState.Closed Then
                 dcon.Open()
             End If
@@ -463,7 +463,7 @@ Partial Public Class Mainpr
 
             loyaltyPercentage.Visible = True
         Else
-            MsgBox("Loyalty Addition Rate is invalid", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Loyalty Addition Rate is invalid", MsgBoxStyle.Information, m.strCompany)
             txtLArate.Focus()
             Exit Sub
         End If

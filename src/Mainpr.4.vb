@@ -728,7 +728,7 @@ JUMP:
 
         If grp_61 = True Then
             grp_61 = False
-            MsgBox("Jt. Life Plan cannot be allowed for age more than 50.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+            MsgBox("Jt. Life Plan cannot be allowed for age more than 50.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, m.strCompany)
             GoTo JUMP
         End If
 JUMP:

@@ -72,7 +72,7 @@ Partial Public Class Mainpr
             Dim strFindRec As String
             strFindRec = "select rate from TPrates where planno=159 and premterm =" & PPT & " and age=" & EntryAge
 
-            con3 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+            con3 = New OleDb.OleDbConnection(m.strConnXLDB)
             If con3.State = ConnectionState.Open Then con3.Close()
             con3.Open()
 
@@ -150,25 +150,25 @@ Partial Public Class Mainpr
             dototals()
 
             If ComboNameTitle2.Text = "" Then
-                MsgBox("Proposer's name title blank.", MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Proposer's name title blank.", MsgBoxStyle.Information, m.strCompany)
                 ComboNameTitle2.Focus()
                 Exit Sub
             End If
 
             If txtLA2.Text = "" Then
-                MsgBox("Proposer's Name Blank", MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Proposer's Name Blank", MsgBoxStyle.Information, m.strCompany)
                 txtLA2.Focus()
                 Exit Sub
             End If
             If txtDOB2.Text = "" Then
-                MsgBox("Proposer's DOB to be completed.", MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Proposer's DOB to be completed.", MsgBoxStyle.Information, m.strCompany)
                 txtDOB2.Focus()
                 Exit Sub
             End If
             ' Val of blank text is 0, so this check also catches an empty box. The proposer must
             ' be at least 18.
             If txtNBD2.Text = "" Or Val(txtNBD2.Text) < 18 Then
-                MsgBox("Proposer's age next birth day not complete.", MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Proposer's age next birth day not complete.", MsgBoxStyle.Information, m.strCompany)
                 txtNBD2.Focus()
                 Exit Sub
             End If
@@ -220,7 +220,7 @@ Partial Public Class Mainpr
 
             Sqlstr = Sqlstr & " and type= 'T' and mode = 'Y' "
 
-            con3 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+            con3 = New OleDb.OleDbConnection(m.strConnXLDB)
             If con3.State = ConnectionState.Open Then con3.Close()
             con3.Open()
 
@@ -300,7 +300,7 @@ Partial Public Class Mainpr
 
                 Dim SqlQ As OleDbCommand, SQLR As OleDbDataReader
 
-                con3 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+                con3 = New OleDb.OleDbConnection(m.strConnXLDB)
                 If con3.State = ConnectionState.Open Then con3.Close()
                 con3.Open()
                 SqlQ = New OleDbCommand(Sqlstr, con3)
@@ -347,7 +347,7 @@ Partial Public Class Mainpr
                 ' not derived from the yearly rate.
                 Sqlstr = Sqlstr & " and type= 'W' and mode = 'H' "
 
-                con3 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+                con3 = New OleDb.OleDbConnection(m.strConnXLDB)
                 If con3.State = ConnectionState.Open Then con3.Close()
                 con3.Open()
                 sqlQ1 = New OleDbCommand(Sqlstr, con3)
@@ -385,7 +385,7 @@ Partial Public Class Mainpr
 
 
                 Sqlstr = Sqlstr & " and type= 'W' and mode = 'Q' "
-                con3 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+                con3 = New OleDb.OleDbConnection(m.strConnXLDB)
                 If con3.State = ConnectionState.Open Then con3.Close()
                 con3.Open()
                 sqlQ1 = New OleDbCommand(Sqlstr, con3)
@@ -425,7 +425,7 @@ Partial Public Class Mainpr
 
                 Sqlstr = Sqlstr & " and type= 'W' and mode = 'M' "
 
-                con3 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+                con3 = New OleDb.OleDbConnection(m.strConnXLDB)
                 If con3.State = ConnectionState.Open Then con3.Close()
                 con3.Open()
 
@@ -460,7 +460,7 @@ Partial Public Class Mainpr
             Dim Sqlstr As String
             Sqlstr = "select rate from TPrates where planno=159" & " and term = " & term - 0 & " and premterm=1 and age = " & EntryAge
 
-            con3 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+            con3 = New OleDb.OleDbConnection(m.strConnXLDB)
             If con3.State = ConnectionState.Open Then con3.Close()
             con3.Open()
 
@@ -521,7 +521,7 @@ Partial Public Class Mainpr
 
             Drate = Drate & " and type= 'T' and mode = 'G' "
 
-            con3 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+            con3 = New OleDb.OleDbConnection(m.strConnXLDB)
             If con3.State = ConnectionState.Open Then con3.Close()
             con3.Open()
             Dim sqlQT As OleDbCommand, SqlrT As OleDbDataReader

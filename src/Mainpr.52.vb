@@ -48,7 +48,7 @@ Partial Public Class Mainpr
 
         strt168 = "select rate from TPrates where planno=" & Val(pPlanCode) & "and term =" & pPolTerm & " and premterm =" & PPT & " and age=" & pAge
 
-        connT168 = New OleDbConnection(Module1.m.strConnXLDB)
+        connT168 = New OleDbConnection(m.strConnXLDB)
         If connT168.State = ConnectionState.Open Then connT168.Close()
 
         connT168.Open()
@@ -89,7 +89,7 @@ Partial Public Class Mainpr
             If Mid(ComboMode.Text, 1, 1) = "M" Then
                 fmonthly = True
             Else
-                MsgBox("Mode wrong", MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Mode wrong", MsgBoxStyle.Information, m.strCompany)
                 pNotSet = True
 
             End If
@@ -265,7 +265,7 @@ RetryForThird:
                 Dim rsDRate As OleDbDataReader
                 Dim cmdDRate As OleDbCommand
                 Dim connDRate As OleDbConnection
-                connDRate = New OleDbConnection(Module1.m.strConnXLDB)
+                connDRate = New OleDbConnection(m.strConnXLDB)
 
                 If connDRate.State = ConnectionState.Open Then connDRate.Close()
                 connDRate.Open()
@@ -334,7 +334,7 @@ RetryForThird:
                 Dim rsDSPRate As OleDbDataReader
                 Dim cmdDSPRate As OleDbCommand
                 Dim connDSPRate As OleDbConnection
-                connDSPRate = New OleDbConnection(Module1.m.strConnXLDB)
+                connDSPRate = New OleDbConnection(m.strConnXLDB)
 
                 If connDSPRate.State = ConnectionState.Open Then connDSPRate.Close()
                 connDSPRate.Open()

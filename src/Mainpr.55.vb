@@ -40,7 +40,7 @@ Partial Public Class Mainpr
         If plano = "179" Then age = Val(txtNBD.Text)
         Dim strSQL As String
         strSQL = "select rate from TPrates179 where planno=" & Val(plano) & "and term =" & planterm & " and premterm =" & premterm & " and age=" & age
-        Dim cn As New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        Dim cn As New OleDb.OleDbConnection(m.strConnXLDB)
         If cn.State = ConnectionState.Closed Then
             cn.Open()
         End If
@@ -252,7 +252,7 @@ Partial Public Class Mainpr
             End If
         End If
 
-        Dim cn As New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        Dim cn As New OleDb.OleDbConnection(m.strConnXLDB)
         If cn.State = ConnectionState.Open Then
             cn.Close()
         End If
@@ -343,24 +343,24 @@ Partial Public Class Mainpr
         ' Each missing proposer detail shows a message, moves focus to that field and stops. The
         ' basic premiums already filled remain in the grid.
         If ComboNameTitle2.Text = "" Then
-            MsgBox("Proposer's name title blank.", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Proposer's name title blank.", MsgBoxStyle.Information, m.strCompany)
             ComboNameTitle2.Focus()
             Exit Sub
         End If
         If txtLA2.Text = "" Then
-            MsgBox("Proposer's Name Blank", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Proposer's Name Blank", MsgBoxStyle.Information, m.strCompany)
             txtLA2.Focus()
             Exit Sub
         End If
         If txtDOB2.Text = "" Then
-            MsgBox("Proposer's DOB to be completed.", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Proposer's DOB to be completed.", MsgBoxStyle.Information, m.strCompany)
             txtDOB2.Focus()
             Exit Sub
         End If
 
         ' The proposer must be at least 18 next birthday before the waiver rate is looked up.
         If txtNBD2.Text = "" Or Val(txtNBD2.Text) < 18 Then
-            MsgBox("Proposer's age next birth day not complete.", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Proposer's age next birth day not complete.", MsgBoxStyle.Information, m.strCompany)
 
             txtNBD2.Focus()
             Exit Sub
@@ -386,7 +386,7 @@ Partial Public Class Mainpr
             ElseIf ageatentryp > 45 Then
                 strSQLPWB = "select age4650 as PWBrate from PWBrates184and185  where duration =" & PWBduration
             End If
-            Dim cnPWB As New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+            Dim cnPWB As New OleDb.OleDbConnection(m.strConnXLDB)
             If cnPWB.State = ConnectionState.Open Then
                 cnPWB.Close()
             End If

@@ -78,7 +78,7 @@ Partial Public Class Mainpr
         SQL = "select FirstYear, Subseyear from TPrates186 where planno=" & Val(PCODE) & "and term =" & TERM & " and premterm =" & PPT & " and age=" & AGE
 
 
-        cn = New OleDbConnection(Module1.m.strConnXLDB)
+        cn = New OleDbConnection(m.strConnXLDB)
         If cn.State = ConnectionState.Open Then cn.Close()
         cn.Open()
         cmd = New OleDbCommand(SQL, cn)
@@ -355,7 +355,7 @@ Partial Public Class Mainpr
         rider = ""
         ' The regular-premium rate is looked up with premterm equal to the policy term.
         SQL = "select rate from TPrates where planno=" & Val(PCODE) & "and term =" & TERM & " and premterm = " & TERM & " and age=" & AGE
-        cn = New OleDbConnection(Module1.m.strConnXLDB)
+        cn = New OleDbConnection(m.strConnXLDB)
         If cn.State = ConnectionState.Open Then cn.Close()
         cn.Open()
         cmd = New OleDbCommand(SQL, cn)
@@ -397,7 +397,7 @@ Partial Public Class Mainpr
         '--------------------SINGLE PREM-------------------
         SQL = "select rate from TPrates where planno=" & Val(PCODE) & "and term =" & TERM & " and premterm = " & 1 & "  And age = " & AGE
         ' The single-premium rate is the row for the same term and age with premterm 1.
-        cn1 = New OleDbConnection(Module1.m.strConnXLDB)
+        cn1 = New OleDbConnection(m.strConnXLDB)
         If cn1.State = ConnectionState.Open Then cn1.Close()
         cn1.Open()
         cmd1 = New OleDbCommand(SQL, cn1)

@@ -6,15 +6,14 @@ Imports PdfSharp
 Imports PdfSharp.Drawing
 Imports System.Management
 
-Partial Module Module1
-Partial Friend Class m
+Partial Module m
     ''' <summary>
     ''' Looks up the rate for age A and term T in whole years. The age bands are 18-25, 26-30,
     ''' 31-35, 36-40, 41-45, 46-50 and 51-55, inclusive at both ends. The terms run from 5 to 25.
     ''' For example, A = 43 with T = 20 falls in band 41-45 and returns 7.6. A = 55 with T = 25
     ''' returns 24.75, the highest value in the table.
     ''' </summary>
-    Public Shared Function PWB832(ByVal A As Integer, ByVal T As Integer)
+    Public Function PWB832(ByVal A As Integer, ByVal T As Integer)
         ' Stays 0 when A is below 18 or above 55, or T is outside 5 to 25, because no test below
         ' matches. Callers should read 0 as "no rate", not as a free policy.
         Dim R As Double = 0
@@ -199,5 +198,4 @@ Partial Friend Class m
         ' run on every call. The result is the single match, or 0 when nothing matched.
         Return R
     End Function
-End Class
 End Module

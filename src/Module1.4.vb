@@ -1,17 +1,16 @@
-Partial Module Module1
-    Partial Class m
+Partial Module m
         ''' <summary>
         ''' Shared field that Bonus2013 overwrites on every call and then returns. All callers and
         ''' threads share this one value, so reading it later gives the most recent call's rate.
         ''' </summary>
-        Public Shared BonusRate As Integer
+        Public BonusRate As Integer
         ''' <summary>
         ''' Looks up the bonus rate for a plan code and a policy term in years. Callers always get
         ''' an integer value even though the return type is Double. A plan or term outside every
         ''' listed band returns 0 rather than raising an error. Example: polterm 18 with Plancode
         ''' 914 falls in 16-20, so the result is 42.
         ''' </summary>
-        Public Shared Function Bonus2013(ByVal polterm As Integer, ByVal Plancode As Integer) As Double
+        Public Function Bonus2013(ByVal polterm As Integer, ByVal Plancode As Integer) As Double
             ' The reset makes any plan and term pair that no line matches return 0. Without it,
             ' the previous call's rate would leak through the shared field.
             BonusRate = 0
@@ -336,7 +335,4 @@ Partial Module Module1
             ' Returns whatever the last matching line set, or 0 if none matched.
             Return BonusRate
         End Function
-
-
-    End Class
 End Module

@@ -1,12 +1,11 @@
-Partial Module Module1
-    Partial Class m
+Partial Module m
         ''' <summary>
         ''' Returns the agent's commission, in whole currency units, on one premium payment. P (with
         ''' PT, or PPT for a few codes) picks three percentage rates. The whole months from DOC to
         ''' FUP pick one of them. That rate is applied to Premium and rounded. A code and term pair
         ''' with no matching line, or a payment not after the start month, returns 0.
         ''' </summary>
-        Public Shared Function Commissions(ByVal P As Integer, ByVal PT As Integer, ByVal PPT As Integer, ByVal DOC As String, ByVal FUP As String, ByVal Premium As Integer) As Integer
+        Public Function Commissions(ByVal P As Integer, ByVal PT As Integer, ByVal PPT As Integer, ByVal DOC As String, ByVal FUP As String, ByVal Premium As Integer) As Integer
             ' Only assigned inside the CommMonths > 0 branch, so 0 is returned whenever the
             ' payment month is not after the start month.
             Dim AGRCOMM As Integer = 0
@@ -556,5 +555,4 @@ Partial Module Module1
             Return AGRCOMM
 
         End Function
-    End Class
 End Module

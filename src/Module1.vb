@@ -121,7 +121,6 @@ Partial Module m
     Public AssumedBonusRate As Double = 0
     Public AssumedFAB As Double = 0
     Public AssumedLA As Double = 0
-    Public BonusRate As Integer
     Public ActualIRR As String = ""
     Public PlanInTheCashFlow As String = ""
     Public NameTitle As String = ""

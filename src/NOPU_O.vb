@@ -50,6 +50,10 @@ Partial Public Class NOPU_O
     Friend WithEvents txtPolicyDOC As System.Windows.Forms.TextBox
     Friend WithEvents txtPolicyPlan As System.Windows.Forms.TextBox
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
     Public WithEvents MyWB As Perfect_Agent_Plus.MyWebBrowser
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

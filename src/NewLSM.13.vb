@@ -90,9 +90,9 @@ Partial Public Class NewLSM
                     ' commencement.
                     doctotnooftwelves = Val(Mid(TodayDate.Text, 4, 2)) + (Val(Mid(TodayDate.Text, 7, 4)) * 12)
 
-                    Module1.m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12))
+                    m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12))
 
-                    xmm = doctotnooftwelves - Module1.m.docMM
+                    xmm = doctotnooftwelves - m.docMM
 
                     'compare date 
 
@@ -223,12 +223,12 @@ Partial Public Class NewLSM
                         Exit Sub
                     End If
                     FullTermServicesNotDone = False
-                    MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, Module1.m.strCompany)
+                    MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, m.strCompany)
                 Loop
             End If
 
             maturitycase = False
-            MsgBox("It is the case of Maturity." & xPol, MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("It is the case of Maturity." & xPol, MsgBoxStyle.Information, m.strCompany)
             PaidupValue = 0
             vestedbonus = 0
             SV = 0
@@ -278,7 +278,7 @@ Partial Public Class NewLSM
         Else
             monthlymode = (xmode = "M")
             If Not (monthlymode) Then             'neither yearly nor halfyearly nor quarterly nor monthly
-                MsgBox("Incorrect mode in bima account I Policy No." & xpol & ".", MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Incorrect mode in bima account I Policy No." & xpol & ".", MsgBoxStyle.Information, m.strCompany)
                 ' An unknown mode sets firsttimeonly, so the loop exits without calculating or
                 ' touching the output fields.
                 firsttimeonly = True
@@ -291,7 +291,7 @@ Partial Public Class NewLSM
 
                 If Not (secondtimeonly = False AndAlso firsttimeonly = True) Then
                     secondtimeonly = False
-                    Dim ConnLSM As New OleDbConnection(Module1.m.strConnXLDB)
+                    Dim ConnLSM As New OleDbConnection(m.strConnXLDB)
                     If ConnLSM.State = Data.ConnectionState.Open Then
                         ConnLSM.Close()
                     End If
@@ -430,7 +430,7 @@ Partial Public Class NewLSM
         ' Only single premium ("S") is calculated. Any other mode shows a message and leaves the
         ' fields unchanged.
         If xmode = "S" Then
-            Dim ConnLSM As New OleDbConnection(Module1.m.strConnXLDB)
+            Dim ConnLSM As New OleDbConnection(m.strConnXLDB)
             If ConnLSM.State = Data.ConnectionState.Open Then
                 ConnLSM.Close()
             End If
@@ -470,7 +470,7 @@ Partial Public Class NewLSM
             txtMatValue.Text = deathbenfit
 
         Else
-            MsgBox("Incorrect mode in Jeevan Vridhi:  Policy No." & xpol & ".", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Incorrect mode in Jeevan Vridhi:  Policy No." & xpol & ".", MsgBoxStyle.Information, m.strCompany)
 
         End If
 
@@ -485,7 +485,7 @@ Partial Public Class NewLSM
         Dim Basicprm As Double = xModalprm
 
         If xmode = "S" Then
-            Dim ConnLSM As New OleDbConnection(Module1.m.strConnXLDB)
+            Dim ConnLSM As New OleDbConnection(m.strConnXLDB)
             If ConnLSM.State = Data.ConnectionState.Open Then
                 ConnLSM.Close()
             End If
@@ -521,7 +521,7 @@ Partial Public Class NewLSM
             txtMatValue.Text = deathbenfit
 
         Else
-            MsgBox("Incorrect mode in Jeevan Vridhi:  Policy No." & xpol & ".", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Incorrect mode in Jeevan Vridhi:  Policy No." & xpol & ".", MsgBoxStyle.Information, m.strCompany)
 
         End If
 

@@ -34,7 +34,7 @@ Partial Public Class NewLSM
     ''' 1000 of sum assured.
     ''' </summary>
     Private Sub CalBonusFromTable10(ByVal xsa, ByVal xpolterm, ByVal xDOC, ByVal xfup, ByVal AorJ, ByVal xppt)
-        Dim cn As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim cn As New OleDbConnection(m.strConnXLDB)
         Dim cmd As OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
@@ -57,7 +57,7 @@ Partial Public Class NewLSM
         If dr.HasRows = False Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & _
                 " Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text _
-                , MsgBoxStyle.Information, Module1.m.strCompany)
+                , MsgBoxStyle.Information, m.strCompany)
 
         Else
             VBonDOC = dr.Item("bonusAmount")
@@ -85,7 +85,7 @@ Partial Public Class NewLSM
             If dr.HasRows = False Then
                 MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & _
                 " Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text _
-                , MsgBoxStyle.Information, Module1.m.strCompany)
+                , MsgBoxStyle.Information, m.strCompany)
 
 
             Else
@@ -107,7 +107,7 @@ Partial Public Class NewLSM
         cn = Nothing
     End Sub
     Private Sub CalBonusFromTable133(ByVal xsa, ByVal xpolterm, ByVal xDOC, ByVal xfup, ByVal AorJ, ByVal xppt)
-        Dim cn As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim cn As New OleDbConnection(m.strConnXLDB)
         Dim cmd As OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
@@ -131,7 +131,7 @@ Partial Public Class NewLSM
         If dr.HasRows = False Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & _
                 " Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text _
-                , MsgBoxStyle.Information, Module1.m.strCompany)
+                , MsgBoxStyle.Information, m.strCompany)
 
         Else
             VBonDOC = dr.Item("bonusAmount")
@@ -160,7 +160,7 @@ Partial Public Class NewLSM
             If dr.HasRows = False OrElse dr("BONUSaMOUNT").ToString = "" Then
                 MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & _
                     " Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text _
-                    , MsgBoxStyle.Information, Module1.m.strCompany)
+                    , MsgBoxStyle.Information, m.strCompany)
             Else
                 VBonFUP = dr.Item("bonusamount")
             End If

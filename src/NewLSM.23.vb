@@ -9,42 +9,42 @@ Partial Public Class NewLSM
             ' A birth date still equal to today's date is taken as not entered. This applies only
             ' to plans 165, 805, 808 and 809.
             If TodayDate.Text = DOBdate.Text Then
-                MsgBox("Please Enter Date of Birth..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+                MsgBox("Please Enter Date of Birth..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
                 Exit Sub
             End If
         End If
         If cmbPlanCode.Text = "179" Then
             If cmbLA179.Text = "" Then
-                MsgBox("Please Enter Loyalty Rate Plan 179..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+                MsgBox("Please Enter Loyalty Rate Plan 179..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
                 Exit Sub
             End If
         End If
         If cmbPlanCode.Text = "" Then
-            MsgBox("Please Enter Plan Code..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+            MsgBox("Please Enter Plan Code..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
             Exit Sub
         End If
         If cmbPolTerm.Text = "" Then
-            MsgBox("Please Enter Term..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+            MsgBox("Please Enter Term..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
             Exit Sub
         End If
         If cmbPPT.Text = "" Then
-            MsgBox("Please Enter PPT..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+            MsgBox("Please Enter PPT..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
             Exit Sub
         End If
         If txtSA.Text = "" Then
-            MsgBox("Please Enter Sum Assured..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+            MsgBox("Please Enter Sum Assured..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
             Exit Sub
         End If
         If txtModalPremium.Text = "" Then
-            MsgBox("Please Enter Premium..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+            MsgBox("Please Enter Premium..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
             Exit Sub
         End If
         If ComboMode.Text = "" Then
-            MsgBox("Please Enter Mode..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+            MsgBox("Please Enter Mode..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
             Exit Sub
         End If
         If CmbStatusCode.Text = "" Then
-            MsgBox("Please Enter Status..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Module1.m.strCompany)
+            MsgBox("Please Enter Status..", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, m.strCompany)
             Exit Sub
         End If
 

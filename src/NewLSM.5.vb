@@ -84,13 +84,13 @@ Partial Public Class NewLSM
                     '-----------calculate year number
                     pYear = 0
                     pYear = Val(Mid(TodayDate.Text, 4, 2)) + Val(Mid(TodayDate.Text, 7, 4)) * 12
-                    ' Writes the shared Module1.m.docMM, so later readers see this policy's value.
-                    Module1.m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12)
-                    DR = pYear - Module1.m.docMM
+                    ' Writes the shared m.docMM, so later readers see this policy's value.
+                    m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12)
+                    DR = pYear - m.docMM
                     ' A month counts only once today's day reaches the DOC day.
                     If Val(Mid(TodayDate.Text, 1, 2)) < Val(Mid(xDOC, 1, 2)) Then DR = DR - 1
 
-                    If Module1.m.docMM + xPolTerm * 12 < pYear Then
+                    If m.docMM + xPolTerm * 12 < pYear Then
                         flagMaturity = True
                     End If
                     If flagMaturity = False Then
@@ -161,7 +161,7 @@ Partial Public Class NewLSM
                     End If
                 End If
             Else
-                MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, m.strCompany)
                 flagerror = True
             End If
         Else
@@ -205,7 +205,7 @@ Partial Public Class NewLSM
         Else
             flagMaturity = False
             ' Results are zeroed, but the text boxes are not refreshed.
-            MsgBox("Policy has matured", MsgBoxStyle.Information, Module1.m.strCompany)
+            MsgBox("Policy has matured", MsgBoxStyle.Information, m.strCompany)
             PV = 0
             vestedbonus = 0
             SV = 0

@@ -87,8 +87,8 @@ Partial Public Class NewLSM
 
                     ComMM = 0
                     ComMM = Val(Mid(TodayDate.Text, 4, 2)) + Val(Mid(TodayDate.Text, 7, 4)) * 12
-                    Module1.m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12)
-                    Dim RestMonths As Double = ComMM - Module1.m.docMM
+                    m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12)
+                    Dim RestMonths As Double = ComMM - m.docMM
 
                     ' A day of month earlier than the commencement day means the current month is
                     ' not complete yet.
@@ -211,11 +211,11 @@ EnterPV100:
                         Exit Sub
                     End If
                     installmentFlag = False
-                    MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, Module1.m.strCompany)
+                    MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, m.strCompany)
                     GoTo EnterPV100
                 End If
                 sameDate = False
-                MsgBox("It is the case of Maturity." & xPol, MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("It is the case of Maturity." & xPol, MsgBoxStyle.Information, m.strCompany)
                 ProjectedValue = 0
                 vestedbonus = 0
                 SV = 0

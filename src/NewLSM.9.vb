@@ -44,14 +44,14 @@ Partial Public Class NewLSM
                     Dim xMM = 0
                     ' first find out the MM for today
                     xMM = Val(Mid(TodayDate.Text, 4, 2)) + Val(Mid(TodayDate.Text, 7, 4)) * 12
-                    Module1.m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12)
-                    Dim MonthsInForceNow As Double = xMM - Module1.m.docMM
+                    m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12)
+                    Dim MonthsInForceNow As Double = xMM - m.docMM
                     ' The current month is not complete until today's day reaches the DOC day.
                     If Val(Mid(Mid(TodayDate.Text, 1, 2), 1, 2)) < Val(Mid(xDOC, 1, 2)) Then MonthsInForceNow -= 1
 
                     ' The policy has matured only once today's month count is past DOC plus the
                     ' term.
-                    MatureFlag = Module1.m.docMM + xPolTerm * 12 < xMM
+                    MatureFlag = m.docMM + xPolTerm * 12 < xMM
                     If Not MatureFlag Then
                         Dim jx As Double = MonthsInForceNow Mod 12
                         Dim DeemedYOP As Double = (MonthsInForceNow - MonthsInForceNow Mod 12) / 12
@@ -107,7 +107,7 @@ Partial Public Class NewLSM
                     End If
                 End If
             Else
-                MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, Module1.m.strCompany)
+                MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, m.strCompany)
                 ContinueDueToPSD = True
             End If
         Else
@@ -134,7 +134,7 @@ Partial Public Class NewLSM
                         Exit Sub
                     End If
                     MatureFlag = False
-                    MsgBox("Policy has matured", MsgBoxStyle.Information, Module1.m.strCompany)
+                    MsgBox("Policy has matured", MsgBoxStyle.Information, m.strCompany)
                     PV = 0 : vestedbonus = 0 : SV = 0 : LV = 0 : MV = 0
                 Loop While True
             End If
@@ -187,7 +187,7 @@ Partial Public Class NewLSM
         Dim Matsa1 As Double = 0
         Dim cmd1 As OleDb.OleDbConnection
         Dim rd1 As OleDb.OleDbDataReader
-        cmd1 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        cmd1 = New OleDb.OleDbConnection(m.strConnXLDB)
         If cmd1.State = ConnectionState.Closed Then cmd1.Open()
         Dim sqlm As String = "Select matsa from jeevansaralmatvalues where age=? and term=?"
         Dim cmdm As New OleDb.OleDbCommand(sqlm, cmd1)
@@ -205,7 +205,7 @@ Partial Public Class NewLSM
             Dim DiffinMatsa As Double
             Dim cmd2 As OleDb.OleDbConnection
             Dim rd2 As OleDb.OleDbDataReader
-            cmd2 = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+            cmd2 = New OleDb.OleDbConnection(m.strConnXLDB)
             If cmd2.State = ConnectionState.Closed Then cmd2.Open()
             Dim sqlm1 As String = "Select matsa from jeevansaralmatvalues where age=? and term=?"
             Dim cmdm1 As New OleDb.OleDbCommand(sqlm1, cmd2)

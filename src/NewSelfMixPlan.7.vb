@@ -93,15 +93,15 @@ Partial Public Class NewSelfMixPlan
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' These checks only test for blanks. Numeric content is not validated here.
         If txtNane.Text = "" Then
-            MsgBox("Name text blank.", 16, Module1.m.strCompany)
+            MsgBox("Name text blank.", 16, m.strCompany)
             Exit Sub
         End If
         If txtAge.Text = "" Then
-            MsgBox("Age text blank.", 16, Module1.m.strCompany)
+            MsgBox("Age text blank.", 16, m.strCompany)
             Exit Sub
         End If
         If txtSA.Text = "" Or txtPrm.Text = "" Or txtMat.Text = "" Then
-            MsgBox("Sum Assured or Premium or Maturity text blank.", 16, Module1.m.strCompany)
+            MsgBox("Sum Assured or Premium or Maturity text blank.", 16, m.strCompany)
             Exit Sub
         Else
             insertDatainDB()
@@ -190,7 +190,7 @@ Partial Public Class NewSelfMixPlan
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If DVPlan.RowCount < 1 Then
-            MsgBox("Please Add Plans First..", 16, Module1.m.strCompany)
+            MsgBox("Please Add Plans First..", 16, m.strCompany)
         Else
             ' The cash flow and summary are built before the presentation form is shown.
             GenCashFlow()

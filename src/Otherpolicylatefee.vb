@@ -945,7 +945,7 @@ Public Class Otherpolicylatefee
         Dim DR As OleDbDataReader
         Try
             Dim k As String = "SELECT PMPolicyNumber, PMPlancode FROM PolicyMaster where PMCustomerName=?"
-            cnAG = New OleDbConnection(Module1.m.strConnAgent)
+            cnAG = New OleDbConnection(m.strConnAgent)
             cmb_policy.Items.Clear()
             If cnAG.State = ConnectionState.Open Then cnAG.Close()
             cnAG.Open()
@@ -971,7 +971,7 @@ Public Class Otherpolicylatefee
         Dim DR As OleDbDataReader
         Try
             Dim k As String = "SELECT CustomerName FROM CUSTOMERMASTER"
-            cnAG = New OleDbConnection(Module1.m.strConnAgent)
+            cnAG = New OleDbConnection(m.strConnAgent)
             If cnAG.State = ConnectionState.Open Then cnAG.Close()
             cmb_ccode.Items.Clear()
             cnAG.Open()
@@ -998,7 +998,7 @@ Public Class Otherpolicylatefee
         Dim x As String = ""
         Try
             x = "select PMPlanCode,PMPolicyTerm,PMPremiumTerm,PMPlancode,PMDOCDD,PMDOCMM,PMDOCYYYY,PMtotalModalpremium,PMfupMM,PMfupYYYY,PMMode from policymaster where PMPolicyNumber=?"
-            cnag = New OleDbConnection(Module1.m.strConnAgent)
+            cnag = New OleDbConnection(m.strConnAgent)
             If cnag.State = ConnectionState.Closed Then cnag.Open()
             da = New OleDbCommand(x, cnag)
             da.Parameters.AddWithValue("?", policy)
@@ -1058,7 +1058,7 @@ Public Class Otherpolicylatefee
         Dim cnAG As OleDbConnection
         Dim da As OleDbCommand
         S = "select factor from latefeetable where mode=? and rate = ? and count=?"
-        cnAG = New OleDbConnection(Module1.m.strConnAgent)
+        cnAG = New OleDbConnection(m.strConnAgent)
         If cnAG.State = ConnectionState.Closed Then cnAG.Open()
         da = New OleDbCommand(S, cnAG)
         ' OLE DB binds ? markers by position, so these three must stay in the order mode, rate,
@@ -1087,7 +1087,7 @@ Public Class Otherpolicylatefee
         ' txtPolNo_TextChanged, which clears LB and shows it again.
         txtPolNo.Text = Mid(LB.SelectedItem, 1, 9)
         Dim k As String = "select * from policymaster where pmpolicynumber=?"
-        Dim cnAG As New OleDbConnection(Module1.m.strConnAgent)
+        Dim cnAG As New OleDbConnection(m.strConnAgent)
         cnAG.Open()
         Dim da As New OleDbCommand(k, cnAG)
         da.Parameters.AddWithValue("?", txtPolNo.Text)
@@ -1159,7 +1159,7 @@ Public Class Otherpolicylatefee
             ' Prefix search: the prefix length goes into the SQL text as a number, and the typed
             ' text goes in as the parameter.
             Dim STR As String = "select pmpolicynumber, pmcustomername from policymaster where mid(pmpolicynumber,1," & PNL & ")=? order by pmpolicynumber"
-            Dim cnAG As New OleDbConnection(Module1.m.strConnAgent)
+            Dim cnAG As New OleDbConnection(m.strConnAgent)
             cnAG.Open()
             Dim da As New OleDbCommand(STR, cnAG)
             da.Parameters.AddWithValue("?", txtPolNo.Text)

@@ -11,7 +11,7 @@ Partial Public Class P850
     ''' These are Shared, so their values are common to all open P850 forms and persist between
     ''' them.
     ''' </summary>
-    Shared xSA As Integer = 0, xYA As Integer = 0, xHA As Integer = 0, xQA As Integer = 0, xMA As Integer = 0
+    Public Shared xSA As Integer = 0, xYA As Integer = 0, xHA As Integer = 0, xQA As Integer = 0, xMA As Integer = 0
 
     Shared AnnOp_1_850() As String = {"[A] Immediate Annuity for life", "[B] Immediate Annuity with guaranteed period of 5 years and life thereafter", "[C] Immediate Annuity with guaranteed period of 10 years and life thereafter", "[D] Immediate Annuity with guaranteed period of 15 years and life thereafter", "[E] Immediate Annuity with guaranteed period of 20 years and life thereafter", "[F] Immediate Annuity for life with return of Purchase Price", "[G] Immediate Annuity for life increasing at a simple rate of 3% p.a.", "[H] Joint Life Immediate Annuity for life with a provision for 50% of the annuity to the Secondary Annuitant on death of the Primary Annuitant.", "[I] Joint Life Immediate Annuity for life with a provision for 100% of the annuity payable as long as one of the Annuitant survives.", "[J] Joint Life Immediate Annuity for life with a provision for 100% of the annuity payable as long as one of the Annuitant survives and return of Purchase Price on death of last survivor"}
     Shared AnnOp_2_850() As String = {"Deferred annuity for Single life", "Deferred annuity for Joint life"}

@@ -203,11 +203,6 @@ Partial Public Class P850
     Public Shared ylysettlement As Integer
     Public Shared yrebatetbp As Double
     Public Shared ytbp As Double
-    Public Shared xYA As Integer
-    Public Shared xHA As Integer
-    Public Shared xQA As Integer
-    Public Shared xMA As Integer
-    Public Shared CMD As String
 
     ''' <summary>
     ''' InitializeComponent must run before any control field above is touched, because each one is

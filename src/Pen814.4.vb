@@ -248,11 +248,11 @@ err:
         page.Size = PdfSharp.PageSize.A4
         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
 
-        Dim fontt As New XFont("Verdana", 6.5, XFontStyle.Regular)
-        Dim fonttBold As New XFont("Verdana", 6.5, XFontStyle.Bold)
-        Dim fontBold As New XFont("Verdana", 10, XFontStyle.Bold)
-        Dim fontBoldSmall As New XFont("Verdana", 9, XFontStyle.Bold)
-        Dim fontSmall As New XFont("Verdana", 9, XFontStyle.Regular)
+        Dim fontt As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        Dim fonttBold As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        Dim fontBold As New XFont("Verdana", 10, XFontStyleEx.Bold)
+        Dim fontBoldSmall As New XFont("Verdana", 9, XFontStyleEx.Bold)
+        Dim fontSmall As New XFont("Verdana", 9, XFontStyleEx.Regular)
 
         ' Coordinates are in points from the page's top-left corner; a zero-size rectangle with
         ' TopLeft draws text starting at that point.

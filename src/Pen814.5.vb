@@ -28,11 +28,11 @@ Partial Public Class Pen814
 
         Dim font2, font2b, font3, font4, font5 As XFont
 
-        font2 = New XFont("Verdana", 6.5, XFontStyle.Regular)
-        font2b = New XFont("Verdana", 6.5, XFontStyle.Bold)
-        font3 = New XFont("Verdana", 10, XFontStyle.Bold)
-        font4 = New XFont("Verdana", 9, XFontStyle.Bold)
-        font5 = New XFont("Verdana", 9, XFontStyle.Regular)
+        font2 = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        font2b = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        font3 = New XFont("Verdana", 10, XFontStyleEx.Bold)
+        font4 = New XFont("Verdana", 9, XFontStyleEx.Bold)
+        font5 = New XFont("Verdana", 9, XFontStyleEx.Regular)
 
 
         ' Drawn first so that the text drawn afterwards lies on top. In points, the image spans x

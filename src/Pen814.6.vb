@@ -70,15 +70,15 @@ Partial Public Class Pen814
 
             pg3 = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
 
-            PrintF6 = New XFont("Verdana", 6.5, XFontStyle.Regular)
+            PrintF6 = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
 
-            PrintF52 = New XFont("Verdana", 6.5, XFontStyle.Bold)
+            PrintF52 = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
 
-            PrintFH1 = New XFont("Verdana", 10, XFontStyle.Bold)
+            PrintFH1 = New XFont("Verdana", 10, XFontStyleEx.Bold)
 
-            PrintFH5H = New XFont("Verdana", 9, XFontStyle.Bold)
+            PrintFH5H = New XFont("Verdana", 9, XFontStyleEx.Bold)
 
-            PrintF5 = New XFont("Verdana", 9, XFontStyle.Regular)
+            PrintF5 = New XFont("Verdana", 9, XFontStyleEx.Regular)
 
             Dim CurrentY5 As Integer
             ' Every page restarts the table at y=220. With 12 pt per row, 45 rows end at y=748,

@@ -39,13 +39,13 @@ Partial Public Class Pen814
             page1 = document.AddPage
             page1.Size = PdfSharp.PageSize.A4
             Dim gfx1 As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page1)
-            Dim font1 As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Regular)
-            Dim font4 As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Bold)
+            Dim font1 As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Regular)
+            Dim font4 As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Bold)
 
             Dim font12, font11, font9 As PdfSharp.Drawing.XFont
-            font12 = New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyle.Bold)
-            font11 = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyle.Bold)
-            font9 = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyle.Regular)
+            font12 = New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyleEx.Bold)
+            font11 = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyleEx.Bold)
+            font9 = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyleEx.Regular)
 
             Dim j As Integer
             ' j is the top of the first data row. Headings and bands sit at fixed offsets above

@@ -54,15 +54,15 @@ Partial Public Class Pen814
             Page20.Size = PageSize.A4
             gfx = XGraphics.FromPdfPage(Page20)
 
-            font1 = New XFont("Verdana", 6.5, XFontStyle.Regular) 'data font
-            fonttab = New XFont("Verdana", 6.5, XFontStyle.Bold) 'data font
+            font1 = New XFont("Verdana", 6.5, XFontStyleEx.Regular) 'data font
+            fonttab = New XFont("Verdana", 6.5, XFontStyleEx.Bold) 'data font
             'Set font
-            headfont = New XFont("Verdana", 10, XFontStyle.Bold)
-            font2 = New XFont("Verdana", 9, XFontStyle.Bold)
-            headfont1 = New XFont("Verdana", 9, XFontStyle.Regular)
+            headfont = New XFont("Verdana", 10, XFontStyleEx.Bold)
+            font2 = New XFont("Verdana", 9, XFontStyleEx.Bold)
+            headfont1 = New XFont("Verdana", 9, XFontStyleEx.Regular)
 
-            font3 = New XFont("Verdana", 8, XFontStyle.Regular)
-            font4 = New XFont("Verdana", 8, XFontStyle.Bold)
+            font3 = New XFont("Verdana", 8, XFontStyleEx.Regular)
+            font4 = New XFont("Verdana", 8, XFontStyleEx.Bold)
 
             yPoint = 220
             XPen1 = New XPen(XColor.FromArgb(177, 226, 225))

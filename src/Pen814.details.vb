@@ -56,11 +56,11 @@ Partial Public Class Pen814
             page.Size = PdfSharp.PageSize.A4
 
             gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
-            font = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Regular)
-            font1 = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Bold)
-            font22 = New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyle.Bold)
-            font21 = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyle.Bold)
-            font2 = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyle.Regular)
+            font = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Regular)
+            font1 = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Bold)
+            font22 = New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyleEx.Bold)
+            font21 = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyleEx.Bold)
+            font2 = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyleEx.Regular)
 
             ' yy1 is the top of the first data row. Header positions are fixed offsets above it,
             ' and each data row moves it down 12 points.

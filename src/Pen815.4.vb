@@ -285,11 +285,11 @@ Partial Public Class Pen815
         Dim fontb As XFont
         Dim fono As XFont
         Dim fonta As XFont
-        font6 = New XFont("Verdana", 6.5, XFontStyle.Regular)
-        fontb = New XFont("Verdana", 6.5, XFontStyle.Bold)
-        fono = New XFont("Verdana", 10, XFontStyle.Bold)
-        fonta = New XFont("Verdana", 9, XFontStyle.Bold)
-        font = New XFont("Verdana", 9, XFontStyle.Regular)
+        font6 = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        fontb = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        fono = New XFont("Verdana", 10, XFontStyleEx.Bold)
+        fonta = New XFont("Verdana", 9, XFontStyleEx.Bold)
+        font = New XFont("Verdana", 9, XFontStyleEx.Regular)
 
         ' The background image is drawn first so that the later text lands on top of it.
         ' Coordinates are in points on the A4 page.

@@ -36,11 +36,11 @@ Partial Public Class Pen815
         MyPage.Size = PageSize.A4
         gfx = XGraphics.FromPdfPage(MyPage)
 
-        myfont = New XFont("Verdana", 6.5, XFontStyle.Regular)
-        myfont1 = New XFont("Verdana", 6.5, XFontStyle.Bold)
-        myfontbig = New XFont("Verdana", 10, XFontStyle.Bold)
-        myfont815 = New XFont("Verdana", 9, XFontStyle.Bold)
-        smallBoldFont = New XFont("Verdana", 9, XFontStyle.Regular)
+        myfont = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        myfont1 = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        myfontbig = New XFont("Verdana", 10, XFontStyleEx.Bold)
+        myfont815 = New XFont("Verdana", 9, XFontStyleEx.Bold)
+        smallBoldFont = New XFont("Verdana", 9, XFontStyleEx.Regular)
 
         ' The background image is drawn first so the text lands on top of it. At 10 + 571 = 581
         ' points it stays within the A4 width of about 595.

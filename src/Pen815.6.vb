@@ -56,11 +56,11 @@ Partial Public Class Pen815
 
             page.Size = PageSize.A4
             Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
-            Dim font7 As XFont = New XFont("Verdana", 6.5, XFontStyle.Regular)
-            Dim italicfont7 As XFont = New XFont("Verdana", 6.5, XFontStyle.Bold)
-            Dim italicfont As XFont = New XFont("Verdana", 10, XFontStyle.Bold)
-            Dim bb11fontcust As XFont = New XFont("Verdana", 9, XFontStyle.Bold)
-            Dim bb11font As XFont = New XFont("Verdana", 9, XFontStyle.Regular)
+            Dim font7 As XFont = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            Dim italicfont7 As XFont = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            Dim italicfont As XFont = New XFont("Verdana", 10, XFontStyleEx.Bold)
+            Dim bb11fontcust As XFont = New XFont("Verdana", 9, XFontStyleEx.Bold)
+            Dim bb11font As XFont = New XFont("Verdana", 9, XFontStyleEx.Regular)
             ' This is the top of the first table row; the headings and bands sit at fixed offsets
             ' above it. Each row adds 12, so 45 rows end at 220+45*12=760.
             Dim nnn1 As Integer = 220

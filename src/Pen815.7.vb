@@ -52,11 +52,11 @@ Partial Public Class Pen815
                                         Dim page As PdfPage = document.AddPage
                                         page.Size = PageSize.A4
                                         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
-                                        Dim font171 As New XFont("Verdana", 6.5, XFontStyle.Regular)
-                                        Dim font141 As New XFont("Verdana", 6.5, XFontStyle.Bold)
-                                        Dim font1 As New XFont("Verdana", 10, XFontStyle.Bold)
-                                        Dim font2 As New XFont("Verdana", 9, XFontStyle.Bold)
-                                        Dim font25 As New XFont("Verdana", 9, XFontStyle.Regular)
+                                        Dim font171 As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+                                        Dim font141 As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+                                        Dim font1 As New XFont("Verdana", 10, XFontStyleEx.Bold)
+                                        Dim font2 As New XFont("Verdana", 9, XFontStyleEx.Bold)
+                                        Dim font25 As New XFont("Verdana", 9, XFontStyleEx.Regular)
                                         Dim tx As Integer = 220
                                         gfx.DrawString("Benefits during the Retirement Period", font1, XBrushes.Black, New XRect(200, tx - 55, 0, 0), XStringFormats.TopLeft)
 

@@ -47,13 +47,13 @@ Partial Public Class Pen815
             page = document.AddPage()
             page.Size = PageSize.A4
             gfx = XGraphics.FromPdfPage(page)
-            assFont1 = New XFont("Verdana", 6.5, XFontStyle.Regular)
-            tremFont = New XFont("Verdana", 6.5, XFontStyle.Bold)
-            regularFontHead = New XFont("Verdana", 10, XFontStyle.Bold)
-            assFont = New XFont("Verdana", 9, XFontStyle.Bold)
-            sub_regularFont = New XFont("Verdana", 9, XFontStyle.Regular)
-            regularFont = New XFont("Verdana", 8, XFontStyle.Regular)
-            tremFont1 = New XFont("Verdana", 8, XFontStyle.Bold)
+            assFont1 = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            tremFont = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            regularFontHead = New XFont("Verdana", 10, XFontStyleEx.Bold)
+            assFont = New XFont("Verdana", 9, XFontStyleEx.Bold)
+            sub_regularFont = New XFont("Verdana", 9, XFontStyleEx.Regular)
+            regularFont = New XFont("Verdana", 8, XFontStyleEx.Regular)
+            tremFont1 = New XFont("Verdana", 8, XFontStyleEx.Bold)
 
             Dim MainY As Integer = 220
             Dim myPen1 As XPen = New XPen(XColor.FromArgb(177, 226, 225))

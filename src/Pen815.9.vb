@@ -65,12 +65,12 @@ Partial Public Class Pen815
             page1.Size = PageSize.A4
             Dim gfx As XGraphics = XGraphics.FromPdfPage(page1)
             Dim font8, font7, font, font9 As XFont
-            font7 = New XFont("Verdana", 6.5, XFontStyle.Regular)
-            font8 = New XFont("Verdana", 6.5, XFontStyle.Bold)
-            font = New XFont("Verdana", 10, XFontStyle.Bold)
-            font9 = New XFont("Verdana", 9, XFontStyle.Bold)
+            font7 = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            font8 = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            font = New XFont("Verdana", 10, XFontStyleEx.Bold)
+            font9 = New XFont("Verdana", 9, XFontStyleEx.Bold)
             Dim font10 As XFont
-            font10 = New XFont("Verdana", 9, XFontStyle.Regular)
+            font10 = New XFont("Verdana", 9, XFontStyleEx.Regular)
             ' Table rows start at y = 220 points. The bands, rules and headings below are placed
             ' as offsets from this value.
             Dim rowno As Integer = 220

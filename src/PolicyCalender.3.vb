@@ -50,12 +50,12 @@ Partial Public Class PolicyCalender
             Reciept = document.AddPage
             Reciept.Size = PageSize.A4
             Dim XGR As XGraphics = XGraphics.FromPdfPage(Reciept)
-            fontSr = New XFont("Verdana", 6.5, XFontStyle.Regular)
-            font = New XFont("Verdana", 6.5, XFontStyle.Bold)
-            fontHead = New XFont("Verdana", 6, XFontStyle.Bold)
-            Dim fontHeader As XFont = New XFont("Verdana", 10, XFontStyle.Bold)
-            Dim fontSmall As XFont = New XFont("Verdana", 9, XFontStyle.Bold) 'Small Heading 
-            Dim fontREG As XFont = New XFont("Verdana", 9, XFontStyle.Regular)
+            fontSr = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            font = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            fontHead = New XFont("Verdana", 6, XFontStyleEx.Bold)
+            Dim fontHeader As XFont = New XFont("Verdana", 10, XFontStyleEx.Bold)
+            Dim fontSmall As XFont = New XFont("Verdana", 9, XFontStyleEx.Bold) 'Small Heading 
+            Dim fontREG As XFont = New XFont("Verdana", 9, XFontStyleEx.Regular)
             ' Y position of the first data row. It is declared inside the page loop, so every page
             ' starts again at 380.
             Dim startradius As Integer = 380

@@ -76,13 +76,13 @@ Partial Public Class PolicyCalender
             Dim font2, fontdata, fontdatabold As PdfSharp.Drawing.XFont
             Dim fontheadbold As PdfSharp.Drawing.XFont
             Dim fonthead As PdfSharp.Drawing.XFont
-            fontdata = New PdfSharp.Drawing.XFont("Verdana", 6.5, XFontStyle.Regular)
-            fontdatabold = New PdfSharp.Drawing.XFont("Verdana", 6.5, XFontStyle.Bold)
-            fonthead = New PdfSharp.Drawing.XFont("Verdana", 10, XFontStyle.Regular)
-            fontheadbold = New PdfSharp.Drawing.XFont("Verdana", 10, XFontStyle.Bold)
-            font2 = New PdfSharp.Drawing.XFont("Verdana", 8, XFontStyle.Bold)
+            fontdata = New PdfSharp.Drawing.XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            fontdatabold = New PdfSharp.Drawing.XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            fonthead = New PdfSharp.Drawing.XFont("Verdana", 10, XFontStyleEx.Regular)
+            fontheadbold = New PdfSharp.Drawing.XFont("Verdana", 10, XFontStyleEx.Bold)
+            font2 = New PdfSharp.Drawing.XFont("Verdana", 8, XFontStyleEx.Bold)
             Dim fontaddr As PdfSharp.Drawing.XFont
-            fontaddr = New PdfSharp.Drawing.XFont("Verdana", 8, XFontStyle.Regular)
+            fontaddr = New PdfSharp.Drawing.XFont("Verdana", 8, XFontStyleEx.Regular)
 
             Dim sno As Integer
             sno = 220

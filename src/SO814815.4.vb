@@ -244,11 +244,11 @@ Err_Print:
         Dim page As PdfPage = document.AddPage
         page.Size = PageSize.A4
         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
-        Dim fcourb As New XFont("Verdana", 6.5, XFontStyle.Regular)
-        Dim fcourb1 As New XFont("Verdana", 6.5, XFontStyle.Bold)
-        Dim fcourb7 As New XFont("Verdana", 10, XFontStyle.Bold)
-        Dim fcourb8 As New XFont("Verdana", 9, XFontStyle.Bold)
-        Dim fcourb9 As New XFont("Verdana", 9, XFontStyle.Regular)
+        Dim fcourb As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        Dim fcourb1 As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        Dim fcourb7 As New XFont("Verdana", 10, XFontStyleEx.Bold)
+        Dim fcourb8 As New XFont("Verdana", 9, XFontStyleEx.Bold)
+        Dim fcourb9 As New XFont("Verdana", 9, XFontStyleEx.Regular)
 
         gfx.DrawImage(ImageFind("R4"), 10, 50, 571, 718)
 

@@ -36,11 +36,11 @@ Partial Public Class SO814815
 
         Dim gfx1 As XGraphics = XGraphics.FromPdfPage(page1)
 
-        Dim font1 As New XFont("Verdana", 6.5, XFontStyle.Regular)
-        Dim font9 As New XFont("Verdana", 6.5, XFontStyle.Bold)
-        Dim font2 As New XFont("Verdana", 10, XFontStyle.Bold)
-        Dim font5 As New XFont("Verdana", 9, XFontStyle.Bold)
-        Dim font3 As New XFont("Verdana", 9, XFontStyle.Regular)
+        Dim font1 As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+        Dim font9 As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+        Dim font2 As New XFont("Verdana", 10, XFontStyleEx.Bold)
+        Dim font5 As New XFont("Verdana", 9, XFontStyleEx.Bold)
+        Dim font3 As New XFont("Verdana", 9, XFontStyleEx.Regular)
 
 
         ' The background image is drawn before any text so the text appears on top of it. Drawing

@@ -41,11 +41,11 @@ Partial Public Class SO814815
             PDFpaga.Size = PageSize.A4
             Dim xgrafx As XGraphics = XGraphics.FromPdfPage(PDFpaga)
 
-            Dim font2 As New XFont("Verdana", 6.5, XFontStyle.Regular)
-            Dim font21 As New XFont("Verdana", 6.5, XFontStyle.Bold)
-            Dim font10bR As New XFont("Verdana", 10, XFontStyle.Bold)
-            Dim font9bR As New XFont("Verdana", 9, XFontStyle.Bold)
-            Dim font9R As New XFont("Verdana", 9, XFontStyle.Regular)
+            Dim font2 As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            Dim font21 As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            Dim font10bR As New XFont("Verdana", 10, XFontStyleEx.Bold)
+            Dim font9bR As New XFont("Verdana", 9, XFontStyleEx.Bold)
+            Dim font9R As New XFont("Verdana", 9, XFontStyleEx.Regular)
             ' All table positions are relative to this first data row at y 220, so moving it
             ' shifts the bands, rules and headings with it.
             Dim yaxes As Integer = 220

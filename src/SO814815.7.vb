@@ -68,11 +68,11 @@ Partial Public Class SO814815
             Dim yPoint1 As Integer = 220
             ' Create a font
 
-            Dim fnt4 As New XFont("Verdana", 6.5, XFontStyle.Regular)
-            Dim bfnt4 As New XFont("Verdana", 6.5, XFontStyle.Bold)
-            Dim font As New XFont("Verdana", 10, XFontStyle.Bold)
-            Dim fontL0 As New XFont("Verdana", 9, XFontStyle.Bold)
-            Dim fontL As New XFont("Verdana", 9, XFontStyle.Regular)
+            Dim fnt4 As New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            Dim bfnt4 As New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            Dim font As New XFont("Verdana", 10, XFontStyleEx.Bold)
+            Dim fontL0 As New XFont("Verdana", 9, XFontStyleEx.Bold)
+            Dim fontL As New XFont("Verdana", 9, XFontStyleEx.Regular)
 
             ' Draw the text
             yPoint1 = 220

@@ -41,14 +41,14 @@ Partial Public Class SO814815
             page.Size = PdfSharp.PageSize.A4
             Dim gfx As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
 
-            Dim font6 As New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Regular)
-            Dim font6B As New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Bold)
+            Dim font6 As New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Regular)
+            Dim font6B As New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Bold)
 
-            Dim font12B As New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyle.Bold)
-            Dim font9B As New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyle.Bold)
-            Dim font9R As New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyle.Regular)
-            Dim font8R As New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyle.Regular)
-            Dim font8B As New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyle.Bold)
+            Dim font12B As New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyleEx.Bold)
+            Dim font9B As New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyleEx.Bold)
+            Dim font9R As New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyleEx.Regular)
+            Dim font8R As New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyleEx.Regular)
+            Dim font8B As New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyleEx.Bold)
 
             ' The bands hang from this value: 220 - 150 = 70 and 220 - 85 = 135.
             Dim top As Integer = 220

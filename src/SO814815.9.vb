@@ -41,11 +41,11 @@ Partial Public Class SO814815
             Dim page2 As PdfSharp.Pdf.PdfPage = document.AddPage()
             page2.Size = PdfSharp.PageSize.A4
             Dim gfx2 As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page2)
-            Dim font2V As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Regular)
-            Dim font2VB As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyle.Bold)
-            Dim fontb As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyle.Bold)
-            Dim fontb2 As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyle.Bold)
-            Dim fontr As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyle.Regular)
+            Dim font2V As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Regular)
+            Dim font2VB As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 6.5, PdfSharp.Drawing.XFontStyleEx.Bold)
+            Dim fontb As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 10, PdfSharp.Drawing.XFontStyleEx.Bold)
+            Dim fontb2 As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyleEx.Bold)
+            Dim fontr As PdfSharp.Drawing.XFont = New PdfSharp.Drawing.XFont("Verdana", 9, PdfSharp.Drawing.XFontStyleEx.Regular)
             ' This is the y position of the first data row. The title, bands, rules and column
             ' headings are placed relative to it, but the address, proposer lines and logo use
             ' fixed positions and will not move with it.

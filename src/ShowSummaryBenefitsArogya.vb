@@ -34,7 +34,7 @@ Public Class ShowSummaryBenefitsArogya
         Dim cmdOLEDB As OleDb.OleDbCommand
         Dim cnAGENT As OleDb.OleDbConnection
         Dim rdrAGENT As OleDb.OleDbDataReader
-        cnAGENT = New OleDb.OleDbConnection(Module1.m.strConnXLDB)
+        cnAGENT = New OleDb.OleDbConnection(m.strConnXLDB)
         If cnAGENT.State = ConnectionState.Closed Then
             cnAGENT.Open()
         End If
@@ -47,8 +47,8 @@ Public Class ShowSummaryBenefitsArogya
             ' four-digit year at characters 7 to 10, as in dd/MM/yyyy.
             D1(0, yearcnt).Value = Val(rdrAGENT.Item("aryear")) + Val(Mid(CStr(Today), 7, 4)) - 1
             D1(1, yearcnt).Value = rdrAGENT.Item("arrelation")
-            ' Every row gets the same premium, taken from Module1.m.jeevanArogyapremium.
-            D1(2, yearcnt).Value = Module1.m.jeevanArogyapremium
+            ' Every row gets the same premium, taken from m.jeevanArogyapremium.
+            D1(2, yearcnt).Value = m.jeevanArogyapremium
             D1(3, yearcnt).Value = (rdrAGENT.Item("arnrc"))
             D1(4, yearcnt).Value = (rdrAGENT.Item("ararc"))
             D1(5, yearcnt).Value = (rdrAGENT.Item("arhcb"))
@@ -220,11 +220,11 @@ L0:
             page.Size = PdfSharp.PageSize.A4
             Dim gfx As XGraphics = XGraphics.FromPdfPage(page) 'Apart form this for Year wise calculation
 
-            Dim fnt As XFont = New XFont("Verdana", 6.5, XFontStyle.Regular)
-            Dim fntuu As XFont = New XFont("Verdana", 6.5, XFontStyle.Bold)
-            Dim Fonth2 As XFont = New XFont("Verdana", 10, XFontStyle.Bold)
-            Dim FonthSignature1 As XFont = New XFont("Verdana", 9, XFontStyle.Bold)
-            Dim FonthSignature2 As XFont = New XFont("Verdana", 9, XFontStyle.Regular)
+            Dim fnt As XFont = New XFont("Verdana", 6.5, XFontStyleEx.Regular)
+            Dim fntuu As XFont = New XFont("Verdana", 6.5, XFontStyleEx.Bold)
+            Dim Fonth2 As XFont = New XFont("Verdana", 10, XFontStyleEx.Bold)
+            Dim FonthSignature1 As XFont = New XFont("Verdana", 9, XFontStyleEx.Bold)
+            Dim FonthSignature2 As XFont = New XFont("Verdana", 9, XFontStyleEx.Regular)
 
             Dim sy As Integer = 220
 

@@ -7,26 +7,26 @@ Imports Perfect_Agent_Plus.Module8
 
 Public Class TryPages
     Dim conn As New OleDb.OleDbConnection(strConnAgent)
-    Public Shared Arial7R As New XFont("Arial", 7, XFontStyle.Regular)
-    Public Shared Arial7B As New XFont("Arial", 7, XFontStyle.Bold)
-    Public Shared Arial8R As New XFont("Arial", 8, XFontStyle.Regular)
-    Public Shared Arial8B As New XFont("Arial", 8, XFontStyle.Bold)
-    Public Shared Arial9R As New XFont("Arial", 9, XFontStyle.Regular)
-    Public Shared Arial9B As New XFont("Arial", 9, XFontStyle.Bold)
-    Public Shared Arial10R As New XFont("Arial", 10, XFontStyle.Regular)
-    Public Shared Arial10B As New XFont("Arial", 10, XFontStyle.Bold)
-    Public Shared Arial11R As New XFont("Arial", 11, XFontStyle.Regular)
-    Public Shared Arial11B As New XFont("Arial", 11, XFontStyle.Bold)
-    Public Shared Arial12R As New XFont("Arial", 12, XFontStyle.Regular)
-    Public Shared Arial12B As New XFont("Arial", 12, XFontStyle.Bold)
-    Public Shared Arial13R As New XFont("Arial", 13, XFontStyle.Regular)
-    Public Shared Arial13B As New XFont("Arial", 13, XFontStyle.Bold)
-    Public Shared Arial14R As New XFont("Arial", 14, XFontStyle.Regular)
-    Public Shared Arial14B As New XFont("Arial", 14, XFontStyle.Bold)
-    Public Shared Arial15R As New XFont("Arial", 15, XFontStyle.Regular)
-    Public Shared Arial15B As New XFont("Arial", 15, XFontStyle.Bold)
-    Public Shared Arial20R As New XFont("Arial", 20, XFontStyle.Regular)
-    Public Shared Arial20B As New XFont("Arial", 20, XFontStyle.Bold)
+    Public Shared Arial7R As New XFont("Arial", 7, XFontStyleEx.Regular)
+    Public Shared Arial7B As New XFont("Arial", 7, XFontStyleEx.Bold)
+    Public Shared Arial8R As New XFont("Arial", 8, XFontStyleEx.Regular)
+    Public Shared Arial8B As New XFont("Arial", 8, XFontStyleEx.Bold)
+    Public Shared Arial9R As New XFont("Arial", 9, XFontStyleEx.Regular)
+    Public Shared Arial9B As New XFont("Arial", 9, XFontStyleEx.Bold)
+    Public Shared Arial10R As New XFont("Arial", 10, XFontStyleEx.Regular)
+    Public Shared Arial10B As New XFont("Arial", 10, XFontStyleEx.Bold)
+    Public Shared Arial11R As New XFont("Arial", 11, XFontStyleEx.Regular)
+    Public Shared Arial11B As New XFont("Arial", 11, XFontStyleEx.Bold)
+    Public Shared Arial12R As New XFont("Arial", 12, XFontStyleEx.Regular)
+    Public Shared Arial12B As New XFont("Arial", 12, XFontStyleEx.Bold)
+    Public Shared Arial13R As New XFont("Arial", 13, XFontStyleEx.Regular)
+    Public Shared Arial13B As New XFont("Arial", 13, XFontStyleEx.Bold)
+    Public Shared Arial14R As New XFont("Arial", 14, XFontStyleEx.Regular)
+    Public Shared Arial14B As New XFont("Arial", 14, XFontStyleEx.Bold)
+    Public Shared Arial15R As New XFont("Arial", 15, XFontStyleEx.Regular)
+    Public Shared Arial15B As New XFont("Arial", 15, XFontStyleEx.Bold)
+    Public Shared Arial20R As New XFont("Arial", 20, XFontStyleEx.Regular)
+    Public Shared Arial20B As New XFont("Arial", 20, XFontStyleEx.Bold)
     ''' <summary>
     ''' Reads a size-and-style code such as "12B": the first two characters give the point size and
     ''' the third gives the style, so "12B" is 12 pt bold and "09R" is 9 pt regular. A one-digit
@@ -37,8 +37,8 @@ Public Class TryPages
         Dim v As XFontStyle
         Dim sz As Integer = Val(Mid(stg, 1, 2))
         Dim t As String = Mid(stg, 3, 1)
-        If t = "B" Then v = XFontStyle.Bold
-        If t = "R" Then v = XFontStyle.Regular
+        If t = "B" Then v = XFontStyleEx.Bold
+        If t = "R" Then v = XFontStyleEx.Regular
         Dim xf As New XFont("Arial", sz, v)
         Return xf
     End Function

@@ -71,7 +71,7 @@ Public Class olddata
         ' be Nothing in the loops.
         DataGridView1.AllowUserToAddRows = False
         Dim strConnxl As String
-        strConnxl = Module1.m.strConnAgent
+        strConnxl = m.strConnAgent
         Dim cnxl As OleDbConnection
         Dim rdrxl As OleDbDataReader
         Dim cmdxl As OleDbCommand
@@ -115,7 +115,7 @@ Public Class olddata
 
         End While
 
-        Dim CNritc As New OleDbConnection(Module1.m.strConnAgent)
+        Dim CNritc As New OleDbConnection(m.strConnAgent)
         Dim mydbDataSet As New DataSet
         Dim CUSMASTER_table As New DataTable
         Dim CUSMASTtr As String
@@ -431,7 +431,7 @@ next1:
     ''' already existed.
     ''' </summary>
     Private Sub DeletePol()
-        Dim cnxl2 As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim cnxl2 As New OleDbConnection(m.strConnXLDB)
         If cnxl2.State = ConnectionState.Closed Then cnxl2.Open()
         Dim cmdxl2 As New OleDbCommand("delete from PolicyMaster", cnxl2)
         cmdxl2.ExecuteNonQuery()
@@ -444,7 +444,7 @@ next1:
     ''' Deletes every row of the staging CustomerMaster, whether or not it matched a policy.
     ''' </summary>
     Private Sub DeleteCus()
-        Dim cnxl2 As New OleDbConnection(Module1.m.strConnXLDB)
+        Dim cnxl2 As New OleDbConnection(m.strConnXLDB)
         If cnxl2.State = ConnectionState.Closed Then cnxl2.Open()
         Dim cmdxl2 As New OleDbCommand("delete from CustomerMaster", cnxl2)
         cmdxl2.ExecuteNonQuery()

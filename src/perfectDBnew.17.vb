@@ -229,7 +229,7 @@ Partial Module perfectDBnew
                 'PREVIOUS BONUS ASSURANCE
                 Dim SAfactor As Double = 1
 
-                Interest_on21st_01 = Module1.m.Bonus2013(Term, Plan)
+                Interest_on21st_01 = m.Bonus2013(Term, Plan)
                 'PREVIOUS BONUS ASSURANCE
 
                 'PREVIOUS BONUS ASSURANCE
@@ -239,7 +239,7 @@ Partial Module perfectDBnew
                 Interest_on21st_02 = Math.Round((Interest_on21st_01 * Interest_on21st * PaidUpTerm) / 1000)
                 ' The final addition applies only from year 15 onward.
                 If PaidUpTerm >= 15 Then
-                    exci = Module1.m.Fab2007(Interest_on21st, PaidUpTerm)
+                    exci = m.Fab2007(Interest_on21st, PaidUpTerm)
                 Else
                     Interest_on21st_03 = 0
                 End If

@@ -62,7 +62,7 @@ Partial Module perfectDBnew
                 DOC_C = (Val(Mid$(DOC, 7, 4))) + A - 1
                 AAV = SA
                 Mod_Fac = 1
-                DB_AV_Score = Module1.m.Bonus2013(Term, Plan)
+                DB_AV_Score = m.Bonus2013(Term, Plan)
 
                 If BonusChange = "Yes" Then
                     DB_AV_Score = Bonus
@@ -72,7 +72,7 @@ Partial Module perfectDBnew
                 ' gives 15000.
                 ACV = Math.Round(DB_AV_Score * AAV * A / 1000)
                 If A >= 15 Then
-                    FAA = Module1.m.Fab2007(AAV, A)
+                    FAA = m.Fab2007(AAV, A)
                 Else
                     FA = 0
                 End If
@@ -365,7 +365,7 @@ Partial Module perfectDBnew
                 DOC_C = (Val(Mid$(DOC, 7, 4))) + A - 1
                 AAV = SA
                 Mod_Fac = 1
-                DB_AV_Score = Module1.m.Bonus2013(Term, Plan)
+                DB_AV_Score = m.Bonus2013(Term, Plan)
 
                 If BonusChange = "Yes" Then
                     BY = Bonus
@@ -373,7 +373,7 @@ Partial Module perfectDBnew
 
                 ACV = Math.Round(DB_AV_Score * AAV * A / 1000)
                 If A >= 15 Then
-                    FAA = Module1.m.Fab2007(AAV, A)
+                    FAA = m.Fab2007(AAV, A)
                 Else
                     FA = 0
                 End If
@@ -508,7 +508,7 @@ Partial Module perfectDBnew
                 DOC_C = (Val(Mid$(DOC, 7, 4))) + A - 1
                 AAV = SA
                 Mod_Fac = 1
-                DB_AV_Score = Module1.m.Bonus2013(Term, Plan)
+                DB_AV_Score = m.Bonus2013(Term, Plan)
 
                 If BonusChange = "Yes" Then
                     DB_AV_Score = Bonus
@@ -516,7 +516,7 @@ Partial Module perfectDBnew
 
                 ACV = Math.Round(DB_AV_Score * AAV * A / 1000)
                 If A >= 15 Then
-                    FAA = Module1.m.Fab2007(AAV, A)
+                    FAA = m.Fab2007(AAV, A)
                 Else
                     FA = 0
                 End If

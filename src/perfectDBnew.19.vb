@@ -79,7 +79,7 @@ Partial Module perfectDBnew
                 BB = 0
                 ' This table value overrides the 50 set just above. It is replaced by Bonus only
                 ' when BonusChange is exactly "Yes".
-                AB = Module1.m.Bonus2013(Term, Plan)
+                AB = m.Bonus2013(Term, Plan)
                 If BonusChange = "Yes" Then
                     AB = Bonus
                 End If
@@ -96,7 +96,7 @@ Partial Module perfectDBnew
                 ' SBPercentage is only ever set from year 15 on. Before that it stays at its
                 ' initial 0.
                 If PerYear >= 15 Then
-                    SBPercentage = Module1.m.Fab2007(SumAssured, PerYear)
+                    SBPercentage = m.Fab2007(SumAssured, PerYear)
                 Else
                     SVF = 0
                 End If
@@ -405,7 +405,7 @@ Partial Module perfectDBnew
                 ' The death benefit is 125% of the sum assured.
                 BS1 = 1.25
 
-                AB = Module1.m.Bonus2013(Term, Plan)
+                AB = m.Bonus2013(Term, Plan)
                 If BonusChange = "Yes" Then
                     AB = Bonus
                 End If
@@ -413,7 +413,7 @@ Partial Module perfectDBnew
                 BB = Math.Round(AB * SumAssured * PerYear / 1000)
 
                 If PerYear >= 15 Then
-                    SBPercentage = Module1.m.FabMoneyBack(SumAssured, PerYear)
+                    SBPercentage = m.FabMoneyBack(SumAssured, PerYear)
                 Else
                     SVF = 0
                 End If

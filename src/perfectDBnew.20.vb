@@ -61,7 +61,7 @@ Partial Module perfectDBnew
 
                 Dim FAF As Double = 1.25
 
-                RB1 = Module1.m.Bonus2013(Term, Plan)
+                RB1 = m.Bonus2013(Term, Plan)
                 ' The override applies only when BonusChange is exactly "Yes"; the comparison is
                 ' case-sensitive.
                 If BonusChange = "Yes" Then RB1 = Bonus
@@ -72,7 +72,7 @@ Partial Module perfectDBnew
 
                 ' Bonusw starts at 0 and is set only from year 15, so earlier years carry no SVFB.
                 If DYear >= 15 Then
-                    Bonusw = Module1.m.FabMoneyBack(R_B, DYear)
+                    Bonusw = m.FabMoneyBack(R_B, DYear)
                 Else
                     NBonus = 0
                 End If

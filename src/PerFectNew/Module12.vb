@@ -719,7 +719,7 @@ Module Module12
                 If diffdate1 = 1 Then
                     month_val = Month(eff_date)
                     strSql = "select BDInt, BDLean, BDMin from BackDate where plan=? and pflag <>'D'"
-                    objDa = New OleDbDataAdapter(strSql, Module1.m.strConnAgent)
+                    objDa = New OleDbDataAdapter(strSql, m.strConnAgent)
                     objDa.SelectCommand.Parameters.AddWithValue("@plan", Val(Plan))
                     objDa.Fill(dsPlan, "rstPlan")
                     If dsPlan.Tables("rstPlan").Rows.Count <> 0 Then
