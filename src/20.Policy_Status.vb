@@ -421,7 +421,7 @@ Public Class Policy_Status
         Dim graphic As System.Drawing.Graphics
         graphic = Graphics.FromImage(bmp)
         graphic.Clear(Color.White)
-        Dim image5 As XImage = bmp
+        Dim image5 As XImage = ToXImage(bmp)
         If Directory.Exists(Application.StartupPath + "\Images\Cover\Perfect\") Then
             If File.Exists(Application.StartupPath + "\Images\Cover\Perfect\" + imageName + ".jpg") Then
                 Dim image1 As XImage = XImage.FromFile(Application.StartupPath + "\Images\Cover\Perfect\" + imageName + ".jpg")

@@ -51,10 +51,10 @@ Partial Public Class ABC_189_New
         Dim M1 As Double = 0
 
 
-        AC1 = R189("189." & Prem & ".Y." & Convert.ToString(Age))
-        AC2 = R189("189." & Prem & ".H." & Convert.ToString(Age))
-        AC3 = R189("189." & Prem & ".Q." & Convert.ToString(Age))
-        AC4 = R189("189." & Prem & ".M." & Convert.ToString(Age))
+        AC1 = AllCal.JeevanSeltavexFinalTable810w(Age, Asc(Prem) - 64, "Y")
+        AC2 = AllCal.JeevanSeltavexFinalTable810w(Age, Asc(Prem) - 64, "H")
+        AC3 = AllCal.JeevanSeltavexFinalTable810w(Age, Asc(Prem) - 64, "Q")
+        AC4 = AllCal.JeevanSeltavexFinalTable810w(Age, Asc(Prem) - 64, "M")
         ' MT below 250000 matches no band, so the band rates stay 0 and only the age rate applies.
         If MT >= 250000 And MT <= 499999 Then
             BC1 = 3.75

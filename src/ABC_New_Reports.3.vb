@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 
 Partial Public Class ABC_New_Reports
@@ -7,7 +8,7 @@ Partial Public Class ABC_New_Reports
     ''' One row per listed policy, kept for printing. DueReport fills it in the grid's column order
     ''' plus a trailing address line.
     ''' </summary>
-    Public PDFArray As List(Of String())
+    Public PDFArray As New List(Of String())
 
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
 
@@ -341,7 +342,6 @@ Partial Public Class ABC_New_Reports
         totalPrem = 0
         totalComm = 0
         DataGridView1.Rows.Clear()
-        ' PDFArray must already be created before this runs, because Clear is called on it.
         PDFArray.Clear()
         Dim count As Integer = 0
         Dim conn As OleDbConnection

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Partial Public Class ABC_New_Reports
     Inherits System.Windows.Forms.Form
 

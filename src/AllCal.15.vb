@@ -776,11 +776,12 @@ Partial Public Class AllCal
         If SVF.Equals("") Then SVF = "0"
         ' A VB array size is given as its upper bound, so String(1) holds two elements, indexes 0
         ' and 1.
-        GetGSVF_G = New String(1) {}
+        Dim GSVF_G As String() = New String(1) {}
         ' Callers read the result by position. Swapping these two assignments would swap the
         ' guaranteed and non-guaranteed values wherever they are shown.
-        GetGSVF_G(0) = GSV
-        GetGSVF_G(1) = SVF
+        GSVF_G(0) = GSV
+        GSVF_G(1) = SVF
+        Return GSVF_G
     End Function
 #End Region
 End Class

@@ -1,3 +1,5 @@
+Imports Perfect_Agent_Plus.X
+Imports Perfect_Agent_Plus.Common
 Partial Public Class AllCal
     ''' <summary>
     ''' Adds one row per policy year 1..Term, then either a pension schedule or a maturity row built

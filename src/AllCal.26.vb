@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Partial Public Class AllCal
 
 #Region "Individual Calculations"

@@ -210,7 +210,7 @@ Public Class ArogyaPresentation
 
         ' ShowReport reads this exact file name as the HTML background. The file is overwritten
         ' each time the cover is built.
-        b.Save(Application.StartupPath + "\ImageName.jpg", Drawing.Imaging.ImageFormat.Jpeg)
+        b.Save(Application.StartupPath + "\ImageName.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         ' ShowPlanSave draws this bitmap as the first PDF page, so CreateMainImage must run before
         ' it.
         PictureBox2.Image = b
@@ -405,7 +405,7 @@ Public Class ArogyaPresentation
 
         ' An A4 page is about 595 by 842 points. The 735x917 cover bitmap is scaled into 578 by
         ' 795 points with a small margin.
-        XGrph.DrawImage(PictureBox2.Image, 8, 20, 578, 795)
+        XGrph.DrawImage(ToXImage(PictureBox2.Image), 8, 20, 578, 795)
         Dim pdfpage2 As PdfPage = pdfdocument.AddPage
         pdfpage2.Size = PageSize.A4
         Dim XGrph2 As XGraphics = XGraphics.FromPdfPage(pdfpage2)
@@ -790,7 +790,7 @@ Public Class ArogyaPresentation
         Dim ImgAlter As PdfSharp.Drawing.XImage
         ' The blank white bitmap is converted to an XImage so that a missing cover file gives an
         ' empty white area instead of a failure.
-        ImgAlter = p2
+        ImgAlter = ToXImage(p2)
         If System.IO.Directory.Exists(Application.StartupPath + "\Images\Cover\" + Language + "\") Then
 
             ' The file is expected at Images\Cover\<language>\<a>.jpg under the startup folder.

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Public Class BranchL
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

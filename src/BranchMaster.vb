@@ -8,7 +8,7 @@ Public Class BranchMaster
 
         Me.Left = 299
 
-        FrmControlClear(Me)
+        u.FrmControlClear(Me)
 
         Dim cn As OleDb.OleDbConnection
         cn = New OleDbConnection(strConnAgent)

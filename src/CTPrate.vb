@@ -1,4 +1,5 @@
 Imports System.Math
+Imports Perfect_Agent_Plus.X
 
 Partial Module CTPrate
     Partial Friend NotInheritable Class l

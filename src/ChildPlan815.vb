@@ -1,3 +1,5 @@
+Imports Perfect_Agent_Plus.AllCal
+Imports Perfect_Agent_Plus.Common
 Public Class ChildPlan815
     Dim Lines(50) As String
     Dim dobLength As Integer

@@ -124,7 +124,7 @@ Partial Public Class Common
         Return strSID
     End Function
 
-    Public Shared Function GetUserCodeNew(MobileNo As String) As String
+    Public Shared Function GetUserCodeNew(Optional MobileNo As String = "") As String
         Dim userCode As String = ""
         Dim colItems As Object
         Dim objitem As Object
@@ -149,6 +149,25 @@ Partial Public Class Common
 
 
     End Function
+
+    ' "USR": the code under which the registration server keeps this machine's user for one product.
+    Public Shared Function UserAndRegCode(ByVal SysID As String, ByVal SoftCode As String, ByVal CodeType As String) As String
+        If CodeType <> "USR" Then Return ""
+        Return SoftCode & "-" & SysID
+    End Function
+
+    ' The "phone" field sent with a registration: the platform of this copy.
+    Public Shared Function PMobile() As String
+        Return "WIN"
+    End Function
+
+    Public Shared Sub MG(ByVal Msg As String, ByVal MsgType As Integer)
+        If MsgType = 2 Then
+            MsgBox(Msg, MsgBoxStyle.Exclamation, SV)
+        Else
+            MsgBox(Msg, MsgBoxStyle.Information, SV)
+        End If
+    End Sub
 
     Public Shared Function GetUserCode(ByVal LcDate As String, MobileNo As String) As String
         Dim userCode As String = ""
@@ -323,7 +342,7 @@ Partial Public Class Common
 
     End Function
 
-    Public Shared Function wordonly1(a As String)
+    Public Shared Function wordonly(a As String)
         Dim c As String = ""
         For i = 0 To a.Length - 1
             If Asc(a.Chars(i)) < 48 Or Asc(a.Chars(i)) > 57 Then

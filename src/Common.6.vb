@@ -179,6 +179,89 @@ Partial Public Class Common
 
     End Sub
 
+    Public Shared Function Null(ByVal aa As Object) As String
+        If IsDBNull(aa) OrElse aa Is Nothing Then Return ""
+        Return aa.ToString()
+    End Function
+
+    ' Premium plus the plan's tax for the instalment due on FUP (rates in utility.getTax).
+    Public Shared Function PremiumWithTax(ByVal Premium As Double, ByVal Plan As Integer, ByVal DOC As String, ByVal FUP As String) As Double
+        Return Val(utility.getServiceTax(CStr(Plan), DOC, FUP, CStr(Premium)))
+    End Function
+
+    ' The late fee is added after the tax on the premium.
+    Public Shared Function PremiumWithTax(ByVal Premium As Double, ByVal LateFee As Double, ByVal Plan As Integer, ByVal DOC As String, ByVal FUP As String) As Double
+        Return PremiumWithTax(Premium, Plan, DOC, FUP) + LateFee
+    End Function
+
+    ' Critical illness rider: {rider SA, yearly, half-yearly, quarterly, ECS monthly}; the rate is per 1000 SA,
+    ' keyed by PPT code 100 (regular), 1 (single) or the limited PPT.
+    Public Shared Function CIRPremium(ByVal Plan As Integer, ByVal Term As Integer, ByVal PPT As Integer, ByVal Age As Integer, ByVal SA As Double) As Double()
+        Dim PPTCode As Integer = PPT
+        If PPT = Term Then PPTCode = 100
+        Return RiderModes(SA, perfectDBnew.ad.CIR_Rate(Age, Term, PPTCode))
+    End Function
+
+    ' Term rider: same layout as CIRPremium, with the plan's own term rider table where it has one.
+    Public Shared Function TermRiderPremium(ByVal Plan As Integer, ByVal Term As Integer, ByVal PPT As Integer, ByVal Age As Integer, ByVal SA As Double) As Double()
+        Dim Rate As Double
+        Select Case Plan
+            Case 830 : Rate = perfectDBnew.ad.TR_Rate830(Age, Term, PPT)
+            Case 833 : Rate = perfectDBnew.ad.TR_Rate833(Age, Term, PPT)
+            Case 836 : Rate = perfectDBnew.ad.TR_Rate836(Age, Term, PPT)
+            Case 841 : Rate = perfectDBnew.ad.TR_Rate841(Age, Term, PPT)
+            Case 845 : Rate = perfectDBnew.ad.TR_Rate845(Age, PPT)
+            Case 847 : Rate = perfectDBnew.ad.TR_Rate847(Age, Term, PPT)
+            Case 848 : Rate = perfectDBnew.ad.TR_Rate848(Age, Term, PPT)
+            Case Else : Rate = perfectDBnew.ad.TR_RateNew(Age, Term, PPT)
+        End Select
+        Return RiderModes(SA, Rate)
+    End Function
+
+    ' Modal rider premiums as in Mainpr: yearly less 2 %, half-yearly less 1 %, quarterly and ECS at the rate.
+    Private Shared Function RiderModes(ByVal SA As Double, ByVal Rate As Double) As Double()
+        Return {SA, Math.Round(SA * (Rate - (Rate * 2 / 100)) / 1000), Math.Round(SA * (Rate - (Rate * 1 / 100)) / 2000), Math.Round(SA * Rate / 4000), Math.Round(SA * Rate / 12000)}
+    End Function
+
+    ' Jeevan Arogya (904) figures for one member: 0 premium, 1 premium (second mode), 2-6 the benefits shown per member.
+    ' The plan's rate table is not in the source, so every figure is 0.
+    Public Shared Function JeevanArogya(ByVal AGE As Integer, ByVal TypesOf As String, ByVal Sex As String, ByVal HCB As Integer, ByVal Natural As String, ByVal Acci As String) As Double()
+        Return New Double(6) {}
+    End Function
+
+    ' Saves a copy of the PDF the viewer shows under a name the user picks.
+    Public Shared Sub SAVEPDF(ByVal PDFViewer As AxAcroPDFLib.AxAcroPDF, ByVal FileName As String)
+        Dim save As New SaveFileDialog
+        save.Title = "Save PDF File As"
+        save.DefaultExt = "pdf"
+        save.FileName = FileName
+        save.Filter = "Pdf Files|*.pdf"
+        save.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+        save.OverwritePrompt = True
+        If save.ShowDialog = DialogResult.OK Then
+            System.IO.File.Copy(PDFViewer.src, save.FileName, True)
+            MsgBox("File Has Been Successfully Saved...", MsgBoxStyle.Information, SV)
+        End If
+        save.Dispose()
+    End Sub
+
+    ' The annuity option number (01 to 10, as in the annuity type list of NewSinglePlan) as two lines of text.
+    Public Shared Function RetAnnuityOp(ByVal AnnuityNo As Object) As String()
+        Select Case Val(AnnuityNo)
+            Case 1 : Return {"01. Life Annuity", ""}
+            Case 2 : Return {"02. For 5 Years Certain and Life thereafter", ""}
+            Case 3 : Return {"03. For 10 Years Certain and Life thereafter", ""}
+            Case 4 : Return {"04. For 15 Years Certain and Life thereafter", ""}
+            Case 5 : Return {"05. For 20 Years Certain and Life thereafter", ""}
+            Case 6 : Return {"06. Life Annuity with return of Purchase Price", ""}
+            Case 7 : Return {"07. Life Annuity increasing @ 3% per year", ""}
+            Case 8 : Return {"08. Jt. Life Last Survivor with 50% for Spouse", "after death of annuitant"}
+            Case 9 : Return {"09. Jt. Life Last Survivor with 100% for Spouse", "after death of annuitant"}
+            Case 10 : Return {"10. Jt. Life Last Survivor with 100% for Spouse after death of annuitant", "With Return of Purchase Price on death of last survivor."}
+        End Select
+        Return {"", ""}
+    End Function
+
     Public Shared Function Null2(ByVal aa As String)
 
         Dim VV As String = ""
@@ -281,7 +364,7 @@ Partial Public Class Common
         'CompactRepair
 
 
-        Dim dbEng As Access.Dao.DBEngine
+        Dim dbEng As Object
         Dim classGuid As New Guid("CD7791B9-43FD-42C5-AE42-8DD2811F0419")
 
         dbEng = Activator.CreateInstance(Type.GetTypeFromCLSID(classGuid))

@@ -726,12 +726,12 @@ Public Class CustomerMaster2
         End If
 
         ' Values are passed through shared variables, so they are set before Show is called.
-        NameTitleforHealthHistory = ComboNameTitle.Text
-        NameForHealthHistory = txtName.Text
-        CusCodeForFamHealthHistory = Val(txtCustomerCode.Text)
+        u.NameTitleforHealthHistory = ComboNameTitle.Text
+        u.NameForHealthHistory = txtName.Text
+        u.CusCodeForFamHealthHistory = Val(txtCustomerCode.Text)
         ' Val("00") gives 0.
-        FamilyCode = Val(txtFamilyCode.Text)
-        CustomerDOB = DTPDOB.Text
+        u.FamilyCode = Val(txtFamilyCode.Text)
+        u.CustomerDOB = DTPDOB.Text
 
         CustomerMasterExtended.Show()
 

@@ -163,7 +163,7 @@ Public Class EP
     End Sub
     Private Sub deleterecs()
         Dim strsql As String = "delete from Futurecommission where 1=1"
-        Dim dbconnz As New OleDbConnection(ModuleEP.w.strConnAgent)
+        Dim dbconnz As New OleDbConnection(Module3.q.strConnAgent)
         If dbconnz.State = ConnectionState.Open Then dbconnz.Close()
         dbconnz.Open()
         Dim cmdz As New OleDbCommand(strsql, dbconnz)
@@ -178,7 +178,7 @@ Public Class EP
         D1.RowCount = 2
         ctr = 0
         Dim tempstr As String = "select * from Futurecommsummary order by calyear"
-        Dim dbconn1 As New OleDbConnection(ModuleEP.w.strConnAgent)
+        Dim dbconn1 As New OleDbConnection(Module3.q.strConnAgent)
         If dbconn1.State = ConnectionState.Open Then dbconn1.Close()
         dbconn1.Open()
         Dim drtemp As OleDbDataReader = New OleDbCommand(tempstr, dbconn1).ExecuteReader
@@ -207,7 +207,7 @@ Public Class EP
         Dim sumpolcount As Integer = 0
         Dim totalreceipts As Double = 0
         Dim tempstr As String = "delete from Futurecommsummary where 1=1"
-        Dim dbconn1 As New OleDbConnection(ModuleEP.w.strConnAgent)
+        Dim dbconn1 As New OleDbConnection(Module3.q.strConnAgent)
         If dbconn1.State = ConnectionState.Open Then dbconn1.Close()
         dbconn1.Open()
         Dim cmd As New OleDbCommand(tempstr, dbconn1)
@@ -263,7 +263,7 @@ Public Class EP
         ' below must stay in the same order as this column list.
         Dim strsql As String = "insert into Futurecommission (calyear, ap, fyc, syc, subyc, polcount) values("
         strsql += "?,?,?,?,?,?)"
-        Dim dbconnz As New OleDbConnection(ModuleEP.w.strConnAgent)
+        Dim dbconnz As New OleDbConnection(Module3.q.strConnAgent)
         If dbconnz.State = ConnectionState.Open Then dbconnz.Close()
         dbconnz.Open()
         Dim cmdz As New OleDbCommand(strsql, dbconnz)
@@ -281,7 +281,7 @@ Public Class EP
         ' order.
         Dim strsql As String = "insert into Futurecommsummary (calyear, ap, fyc, syc, subyc, totalreceipts, Totalpolcount) values("
         strsql += "?,?,?,?,?,?,?)"
-        Dim dbconnz As New OleDbConnection(ModuleEP.w.strConnAgent)
+        Dim dbconnz As New OleDbConnection(Module3.q.strConnAgent)
         If dbconnz.State = ConnectionState.Open Then dbconnz.Close()
         dbconnz.Open()
         Dim cmdz As New OleDbCommand(strsql, dbconnz)

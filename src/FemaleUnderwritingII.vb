@@ -1,3 +1,4 @@
+Imports w = Perfect_Agent_Plus.Module3.q
 Public Class FemaleUnderwritingII
 
     Private Sub FemaleUnderwritingII_Load(sender As Object, e As EventArgs) Handles MyBase.Load

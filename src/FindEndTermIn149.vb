@@ -104,8 +104,8 @@ Public Class FindEndTermIn149
                         ' term 12 gives 3512. The rate is read from NewSystemTPRate after the
                         ' call.
                         q1 = NewTerm1 & Loanterm
-                        GetPrmRate149(Val(q1))
-                        Dim TPrate As Double = NewSystemTPRate
+                        u.GetPrmRate149(Val(q1))
+                        Dim TPrate As Double = u.NewSystemTPRate
                         Dim Loading, EMR As Double
                         Loading = 0.0
                         EMR = 0.0

@@ -15,22 +15,22 @@ Partial Public Class GS06
         xPTA_age = Val(txtAge.Text)
         MaxMatAge = Val(txtAge.Text) + MaxTerm
         If txtYlyCashReqd.Text = "" Then
-            MsgBox("Please enter Yearly Cash Required", 64, Module3.Globals.strCompany)
+            MsgBox("Please enter Yearly Cash Required", 64, Module3.q.strCompany)
             txtYlyCashReqd.Focus()
             Exit Sub
         End If
         If txtYlyCashReqd.Text < 100000 Then
-            MsgBox("Amount required too small for a workout", 64, Module3.Globals.strCompany)
+            MsgBox("Amount required too small for a workout", 64, Module3.q.strCompany)
             txtYlyCashReqd.Focus()
             Exit Sub
         End If
         If txtChildName.Text = "" Then
-            MsgBox("Child's Name Blank", 64, Module3.Globals.strCompany)
+            MsgBox("Child's Name Blank", 64, Module3.q.strCompany)
             txtChildName.Focus()
             Exit Sub
         End If
         If Not IsNumeric(txtChildAge.Text) Then
-            MsgBox("Child's Age Blank/invalid", 64, Module3.Globals.strCompany)
+            MsgBox("Child's Age Blank/invalid", 64, Module3.q.strCompany)
             txtChildAge.Focus()
             Exit Sub
         End If
@@ -39,19 +39,19 @@ Partial Public Class GS06
         ' told 8.
         If xChield_age < 5 Then
             xx = Val(txtChildAge.Text) + 5
-            MsgBox("Benefit Starting Age incorrect. Minimum Benefit Start Age should be " & xx.ToString, 64, Module3.Globals.strCompany)
+            MsgBox("Benefit Starting Age incorrect. Minimum Benefit Start Age should be " & xx.ToString, 64, Module3.q.strCompany)
             txtFromAge.Focus()
             Exit Sub
         End If
         If Val(txtAge.Text) < 18 Or Val(txtAge.Text) > 60 Then
 
-            MsgBox("Parent's Age beyond 18-60 range", 64, Module3.Globals.strCompany)
+            MsgBox("Parent's Age beyond 18-60 range", 64, Module3.q.strCompany)
             txtAge.Focus()
             Exit Sub
         End If
 
         Dim xxStr As String
-        Dim cnXL As New OleDb.OleDbConnection(Module3.Globals.strConnXLDB)
+        Dim cnXL As New OleDb.OleDbConnection(Module3.q.strConnXLDB)
         Dim rsXL As OleDb.OleDbCommand
         Dim rdXL As OleDb.OleDbDataReader
         If cnXL.State = ConnectionState.Closed Then cnXL.Open()
@@ -87,23 +87,23 @@ Partial Public Class GS06
     ''' </summary>
     Private Sub btnShowPresentatio()
 
-        Module3.Globals.child_name = txtChildName.Text
-        Module3.Globals.cash_req = txtYlyCashReqd.Text
-        Module3.Globals.toage = txtToAge.Text
-        Module3.Globals.fromage = txtFromAge.Text
+        Module3.q.child_name = txtChildName.Text
+        Module3.q.cash_req = txtYlyCashReqd.Text
+        Module3.q.toage = txtToAge.Text
+        Module3.q.fromage = txtFromAge.Text
         ' Val turns text that is not a number into 0.
-        Module3.Globals.TaxOption = Val(ComboTaxRate.Text) ' 0 -  if nattax
+        Module3.q.TaxOption = Val(ComboTaxRate.Text) ' 0 -  if nattax
 
-        Module3.Globals.RPage = Val(txtAge.Text) ' PP
-        Module3.Globals.RPname = txtName.Text
-        Module3.Globals.BirthDate = txtDOB.Text
-        Module3.Globals.RPsurName = txttitle.Text
-        Module3.Globals.IllusDate = ComboDD.Text & "/" & ComboMM.Text & "/" & ComboYYYY.Text
+        Module3.q.RPage = Val(txtAge.Text) ' PP
+        Module3.q.RPname = txtName.Text
+        Module3.q.BirthDate = txtDOB.Text
+        Module3.q.RPsurName = txttitle.Text
+        Module3.q.IllusDate = ComboDD.Text & "/" & ComboMM.Text & "/" & ComboYYYY.Text
 
-        Module3.Globals.age_txt = Module3.Globals.RPage
-        Module3.Globals.Name_txt = Module3.Globals.RPname
-        Module3.Globals.title_txt = Module3.Globals.RPsurName
-        Module3.Globals.dob_txt = Module3.Globals.BirthDate
+        Module3.q.age_txt = Module3.q.RPage
+        Module3.q.Name_txt = Module3.q.RPname
+        Module3.q.title_txt = Module3.q.RPsurName
+        Module3.q.dob_txt = Module3.q.BirthDate
 
         btnShowCashFlowNew()
 
@@ -113,7 +113,7 @@ Partial Public Class GS06
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim db As OleDb.OleDbCommand
-        Dim cnXL As New OleDb.OleDbConnection(Module3.Globals.strConnXLDB)
+        Dim cnXL As New OleDb.OleDbConnection(Module3.q.strConnXLDB)
         Dim zSQL As String = "delete from GScashflowtable "
         If cnXL.State = ConnectionState.Closed Then cnXL.Open()
         db = New OleDb.OleDbCommand(zSQL, cnXL)
@@ -145,7 +145,7 @@ Partial Public Class GS06
         ' Day and month have no zero padding.
         xdateofquot = Now.Day & "/" & Now.Month & "/" & Now.Year
 
-        Dim cnXL As New OleDb.OleDbConnection(Module3.Globals.strConnXLDB)
+        Dim cnXL As New OleDb.OleDbConnection(Module3.q.strConnXLDB)
         If cnXL.State = ConnectionState.Closed Then cnXL.Open()
         cashFlow = 0
         ' Runs xpolterm + 1 times. The first xpolterm passes are yearly rows and the extra pass is
@@ -236,7 +236,7 @@ Partial Public Class GS06
             zSQL = zSQL & xLoneTaken.ToString & "','"
 
             zSQL = zSQL & "','','"
-            calLoan(xplan, xpolterm, xsa, count2, Module3.Globals.BonusRate)
+            calLoan(xplan, xpolterm, xsa, count2, Module3.q.BonusRate)
 
             zSQL = zSQL & Loanvalue.ToString & "','"
             zSQL = zSQL & xdateofquot & "')"
@@ -279,7 +279,7 @@ writeBCF:
         zSQL = zSQL & zmlyprm & ","
         zSQL = zSQL & zage & ")"
 
-        Dim cnXL As New OleDb.OleDbConnection(Module3.Globals.strConnXLDB)
+        Dim cnXL As New OleDb.OleDbConnection(Module3.q.strConnXLDB)
 
         If cnXL.State = ConnectionState.Closed Then cnXL.Open()
         db = New OleDb.OleDbCommand(zSQL, cnXL)

@@ -1,3 +1,4 @@
+Imports gbl = Perfect_Agent_Plus.Module3.q
 Imports System.Data.OleDb
 
 Partial Public Class GS06

@@ -19,7 +19,7 @@ Partial Public Class GeneratePensionPresentation
         ' The title and name appear together on the cover page, while the default file name below
         ' uses the name alone.
         sss(11) = txttitle.Text & " " & txtName.Text
-        saveFileName = txtName.Text
+        Common.saveFileName = txtName.Text
         sss(12) = Val(txtFromAge.Text)
         sss(13) = Val(txtToAge.Text)
         sss(14) = Val(txtYlyCashReqd.Text)
@@ -58,7 +58,7 @@ Partial Public Class GeneratePensionPresentation
         Dim File As New SaveFileDialog
         File.Title = "Save PDF File As"
         File.DefaultExt = "pdf"
-        File.FileName = saveFileName
+        File.FileName = Common.saveFileName
         File.Filter = "Pdf Files|*.pdf"
         File.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
         File.OverwritePrompt = True

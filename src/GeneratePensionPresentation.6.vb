@@ -19,7 +19,7 @@ Partial Public Class GeneratePensionPresentation
     ''' </summary>
     Private Sub NewPages5(ByVal document As PdfDocument)
         ' Fill opens the closed connection itself and closes it again afterwards.
-        Dim cn As New OleDbConnection(Module8.AppConfig.strConnAgent)
+        Dim cn As New OleDbConnection(Module8.u.strConnAgent)
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim da As OleDbDataAdapter = New OleDbDataAdapter("select  AgencyName, AgencyReligion, AgencyAdd01&','&AgencyStreetCol&','&AgencyCity&','&AgencyPinCode as Address, AgencyMobileNumber, AgencyEmailId from AgencyMaster where AgencyCode=?", cn)

@@ -56,8 +56,12 @@ Partial Public Class GeneratePresentation
             Dim MAIL As String
             Dim attachmentPath As String = Path.GetFullPath("C:/BRISATEC/temp/" & m.CSRNO & ".pdf")
             Dim objSMTP As SmtpClient = New SmtpClient
-            objSMTP.Host = "mail.company.example"
-            objSMTP.Port = 25
+            ' The mail server's address comes from the setting MailServer (here the stand-in,
+            ' stubs/MailServerStandIn.vb, on this machine).
+            MailServerStandIn.Start()
+            Dim mailServer As New Uri(My.Settings.MailServer)
+            objSMTP.Host = mailServer.Host
+            objSMTP.Port = mailServer.Port
 
             objSMTP.Credentials = New System.Net.NetworkCredential("users@company.example", "<smtp-password>")
 
@@ -133,7 +137,7 @@ Partial Public Class GeneratePresentation
         Dim CICommand As OleDbCommand
         Dim dcon As OleDbConnection
         Dim dr As OleDbDataReader
-        dcon = New OleDbConnection(m.strConnBRISATEC)
+        dcon = New OleDbConnection(m.strConnXLDB)
         If dcon.State = ConnectionState.Closed Then
             dcon.Open()
         End If

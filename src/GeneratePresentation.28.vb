@@ -5,7 +5,7 @@ Partial Public Class GeneratePresentation
 
     ''' <summary>
     ''' Reads one inputtoPresentation row keyed by psrno1, psrno2 and csrno. It writes one cash-flow
-    ''' line per policy year through WriteLineInCashFlowENDwithplancode, then inserts one closing
+    ''' line per policy year through WriteLineInCashFlowEND168, then inserts one closing
     ''' maturity row.
     ''' </summary>
     Private Sub GSF_807(ByVal psrno1 As String, ByVal psrno2 As String, ByVal csrno As Integer)
@@ -250,7 +250,7 @@ Partial Public Class GeneratePresentation
             xPolterm = aR("PolicyTerm")
             xPrmTerm = aR("PremiumTerm")
 
-            Call WriteLineInCashFlowENDwithplancode()
+            Call WriteLineInCashFlowEND168()
         Loop
 
         A0.Close()

@@ -351,7 +351,7 @@ Partial Public Class GeneratePresentation
                 xSBMat = 0
             End If
 
-            WriteLineInCashFlowENDwithplancode()
+            WriteLineInCashFlowEND168()
 
         Loop
         dbXL.Close()

@@ -17,8 +17,8 @@ Partial Public Class GeneratePresentation
         If strTemp1.Length < 2 Then strTemp1 = "0" & strTemp1
         If strTemp2.Length < 2 Then strTemp2 = "0" & strTemp2
         strTemp3 = strTemp1 & strTemp2
-        m.GetJSMatV(Val(strTemp3))
-        GMARate = m.NewSystemJSMatV
+        q.GetJSMatV(Val(strTemp3))
+        GMARate = q.NewSystemJSMatV
     End Sub
     Private Sub CalculateSVcumMatVal165(ByVal xSA, ByVal xlaRate, ByVal xEntryAge, ByVal xAge, ByVal xPoltermCtr, ByVal xinvestiblepremium, ByVal xMlyPremium165)
 

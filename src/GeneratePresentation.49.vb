@@ -87,8 +87,8 @@ Partial Public Class GeneratePresentation
 
     End Sub
     ''' <summary>
-    ''' Same row layout as WriteLineInCashFlowEND, but the loan-rate columns are always 0. This is
-    ''' the only variant that writes xSBMat instead of 0.
+    ''' Same row layout as WriteLineInCashFlowEND, but the loan-rate columns are always 0. It is the
+    ''' variant (with WriteLineInCashFlowMB) that writes xSBMat instead of 0.
     ''' </summary>
     Private Sub WriteLineInCashFlowEND168()
 
@@ -145,9 +145,10 @@ Partial Public Class GeneratePresentation
     End Sub
     ''' <summary>
     ''' Same as WriteLineInCashFlowEND except that the loan-rate columns are 0 for every plan,
-    ''' including 913.
+    ''' including 913. During a ULIP pass (itisULIP) the row goes to CashFlowSheetULIP instead.
     ''' </summary>
     Private Sub WriteLineInCashFlowENDNONULIP802()
+        If itisULIP Then WriteLineInCashFlowENDULIP() : Exit Sub
 
         Dim sql As String
         sql = "insert into CashFlowSheet (xpsr1,xpsr2,xcsrno,xAge,xYear,xSA, xsaMultiplier , xbonusRate,"

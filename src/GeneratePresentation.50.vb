@@ -1,3 +1,4 @@
+Imports globalAgent = Perfect_Agent_Plus.m
 Imports System.Data.OleDb
 Imports System.IO
 Imports PdfSharp.Pdf
@@ -48,9 +49,9 @@ Partial Public Class GeneratePresentation
         Dim img As Bitmap = New Bitmap(735, 917)
         Dim g As Graphics = Graphics.FromImage(img)
         g.Clear(Color.YellowGreen)
-        Dim myPen As Pen = New Pen(Drawing.Color.Black, 2)
+        Dim myPen As Pen = New Pen(System.Drawing.Color.Black, 2)
         ' This local Pen hides the Integer field QPen for the rest of this method.
-        Dim QPen As Pen = New Pen(Drawing.Color.Yellow, 17)
+        Dim QPen As Pen = New Pen(System.Drawing.Color.Yellow, 17)
         Dim bmp As Bitmap = New Bitmap(735, 917)
         Using gr As Graphics = Graphics.FromImage(bmp)
             Dim sourceRectangle As Rectangle = New Rectangle(0, 0, 735, 917)
@@ -69,7 +70,7 @@ Partial Public Class GeneratePresentation
 
         g.DrawString(Lines(2), New Font("Arial", 18, FontStyle.Bold), Brushes.LightGray, New PointF(290, 490))
         g.DrawString(Lines(2), New Font("Arial", 18, FontStyle.Bold), Brushes.DarkRed, New PointF(287, 487))
-        saveFileName = CltName
+        Common.saveFileName = CltName
         g.DrawString(Lines(3), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 520))
         g.DrawString(Lines(4), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 540))
         g.DrawString(Lines(5), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 560))
@@ -133,7 +134,7 @@ Partial Public Class GeneratePresentation
     ''' Val reads only the leading numeric part, so an empty or non-numeric age is looked up as 0.
     ''' </summary>
     Private Sub calval(ByVal AGE As String, ByVal Modes As String, ByVal PType As Integer)
-        Penrate = JeevanSeltavexFinalTable810(CInt(Val(AGE)), CInt(Val(PType)), Modes)
+        Penrate = AllCal.JeevanSeltavexFinalTable810w(CInt(Val(AGE)), CInt(Val(PType)), Modes)
 
     End Sub
     ''' <summary>
@@ -144,7 +145,7 @@ Partial Public Class GeneratePresentation
         Dim additions As Double = 0
         Dim M As String = modes
         Maturity = Maturity - (Maturity Mod 1000)
-        additions = plan810rateadditions(Maturity, modes)
+        additions = AllCal.plan810rateadditions(Maturity, modes)
         Return (additions)
     End Function
 
@@ -191,9 +192,9 @@ Partial Public Class GeneratePresentation
         Dim img As Bitmap = New Bitmap(735, 917)
         Dim g As Graphics = Graphics.FromImage(img)
         g.Clear(Color.YellowGreen)
-        Dim myPen As Pen = New Pen(Drawing.Color.Black, 2)
+        Dim myPen As Pen = New Pen(System.Drawing.Color.Black, 2)
         ' This local Pen hides the Integer field QPen for the rest of this method.
-        Dim QPen As Pen = New Pen(Drawing.Color.Yellow, 17)
+        Dim QPen As Pen = New Pen(System.Drawing.Color.Yellow, 17)
         Dim bmp As Bitmap = New Bitmap(735, 917)
         Using gr As Graphics = Graphics.FromImage(bmp)
 
@@ -209,7 +210,7 @@ Partial Public Class GeneratePresentation
         g.DrawString(NewPlanName.Text, New Font("Arial", 17, FontStyle.Bold), Brushes.LightGray, New PointF(230, 450))
         g.DrawString(NewPlanName.Text, New Font("Arial", 17, FontStyle.Bold), Brushes.DarkRed, New PointF(227, 447))
         g.DrawString(CltName, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(250, 620))
-        saveFileName = CltName
+        Common.saveFileName = CltName
         g.DrawString("PREPARED BY :", New Font("Arial", 11, FontStyle.Bold), Brushes.Black, New PointF(290, 805))
         g.DrawString(Agencynames, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 820))
         g.DrawString(strCenter, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(75, 835))

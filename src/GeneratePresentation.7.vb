@@ -139,7 +139,7 @@ Partial Public Class GeneratePresentation
         NewPlanName.Visible = False
         ' Setting ImageLocation loads the image asynchronously. The presentation build runs in
         ' logos_LoadCompleted once it finishes.
-        Me.logos.ImageLocation = Application.StartupPath & "\Images\Cover\Perfect\" & GetImage()(0)
+        Me.logos.ImageLocation = Application.StartupPath & "\Images\Cover\Perfect\" & Common.GetImage()(0)
     End Sub
 
     Private Sub logos_LoadCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles logos.LoadCompleted

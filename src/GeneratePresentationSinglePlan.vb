@@ -1,5 +1,6 @@
 Imports PdfSharp.Pdf
 Imports PdfSharp.Drawing
+Imports Perfect_Agent_Plus.Common
 ''' <summary>
 ''' Shows one plan chosen on NewSinglePlan. Load copies that form's grids into this form's grids,
 ''' and every option change rebuilds the whole PDF from these copies.

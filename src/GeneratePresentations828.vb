@@ -4,6 +4,7 @@ Imports PdfSharp
 Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
 Imports System.Security.AccessControl
+Imports Perfect_Agent_Plus.Common
 
 ''' <summary>
 ''' Screen that copies the plan grids from Varishthbimayozna, builds the presentation PDF with

@@ -1,3 +1,5 @@
+Imports Perfect_Agent_Plus.AllCal
+Imports Perfect_Agent_Plus.Common
 ''' <summary>
 ''' Quoting form that splits a chosen total sum assured between a base plan (814, 815, 820 or 821)
 ''' and plan 822. It shows premiums and payouts, then builds the yearly benefit tables read by the
@@ -508,7 +510,7 @@ Public Class HigherRiskCover
         ' equals that string skips the age update.
         If Not dtbrth = nowDate Then
             ' Clearing the flag before CalAge makes it always compute the age from the DOB.
-            ageEnteredBit = False
+            q.ageEnteredBit = False
             dobLength = 0
             dd = Math.Round(Val(Mid(txtDOB.Text, 1, 2)))
             mm = Math.Round(Val(Mid(txtDOB.Text, 4, 2)))
@@ -529,7 +531,7 @@ Public Class HigherRiskCover
         Dim nowDate As String = String.Concat(dobDate1)
         Dim mm, dd, yyyy As Integer
         If Not dtbrth = nowDate Then
-            ageEnteredBit = False
+            q.ageEnteredBit = False
             dobLength = 0
             dd = Math.Round(Val(Mid(txtDOB.Text, 1, 2)))
             mm = Math.Round(Val(Mid(txtDOB.Text, 4, 2)))
@@ -546,7 +548,7 @@ Public Class HigherRiskCover
         Dim ddyy As Boolean = False
         ' The age-entered path runs only when the flag is set. The DOB handlers always clear it
         ' first.
-        If ageEnteredBit Then
+        If q.ageEnteredBit Then
             If Not txtAge.Text = "" Then
                 If IsNumeric(txtAge.Text) Then
                     Dim dtbrth As String = txtDOB.Text
@@ -608,7 +610,7 @@ Public Class HigherRiskCover
             Dim CAgYr As Double = Val(Mid(txtDOB.Text, 7, 4)) - Val(txtAge.Text)
 
             strArray(4) = CAgYr.ToString
-            ageEnteredBit = False
+            q.ageEnteredBit = False
         End While
 
     End Sub

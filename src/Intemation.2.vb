@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 Partial Public Class Intemation
     Inherits System.Windows.Forms.Form

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 Imports System.Data
 Imports System.Drawing.Printing
@@ -241,6 +242,17 @@ Partial Public Class Intemation
         End If
 
         If Val(Label2.Text) <= 0 Then MsgBox("Record Not Found.......", MsgBoxStyle.Information, strCompany)
+    End Sub
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
+        DataGridView1.Visible = False
+        DataGridView2.Visible = True
+        DataGridView3.Visible = False
+        DataGridView4.Visible = False
+        DataGridView5.Visible = False
+        DataGridView6.Visible = False
+        DataGridView7.Visible = False
+        Label46.Text = "Servival Benefits Due"
+        fillgrid()
     End Sub
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
 

@@ -11,7 +11,7 @@ Partial Public Class LSMCalculator
     ''' two.
     ''' </summary>
     Private Sub CalBonusFromTable09(ByVal xsa, ByVal xpolterm, ByVal xDOC, ByVal xfup, ByVal AorJ, ByVal xppt)
-        Dim cnJ As New OleDbConnection(Module8.Globals.strConnXLDB)
+        Dim cnJ As New OleDbConnection(Module8.u.strConnXLDB)
         Dim drJ As OleDbDataReader
         Dim SQLStr As String = ""
         SQLStr = "select BonusAmount from bonusrates09 where "
@@ -79,7 +79,7 @@ Partial Public Class LSMCalculator
     End Sub
 
     Private Sub CalBonusFromTable10(ByVal xsa, ByVal xpolterm, ByVal xDOC, ByVal xfup, ByVal AorJ, ByVal xppt)
-        Dim cnJ As New OleDbConnection(Module8.Globals.strConnXLDB)
+        Dim cnJ As New OleDbConnection(Module8.u.strConnXLDB)
         Dim drJ As OleDbDataReader
         Dim SQLStr As String = ""
         SQLStr = "select BonusAmount from bonusrates10 where "
@@ -134,7 +134,7 @@ Partial Public Class LSMCalculator
     End Sub
 
     Private Sub CalBonusFromTable133(ByVal xsa, ByVal xpolterm, ByVal xDOC, ByVal xfup, ByVal AorJ, ByVal xppt)
-        Dim cnJ As New OleDbConnection(Module8.Globals.strConnXLDB)
+        Dim cnJ As New OleDbConnection(Module8.u.strConnXLDB)
         Dim drJ As OleDbDataReader
         Dim SQLStr As String = ""
         SQLStr = "select BonusAmount from bonusrates133 where "

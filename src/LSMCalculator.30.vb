@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.Data.OleDb.OleDbDataReader
 Imports System.Data.OleDb.OleDbException
 Partial Public Class LSMCalculator
     Inherits System.Windows.Forms.Form

@@ -49,9 +49,9 @@ Partial Public Class LSMCalculator
             ' mode S keeps it unchanged.
             BASEprm = xModalprm * PremReflectionFactor
             LAprm = BASEprm * xPolTerm
-            LAF = getLArate("111", v.i, "D")
+            LAF = getLArate("111", 0S, "D")
             ' Math.Round with no mode given rounds halves to even.
-            LApremium = System.Math.Round((BASEprm * v.i * LAF) / 100)
+            LApremium = System.Math.Round((BASEprm * 0S * LAF) / 100)
             TotalModalPrm = LAprm + LApremium
             DoUpdatePolmasWithvalues(xPol, VestedBonus, DivCalcPerVbTerm, SV, LV, TotalModalPrm)
             ShowData(xPol)

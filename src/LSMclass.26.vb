@@ -1,4 +1,5 @@
 #Region "Imports"
+Imports mdl = Perfect_Agent_Plus.Module8.u
 Imports System.Data.OleDb
 Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf

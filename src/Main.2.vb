@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 Imports System.IO
 Imports System.Math
@@ -419,6 +420,60 @@ Partial Public Class Main
     End Sub
 
 
+    ''' <summary>
+    ''' Login opens Main. The steps are those of PSAGENTMAIN_Load: clock and banner timers, the
+    ''' licence holder, the window size, the NAV ticker, and last the Login window is hidden.
+    ''' </summary>
+    Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Timer4.Start()
+        Timer5.Start()
+        ShwCustomerName()
+
+        NewKey()
+
+        Me.Width = (Screen.PrimaryScreen.Bounds.Width - 20)
+        Me.Height = (Screen.PrimaryScreen.Bounds.Height - 20)
+        MyBase.WindowState = FormWindowState.Maximized
+
+        navd()
+
+        Login.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' NewFormMain and Login are only hidden, so closing the main menu ends the application.
+    ''' </summary>
+    Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Application.Exit()
+    End Sub
+
+    ''' <summary>
+    ''' Puts the captions of the picked group on the slot buttons Button11 to Button24, in that
+    ''' order. A slot whose caption is "" is hidden.
+    ''' </summary>
+    Private Sub buttonNameVis(ByVal ParamArray captions() As String)
+        Dim slots() As Button = {Button11, Button12, Button13, Button14, Button15, Button16, Button17, Button18, Button19, Button20, Button21, Button22, Button23, Button24}
+        For i As Integer = 0 To slots.Length - 1
+            slots(i).Text = captions(i)
+            slots(i).Visible = (captions(i) <> "")
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Slides the slot panel (Panel2) in from its place left of the window.
+    ''' </summary>
+    Private Sub SldPanel()
+        Panel2.Left = 3
+        Panel2.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' Puts the slot panel back left of the window, where the designer keeps it.
+    ''' </summary>
+    Private Sub backSldPanel()
+        Panel2.Left = -283
+    End Sub
+
     Private Sub ShwCustomerName()
         ' When CheckPerfect returns 1, the first element of OurCus is shown as the licence holder.
         ' Any other result shows the product name.
@@ -691,7 +746,7 @@ Partial Public Class Main
         cnADONetStatus = Nothing
     End Function
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         SBDue.Show()
     End Sub
 
@@ -699,7 +754,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub DdToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DdToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DdToolStripMenuItem.Click
         FrmDownload.Show()
     End Sub
 End Class

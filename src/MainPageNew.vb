@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Public Class MainPageNew
 
     ''' <summary>

@@ -503,8 +503,8 @@ Partial Public Class Mainpr
             convert2 = "0" & convert2
         End If
         Dim age = convert1 & convert2
-        m.GetJSMatV(Val(age))
-        GMArate = m.NewSystemJSMatV
+        q.GetJSMatV(Val(age))
+        GMArate = q.NewSystemJSMatV
 
     End Sub
 

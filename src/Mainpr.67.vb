@@ -59,7 +59,7 @@ Partial Public Class Mainpr
 
     End Sub
     Private Sub calval(ByVal AGE As String, ByVal Modes As String, ByVal PType As Integer)
-        Penrate = m.JeevanSeltavexFinalTable810(Val(AGE), Val(PType), Modes)
+        Penrate = AllCal.JeevanSeltavexFinalTable810w(Val(AGE), Val(PType), Modes)
     End Sub
     Private Function ddd(ByVal Maturity As Integer, ByVal modes As String) As Double
         Dim ratefi As Double = 0
@@ -69,7 +69,7 @@ Partial Public Class Mainpr
         ' lines read the rounded figure. For example, 123456 becomes 123000.
         txtMatAmt.Text = Maturity - (Maturity Mod 1000)
         Maturity = Maturity - (Maturity Mod 1000)
-        ratefi = m.plan810rateadditions(Maturity, modes)
+        ratefi = AllCal.plan810rateadditions(Maturity, modes)
         Return ratefi
 
 
@@ -81,7 +81,7 @@ Partial Public Class Mainpr
         ' Same rounding as ddd, but on the premium box.
         txtPrm.Text = Maturity - (Maturity Mod 1000)
         Maturity = Maturity - (Maturity Mod 1000)
-        ratefi = m.plan810rateadditions(Maturity, modes)
+        ratefi = AllCal.plan810rateadditions(Maturity, modes)
         Return ratefi
 
 

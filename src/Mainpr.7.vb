@@ -1,3 +1,4 @@
+Imports CFun = Perfect_Agent_Plus.TPrates.ah
 Imports System.Data.SqlClient
 Imports System.Data.SQLite
 Imports System.Math

@@ -1,3 +1,4 @@
+Imports w = Perfect_Agent_Plus.Module3.q
 Public Class Medical
     Dim indexnumber As Integer
     Dim dobLength As Integer

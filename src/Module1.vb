@@ -248,6 +248,52 @@ Partial Module m
         Return 0
     End Function
 
+    ' Back from BDI to Mainpr: the interest BDI worked out.
+    Public Sub TransferBDIamttoForm3()
+        Mainpr.txtBDI.Text = BDI.txtBDIamount.Text
+    End Sub
+
+    ' The age-extra rate worked out for Mainpr's policy goes into its age-extra field.
+    Public Sub TransferAgeExtraToForm3()
+        Mainpr.txtAgeExtraRate.Text = AgeExtraRate
+    End Sub
+
+    ' Loads the saved input row CSRNO/PSRNo1/PSRNo2 back into Mainpr (the inputs SaveCot stores), so it can be changed and saved again.
+    Public Sub transferdatatoform3forcalculator()
+        Dim conn As New OleDbConnection(strConnXLDB)
+        conn.Open()
+        Dim command As New OleDbCommand("select * from inputtopresentation where csrno=? and psrno1=? and psrno2=?", conn)
+        command.Parameters.AddWithValue("?", CSRNO)
+        command.Parameters.AddWithValue("?", If(PSRNo1, ""))
+        command.Parameters.AddWithValue("?", If(PSRNo2, ""))
+        Dim myReader As OleDbDataReader = command.ExecuteReader
+        If myReader.Read() Then
+            Mainpr.txtLA01CSRNO.Text = Common.Null(myReader.Item("CSRNo"))
+            Mainpr.txtNameTitle1.Text = Common.Null(myReader.Item("NameTitle"))
+            Mainpr.txtLA.Text = Common.Null(myReader.Item("Name"))
+            Mainpr.txtDOB.Text = Common.Null(myReader.Item("DOB"))
+            Mainpr.txtEntryAge.Text = Common.Null(myReader.Item("EntryAge"))
+            Mainpr.txtPlanCode.Text = Common.Null(myReader.Item("PlanCode"))
+            ' Plans 184 and 185 store the term less the entry age.
+            If Val(Mainpr.txtPlanCode.Text) = 184 Or Val(Mainpr.txtPlanCode.Text) = 185 Then
+                Mainpr.ComboPolTerm.Text = Val(Common.Null(myReader.Item("PolicyTerm"))) + Val(Mainpr.txtEntryAge.Text)
+            Else
+                Mainpr.ComboPolTerm.Text = Common.Null(myReader.Item("PolicyTerm"))
+            End If
+            Mainpr.ComboPPT.Text = Common.Null(myReader.Item("PremiumTerm"))
+            Mainpr.txtSA.Text = Common.Null(myReader.Item("BaseSumAssured"))
+            Mainpr.ComboMode.Text = Replace(Common.Null(myReader.Item("Premiummode")), "HalfYearly", "Half-Yearly")
+            Mainpr.txtBonusRate.Text = Common.Null(myReader.Item("ProjectedBonusRate"))
+            Mainpr.txtFABrate.Text = Common.Null(myReader.Item("ProjectedFAB"))
+            Mainpr.txtBDI.Text = Common.Null(myReader.Item("DBInterestAmount"))
+            Mainpr.txtAgeExtraRate.Text = Common.Null(myReader.Item("AgeExtraRate"))
+            Mainpr.txtLArate.Text = Common.Null(myReader.Item("ProjectedLA"))
+            Mainpr.txtSubsPrm.Text = Common.Null(myReader.Item("SubsequentPremium"))
+        End If
+        myReader.Close()
+        conn.Close()
+    End Sub
+
     '22/01/2013
     'filling dgv1 with 2 blank value
     Public Sub filldgv1()

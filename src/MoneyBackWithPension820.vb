@@ -1,3 +1,5 @@
+Imports Perfect_Agent_Plus.AllCal
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 Partial Public Class MoneyBackWithPension820
     Dim mo As Double = 0.9661835749 'MONARY FACTOR

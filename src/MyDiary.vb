@@ -29,8 +29,7 @@ Public Class MyDiary
         Dim myQuery As String
         myQuery = "select * from Diary order by xdaten, xtimen"
 
-        With m
-            Dim objConn = New OleDb.OleDbConnection(.strConnAgent)
+            Dim objConn = New OleDb.OleDbConnection(m.strConnAgent)
             If objConn.State = ConnectionState.Open Then
                 objConn.Close()
             End If
@@ -62,7 +61,6 @@ Public Class MyDiary
             Loop
 
 
-        End With
 
 
 
@@ -80,8 +78,7 @@ Public Class MyDiary
         ' first 10 characters as text.
         myQuery = "select * from Diary  where mid(xdaten,1,10) = ? order by  xdaten, xtimen "
 
-        With m
-            Dim objConn = New OleDb.OleDbConnection(.strConnAgent)
+            Dim objConn = New OleDb.OleDbConnection(m.strConnAgent)
             If objConn.State = ConnectionState.Closed Then
                 objConn.Open()
             End If
@@ -111,7 +108,6 @@ Public Class MyDiary
             Loop
 
 
-        End With
     End Sub
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         ' LineNo is a zero-based row index, so 1 is added to show the row number as the user
@@ -124,8 +120,7 @@ Public Class MyDiary
         Dim myQuery As String
         ' Column 0 holds xid. Val gives 0 for an empty or non-numeric cell.
         myQuery = "delete from Diary where xid = " & Val(D1.Item(0, LineNo).Value)
-        With m
-            Dim objConn = New OleDb.OleDbConnection(.strConnAgent)
+            Dim objConn = New OleDb.OleDbConnection(m.strConnAgent)
 
             If objConn.State = ConnectionState.Closed Then
                 objConn.Open()
@@ -136,7 +131,6 @@ Public Class MyDiary
             ' Reloads all entries, not only today's.
             ShowInGrid()
 
-        End With
     End Sub
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If txtNMD.Text = "" Then txtNMD.Text = "00/00/0000"
@@ -147,10 +141,9 @@ Public Class MyDiary
         ' which the date filter in ShowInGridSELECTED relies on.
         Dim strQ As String = "insert into Diary(xdate, xtime,xname, xtel, xpurpose, xminutes, xstatus, xdateN, xtimeN)" & "values(?,?,?,?,?,?,?,?,?)"
 
-        With m
 
 
-            Dim objConnO = New OleDb.OleDbConnection(.strConnAgent)
+            Dim objConnO = New OleDb.OleDbConnection(m.strConnAgent)
             If objConnO.State = ConnectionState.Open Then
                 objConnO.Close()
             End If
@@ -170,7 +163,6 @@ Public Class MyDiary
             ' Shows all entries after saving.
             Me.ShowInGrid()
 
-        End With
     End Sub
 
     Private Sub btnShowAll_Click(sender As Object, e As EventArgs) Handles btnShowAll.Click
@@ -187,10 +179,9 @@ Public Class MyDiary
         Dim myQuery As String
         myQuery = "select * from Diary where xid = " & Val(D1.Item(0, LineNo).Value)
 
-        With m
 
 
-            Dim objConn = New OleDb.OleDbConnection(.strConnAgent)
+            Dim objConn = New OleDb.OleDbConnection(m.strConnAgent)
             If objConn.State = ConnectionState.Closed Then
                 objConn.Open()
             End If
@@ -219,7 +210,6 @@ Public Class MyDiary
             objConn.Close()
             objConn.Dispose()
             objConn = Nothing
-        End With
     End Sub
 
     Private Sub Label11_Click(sender As Object, e As EventArgs) Handles Label11.Click

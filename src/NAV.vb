@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Public Class NAV
 
     Private Sub NAV_Load(sender As Object, e As EventArgs) Handles MyBase.Load

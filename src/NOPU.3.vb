@@ -1,10 +1,11 @@
+Imports Perfect_Agent_Plus.X
 Imports System.Data.OleDb
 Imports System.Text.RegularExpressions
 Partial Public Class NOPU
     Inherits System.Windows.Forms.Form
 
     Public DataGried1_Index_2 As Integer
-    Public strConnAgent As String
+    Public strConnAgent As String = Common.strConnAgent
 
     Friend WithEvents AgentPass As System.Windows.Forms.TextBox
 
@@ -163,7 +164,7 @@ Partial Public Class NOPU
     ''' Keeps only the digits 0-9. Returns "0" when none are left, so callers never get an empty
     ''' string.
     ''' </summary>
-    Private Function NumOnly(ByVal initialString As String) As String
+    Friend Shared Function NumOnly(ByVal initialString As String) As String
         Dim numericOnly As New Regex("[^0-9]")
         Dim numbers As String = numericOnly.Replace(initialString, String.Empty)
         If numbers = "" Then

@@ -9,7 +9,7 @@ Partial Public Class NOPU
     ''' number, policy number, login fields or captcha answer. RG(0) must hold a numeric code,
     ''' because each test compares it with an integer. A code with no branch leaves chd empty.
     ''' </summary>
-    Public Sub AP(ByVal A As System.Windows.Forms.WebBrowser, ByVal RG() As String)
+    Public Sub AP(ByVal A As System.Windows.Forms.WebBrowser, ByVal ParamArray RG() As String)
         Dim chd As String = ""
         Dim re As String = ""
         ' Navigate takes extra headers as one CRLF-separated string. re is always placed last in
@@ -408,4 +408,27 @@ Partial Public Class NOPU
         conn = Nothing
     End Sub
 
+    ''' <summary>
+    ''' Stores the policy read from a premium paid certificate. D holds, in order, policy number, name,
+    ''' commencement, maturity, plan, term, PPT, premium, mode and premium with tax.
+    ''' </summary>
+    Private Sub UP_2(ByVal D() As String)
+        If FindIfPolicyMasterExists(D(0)) = True Then
+            Dim SQL As String = "update NewPolicyMaster set CusName=?, DOC=?, DOM=?, PlanCode=?, Term=?, PPT=?, Premium=?, Mode=?, PremiumTax=? Where PolicyNumber=? "
+            Dim conn As New System.Data.OleDb.OleDbConnection(strConnAgent)
+            If conn.State = ConnectionState.Closed Then
+                conn.Open()
+            End If
+            Dim command As New System.Data.OleDb.OleDbCommand(SQL, conn)
+            For i As Integer = 1 To 9
+                command.Parameters.AddWithValue("?", If(D(i), ""))
+            Next
+            command.Parameters.AddWithValue("?", If(D(0), ""))
+            command.ExecuteNonQuery()
+            conn.Close()
+            conn.Dispose()
+            conn = Nothing
+            CusNameUpdate(FindPolCode(D(0)), D(1))
+        End If
+    End Sub
 End Class

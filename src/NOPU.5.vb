@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Imports System.ComponentModel
 Imports System.Data.OleDb
 Imports System.IO

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports System.IO
@@ -145,7 +146,7 @@ Partial Public Class NOPU
         WebBrowser2.ScriptErrorsSuppressed = True
         lblStatus.Text = "Please Wait Open To Website "
 
-        AP("N", WebBrowser2, 20001)
+        X.AP("N", WebBrowser2, 20001)
 
         waitplease(WebBrowser2)
 
@@ -180,7 +181,7 @@ Partial Public Class NOPU
         PictureBox4.Visible = True
         lblStatus.Text = "Please Wait Try To Login "
 
-        AP("N", WebBrowser2, 20002, txtAgency.Text, AgentPass.Text, ans)
+        X.AP("N", WebBrowser2, 20002, txtAgency.Text, AgentPass.Text, ans)
 
         waitplease(WebBrowser2)
         ' A successful login is recognised only by "<strong> Welcome," in the page.
@@ -190,13 +191,13 @@ Partial Public Class NOPU
         Else
             lblStatus.Text = "Please Wait search FUP Page "
 
-            AP("N", WebBrowser2, 2222)
+            X.AP("N", WebBrowser2, 2222)
 
             waitplease(WebBrowser2)
 
             PictureBox4.Visible = True
 
-            AP("N", WebBrowser2, 3333)
+            X.AP("N", WebBrowser2, 3333)
             waitplease(WebBrowser2)
             PictureBox4.Visible = True
 
@@ -217,7 +218,7 @@ Partial Public Class NOPU
 
             PictureBox4.Visible = True
 
-            AP("N", WebBrowser2, 4444)
+            X.AP("N", WebBrowser2, 4444)
 
             waitplease(WebBrowser2)
 
@@ -235,7 +236,7 @@ Partial Public Class NOPU
     ''' "?p" gives start 4 and length 3, which is "XYZ". If either marker is missing, the result is
     ''' "".
     ''' </summary>
-    Public Function stringBetWeen(ByVal MainString As String, ByVal StString As String, ByVal LtString As String)
+    Public Shared Function stringBetWeen(ByVal MainString As String, ByVal StString As String, ByVal LtString As String)
         Dim InStringPos As Integer = MainString.IndexOf(StString)
         Dim EndStringPos As Integer = MainString.IndexOf(LtString)
 
@@ -256,7 +257,7 @@ Partial Public Class NOPU
 
         PictureBox4.Visible = False
 
-        If Not IsConnectionAvailable() Then
+        If Not GotInternet() Then
             StartStatus("Internet Connection Not Available...")
             PictureBox4.Visible = False
         End If
@@ -440,5 +441,41 @@ Partial Public Class NOPU
             Return Nothing
         End If
     End Function
+
+    ''' <summary>
+    ''' Reads the agent's policy search result in WebBrowser1: its "displayTableData" spans run six to a
+    ''' policy (number, name, commencement, sum assured, plan, mode). Each policy goes into the grid and,
+    ''' when not stored yet, into the policy tables through DataInsertInDataBase.
+    ''' </summary>
+    Private Sub InsertDataFrom_WB1()
+        Dim RowData(5) As String
+        Dim col As Integer = 0
+        For Each span As HtmlElement In WebBrowser1.Document.GetElementsByTagName("span")
+            If span.GetAttribute("className") = "displayTableData" Then
+                RowData(col) = Trim(span.InnerText)
+                col += 1
+                If col = 6 Then
+                    col = 0
+                    DataInsertInDataBase(RowData(0), RowData(2), RowData(3), RowData(4), RowData(5), txtAgency.Text)
+                    DataGridView1.Rows.Add(DataGridView1.Rows.Count + 1, RowData(0), RowData(1), RowData(2), "", RowData(3), RowData(4), "", "", "", RowData(5))
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Answers the question on the Policy Status View frame (the text of its inputFieldLabel span) and
+    ''' posts the answer with step 103, which brings up the policy data page.
+    ''' </summary>
+    Private Sub Answer123(ByVal FrameHtml As String)
+        Dim outsplit As String() = Regex.Split(FrameHtml, "<SPAN class=inputFieldLabel>", RegexOptions.IgnoreCase)
+        If outsplit.Length < 2 Then Exit Sub
+        Dim answer As String = Regex.Split(outsplit(1), "</SPAN>", RegexOptions.IgnoreCase)(0)
+        answer = Replace(Replace(Replace(answer, "<BR>", ""), "<br>", ""), "nbsp", "")
+        answer = Regex.Replace(answer, "[^A-Za-z0-9:,+()-*\-/]", "")
+        AnsQ = Answers(answer)
+        HeaderText = WebBrowser2.Url.ToString
+        AP(WebBrowser2, 103)
+    End Sub
 
 End Class

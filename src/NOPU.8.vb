@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Imports System.Data.SQLite
 Imports System.Net
 Imports System.IO
@@ -432,5 +433,29 @@ Partial Public Class NOPU
 
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
 
+    End Sub
+
+    Private Sub RefreshImage2_Click(sender As Object, e As EventArgs) Handles RefreshImage2.Click
+        CapImage2.Image = LoadImageWithReferer("https://customer.onlinelic.in/LICEPS/Captcha.jpeg")
+        CaptchaPanel2.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' On the login page, the security question (a 13px span other than the UserName and Password
+    ''' labels) is answered into AnsQ, which Login sends with step 1.
+    ''' </summary>
+    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
+        PictureBox4.Visible = False
+        If WebBrowser1.DocumentText.Contains("{actionForm.userName}") Then
+            For Each item As HtmlElement In WebBrowser1.Document.GetElementsByTagName("span")
+                If item.OuterHtml.Contains("13px") AndAlso Not (item.InnerText = "UserName:" Or item.InnerText = "Password:") Then
+                    Dim qtext As String = Replace(Replace(Replace(item.InnerText, "<BR>", ""), "<br>", ""), "nbsp", "")
+                    qtext = Replace(qtext, "/", "*")
+                    qtext = Regex.Replace(qtext, "[^A-Za-z0-9:,+()-*\-/]", "")
+                    qtext = Replace(qtext, "*", "/")
+                    AnsQ = Answers(qtext)
+                End If
+            Next
+        End If
     End Sub
 End Class

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Imports System.IO
 
 Partial Public Class NOPU
@@ -342,5 +343,86 @@ Partial Public Class NOPU
 
 #End Region
 
+    ''' <summary>
+    ''' "Update NB / FUP (By MPIN)": logs in with the agency's MPIN and downloads its policies.
+    ''' </summary>
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        xLOGINTYPE = "MPIN"
+        xAddress = "N"
+        PictureBox4.Visible = True
+        BackgroundWorker1.RunWorkerAsync()
+    End Sub
 
+    ''' <summary>
+    ''' "Update NB / FUP (By OTP)": asks the portal for an OTP; the download runs when it is submitted
+    ''' (Button51).
+    ''' </summary>
+    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles Button7.Click
+        xLOGINTYPE = "OTP"
+        xAddress = "N"
+        If Not xAgtdob.Length = 10 Then
+            lblStatus.Text = "Please Check Your Date Of Birth...."
+            MessageBox.Show("Please Check Your Date Of Birth....", "Exception", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Else
+            PictureBox4.Visible = True
+            BackgroundWorker1.RunWorkerAsync()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' After an OTP request the OTP panel is shown; after a download the grid is shown again from the
+    ''' database.
+    ''' </summary>
+    Private Sub BackgroundWorker1_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        PictureBox4.Visible = False
+        If xLOGINTYPE = "OTP" Then
+            If otpReference = "" Then
+                lblStatus.Text = "OTP Not Sent, Check Mobile No./Date Of Birth...."
+            Else
+                lblStatus.Text = "Please Enter OTP...."
+                Me.Panel3.Visible = True
+            End If
+        Else
+            filldgv1newone()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' "Get MPIN": registers this machine with the portal for the agency's mobile number and the MPIN the
+    ''' agent set with the insurer, and keeps them with the portal's appId and deviceId in AgencyMaster.
+    ''' </summary>
+    Private Sub Button11_Click(sender As System.Object, e As System.EventArgs) Handles Button11.Click
+        If GDComboAgencyCode.Text = "" Then
+            MessageBox.Show("Please Select Agency Code.. ", "Exception", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        Dim xMob As String = InputBox("Mobile Number Registered With LIC", "Get MPIN", xMPINMob)
+        Dim xPin As String = InputBox("MPIN", "Get MPIN")
+        If xMob = "" Or xPin = "" Then Exit Sub
+        Dim res As String = GetMPIN(xMob, xPin, xAgtdob)
+        Dim xAppId As String = GetJsonVal(res, "appId")
+        If xAppId = "" Then
+            Dim msg As String = GetJsonVal(res, "message")
+            If msg = "" Then msg = "LIC Server Not Working This Time..."
+            MessageBox.Show(msg, "Exception", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        Dim SqlConn As System.Data.OleDb.OleDbConnection = New System.Data.OleDb.OleDbConnection(strConnAgent)
+        If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
+        Dim SqlCommand As New System.Data.OleDb.OleDbCommand("update AgencyMaster set mpin=?, mobmpin=?, ukeynew=?, deviceid=? where AgencyCode=?", SqlConn)
+        SqlCommand.Parameters.AddWithValue("?", xPin)
+        SqlCommand.Parameters.AddWithValue("?", xMob)
+        SqlCommand.Parameters.AddWithValue("?", xAppId)
+        SqlCommand.Parameters.AddWithValue("?", GetJsonVal(res, "deviceId"))
+        SqlCommand.Parameters.AddWithValue("?", GDComboAgencyCode.Text)
+        SqlCommand.ExecuteNonQuery()
+        SqlCommand.Dispose()
+        SqlConn.Close()
+        SqlConn.Dispose()
+        xMPIN = xPin
+        xMPINMob = xMob
+        xUKey = xAppId
+        xMatID = GetJsonVal(res, "deviceId")
+        lblStatus.Text = "MPIN Saved...."
+    End Sub
 End Class

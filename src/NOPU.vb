@@ -325,7 +325,7 @@ Partial Public Class NOPU
     ''' <summary>
     ''' Cancelling keeps pages from opening separate browser windows.
     ''' </summary>
-    Private Sub WebBrowser1_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles WebBrowser1.NewWindow
+    Private Sub WebBrowser1_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles WebBrowser1.NewWindow, WebBrowser5.NewWindow
         e.Cancel = True
     End Sub
 

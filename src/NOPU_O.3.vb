@@ -14,7 +14,7 @@ Partial Public Class NOPU_O
     ''' <summary>
     ''' OleDb connection string. Each insert opens and closes its own connection with it.
     ''' </summary>
-    Public strConnAgent As String
+    Public strConnAgent As String = Common.strConnAgent
     Friend WithEvents AgentPass As System.Windows.Forms.TextBox
     Friend WithEvents WebBrowser2 As System.Windows.Forms.WebBrowser
     Friend WithEvents PB01 As System.Windows.Forms.ProgressBar
@@ -62,7 +62,7 @@ Partial Public Class NOPU_O
 
     '===============Mehtod Start=================
 
-    Public Overloads Sub AP(ByVal A As WebBrowser, ByVal RG As String())
+    Public Overloads Sub AP(ByVal A As WebBrowser, ByVal ParamArray RG As Object())
         Dim BArg As Byte()
         Dim ASCIIArg As System.Text.Encoding
         Dim ReferAd1 As String = ""
@@ -231,7 +231,7 @@ Partial Public Class NOPU_O
             ' PolCode and CusCode share one generated value, so the policy and customer rows pair
             ' up. For example, "CU12" gives PolCode "PC12". Replace changes every "CU" in the
             ' value.
-            TempCusCode = CountNextValue("NewCustomarMaster")
+            TempCusCode = Common.CountNextValue("NewCustomarMaster")
             TempPolCode = Replace(TempCusCode, "CU", "PC")
             strcon = ""
             strcon = "insert into NewPolicyMaster (PolicyNumber, DOC, SumAssured, PlanCode, Mode, PolCode, CusCode, CusFamilyCode, CusCompanyCode, CusSubAgentCode, Term, PPT, Premium, PremiumTax, DOM, FUP, AgencyCode)values("

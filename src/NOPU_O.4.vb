@@ -400,7 +400,7 @@ Partial Public Class NOPU_O
         TopX(1) = txtPolicyNo.Text
         TopX(2) = ".jpg"
         Dim FilePath As String = String.Concat(TopX)
-        If IO.File.Exists(FilePath) = True Then
+        If System.IO.File.Exists(FilePath) = True Then
             Dim X(5) As String
             X(0) = Application.StartupPath & "\Policy Images (" & txtAgency.Text & ")\"
             X(1) = txtPolicyNo.Text
@@ -427,9 +427,9 @@ Partial Public Class NOPU_O
         Dim DOMDATE As String = txtPolicyDOC.Text
         Dim Plan As String = txtPolicyPlan.Text
 
-        Term = NumOnly(Term)
-        PPT = NumOnly(PPT)
-        Premiums = NumOnly(Premiums)
+        Term = NOPU.NumOnly(Term)
+        PPT = NOPU.NumOnly(PPT)
+        Premiums = NOPU.NumOnly(Premiums)
         If Term = "" Then Term = "0"
         If PPT = "" Then PPT = "0"
         If Premiums = "" Then Premiums = "0"
@@ -473,7 +473,7 @@ Partial Public Class NOPU_O
         TopX9(1) = PolNo
         TopX9(2) = ".jpg"
         Dim FilePath As String = String.Concat(TopX9)
-        If IO.File.Exists(FilePath) = True Then
+        If System.IO.File.Exists(FilePath) = True Then
             Dim X(5) As String
             X(0) = Application.StartupPath & "\Policy Images (" & txtAgency.Text & ")\"
             X(1) = PolNo

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Imports System.Resources
 Imports System.Threading
 Imports System.Data.OleDb
@@ -375,5 +376,39 @@ zxy:
 
 #End Region
 
+    ''' <summary>
+    ''' Reads the agent's policy search result in WebBrowser1: its "displayTableData" spans run six to a
+    ''' policy (number, name, commencement, sum assured, plan, mode). Each policy goes into the grid and,
+    ''' when not stored yet, into the policy tables through DataInsertInDataBase.
+    ''' </summary>
+    Private Sub InsertDataFrom_WB1()
+        Dim RowData(5) As String
+        Dim col As Integer = 0
+        For Each span As HtmlElement In WebBrowser1.Document.GetElementsByTagName("span")
+            If span.GetAttribute("className") = "displayTableData" Then
+                RowData(col) = Trim(span.InnerText)
+                col += 1
+                If col = 6 Then
+                    col = 0
+                    DataInsertInDataBase(RowData(0), RowData(2), RowData(3), RowData(4), RowData(5), txtAgency.Text)
+                    DataGridView1.Rows.Add(DataGridView1.Rows.Count + 1, RowData(0), RowData(1), RowData(2), "", RowData(3), RowData(4), "", "", "", RowData(5))
+                End If
+            End If
+        Next
+    End Sub
 
+    ''' <summary>
+    ''' Answers the question on the Policy Status View frame (the text of its inputFieldLabel span) and
+    ''' posts the answer with step 103, which brings up the policy data page.
+    ''' </summary>
+    Private Sub Answer123(ByVal FrameHtml As String)
+        Dim outsplit As String() = Regex.Split(FrameHtml, "<SPAN class=inputFieldLabel>", RegexOptions.IgnoreCase)
+        If outsplit.Length < 2 Then Exit Sub
+        Dim answer As String = Regex.Split(outsplit(1), "</SPAN>", RegexOptions.IgnoreCase)(0)
+        answer = Replace(Replace(Replace(answer, "<BR>", ""), "<br>", ""), "nbsp", "")
+        answer = Regex.Replace(answer, "[^A-Za-z0-9:,+()-*\-/]", "")
+        AnsQ = Answers(answer)
+        HeaderText = WebBrowser2.Url.ToString
+        AP(WebBrowser2, 103)
+    End Sub
 End Class

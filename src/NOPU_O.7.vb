@@ -318,7 +318,7 @@ Partial Public Class NOPU_O
                 ' message.
                 If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\Policy Images (" & txtAgency.Text & ")\" & PolicyNumber & ".jpg") Then
                     Dim img As Bitmap = Bitmap.FromFile(System.Windows.Forms.Application.StartupPath & "\Policy Images (" & txtAgency.Text & ")\" & PolicyNumber & ".jpg", True)
-                    SaveData()
+                    getdatafromimage2()
 
                     ' Runs on the UI thread, so the form is blocked for half a second for each
                     ' processed row.

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Imports System.Text
 Imports System.Media
 Imports System.Text.RegularExpressions

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports Microsoft.Win32
 
 Public Class NewFormMain
@@ -37,6 +38,36 @@ Public Class NewFormMain
 
         Return DoesExist
     End Function
+    ''' <summary>
+    ''' True when the agent database opens; NewFormMain2017 asks the same before its trial.
+    ''' </summary>
+    Friend Shared Function checkDataBase() As Boolean
+        Try
+            Dim cnn As New OleDb.OleDbConnection(m.strConnAgent)
+            cnn.Open()
+            cnn.Close()
+            cnn.Dispose()
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+    ''' <summary>
+    ''' A database from before NewPerfectClient gets the table, with the columns that DODataSaved
+    ''' and SetPass write.
+    ''' </summary>
+    Private Sub CreateNewTable()
+        If DoesTableExist("NewPerfectClient", m.strConnAgent) Then
+            Exit Sub
+        End If
+        Dim conn As New OleDb.OleDbConnection(m.strConnAgent)
+        conn.Open()
+        Dim cmd As New OleDb.OleDbCommand("create table NewPerfectClient (PCCode Text(50), PCName Text(255), PCAdd Text(255), PCSt Text(100), PCMob Text(50), PCPhone Text(50), PCBranch Text(50), PCDivision Text(100), PCLicenseDate Text(50), PCADCode Text(50), PCUserCode Text(100), PCRegCode Text(100), PCMatchCode Text(100), PCDealerCode Text(100), PCPassword Text(100))", conn)
+        cmd.ExecuteNonQuery()
+        cmd.Dispose()
+        conn.Close()
+        conn.Dispose()
+    End Sub
     Private Sub NewFormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If checkDataBase() = False Then
             Button1.Enabled = False

@@ -28,6 +28,7 @@ Partial Class NewFormMain2017
         Me.Label14 = New System.Windows.Forms.Label()
         Me.RealCode = New System.Windows.Forms.TextBox()
         Me.Button7 = New System.Windows.Forms.Button()
+        Me.CheckOne = New System.Windows.Forms.CheckBox()
         Me.CountCode = New System.Windows.Forms.TextBox()
         Me.MatCode = New System.Windows.Forms.TextBox()
         Me.PictureBox4 = New System.Windows.Forms.PictureBox()
@@ -726,6 +727,18 @@ Partial Class NewFormMain2017
         Me.Button9.Text = "    Show License"
         Me.Button9.UseVisualStyleBackColor = False
         '
+        'CheckOne
+        '
+        Me.CheckOne.AutoSize = True
+        Me.CheckOne.Checked = True
+        Me.CheckOne.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.CheckOne.Location = New System.Drawing.Point(15, 592)
+        Me.CheckOne.Name = "CheckOne"
+        Me.CheckOne.Size = New System.Drawing.Size(15, 14)
+        Me.CheckOne.TabIndex = 598
+        Me.CheckOne.UseVisualStyleBackColor = True
+        Me.CheckOne.Visible = False
+        '
         'Panel2
         '
         Me.Panel2.Controls.Add(Me.GroupBox1)
@@ -748,6 +761,7 @@ Partial Class NewFormMain2017
         Me.Controls.Add(Me.Button5)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Button7)
+        Me.Controls.Add(Me.CheckOne)
         Me.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -825,4 +839,5 @@ Partial Class NewFormMain2017
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents BtnNewReg As System.Windows.Forms.Button
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents CheckOne As System.Windows.Forms.CheckBox
 End Class

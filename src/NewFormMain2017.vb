@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.SQLite
 Imports System.Data.OleDb
 Imports Microsoft.Win32
@@ -43,7 +44,27 @@ Public Class NewFormMain2017
         cnn.Dispose()
     End Function
 
+    ''' <summary>
+    ''' Reads a value of this form's store, HKCU\Software\SystemBackup\Win2017; Nothing when it
+    ''' was never written (Log and the trial count test for that).
+    ''' </summary>
+    Private Function RD(ByVal key As String) As String
+        Dim store As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\SystemBackup\Win2017")
+        If store Is Nothing Then
+            Return Nothing
+        End If
+        RD = store.GetValue(key)
+        store.Close()
+    End Function
+
+    Private Sub UD(ByVal key As String, ByVal value As String)
+        Dim store As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\SystemBackup\Win2017")
+        store.SetValue(key, value)
+        store.Close()
+    End Sub
+
     Private Sub NewFormMain2017_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        RegistrationServerStandIn.Start()
         Log()
         PCMobile.Text = RD("UM")
         Dim tr As String = RD("CM")
@@ -211,7 +232,7 @@ Public Class NewFormMain2017
         pcDealCode = PCDealer.Text
         pcDealPass = PCDealerPass.Text
         pcSoftType = "2"
-        pcURL = "www.registration-server.example/androidapp/lib/register.php?type=addmyuserAll&cusdob=" & Uri.EscapeDataString(DOB.Text) & "&name=" & Uri.EscapeDataString(PCName.Text) & "&address=" & Uri.EscapeDataString(PCAdd.Text) & "&emale=" & Uri.EscapeDataString(txtMail.Text) & "&mobile=" & Uri.EscapeDataString(PCMobile.Text) & "&phone=WIN&branch_code=" & Uri.EscapeDataString(PCBranch.Text) & "|" & Uri.EscapeDataString(PCAgtDoCode.Text) & "|" & Uri.EscapeDataString(PCDivision.Text) & "&dealer=" & Uri.EscapeDataString(pcDealCode) & "&ucode=" & Uri.EscapeDataString(pcUsercode) & "&softtype=" & pcSoftType & "&pass=" & Uri.EscapeDataString(pcDealPass) & "&validity=0&location=0A0"
+        pcURL = My.Settings.RegistrationServer & "/androidapp/lib/register.php?type=addmyuserAll&cusdob=" & Uri.EscapeDataString(DOB.Text) & "&name=" & Uri.EscapeDataString(PCName.Text) & "&address=" & Uri.EscapeDataString(PCAdd.Text) & "&emale=" & Uri.EscapeDataString(txtMail.Text) & "&mobile=" & Uri.EscapeDataString(PCMobile.Text) & "&phone=WIN&branch_code=" & Uri.EscapeDataString(PCBranch.Text) & "|" & Uri.EscapeDataString(PCAgtDoCode.Text) & "|" & Uri.EscapeDataString(PCDivision.Text) & "&dealer=" & Uri.EscapeDataString(pcDealCode) & "&ucode=" & Uri.EscapeDataString(pcUsercode) & "&softtype=" & pcSoftType & "&pass=" & Uri.EscapeDataString(pcDealPass) & "&validity=0&location=0A0"
         WebBrowser1.Navigate(pcURL)
         Exit Sub
 
@@ -492,7 +513,7 @@ Public Class NewFormMain2017
         pcDealCode = PCDealer.Text
         pcDealPass = PCDealerPass.Text
         pcSoftType = "2"
-        pcURL = "www.registration-server.example/androidapp/lib/register.php?type=addmyuserAllDate&dealer=" & Uri.EscapeDataString(pcDealCode) & "&ucode=" & Uri.EscapeDataString(pcUsercode) & "&softtype=" & pcSoftType & "&pass=" & Uri.EscapeDataString(pcDealPass)
+        pcURL = My.Settings.RegistrationServer & "/androidapp/lib/register.php?type=addmyuserAllDate&dealer=" & Uri.EscapeDataString(pcDealCode) & "&ucode=" & Uri.EscapeDataString(pcUsercode) & "&softtype=" & pcSoftType & "&pass=" & Uri.EscapeDataString(pcDealPass)
         PictureBox4.Visible = True
         WebBrowser1.Navigate(pcURL)
         Exit Sub
@@ -558,7 +579,7 @@ Public Class NewFormMain2017
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
         Try
-            Dim reader As New System.IO.StreamReader(System.Net.WebRequest.Create("http://registration-server.example/androidapp/?PCP=10000").GetResponse().GetResponseStream())
+            Dim reader As New System.IO.StreamReader(System.Net.WebRequest.Create(My.Settings.RegistrationServer & "/androidapp/?PCP=10000").GetResponse().GetResponseStream())
             Dim shpCnt As Integer
             Dim line As String = ""
             Do Until line Is Nothing
@@ -633,7 +654,7 @@ Public Class NewFormMain2017
         pcDealCode = PCDealer.Text
         pcDealPass = PCDealerPass.Text
         pcSoftType = "2"
-        pcURL = "www.registration-server.example/androidapp/lib/register.php?type=addmyuserAll&cusdob=" & Uri.EscapeDataString(DOB.Text) & "&name=" & Uri.EscapeDataString(PCName.Text) & "&address=" & Uri.EscapeDataString(PCAdd.Text) & "&emale=" & Uri.EscapeDataString(txtMail.Text) & "&mobile=" & Uri.EscapeDataString(PCMobile.Text) & "&phone=WIN&branch_code=" & Uri.EscapeDataString(PCBranch.Text) & "|" & Uri.EscapeDataString(PCAgtDoCode.Text) & "|" & Uri.EscapeDataString(PCDivision.Text) & "&dealer=" & Uri.EscapeDataString(pcDealCode) & "&ucode=" & Uri.EscapeDataString(pcUsercode) & "&softtype=" & pcSoftType & "&pass=" & Uri.EscapeDataString(pcDealPass) & "&validity=0&location=0A0"
+        pcURL = My.Settings.RegistrationServer & "/androidapp/lib/register.php?type=addmyuserAll&cusdob=" & Uri.EscapeDataString(DOB.Text) & "&name=" & Uri.EscapeDataString(PCName.Text) & "&address=" & Uri.EscapeDataString(PCAdd.Text) & "&emale=" & Uri.EscapeDataString(txtMail.Text) & "&mobile=" & Uri.EscapeDataString(PCMobile.Text) & "&phone=WIN&branch_code=" & Uri.EscapeDataString(PCBranch.Text) & "|" & Uri.EscapeDataString(PCAgtDoCode.Text) & "|" & Uri.EscapeDataString(PCDivision.Text) & "&dealer=" & Uri.EscapeDataString(pcDealCode) & "&ucode=" & Uri.EscapeDataString(pcUsercode) & "&softtype=" & pcSoftType & "&pass=" & Uri.EscapeDataString(pcDealPass) & "&validity=0&location=0A0"
         WebBrowser1.Navigate(pcURL)
         Exit Sub
     End Sub
@@ -662,7 +683,7 @@ Public Class NewFormMain2017
         pcDealCode = PCDealer.Text
         pcDealPass = PCDealerPass.Text
         pcSoftType = "2"
-        pcURL = "www.registration-server.example/androidapp/lib/register.php?type=addmyuserAllDate&dealer=" & Uri.EscapeDataString(pcDealCode) & "&ucode=" & Uri.EscapeDataString(pcUsercode) & "&softtype=" & pcSoftType & "&pass=" & Uri.EscapeDataString(pcDealPass)
+        pcURL = My.Settings.RegistrationServer & "/androidapp/lib/register.php?type=addmyuserAllDate&dealer=" & Uri.EscapeDataString(pcDealCode) & "&ucode=" & Uri.EscapeDataString(pcUsercode) & "&softtype=" & pcSoftType & "&pass=" & Uri.EscapeDataString(pcDealPass)
         PictureBox4.Visible = True
         WebBrowser1.Navigate(pcURL)
         Exit Sub
@@ -670,7 +691,7 @@ Public Class NewFormMain2017
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
-        If Not checkDataBase() Then
+        If Not NewFormMain.checkDataBase() Then
             MsgBox("Please Check DataBase First.", MsgBoxStyle.Critical, u.strCompany)
             Exit Sub
         End If

@@ -70,9 +70,9 @@ Partial Public Class NewLSM
 
                         mm3 = Val(Mid(TodayDate.Text, 4, 2)) + (Val(Mid(TodayDate.Text, 7, 4)) * 12)
 
-                        m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12))
+                        Perfect_Agent_Plus.m.docMM = CInt(Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12))
                         Dim mm1 As Double
-                        mm1 = mm3 - m.docMM
+                        mm1 = mm3 - Perfect_Agent_Plus.m.docMM
                         ' A month is not complete until today's day reaches the DOC day.
                         If Val(Mid(Mid(TodayDate.Text, 1, 2), 1, 2)) < Val(Mid(xDOC, 1, 2)) Then
                             mm1 = mm1 - 1
@@ -173,7 +173,7 @@ Partial Public Class NewLSM
                         End If
                     End If
                 Else
-                    MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, m.strCompany)
+                    MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, Perfect_Agent_Plus.m.strCompany)
                     plcshown = True
                 End If
             Else

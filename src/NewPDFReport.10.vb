@@ -7,6 +7,7 @@ Imports PdfSharp.Fonts
 Imports System.Data.SQLite
 Imports System.Math
 Imports Perfect_Agent_Plus.NewPDFReport.ac
+Imports Perfect_Agent_Plus.Common
 
 
 #End Region
@@ -49,10 +50,10 @@ Partial Module NewPDFReport
             gfx = XGraphics.FromPdfPage(page)
             ' The full-page background is drawn first so that everything after it lands on top;
             ' moving it later would cover the text.
-            gfx.DrawImage(images.PicNewCover.Image, 8, 20, 578, 795)
+            gfx.DrawImage(ToXImage(images.PicNewCover.Image), 8, 20, 578, 795)
             ' The header picture spans y 95 to 274, between the title at 50 and the client line at
             ' 293.
-            gfx.DrawImage(Perfect_Agent_Plus.GeneratePresentationHRC.PicCover.Image, 40, 95, 507, 179)
+            gfx.DrawImage(ToXImage(Perfect_Agent_Plus.GeneratePresentationHRC.PicCover.Image), 40, 95, 507, 179)
 
             PLine.Width = 1.5
             MLine.Width = 1
@@ -74,7 +75,7 @@ Partial Module NewPDFReport
             gfx.DrawString(Agency(6), Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
 
             ' The logo spans x 410 to 560, to the right of the agency block at x 30.
-            gfx.DrawImage(Main.PiclicLogo.Image, 410, 713, 150, 80)
+            gfx.DrawImage(ToXImage(Main.PiclicLogo.Image), 410, 713, 150, 80)
             gfx.DrawString("This Presentation Specially Prepared For : " & PlanInfo(5), Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
 
             'PLAN PARAMETER'S

@@ -3,6 +3,7 @@ Imports PdfSharp.Pdf
 Imports PdfSharp.Drawing
 Imports System.Data.SqlClient
 Imports System.Data.SQLite
+Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
     Partial Friend NotInheritable Class ac
@@ -93,7 +94,7 @@ Partial Module NewPDFReport
                 Dim PagePosY As Int32 = 188
                 Dim Graphic As XGraphics = XGraphics.FromPdfPage(page)
                 ' The header image is drawn first so the agency text lands on top of it.
-                Graphic.DrawImage(images.picNewHeader.Image, 8, 18, 580, 117)
+                Graphic.DrawImage(ToXImage(images.picNewHeader.Image), 8, 18, 580, 117)
 
                 LinePen.Width = 1.5
                 lightPen.Width = 1

@@ -5,6 +5,7 @@ Imports PdfSharp.Pdf
 Imports PdfSharp.Drawing
 Imports System.Data.OleDb
 Imports System.Data.SQLite
+Imports Perfect_Agent_Plus.Common
 Partial Module NewPDFReport
 
 
@@ -71,7 +72,7 @@ Partial Module NewPDFReport
                 Dim StartPos As Integer = 208
 
 
-                g.DrawImage(images.picNewHeader.Image, 8, 18, 580, 117)
+                g.DrawImage(ToXImage(images.picNewHeader.Image), 8, 18, 580, 117)
                 ' Reset on every page, because the width is lowered to 1.0 further down and
                 ' the next page's header lines would otherwise be drawn thin.
                 penBold.Width = 1.5 'Outer Border Thickness

@@ -32,8 +32,8 @@ Partial Module NewPDFReport
             gfx = XGraphics.FromPdfPage(Page)
             ' The full-page background is drawn first so that every later image and string lands
             ' on top of it; moving it down would cover them.
-            gfx.DrawImage(images.PicNewCover.Image, 8, 20, 578, 795)
-            gfx.DrawImage(GeneratePresentations828.PicCover.Image, 40, 95, 507, 179)
+            gfx.DrawImage(ToXImage(images.PicNewCover.Image), 8, 20, 578, 795)
+            gfx.DrawImage(ToXImage(GeneratePresentations828.PicCover.Image), 40, 95, 507, 179)
 
             pen.Width = 1.5#
             pen2.Width = 1.0#
@@ -53,7 +53,7 @@ Partial Module NewPDFReport
             gfx.DrawString(Agency(4), ac.Arial8R, XBrushes.Black, New XRect(30, 771, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Agency(5), ac.Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Agency(6), ac.Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawImage(Main.PiclicLogo.Image, 410, 713, 150, 80)
+            gfx.DrawImage(ToXImage(Main.PiclicLogo.Image), 410, 713, 150, 80)
 
             gfx.DrawString("This Presentation Specially Prepared For : " + PlanInfo(5), ac.Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
 

@@ -1,5 +1,6 @@
 Imports PdfSharp.Pdf
 Imports PdfSharp.Drawing
+Imports Perfect_Agent_Plus.Common
 Partial Module NewPDFReport
 
     Partial Class ac
@@ -64,7 +65,7 @@ Partial Module NewPDFReport
                 ' The first data row sits just below the heading rule at y = 203.
                 Dim ChY As Integer = 208
                 Dim xGrap As XGraphics = XGraphics.FromPdfPage(Page)
-                xGrap.DrawImage(images.picNewHeader.Image, 8, 18, 580, 117)
+                xGrap.DrawImage(ToXImage(images.picNewHeader.Image), 8, 18, 580, 117)
                 ' Both pens are set back here on every page because the end of each page narrows
                 ' twidt to 1 for the footer rule. Moving this out of the loop would make later
                 ' pages draw the table rules thin.

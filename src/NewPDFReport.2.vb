@@ -8,6 +8,7 @@ Imports PdfSharp
 Imports System.Drawing.Printing
 Imports System.Management
 Imports AxAcroPDFLib
+Imports Perfect_Agent_Plus.Common
 
 
 Partial Module NewPDFReport
@@ -51,13 +52,13 @@ Partial Module NewPDFReport
 
             '' Image Loading Operations
 
-            xgr.DrawImage(images.PicNewCover.Image, 8, 20, 578, 795)
+            xgr.DrawImage(ToXImage(images.PicNewCover.Image), 8, 20, 578, 795)
 
             ' Each cover image has its own Try, so a failure on one still lets the page and the
             ' other image be drawn.
             Try
 
-                xgr.DrawImage(GeneratePresentation850.PicCover.Image, 40, 95, 507, 179)
+                xgr.DrawImage(ToXImage(GeneratePresentation850.PicCover.Image), 40, 95, 507, 179)
 
             Catch ex As Exception
 
@@ -66,7 +67,7 @@ Partial Module NewPDFReport
             ' This uses the same rectangle as the image above and is drawn after it, so it covers
             ' that image when both load.
             Try
-                xgr.DrawImage(GeneratePresentationSinglePlan.PicCover.Image, 40, 95, 507, 179)
+                xgr.DrawImage(ToXImage(GeneratePresentationSinglePlan.PicCover.Image), 40, 95, 507, 179)
             Catch ex As Exception
 
             End Try
@@ -114,7 +115,7 @@ Partial Module NewPDFReport
                                 New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
 
             ' The logo sits to the right of the agency block, in the same vertical band.
-            xgr.DrawImage(Main.PiclicLogo.Image, 410, 713, 150, 80)
+            xgr.DrawImage(ToXImage(Main.PiclicLogo.Image), 410, 713, 150, 80)
 
             '' Image Loading Operations ends
 

@@ -42,8 +42,8 @@ Partial Module NewPDFReport
             page.Size = PageSize.A4
             gfx = XGraphics.FromPdfPage(page)
             ' The background is drawn first, so everything after it paints on top.
-            gfx.DrawImage(images.PicNewCover.Image, 8, 20, 578, 795)
-            gfx.DrawImage(GeneratePresentationSelfMixPlan.PicCover.Image, 40, 95, 507, 179)
+            gfx.DrawImage(ToXImage(images.PicNewCover.Image), 8, 20, 578, 795)
+            gfx.DrawImage(ToXImage(GeneratePresentationSelfMixPlan.PicCover.Image), 40, 95, 507, 179)
             penp1.Width = 1.5
             pendot.Width = 1.0
             ' Same text drawn one point right and down, black last, so a white edge shows behind
@@ -58,7 +58,7 @@ Partial Module NewPDFReport
             gfx.DrawString(Agency(4), ac.Arial8R, XBrushes.Black, New XRect(30, 771, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Agency(5), ac.Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Agency(6), ac.Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawImage(Main.PiclicLogo.Image, 410, 713, 150, 80)
+            gfx.DrawImage(ToXImage(Main.PiclicLogo.Image), 410, 713, 150, 80)
             ' PlanInfo(5) is the client's name.
             gfx.DrawString("This Presentation Specially Prepared For : " & PlanInfo(5), ac.Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString("Plan Parameters", ac.Arial11B, XBrushes.Black, New XRect(82, 333, 0, 0), XStringFormats.TopLeft)

@@ -1,5 +1,6 @@
 Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
+Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
     Partial Class ac
@@ -26,8 +27,8 @@ Partial Module NewPDFReport
             gfx = XGraphics.FromPdfPage(page)
             ' Both images are drawn before any text so the text lands on top of them. The
             ' background spans 8 to 586 by 20 to 815 points, inside A4's 595 by 842.
-            gfx.DrawImage(My.Forms.images.PicNewCover.Image, 8, 20, 578, 795)
-            gfx.DrawImage(My.Forms.GeneratePresentationCF814.PicCover.Image, 40, 95, 507, 179)
+            gfx.DrawImage(ToXImage(My.Forms.images.PicNewCover.Image), 8, 20, 578, 795)
+            gfx.DrawImage(ToXImage(My.Forms.GeneratePresentationCF814.PicCover.Image), 40, 95, 507, 179)
             xPen.Width = 1.5
             xPenLine.Width = 1
             ' The title is drawn twice. The white copy sits one point up and left, then the black
@@ -46,7 +47,7 @@ Partial Module NewPDFReport
             gfx.DrawString(Agency(4), Arial8R, XBrushes.Black, New XRect(30, 771, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Agency(5), Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Agency(6), Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawImage((My.Forms.Main.PiclicLogo.Image), 410, 713, 150, 80)
+            gfx.DrawImage(ToXImage(My.Forms.Main.PiclicLogo.Image), 410, 713, 150, 80)
 
             gfx.DrawString("This Presentation Specially Prepared For : " & PlanInfo(5), Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString("Plan Parameters", Arial11B, XBrushes.Black, New XRect(82, 333, 0, 0), XStringFormats.TopLeft)

@@ -2,6 +2,7 @@ Imports PdfSharp
 Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
 Imports System.Data.SQLite
+Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
 
@@ -46,8 +47,8 @@ Partial Module NewPDFReport
 
             ' The full-page background goes first because later drawing lands on top of it. 8 +
             ' 578 = 586 and 20 + 795 = 815 both fit inside A4 (595 x 842 points).
-            gfx.DrawImage(images.PicNewCover.Image, 8, 20, 578, 795)
-            gfx.DrawImage(GeneratePresentationCF815.PicCover.Image, 40, 95, 507, 179)
+            gfx.DrawImage(ToXImage(images.PicNewCover.Image), 8, 20, 578, 795)
+            gfx.DrawImage(ToXImage(GeneratePresentationCF815.PicCover.Image), 40, 95, 507, 179)
 
 
             penGrey.Width = 1.5
@@ -73,7 +74,7 @@ Partial Module NewPDFReport
             gfx.DrawString(AgencyInfo(5), Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(AgencyInfo(6), Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
 
-            gfx.DrawImage(Main.PiclicLogo.Image, 410, 713, 150, 80)
+            gfx.DrawImage(ToXImage(Main.PiclicLogo.Image), 410, 713, 150, 80)
             gfx.DrawString("This Presentation Specially Prepared For : " & PlanInfo(5), Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
 
             gfx.DrawString("Plan Parameters", Arial11B, XBrushes.Black, New XRect(82, 333, 0, 0), XStringFormats.TopLeft)

@@ -38,8 +38,8 @@ Partial Module NewPDFReport
 
             ' Drawing order is paint order. The full-page background goes first and everything
             ' after it lands on top.
-            gfx.DrawImage(My.Forms.images.PicNewCover.Image, 8, 20, 578, 795)
-            gfx.DrawImage(My.Forms.GeneratePresentationMBP820.PicCover.Image, 40, 95, 507, 179)
+            gfx.DrawImage(ToXImage(My.Forms.images.PicNewCover.Image), 8, 20, 578, 795)
+            gfx.DrawImage(ToXImage(My.Forms.GeneratePresentationMBP820.PicCover.Image), 40, 95, 507, 179)
 
             pen.Width = 1.5
             pen1.Width = 1
@@ -57,7 +57,7 @@ Partial Module NewPDFReport
             gfx.DrawString(Agencyinfo(4), Arial8R, XBrushes.Black, New XRect(30, 771, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Agencyinfo(5), Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Agencyinfo(6), Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawImage(My.Forms.Main.PiclicLogo.Image, 410, 713, 150, 80)
+            gfx.DrawImage(ToXImage(My.Forms.Main.PiclicLogo.Image), 410, 713, 150, 80)
 
 
             gfx.DrawString("This Presentation Specially Prepared For : " + PlanInfo(5), Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)

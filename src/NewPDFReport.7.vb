@@ -1,4 +1,5 @@
 Imports PdfSharp.Drawing
+Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
     Partial Friend NotInheritable Class ac
@@ -32,8 +33,8 @@ Partial Module NewPDFReport
             GFXP0 = XGraphics.FromPdfPage(page0)
             ' The background is drawn before any text so that later strings lie on top of it.
             ' Positions are in points from the top-left corner.
-            GFXP0.DrawImage(images.PicNewCover.Image, 8, 20, 578, 795)
-            GFXP0.DrawImage(GeneratePresentationMBP821.PicCover.Image, 40, 95, 507, 179)
+            GFXP0.DrawImage(ToXImage(images.PicNewCover.Image), 8, 20, 578, 795)
+            GFXP0.DrawImage(ToXImage(GeneratePresentationMBP821.PicCover.Image), 40, 95, 507, 179)
 
             pen.Width = 1.5
             pen2.Width = 1
@@ -50,7 +51,7 @@ Partial Module NewPDFReport
             GFXP0.DrawString(AgencyCont(4), Arial8R, XBrushes.Black, New XRect(30, 771, 0, 0), XStringFormats.TopLeft)
             GFXP0.DrawString(AgencyCont(5), Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
             GFXP0.DrawString(AgencyCont(6), Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
-            GFXP0.DrawImage(Main.PiclicLogo.Image, 410, 713, 150, 80)
+            GFXP0.DrawImage(ToXImage(Main.PiclicLogo.Image), 410, 713, 150, 80)
 
             GFXP0.DrawString("This Presentation Specially Prepared For : " & PlanInfo(5), Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
             GFXP0.DrawString("Plan Parameters", Arial11B, XBrushes.Black, New XRect(82, 333, 0, 0), XStringFormats.TopLeft)

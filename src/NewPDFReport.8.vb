@@ -96,7 +96,7 @@ Partial Module NewPDFReport
                 ' is at 768, which stays above the disclaimer rule at 808.
                 i = 188
                 Dim gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
-                gfx.DrawImage(My.Forms.images.picNewHeader.Image, 8, 18, 580, 117)
+                gfx.DrawImage(ToXImage(My.Forms.images.picNewHeader.Image), 8, 18, 580, 117)
                 ' The same pens are reused on every page. The thick pen is reset to 1.5 here
                 ' because the disclaimer rule at the end of the previous page set it to 1.0.
                 PTHK.Width = 1.5

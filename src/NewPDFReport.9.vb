@@ -75,7 +75,7 @@ Partial Module NewPDFReport
                 Dim YPos As Integer = 188
                 Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
                 ' The image is drawn first so that the agency text on top of it stays visible.
-                gfx.DrawImage(images.picNewHeader.Image, 8, 18, 580, 117)
+                gfx.DrawImage(ToXImage(images.picNewHeader.Image), 8, 18, 580, 117)
                 ' Both widths are reset on every page because the footer sets LinePenHori10 to 1.
                 ' Without the reset, header rules on later pages would be thin.
                 LinePenHori10.Width = 1.5

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Imports System.Data.SQLite
 Imports Perfect_Agent_Plus.CTPrate
 Imports Perfect_Agent_Plus.perfectDBnew
@@ -21,7 +22,7 @@ Partial Public Class NewSelfMixPlan
             txtPlan.Text = ""
         Else
             ' The plan list is always built with "M", whatever ComboSex holds.
-            comboBoxPlansInforceNew112(CbPlan, Val(txtAge.Text), "M")
+            perfectDBnew.ad.comboBoxPlansInforceNew112(CbPlan, Val(txtAge.Text), "M")
             If CbPlan.Items.Count < 1 Then
                 CbPlan.Text = ""
             Else
@@ -106,7 +107,7 @@ Partial Public Class NewSelfMixPlan
             Else
                 ShowHidePWB("H")
             End If
-            CallTR_CR()
+            NewSinglePlan.CallTR_CR(Me)
         End If
 
 
@@ -325,7 +326,7 @@ Partial Public Class NewSelfMixPlan
             If ComboFor905.Text = "Option 2 (Limited Premium)" Then TP_Option = 4
         End If
 
-        TP = TPratesNew(Convert.ToString(Iplan), Convert.ToString(Iterm), Convert.ToString(IPPT), Convert.ToString(Iage))
+        TP = CTPrate.l.TPratesNew(Convert.ToString(Iplan), Convert.ToString(Iterm), Convert.ToString(IPPT), Convert.ToString(Iage))
         ' Plan 189 always shows N/A, though the rate lookup still runs.
         If Iplan = 189 Then
             txtTP.Text = "N/A"

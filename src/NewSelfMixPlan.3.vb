@@ -682,7 +682,7 @@ Partial Public Class NewSelfMixPlan
         ComboTRH.Items.Add("30.9")
         ComboTRH.Text = "30.9"
         QID.Text = Common.CountNextValue("NewQuotations")
-        TR_CR_NOT_SHOW()
+        NewSinglePlan.TR_CR_NOT_SHOW(Me)
 
         ComboFor834.SelectedIndex = 0
         ComboFor905.SelectedIndex = 0

@@ -1,3 +1,6 @@
+Imports Perfect_Agent_Plus.AllCal
+Imports Perfect_Agent_Plus.X
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 Partial Public Class NewSelfMixPlan
     Inherits Form

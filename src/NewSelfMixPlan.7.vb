@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 Partial Public Class NewSelfMixPlan
     Inherits System.Windows.Forms.Form
@@ -194,7 +195,7 @@ Partial Public Class NewSelfMixPlan
         Else
             ' The cash flow and summary are built before the presentation form is shown.
             GenCashFlow()
-            DoSummaryDV2()
+            NewSinglePlan.DoSummaryDV2(Me)
             GeneratePresentationSelfMixPlan.Show()
 
         End If

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.AllCal
 Imports System.Data.SqlClient
 Imports System.IO.Ports
 Imports System.Net.Mail

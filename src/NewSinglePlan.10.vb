@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.X
 Imports System.Math
 Partial Public Class NewSinglePlan
     Inherits System.Windows.Forms.Form
@@ -254,7 +255,7 @@ Partial Public Class NewSinglePlan
         If txtProAmount.Text = "" Then
 
         Else
-            txtMat2.Text = Str(SOcalMat(Int(txtProAmount.Text), Int(SO2.Text)))
+            txtMat2.Text = Str(AllCal.SOcalMat(Int(txtProAmount.Text), Int(SO2.Text)))
 
         End If
     End Sub

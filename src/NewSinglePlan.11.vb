@@ -1,3 +1,5 @@
+Imports Perfect_Agent_Plus.AllCal
+Imports Perfect_Agent_Plus.Common
 Partial Public Class NewSinglePlan
     Inherits System.Windows.Forms.Form
 
@@ -149,20 +151,22 @@ Partial Public Class NewSinglePlan
     End Sub
 
 
-    Private Sub CallTR_CR()
+    Friend Shared Sub CallTR_CR(ByVal F As Object)
+        Dim CbPlan As ComboBox = F.CbPlan
         ' The plan code is the first three characters of the combo text. This local hides the
         ' txtPlan field.
         Dim txtPlan As String = Mid(CbPlan.Text, 1, 3)
         If txtPlan = "914" Or txtPlan = "915" Or txtPlan = "920" Or txtPlan = "921" Or (txtPlan = "830") Or (txtPlan = "933") Or (txtPlan = "936") Or (txtPlan = "938") Or (txtPlan = "841") Or (txtPlan = "945") Or txtPlan = "947" Or txtPlan = "948" Then
-            TR_CR_SHOW()
+            TR_CR_SHOW(F)
         Else
-            TR_CR_NOT_SHOW()
+            TR_CR_NOT_SHOW(F)
         End If
 
     End Sub
 
 
-    Private Sub TR_CR_SHOW()
+    Private Shared Sub TR_CR_SHOW(ByVal F As Object)
+        Dim CheckTRSA As CheckBox = F.CheckTRSA, CheckCirSA As CheckBox = F.CheckCirSA
         ' Unchecking fires the rider's CheckedChanged handler when the box was checked, so
         ' changing plan zeroes any rider and recomputes tax and totals.
         CheckTRSA.Checked = False
@@ -170,7 +174,8 @@ Partial Public Class NewSinglePlan
         CheckCirSA.Checked = False
         CheckCirSA.Enabled = True
     End Sub
-    Private Sub TR_CR_NOT_SHOW()
+    Friend Shared Sub TR_CR_NOT_SHOW(ByVal F As Object)
+        Dim CheckTRSA As CheckBox = F.CheckTRSA, CheckCirSA As CheckBox = F.CheckCirSA
         CheckTRSA.Checked = False
         CheckTRSA.Enabled = False
         CheckCirSA.Checked = False

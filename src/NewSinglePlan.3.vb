@@ -69,7 +69,7 @@ Partial Public Class NewSinglePlan
             End If
 
 
-            Call CallTR_CR()
+            Call CallTR_CR(Me)
         End If
         ' Runs even when the plan is cleared, which hides and unchecks toPension.
         ConvertToPension()
@@ -844,7 +844,7 @@ Partial Public Class NewSinglePlan
         ComboTRH.Items.Add("30.9")
         ComboTRH.Text = "30.9"
         QID.Text = Common.CountNextValue("NewQuotations")
-        Call TR_CR_NOT_SHOW()
+        Call TR_CR_NOT_SHOW(Me)
         ' These SelectedIndex calls need items already in the combos at load. ComboFor905's list
         ' is replaced later when a plan is chosen.
         ComboFor834.SelectedIndex = 0

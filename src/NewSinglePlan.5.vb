@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.AllCal
 Partial Public Class NewSinglePlan
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.IO
 Imports System.Net
 Public Class OnlinePay
@@ -8,6 +9,8 @@ Public Class OnlinePay
         Application.Exit()
     End Sub
     Private Sub OnlinePay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        RegistrationServerStandIn.Start()
+        PaymentServerStandIn.Start()
         ' Selecting the first product up front means the product-code lookups below always find a
         ' match in the drop-down list.
         txtSoft.SelectedIndex = 0
@@ -22,7 +25,7 @@ Public Class OnlinePay
         ' products looks up a different registration.
         Dim ui As String = UserAndRegCode(SysID, PaySoft, "USR")
 
-        Dim Chk As String = "http://softregister.example/androidapp/lib/register.php?t=ShowOnlyID&uc=" & ui
+        Dim Chk As String = My.Settings.RegistrationServer & "/androidapp/lib/register.php?t=ShowOnlyID&uc=" & ui
         Dim result1 As String = ""
 
         PictureBox3.Visible = True
@@ -97,7 +100,7 @@ Public Class OnlinePay
             If txtSoft.Text = "Perfect CLIA Plus" Then product = "PCPW"
             If txtSoft.Text = "Perfect DO Plus" Then product = "PDPW"
             ' The product code and software ID are joined with "+", as in "PAPW+AB12".
-            Dim png As String = "http://www.paygateway.example/Pay.php?payonline=88526&amount=" & Amount & "&name=" & Name & "&mobile=" & Mobile & "&mail=" & Mail & "&products=" & product & "+" & SoftID
+            Dim png As String = My.Settings.PaymentServer & "/Pay.php?payonline=88526&amount=" & Amount & "&name=" & Name & "&mobile=" & Mobile & "&mail=" & Mail & "&products=" & product & "+" & SoftID
             HTML_Val = png
             Dim payonline As New HTML
             Me.Hide()

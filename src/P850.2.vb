@@ -7,6 +7,11 @@ Partial Public Class P850
 
     Shared MsgT As String = "", CMD As String = ""
 
+    ''' <summary>Shows a check message of the input to the user.</summary>
+    Private Sub massege(ByVal msg As String)
+        MessageBox.Show(msg, MsgT, MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
     ''' <summary>
     ''' These are Shared, so their values are common to all open P850 forms and persist between
     ''' them.

@@ -1,3 +1,5 @@
+Imports Perfect_Agent_Plus.b
+Imports Perfect_Agent_Plus.X
 Partial Public Class P850
     Inherits System.Windows.Forms.Form
 

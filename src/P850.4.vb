@@ -1,3 +1,4 @@
+Imports tbdata = Perfect_Agent_Plus.b
 Partial Public Class P850
     Inherits System.Windows.Forms.Form
 

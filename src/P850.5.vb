@@ -17,7 +17,7 @@ Partial Public Class P850
         DataGridView2.Rows.Clear()
         DGVPEN.Rows.Clear()
 
-        GSF_ENDOW850(DataGridView1, DataGridView1Pen)
+        AllCal.GSF_ENDOW850(DataGridView1, DataGridView1Pen)
 
         DVPlan.Rows.Add("850", txtAge.Text, "0", "1", DOC.Text, "0", txtSA.Text, xSA, "0", "Yes", "", "All", "0", "Yes", "0", "0", "0", "0", xSA, "0", "0", "0", txttitle.Text, txtNane.Text, "0", "0", "0", "0", "0", "Yes")
         ' The Total row fills only the sum-assured columns, at the same positions they have in the

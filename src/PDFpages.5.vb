@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Partial Module Pdfpages
 
     ''' <summary>
@@ -36,8 +37,8 @@ Partial Module Pdfpages
                 myPage = myDocument.AddPage
                 ' Landscape Letter is 792 by 612 points. The fixed x values used below (rule lines
                 ' from 20 to 775, title at 320, page number at 390) assume that width.
-                myPage.Orientation = PdfSharp.PageOrientation.Landscape
                 myPage.Size = PdfSharp.PageSize.Letter
+                myPage.Orientation = PdfSharp.PageOrientation.Landscape
                 myPage.Rotate = 0
                 ' PDFsharp measures y downward from the top of the page, so the title, subtitle
                 ' and headings are placed at negative offsets from Top to sit above the first row.
@@ -282,8 +283,8 @@ Partial Module Pdfpages
                 '--------------------- Page Last Start ---------------------
 
                 myPage = myDocument.AddPage
-                myPage.Orientation = PdfSharp.PageOrientation.Landscape
                 myPage.Size = PdfSharp.PageSize.Letter
+                myPage.Orientation = PdfSharp.PageOrientation.Landscape
                 myPage.Rotate = 0
                 gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(myPage)
                 Dim Top As Integer

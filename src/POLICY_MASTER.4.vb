@@ -24,23 +24,23 @@ Partial Public Class POLICY_MASTER
 
             ' These shared fields carry the policy's values out of this form once a saved row is
             ' found.
-            SAinPM = dtrCustomer("PMSumAssured")
+            u.SAinPM = dtrCustomer("PMSumAssured")
 
-            CustomerPolicyNumber = dtrCustomer("PMpolicyNumber")
-
-
-            CustomerName = dtrCustomer("PMcustomername")
+            u.CustomerPolicyNumber = dtrCustomer("PMpolicyNumber")
 
 
-            DOCddinPM = dtrCustomer("PMdocDD")
-            DOCMMinPM = dtrCustomer("PMdocMM")
-            DOCYYYYinPM = dtrCustomer("PMdocYYYY")
-            DOBddinPM = dtrCustomer("PMdobdd")
-            DOBMMinPM = dtrCustomer("PMdobmm")
-            DOBYYYYinPM = dtrCustomer("PMdobYYYY")
-            SAinPM = dtrCustomer("PMsumassured")
-            CustomerName = dtrCustomer("PMcustomername")
-            PolTerm = dtrCustomer("PMpolicyterm")
+            u.CustomerName = dtrCustomer("PMcustomername")
+
+
+            u.DOCddinPM = dtrCustomer("PMdocDD")
+            u.DOCMMinPM = dtrCustomer("PMdocMM")
+            u.DOCYYYYinPM = dtrCustomer("PMdocYYYY")
+            u.DOBddinPM = dtrCustomer("PMdobdd")
+            u.DOBMMinPM = dtrCustomer("PMdobmm")
+            u.DOBYYYYinPM = dtrCustomer("PMdobYYYY")
+            u.SAinPM = dtrCustomer("PMsumassured")
+            u.CustomerName = dtrCustomer("PMcustomername")
+            u.PolTerm = dtrCustomer("PMpolicyterm")
 
 
             cn.Close()
@@ -48,7 +48,7 @@ Partial Public Class POLICY_MASTER
             cn = Nothing
 
         End If
-        FromPolicyMaster = True
+        u.FromPolicyMaster = True
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         panelFM.Visible = True
@@ -201,7 +201,7 @@ Partial Public Class POLICY_MASTER
         cn.Dispose()
         cn = Nothing
         Me.Button1.Visible = True
-        raj(txtPolicyNumber.Text)
+        soldavik(txtPolicyNumber.Text)
     End Sub
     ''' <summary>
     ''' Works out age as years, months and days from commencement back to birth, leaving the result

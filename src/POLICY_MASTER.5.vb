@@ -96,7 +96,7 @@ Partial Public Class POLICY_MASTER
         Dim CritSel As String
         ' This lookup uses its own connection to the strConnXLDB database and closes it, so the
         ' shared conn field is neither needed nor touched here.
-        Dim CnRates As OleDbConnection = New OleDbConnection(Module8.Globals.strConnXLDB)
+        Dim CnRates As OleDbConnection = New OleDbConnection(Module8.u.strConnXLDB)
         CritSel = ("SELECT Rate from TPrates where planno = ?")
         CritSel = CritSel & " and term = ? and premterm = ? and age = ?"
         ' Parameters are added in placeholder order (planno, term, premterm, age) because OLE DB
@@ -245,7 +245,7 @@ Partial Public Class POLICY_MASTER
             ' Non-numeric input clears the box and skips the search, so the grid keeps showing its
             ' last results.
             If Not IsNumeric((SrchPlanCode.Text)) Then
-                MsgBox("Plan Code Should be Numeric", MsgBoxStyle.Information, Module8.Globals.strCompany)
+                MsgBox("Plan Code Should be Numeric", MsgBoxStyle.Information, Module8.u.strCompany)
                 SrchPlanCode.Text = ""
                 Exit Sub
             End If
@@ -256,7 +256,7 @@ Partial Public Class POLICY_MASTER
             Dim sql As String = "select PMPolicyNumber,PMDOCDD&'/'&PMDOCMM&'/'&PMDOCYYYY as DOC,PMDOCDD&'/'&PMfupMM&'/'&PMFUPYYYY as FUP,PMCustomerName,PMPlanCode&'/'&PMPolicyTerm&'/'&PMPremiumTerm as PlanTe,PMMode,PMSumAssured,PMtotalModalpremium,PMagencyCode from Policymaster where left(PMPlanCode," & len & ") = ?"
             ' This local conn hides the form's conn field, so the rate lookups are unaffected by
             ' this search.
-            Dim conn As New OleDb.OleDbConnection(Module8.Globals.strConnAgent)
+            Dim conn As New OleDb.OleDbConnection(Module8.u.strConnAgent)
             If (conn.State) = ConnectionState.Open Then conn.Close()
             conn.Open()
             Dim dt As New OleDbDataAdapter(sql, conn)
@@ -286,7 +286,7 @@ Partial Public Class POLICY_MASTER
     Private Sub txtDefPeriod_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
         ' A True result from NumbersOnly sets Handled, which drops the key before it reaches the
         ' box.
-        e.Handled = Module8.Globals.NumbersOnly(e.KeyChar, txtDefPeriod)
+        e.Handled = Module8.u.NumbersOnly(e.KeyChar, txtDefPeriod)
     End Sub
 
     Private Sub txtPlanCode_LostFocus(sender As System.Object, e As System.EventArgs)
@@ -306,7 +306,7 @@ Partial Public Class POLICY_MASTER
 
     Private Sub txtPlanCode_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
         If Not txtPlanCode.Text = "" Then
-            Dim ConnAgent As OleDbConnection = New OleDbConnection(Module8.Globals.strConnAgent)
+            Dim ConnAgent As OleDbConnection = New OleDbConnection(Module8.u.strConnAgent)
             ConnAgent.Open()
             Dim cmd As OleDbCommand = New OleDbCommand("SELECT PlanName FROM PLANCODEstable WHERE PLANCODE=?", ConnAgent)
             cmd.Parameters.AddWithValue("@plancode", Trim(txtPlanCode.Text))
@@ -335,7 +335,7 @@ Partial Public Class POLICY_MASTER
         Dim filter As String
         Dim len As Integer = 0
         len = txtPMCustomerCode.Text.Length
-        Dim conn As New OleDbConnection(Module8.Globals.strConnAgent)
+        Dim conn As New OleDbConnection(Module8.u.strConnAgent)
         filter = String.Empty
         ' Val keeps only the leading number, so "12a" searches for 12 and an empty box searches
         ' for 0. Because of this, only digits reach the SQL text.
@@ -405,7 +405,7 @@ Partial Public Class POLICY_MASTER
         Dim filter As String
         Dim len As Integer = 0
         len = txtPMCustomerName.Text.Length
-        Dim conn As New OleDbConnection(Module8.Globals.strConnAgent)
+        Dim conn As New OleDbConnection(Module8.u.strConnAgent)
         filter = String.Empty
         ' Casing is forced to upper on every key release, so the box always holds capitals. The
         ' query below then compares that upper-case text.

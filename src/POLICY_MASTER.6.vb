@@ -56,10 +56,10 @@ Partial Public Class POLICY_MASTER
     Private Sub txtPolTerm_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
     Private Sub txtPrmTerm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        e.Handled = NumbersOnly(e.KeyChar, txtPrmTerm)
+        e.Handled = u.NumbersOnly(e.KeyChar, txtPrmTerm)
     End Sub
     Private Sub txtSA_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        e.Handled = NumbersOnly(e.KeyChar, txtSA)
+        e.Handled = u.NumbersOnly(e.KeyChar, txtSA)
     End Sub
     Private Sub txtSrchCusCode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSrchCusCode.TextChanged
         Dim CommandText2 As String
@@ -149,7 +149,7 @@ Partial Public Class POLICY_MASTER
         Button1.Visible = True
     End Sub
     Private Sub POLICY_MASTER_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        InvokedfromPolMaster = False
+        u.InvokedfromPolMaster = False
         Dim year, dd, mm As Integer
         txtNomineeRelationship.Items.Clear()
 

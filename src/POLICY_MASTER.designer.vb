@@ -81,6 +81,7 @@ Partial Class POLICY_MASTER
         Me.Label40 = New System.Windows.Forms.Label()
         Me.txtPlanName = New System.Windows.Forms.TextBox()
         Me.ComboStatusCode = New System.Windows.Forms.ComboBox()
+        Me.Statustypetxt = New System.Windows.Forms.TextBox()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.txt_totalpol = New System.Windows.Forms.TextBox()
         Me.btnUpdateRiders = New System.Windows.Forms.Button()
@@ -814,6 +815,14 @@ Partial Class POLICY_MASTER
         Me.ComboStatusCode.Size = New System.Drawing.Size(142, 21)
         Me.ComboStatusCode.TabIndex = 98
         '
+        'Statustypetxt
+        '
+        Me.Statustypetxt.Location = New System.Drawing.Point(1171, 439)
+        Me.Statustypetxt.Name = "Statustypetxt"
+        Me.Statustypetxt.ReadOnly = True
+        Me.Statustypetxt.Size = New System.Drawing.Size(120, 20)
+        Me.Statustypetxt.TabIndex = 109
+        '
         'Button1
         '
         Me.Button1.Location = New System.Drawing.Point(1087, 315)
@@ -1094,6 +1103,7 @@ Partial Class POLICY_MASTER
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.txtPlanName)
         Me.Controls.Add(Me.ComboStatusCode)
+        Me.Controls.Add(Me.Statustypetxt)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.btnUpdateRiders)
         Me.Controls.Add(Me.btnBCM)

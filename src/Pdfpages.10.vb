@@ -1,4 +1,5 @@
 Imports PdfSharp.Drawing
+Imports Perfect_Agent_Plus.Common
 
 Partial Module Pdfpages
 
@@ -46,7 +47,7 @@ Partial Module Pdfpages
 
         graph = PdfSharp.Drawing.XGraphics.FromPdfPage(pdfpage)
         ' The cover image fills most of the A4 page (595 x 842 points) from (8, 20).
-        graph.DrawImage(MixPresentation.PicPDF.Image, 8, 20, 578, 795) '(Page 1)
+        graph.DrawImage(ToXImage(MixPresentation.PicPDF.Image), 8, 20, 578, 795) '(Page 1)
         '==========================================================================================================================
         pdfpag = doc.AddPage
         pdfpag.Size = PdfSharp.PageSize.A4
@@ -93,7 +94,7 @@ Partial Module Pdfpages
 
         graphics.DrawString("Net", Arial10, XBrushes.Black, New XRect(xcoord(9), 150, 0, 0), XStringFormats.TopLeft)
         graphics.DrawString("Maturity", Arial10, XBrushes.Black, New XRect(xcoord(9), 160, 0, 0), XStringFormats.TopLeft)
-        Conn = New OleDb.OleDbConnection(GlobalData.Current.strConnAgent)
+        Conn = New OleDb.OleDbConnection(u.strConnAgent)
         ds = New DataSet
         dt = New DataTable
 
@@ -338,7 +339,7 @@ Partial Module Pdfpages
         ' an existing file is replaced.
         If savedlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             doc.Save(savedlg.FileName)
-            MsgBox("File Has Been Successfully Saved...", MsgBoxStyle.Information, GlobalData.Current.strCompany)
+            MsgBox("File Has Been Successfully Saved...", MsgBoxStyle.Information, u.strCompany)
         End If
         ' The dialog is disposed after either choice.
         savedlg.Dispose()

@@ -1,4 +1,5 @@
 Imports PdfSharp.Drawing
+Imports Perfect_Agent_Plus.Common
 
 Partial Module Pdfpages
 
@@ -11,7 +12,7 @@ Partial Module Pdfpages
         Dim cgra = PdfSharp.Drawing.XGraphics.FromPdfPage(pdfpage)
         ' The image is stretched to 578 by 795 points at (8, 20), covering almost the whole 595 by
         ' 842 A4 cover page.
-        cgra.DrawImage(MixPresentation.PicPDF.Image, 8, 20, 578, 795)
+        cgra.DrawImage(ToXImage(MixPresentation.PicPDF.Image), 8, 20, 578, 795)
         ''''''''''''''''''''''''''''''' Page -1 End '''''''''''''''''''''''''''''''''''''''''
         Dim NofP1, NofP2, NofP3 As Integer
         Dim withAgriculture, Health, Accident, WOP As Integer

@@ -6,7 +6,7 @@ Partial Module Pdfpages
         Dim gr As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
         ' The first page is a full-page cover image scaled to almost the whole A4 sheet. The
         ' quotation itself starts on the second page.
-        gr.DrawImage(seltavex189.PicPDF.Image, 8, 20, 578, 795)
+        gr.DrawImage(ToXImage(seltavex189.PicPDF.Image), 8, 20, 578, 795)
         Dim page1 As PdfSharp.Pdf.PdfPage = doc.AddPage()
         page1.Size = PdfSharp.PageSize.A4
         Dim gr1 As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page1)

@@ -44,11 +44,11 @@ Partial Module Pdfpages
         Dim document As PdfDocument = New PdfDocument()
 
         Dim page As PdfPage = document.AddPage()
-        page.Size = PageSize.A4
+        page.Size = PdfSharp.PageSize.A4
         ' An A4 page is 595 by 842 points, so the 578 by 795 background starts 8 in and 20 down.
         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
         'ESSENTIAL INSURANCE SOLUTION
-        gfx.DrawImage(GeneratePresentation.PicPDF.Image, 8, 20, 578, 795)
+        gfx.DrawImage(ToXImage(GeneratePresentation.PicPDF.Image), 8, 20, 578, 795)
         '-------------------------------------E I S    D e s i g n
 
 

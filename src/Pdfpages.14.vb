@@ -15,7 +15,7 @@ Partial Module Pdfpages
         Dim gfx As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
         ' The cover image is stretched to 578 x 795 points at (8, 20), almost filling the 595 x
         ' 842 A4 page.
-        gfx.DrawImage(GeneratePresentationNew.PicPDF.Image, 8, 20, 578, 795)
+        gfx.DrawImage(ToXImage(GeneratePresentationNew.PicPDF.Image), 8, 20, 578, 795)
         ' This is the second page in the document despite its name. Page order follows the AddPage
         ' calls, not the variable suffixes.
         Dim page4 As PdfPage = document.AddPage

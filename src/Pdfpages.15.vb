@@ -46,8 +46,8 @@ Partial Module Pdfpages
                 Dim newPage As PdfPage = pdfdoc.AddPage()
                 ' Landscape Letter is 792 by 612 points. The ruled lines from x 20 to 775 and the
                 ' page number at y 585 are placed to fit that size.
-                newPage.Orientation = PdfSharp.PageOrientation.Landscape
                 newPage.Size = PdfSharp.PageSize.Letter
+                newPage.Orientation = PdfSharp.PageOrientation.Landscape
                 newPage.Rotate = 0
                 Dim xg As XGraphics = XGraphics.FromPdfPage(newPage)
                 ' Every page restarts at the same top offset. The title, rules and headings are
@@ -255,8 +255,8 @@ Partial Module Pdfpages
                 ' Only the final page takes this branch. It is the only page that receives the
                 ' totals line.
                 Dim newPage As PdfPage = pdfdoc.AddPage()
-                newPage.Orientation = PdfSharp.PageOrientation.Landscape
                 newPage.Size = PdfSharp.PageSize.Letter
+                newPage.Orientation = PdfSharp.PageOrientation.Landscape
                 newPage.Rotate = 0
                 Dim xg As XGraphics = XGraphics.FromPdfPage(newPage)
                 Dim toppp As Integer = Tops

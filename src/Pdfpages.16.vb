@@ -33,8 +33,8 @@ Partial Module Pdfpages
         For k = 1 To nopages
             If k <= nopages - 1 Then
                 page = PdfDocTest.AddPage
-                page.Orientation = PageOrientation.Landscape
                 page.Size = PageSize.Letter
+                page.Orientation = PageOrientation.Landscape
                 page.Rotate = 0
                 gfx = XGraphics.FromPdfPage(page)
                 Dim ytops As Integer
@@ -235,8 +235,8 @@ Partial Module Pdfpages
                 ' Last page: it may also be page 1 when every row fits on one page, which is why
                 ' the title checks are repeated here.
                 page = PdfDocTest.AddPage
-                page.Orientation = PageOrientation.Landscape
                 page.Size = PageSize.Letter
+                page.Orientation = PageOrientation.Landscape
                 page.Rotate = 0
                 gfx = XGraphics.FromPdfPage(page)
                 Dim ytops As Integer

@@ -44,8 +44,8 @@ Footertext() As String) As PdfDocument
                 Dim gfx As XGraphics
                 Dim page As PdfPage
                 page = document.AddPage
-                page.Orientation = PdfSharp.PageOrientation.Landscape
                 page.Size = PdfSharp.PageSize.Letter
+                page.Orientation = PdfSharp.PageOrientation.Landscape
                 page.Rotate = 0
                 gfx = XGraphics.FromPdfPage(page)
                 Dim i5 As Integer
@@ -271,8 +271,8 @@ Footertext() As String) As PdfDocument
                 Dim gfx As XGraphics
                 Dim page As PdfPage
                 page = document.AddPage
-                page.Orientation = PdfSharp.PageOrientation.Landscape
                 page.Size = PdfSharp.PageSize.Letter
+                page.Orientation = PdfSharp.PageOrientation.Landscape
                 page.Rotate = 0
                 gfx = XGraphics.FromPdfPage(page)
                 Dim i5 As Integer

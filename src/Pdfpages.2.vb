@@ -5,6 +5,7 @@ Imports PdfSharp
 Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
 Imports System.IO
+Imports Perfect_Agent_Plus.Common
 Partial Module Pdfpages
 
     Public Sub SinglePlans()
@@ -48,7 +49,7 @@ Partial Module Pdfpages
         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
         ' A4 in PDFsharp is 595 by 842 points. The cover image is stretched to 578 by 795 with an
         ' 8-point left margin.
-        gfx.DrawImage(GeneratePresentation.PicPDF.Image, 8, 20, 578, 795)
+        gfx.DrawImage(ToXImage(GeneratePresentation.PicPDF.Image), 8, 20, 578, 795)
 
         'Create New page
         Dim page1 As PdfPage = doc.AddPage()

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Partial Module Pdfpages
     ''' <summary>
     ''' Builds a landscape Letter PDF from countrows grid rows, totalrowsperpage rows to a page,
@@ -32,8 +33,8 @@ Partial Module Pdfpages
                 Dim page3 As PdfSharp.Pdf.PdfPage = page51.AddPage()
                 ' The fixed coordinates used below assume landscape Letter, 792 by 612 points.
                 ' Changing size or orientation means moving every hard-coded x and y.
-                page3.Orientation = PdfSharp.PageOrientation.Landscape
                 page3.Size = PdfSharp.PageSize.Letter
+                page3.Orientation = PdfSharp.PageOrientation.Landscape
                 ' Rotation is left at zero so the drawing coordinates map straight to the page as
                 ' it is viewed.
                 page3.Rotate = 0
@@ -230,8 +231,8 @@ Partial Module Pdfpages
                 ' This branch draws the last page. When the whole grid fits on one page, it is
                 ' also the first page, which is why the title and subtitle checks are repeated
                 ' here.
-                page.Orientation = PdfSharp.PageOrientation.Landscape
                 page.Size = PdfSharp.PageSize.Letter
+                page.Orientation = PdfSharp.PageOrientation.Landscape
                 page.Rotate = 0
                 ' Draw
                 Dim gfx As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page)

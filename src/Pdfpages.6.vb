@@ -1,4 +1,5 @@
 Imports PdfSharp.Drawing
+Imports Perfect_Agent_Plus.Common
 
 Partial Module Pdfpages
 
@@ -10,7 +11,7 @@ Partial Module Pdfpages
         Dim page1 As PdfSharp.Pdf.PdfPage = doc.AddPage
         page1.Size = PdfSharp.PageSize.A4
         Dim gfx As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page1)
-        gfx.DrawImage(GeneratePresentation.PicPDF.Image, 8, 20, 578, 795)
+        gfx.DrawImage(ToXImage(GeneratePresentation.PicPDF.Image), 8, 20, 578, 795)
 
         Dim page2 As PdfSharp.Pdf.PdfPage = doc.AddPage
         page2.Size = PdfSharp.PageSize.A4

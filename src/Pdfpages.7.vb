@@ -39,7 +39,7 @@ Partial Module Pdfpages
         GrT = XGraphics.FromPdfPage(PageT)
 
         ' The image is stretched to 578 × 795 points regardless of its own aspect ratio.
-        GrT.DrawImage(GeneratePresentationNew.PicPDF.Image, 8, 20, 578, 795)
+        GrT.DrawImage(ToXImage(GeneratePresentationNew.PicPDF.Image), 8, 20, 578, 795)
 
         Dim xPage As PdfPage
         Dim xgr As XGraphics

@@ -13,7 +13,7 @@ Partial Module Pdfpages
 
         Dim i As Integer = 0
 
-        Dim ConnAgent As New OleDb.OleDbConnection(PerFectNew.Module11.strConnAgent)
+        Dim ConnAgent As New OleDb.OleDbConnection(m.strConnAgent)
         If ConnAgent.State = ConnectionState.Closed Then ConnAgent.Open()
         Dim axsj As New OleDb.OleDbCommand("select * from InputToPresentation", ConnAgent)
         Dim ReadAgent As OleDb.OleDbDataReader = axsj.ExecuteReader

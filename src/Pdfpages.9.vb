@@ -8,6 +8,7 @@ Imports System.Drawing.Text
 Imports System.Math
 Imports System.Data.OleDb
 Imports System.Data.SQLite
+Imports Perfect_Agent_Plus.Common
 
 Partial Module Pdfpages
     Public Sub JeevanAkshayaPlans()

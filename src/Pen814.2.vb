@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Drawing.Drawing2D
 Partial Public Class Pen814
     Inherits System.Windows.Forms.Form
@@ -96,7 +97,7 @@ Partial Public Class Pen814
             AllCal.GSF_ENDOW814(plancode, age, av, tyear, DOC.Text, 1, _
                                 tpremium, prm, cpay, "Yes", trh, 40, "No", "Y", "No", "No", DataGridView1)
         Next
-        DOsummary()
+        AllCal.DOsummary(DataGridView1, DataGridView2)
         'call for the calculation of DAB
         For index As Integer = 0 To DataGridView3.Rows.Count() - 1
             ' DAB is based on the capped premium in column 7. Column 13 is taxed but gets no DAB

@@ -1,3 +1,4 @@
+Imports Connections = Perfect_Agent_Plus.Module8.u
 Imports System.Data.SQLite
 Imports System.Data.OleDb
 Imports System

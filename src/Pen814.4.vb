@@ -136,7 +136,7 @@ Partial Public Class Pen814
         Dim yyy As Integer = 0
         Dim zzz As Integer = 0
 
-        For i = 0 To xyz - 1
+        For i As Integer = 0 To xyz - 1
             yyy += 1
             DataGridView5.Rows.Add()
             DataGridView5(0, i).Value = DataGridView2(0, i).Value
@@ -167,7 +167,7 @@ Partial Public Class Pen814
         Dim sY As Integer = 0
 
         ' yyy equals xyz here, so i - xyz restarts the second grid at row 0.
-        For i = yyy To DataGridView2.Rows.Count - 1
+        For i As Integer = yyy To DataGridView2.Rows.Count - 1
             DataGridView6.Rows.Add()
             DataGridView6(0, i - xyz).Value = DataGridView2(0, i).Value
             DataGridView6(1, i - xyz).Value = DataGridView2(1, i).Value
@@ -220,8 +220,8 @@ Partial Public Class Pen814
 
 
         ' Any earlier proposal at this path is deleted before saving.
-        If IO.File.Exists(Application.StartupPath & "/ECircular/PN814.pdf") = True Then
-            IO.File.Delete(Application.StartupPath & "/ECircular/PN814.pdf")
+        If System.IO.File.Exists(Application.StartupPath & "/ECircular/PN814.pdf") = True Then
+            System.IO.File.Delete(Application.StartupPath & "/ECircular/PN814.pdf")
             document.Save(Application.StartupPath & "/ECircular/PN814.pdf")
         Else
             document.Save(Application.StartupPath & "/ECircular/PN814.pdf")

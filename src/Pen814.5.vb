@@ -6,7 +6,7 @@ Partial Public Class Pen814
 
     Private Sub NewPages2(ByVal document As PdfDocument)
 
-        Dim cn As New OleDb.OleDbConnection(Module8.Settings.strConnAgent)
+        Dim cn As New OleDb.OleDbConnection(Module8.u.strConnAgent)
         Dim mydataset As New DataSet
         Dim dt As New DataTable
         Dim da As OleDb.OleDbDataAdapter

@@ -11,7 +11,7 @@ Partial Public Class Pen814
     ''' </summary>
     Private Sub NewPages3(document As PdfDocument)
 
-        Dim Cn As New OleDb.OleDbConnection(ConnectionModule.Connections.strConnAgent)
+        Dim Cn As New OleDb.OleDbConnection(u.strConnAgent)
         Dim myDs As New DataSet
 
         Dim dt As New DataTable

@@ -12,7 +12,7 @@ Partial Public Class Pen814
     ''' DataGridView6, no page is added.
     ''' </summary>
     Private Sub NewPages4B(ByVal document As PdfDocument)
-        Dim strCon1 As OleDbConnection = New OleDbConnection(Module8.strConnAgent)
+        Dim strCon1 As OleDbConnection = New OleDbConnection(Module8.u.strConnAgent)
         Dim dddds As DataSet = New DataSet
         Dim ddds As DataTable = New DataTable()
         ' The address parts are joined with commas in the query. The ? placeholder is bound by

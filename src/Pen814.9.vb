@@ -13,7 +13,7 @@ Partial Public Class Pen814
         Dim bmp As New Bitmap(800, 800)
         Dim imgs As Graphics = Graphics.FromImage(bmp)
         imgs.Clear(Color.White)
-        Dim aa As XImage = bmp
+        Dim aa As XImage = ToXImage(bmp)
         If (System.IO.Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\")) Then
             If (System.IO.File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg")) Then
                 Dim img As XImage = XImage.FromFile(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg")
@@ -82,8 +82,24 @@ Partial Public Class Pen814
     Private Sub txtAge_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAge.TextChanged
 
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SAVEPDF(AxAcroPDF1, "PN814")
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Common.SAVEPDF(AxAcroPDF1, "PN814")
 
     End Sub
+
+    Private Sub txtAge_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAge.Leave
+        FillTermAges(Me, 12, 35, 75)
+    End Sub
+
+    Private Sub txtDOB_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDOB.Leave
+        txtAge.Text = AgeFromDOB(txtDOB.Value, DOC.Value)
+        FillTermAges(Me, 12, 35, 75)
+    End Sub
+
+    ''' <summary>Show Presentation: works out all values, then writes and shows the PDF.</summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        CalculateAllValue()
+        GoPresent()
+    End Sub
+
 End Class

@@ -11,7 +11,7 @@ Partial Public Class Pen815
         Dim bm As New Bitmap(800, 800)
         Dim g As Graphics = Graphics.FromImage(bm)
         g.Clear(Color.White)
-        Dim x1 As XImage = CType(bm, XImage)
+        Dim x1 As XImage = ToXImage(bm)
         If System.IO.Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") Then
             If System.IO.File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg") Then
                 Dim x As XImage
@@ -82,4 +82,20 @@ Partial Public Class Pen815
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Common.SAVEPDF(AxAcroPDF1, "PN815")
     End Sub
+
+    Private Sub txtAge_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAge.Leave
+        FillTermAges(Me, 15, 35, 75)
+    End Sub
+
+    Private Sub txtDOB_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDOB.Leave
+        txtAge.Text = AgeFromDOB(txtDOB.Value, DOC.Value)
+        FillTermAges(Me, 15, 35, 75)
+    End Sub
+
+    ''' <summary>Show Presentation: works out all values, then writes and shows the PDF.</summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        CalculateAllValue()
+        ShowPre()
+    End Sub
+
 End Class

@@ -114,7 +114,7 @@ Partial Public Class Pen815
             AllCal.GSF_ENDOW815(planid1, iAge, membid_J1, membid_id1, DOC.Text, 1, PPT1, suma1, PAmt1, "Yes", TRH, 40, "No", "Y", "No", "No", DataGridView1)
 
         Next i
-        Call DOsummary()
+        Call AllCal.DOsummary(DataGridView1, DataGridView2)
 
         For i = 0 To DataGridView3.Rows.Count - 1
             Dim values3() As Double

@@ -1,3 +1,4 @@
+Imports Config = Perfect_Agent_Plus.Module8.u
 Imports System.Security.Cryptography
 Imports System.Net.Mail
 Imports System.Data.OleDb

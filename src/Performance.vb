@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 ''' <summary>
 ''' Business-performance report for one agency code. Each financial year runs from 1 April to 31

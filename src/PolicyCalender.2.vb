@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports Perfect_Agent_Plus.Common
 Partial Public Class PolicyCalender
     Inherits System.Windows.Forms.Form
 
@@ -205,5 +206,18 @@ Partial Public Class PolicyCalender
 
 
     End Sub
+
+    ''' <summary>
+    ''' Premium calendar of one policy: the twelve month slots Jan to Dec (0 to 11) of the year. The
+    ''' premium falls due in the month of commencement and then every 12 / mode months, so a yearly
+    ''' policy fills one slot, a monthly one all twelve. Mode 0 (unknown) fills none.
+    ''' </summary>
+    Private Function Calenderss(ByVal mode As Int32, ByVal MonthOfDOC As Int32, ByVal Premium As Int32) As Integer()
+        Dim months(11) As Integer
+        For k As Integer = 0 To mode - 1
+            months((MonthOfDOC - 1 + k * (12 \ mode)) Mod 12) = Premium
+        Next
+        Return months
+    End Function
 
 End Class

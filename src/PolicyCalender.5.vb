@@ -1,6 +1,7 @@
 Imports System.Data.OleDb
 Imports System.IO
 Imports PdfSharp.Drawing
+Imports Perfect_Agent_Plus.Common
 
 Partial Public Class PolicyCalender
     Inherits System.Windows.Forms.Form
@@ -13,7 +14,7 @@ Partial Public Class PolicyCalender
         Dim mybitmap As New Bitmap(800, 800)
         Dim mybitmapg As Graphics = Graphics.FromImage(mybitmap)
         mybitmapg.Clear(Color.White)
-        Dim NoImage As XImage = mybitmap
+        Dim NoImage As XImage = ToXImage(mybitmap)
 
         If Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") = True Then
             ' Only the .jpg extension is tried; a cover saved under any other extension gets the

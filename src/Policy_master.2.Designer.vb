@@ -72,6 +72,7 @@ Partial Class POLICY_MASTER
     Friend WithEvents Label40 As System.Windows.Forms.Label
     Friend WithEvents txtPlanName As System.Windows.Forms.TextBox
     Friend WithEvents ComboStatusCode As System.Windows.Forms.ComboBox
+    Friend WithEvents Statustypetxt As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents txt_totalpol As System.Windows.Forms.TextBox
 End Class

@@ -1,4 +1,5 @@
 Option Explicit On
+Imports AppGlobals = Perfect_Agent_Plus.Module8.u
 
 Imports System.Data.OleDb
 Imports System.Data.SqlClient

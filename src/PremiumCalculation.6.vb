@@ -34,7 +34,7 @@ Partial Public Class PremiumCalculation
         ElseIf premterm = 1 Then
             sql = "select Rate from Cirrate178 where  age =" & age1 & " and accumulationperiod=" & term & " and premterm= " & "1"
         End If
-        mycon = New OleDb.OleDbConnection(DataModule.Connections.strConnXLDB)
+        mycon = New OleDb.OleDbConnection(u.strConnXLDB)
         If mycon.State = ConnectionState.Closed Then
             mycon.Open()
         End If
@@ -72,7 +72,7 @@ Partial Public Class PremiumCalculation
         Else
             sql = "select Rate from CIrates where  age =" & age & " and term=" & policyterm & " and premterm=" & premiumterm
         End If
-        mycon = New OleDb.OleDbConnection(DataModule.Connections.strConnXLDB)
+        mycon = New OleDb.OleDbConnection(u.strConnXLDB)
         If mycon.State = ConnectionState.Open Then
             mycon.Close()
         End If
@@ -109,7 +109,7 @@ Partial Public Class PremiumCalculation
         Dim myrd As OleDb.OleDbDataReader
         Dim sql As String
         sql = "select rate from TPrates where planno=" & Val(planNo) & " and age=" & age
-        mycon = New OleDb.OleDbConnection(DataModule.Connections.strConnXLDB)
+        mycon = New OleDb.OleDbConnection(u.strConnXLDB)
         If mycon.State = ConnectionState.Open Then
             mycon.Close()
         End If
@@ -272,7 +272,7 @@ Partial Public Class PremiumCalculation
         pmpolicyterm.Text = 80 - Val(EntryAge.Text)
         If Val(pmpolicyterm.Text) < 40 Then pmpolicyterm.Text = "40"
         sql = "select rate from TPrates where planno=" & Val(planNo) & " and age=" & age & " and premterm = 1"
-        mycon = New OleDb.OleDbConnection(DataModule.Connections.strConnXLDB)
+        mycon = New OleDb.OleDbConnection(u.strConnXLDB)
         If mycon.State = ConnectionState.Open Then
             mycon.Close()
         End If

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.IO
 Partial Public Class PSAGENTMAIN
     Inherits System.Windows.Forms.Form
@@ -29,7 +30,7 @@ Partial Public Class PSAGENTMAIN
             d = Today
         End If
         usercode = m.mainusercode
-        RCODE = m.GetRegCode(usercode, d)
+        RCODE = Common.GetRegCode(usercode, d, "A")
         ' Timer4 and Timer5 start before the rest of the load steps, so their Tick handlers can
         ' run as soon as Load returns.
         Timer4.Start()

@@ -3,6 +3,7 @@ Public Class ReRegistration
         Application.Exit()
     End Sub
     Private Sub ReRegistration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        RegistrationServerStandIn.Start()
         Me.Text = Common.SV
         txtSoft.SelectedIndex = 0
     End Sub
@@ -27,7 +28,7 @@ Public Class ReRegistration
             Pcode = "PDPW"
             VcCode = "8"
         End If
-        surl = "http://registration.example/androidapp/lib/register.php?type=showPermission&mobile=" & txtMobile.Text & "&softtype=" & VcCode
+        surl = My.Settings.RegistrationServer & "/androidapp/lib/register.php?type=showPermission&mobile=" & txtMobile.Text & "&softtype=" & VcCode
         PictureBox3.Visible = True
         WebBrowser3.Navigate(surl)
 
@@ -90,7 +91,7 @@ Public Class ReRegistration
 
         Dim UsrRegCode = Common.UserAndRegCode(UsrCode, Pcode, "USR")
         Dim Phone As String = Common.PMobile()
-        surl = "http://registration.example/androidapp/lib/register.php?type=changevals&ServerKey=" & txtOTP.Text & "&phone=" & Phone & "&usercode=" & UsrRegCode
+        surl = My.Settings.RegistrationServer & "/androidapp/lib/register.php?type=changevals&ServerKey=" & txtOTP.Text & "&phone=" & Phone & "&usercode=" & UsrRegCode
         PictureBox3.Visible = True
         WebBrowser3.Navigate(surl)
     End Sub

@@ -72,7 +72,7 @@ Public Class Registration
         Dim InterPhone As String = Common.PMobile
         Divi = Branch.ToUpper + "|" & LicCode
         PictureBox3.Visible = True
-        css = "http://vendor-web.example/androidapp/lib/register.php?type="
+        css = My.Settings.RegistrationServer & "/androidapp/lib/register.php?type="
         If Mailid.Equals("") Then Mailid = "sales@vendor-web.example"
         Ract = css & "addmyuserAll&cusdob=01/01/1900&name=" & CusName & "&address=NA&emale=" & Mailid & "&mobile=" & Mobile & "&phone=" & InterPhone & "&branch_code=" & Divi & "  (Win)&dealer=" & Sale & "&ucode=" & UsrCode & "&softtype=" & Softtype & "&pass=" & actPass & "&validity=0&location=0A0"
         WebBrowser3.Navigate(Ract)
@@ -86,7 +86,7 @@ Public Class Registration
         If txtSoft.Text = "Perfect DO Plus" Then UserCode = "PDPW"
         Dim UsrCode As String
         UsrCode = Common.UserAndRegCode(txtSysID.Text, UserCode, "USR")
-        WebBrowser3.Navigate("http://vendor-web.example/androidapp/lib/register.php?type=ShowID&uc=" & UsrCode)
+        WebBrowser3.Navigate(My.Settings.RegistrationServer & "/androidapp/lib/register.php?type=ShowID&uc=" & UsrCode)
     End Sub
     Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
         Dim ex As New MainPageNew
@@ -125,6 +125,7 @@ Public Class Registration
         End If
     End Sub
     Private Sub Registration_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        RegistrationServerStandIn.Start()
         Me.Text = Common.SV
         txtSoft.SelectedIndex = 0
         Me.txtSysID.Text = Common.GetUserCodeNew
@@ -137,7 +138,7 @@ Public Class Registration
             Dim products As String = ""
 
             Try
-                Dim req2 As HttpWebRequest = HttpWebRequest.Create("http://vendor-web.example/androidapp/lib/search.php?CheckBranchDiv=123456&bcode=" & txtBranch.Text)
+                Dim req2 As HttpWebRequest = HttpWebRequest.Create(My.Settings.RegistrationServer & "/androidapp/lib/search.php?CheckBranchDiv=123456&bcode=" & txtBranch.Text)
                 Dim res2 As HttpWebResponse = req2.GetResponse()
                 Dim reader2 As New StreamReader(res2.GetResponseStream)
                 products = reader2.ReadToEnd
@@ -179,7 +180,7 @@ Public Class Registration
         Dim UsrCode As String
         UsrCode = Common.UserAndRegCode(txtSysID.Text, UserCode, "USR")
         PictureBox3.Visible = True
-        css = "http://dev-host.example/androidapp/androidReg.php?t=DemoToFull&uc=" & UsrCode
+        css = My.Settings.RegistrationServer & "/androidapp/androidReg.php?t=DemoToFull&uc=" & UsrCode
         WebBrowser3.Navigate(css)
     End Sub
 

@@ -17,7 +17,7 @@ Partial Public Class SO814815
         Dim g As Graphics = Graphics.FromImage(bm)
         g.Clear(Color.White)
         Dim image As PdfSharp.Drawing.XImage
-        image = bm
+        image = ToXImage(bm)
         If Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") Then
             If File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg") Then
                 Dim images As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromFile(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg")
@@ -85,7 +85,7 @@ Partial Public Class SO814815
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        SavePDF(AxAcroPDF1, "PN814815")
+        Common.SAVEPDF(AxAcroPDF1, "PN814815")
     End Sub
 
     Private Sub txtPlan_SelectedIndexChanged(sender As Object, e As EventArgs)
@@ -106,4 +106,32 @@ Partial Public Class SO814815
     Private Sub Label1_Click(sender As Object, e As EventArgs)
 
     End Sub
+
+    ''' <summary>
+    ''' Fills the term and age lists for the plan. To ages run up to 9 years past the last
+    ''' maturity age (txtLastAge); the years past it are paid by the settlement option (txtSO).
+    ''' </summary>
+    Private Sub FillPolTerm(ByVal plancode As Object)
+        If txtPlan.Text = "815" Then
+            FillTermAges(Me, 15, 35, 75)
+        Else
+            FillTermAges(Me, 12, 35, 75)
+        End If
+        If txtToAge.Items.Count = 0 Then Exit Sub
+        txtLastAge.Text = txtToAge.Text
+        For SOYear As Integer = 1 To 9
+            txtToAge.Items.Add(Val(txtLastAge.Text) + SOYear)
+        Next
+        txtSO.Text = "1"
+    End Sub
+
+    Private Sub txtAge_Leave(sender As Object, e As EventArgs) Handles txtAge.Leave
+        FillPolTerm(14)
+    End Sub
+
+    Private Sub txtDOB_Leave(sender As Object, e As EventArgs) Handles txtDOB.Leave
+        txtAge.Text = AgeFromDOB(txtDOB.Value, DOC.Value)
+        FillPolTerm(14)
+    End Sub
+
 End Class

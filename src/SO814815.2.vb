@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Partial Public Class SO814815
     Inherits System.Windows.Forms.Form
 
@@ -16,7 +17,7 @@ Partial Public Class SO814815
 
 
         ' Set before validation because the last row's second lookup reads Val(txtAmount.Text).
-        txtAmount.Text = SOcalMat(Val(txtYlyPrmBudget.Text), Val(txtSO.Text))
+        txtAmount.Text = AllCal.SOcalMat(Val(txtYlyPrmBudget.Text), Val(txtSO.Text))
 
         Dim Age As Integer = Val(txtAge.Text)
 
@@ -243,7 +244,7 @@ Partial Public Class SO814815
 
         Next
 
-        Call DOsummary()
+        Call AllCal.DOsummary(DataGridView1, DataGridView2)
 
         For i = 0 To DataGridView3.Rows.Count - 1
 

@@ -96,15 +96,15 @@ Partial Public Class SO814815
                 totsurval = totsurval + DataGridView2.Rows(v).Cells(9).Value
                 totmatval = totmatval + DataGridView2.Rows(v).Cells(10).Value
 
-                sting = sting & "<TR><TD>" & DataGridView2.Rows(v).Cells(0).Value & "</TD><TD>" & DataGridView2.Rows(v).Cells(1).Value & "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(2).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(3).Value) & _
-                    "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(4).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(5).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(6).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(7).Value) & _
-                                    "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(8).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(9).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(v).Cells(10).Value) & "</TD></TR>"
+                sting = sting & "<TR><TD>" & DataGridView2.Rows(v).Cells(0).Value & "</TD><TD>" & DataGridView2.Rows(v).Cells(1).Value & "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(2).Value) & "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(3).Value) & _
+                    "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(4).Value) & "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(5).Value) & "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(6).Value) & "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(7).Value) & _
+                                    "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(8).Value) & "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(9).Value) & "</TD><TD>" & IC(DataGridView2.Rows(v).Cells(10).Value) & "</TD></TR>"
 
             Next v
 
             ' Totals from cells 4, 5, 6, 9 and 10 line up under Premium, Tax Saved, Net Premium,
             ' Maturity Value and Net Received. Blank cells keep the eleven-column alignment.
-            sting = sting & "<th>" & "" & "</th><th>" & "Total :" & "</th><th>" & "" & "</th><th>" & "" & "</th><th>" & InterRate(totapre) & "</th><th>" & InterRate(totloanamt) & "</th><th>" & InterRate(totnetprem) & "</th><th>" & "" & "</th><th>" & "" & "</th><th>" & InterRate(totsurval) & "</th><th>" & InterRate(totmatval) & "</th>"
+            sting = sting & "<th>" & "" & "</th><th>" & "Total :" & "</th><th>" & "" & "</th><th>" & "" & "</th><th>" & IC(totapre) & "</th><th>" & IC(totloanamt) & "</th><th>" & IC(totnetprem) & "</th><th>" & "" & "</th><th>" & "" & "</th><th>" & IC(totsurval) & "</th><th>" & IC(totmatval) & "</th>"
         Else
             ' This header has ten columns because cell 7 is skipped in every row below.
             sting = sting & "<th>Year</th><th>Age</th><th>Risk Covered Normal</th><th>Risk Covered Accidental</th><th>Premium</th><th>Tax Saved</th><th>Net Premium</th><th>Loan Value</th><th>Maturity Value</th><th>Net Received</th>"
@@ -122,15 +122,15 @@ Partial Public Class SO814815
                 totsurval = totsurval + DataGridView2.Rows(j).Cells(9).Value
                 totmatval = totmatval + DataGridView2.Rows(j).Cells(10).Value
 
-                sting = sting & "<TR><TD>" & DataGridView2.Rows(j).Cells(0).Value & "</TD><TD>" & DataGridView2.Rows(j).Cells(1).Value & "</TD><TD>" & InterRate(DataGridView2.Rows(j).Cells(2).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(j).Cells(3).Value) & _
-                                "</TD><TD>" & InterRate(DataGridView2.Rows(j).Cells(4).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(j).Cells(5).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(j).Cells(6).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(j).Cells(8).Value) & _
-                                                "</TD><TD>" & InterRate(DataGridView2.Rows(j).Cells(9).Value) & "</TD><TD>" & InterRate(DataGridView2.Rows(j).Cells(10).Value) & "</TD></TR>"
+                sting = sting & "<TR><TD>" & DataGridView2.Rows(j).Cells(0).Value & "</TD><TD>" & DataGridView2.Rows(j).Cells(1).Value & "</TD><TD>" & IC(DataGridView2.Rows(j).Cells(2).Value) & "</TD><TD>" & IC(DataGridView2.Rows(j).Cells(3).Value) & _
+                                "</TD><TD>" & IC(DataGridView2.Rows(j).Cells(4).Value) & "</TD><TD>" & IC(DataGridView2.Rows(j).Cells(5).Value) & "</TD><TD>" & IC(DataGridView2.Rows(j).Cells(6).Value) & "</TD><TD>" & IC(DataGridView2.Rows(j).Cells(8).Value) & _
+                                                "</TD><TD>" & IC(DataGridView2.Rows(j).Cells(9).Value) & "</TD><TD>" & IC(DataGridView2.Rows(j).Cells(10).Value) & "</TD></TR>"
 
             Next j
 
             ' With Surrender Value dropped, only one blank cell sits before the two last totals so
             ' they stay under their columns.
-            sting = sting & "<th>" & "" & "</th><th>" & "Total :" & "</th><th>" & "" & "</th><th>" & "" & "</th><th>" & InterRate(totapre) & "</th><th>" & InterRate(totloanamt) & "</th><th>" & InterRate(totnetprem) & "</th><th>" & "" & "</th><th>" & InterRate(totsurval) & "</th><th>" & InterRate(totmatval) & "</th>"
+            sting = sting & "<th>" & "" & "</th><th>" & "Total :" & "</th><th>" & "" & "</th><th>" & "" & "</th><th>" & IC(totapre) & "</th><th>" & IC(totloanamt) & "</th><th>" & IC(totnetprem) & "</th><th>" & "" & "</th><th>" & IC(totsurval) & "</th><th>" & IC(totmatval) & "</th>"
 
         End If
 
@@ -147,16 +147,16 @@ Partial Public Class SO814815
 
                 ' Cells 3 to 5 are not shown. The first column joins cells 0, 1 and 2 as
                 ' Plan/Term/PPT, for example "A/B/C".
-                sting = sting & "<TR><TD>" & DataGridView3.Rows(p).Cells(0).Value & "/" & DataGridView3.Rows(p).Cells(1).Value & "/" & DataGridView3.Rows(p).Cells(2).Value & "</TD><TD>" & InterRate(DataGridView3.Rows(p).Cells(6).Value) & "</TD>" & _
-                    "<TD>" & InterRate(DataGridView3.Rows(p).Cells(7).Value) & "</TD><TD>" & InterRate(DataGridView3.Rows(p).Cells(8).Value) & _
-                    "</TD><TD>" & InterRate(DataGridView3.Rows(p).Cells(9).Value) & "</TD><TD>" & InterRate(DataGridView3.Rows(p).Cells(10).Value) & _
-                    "</TD><TD>" & InterRate(DataGridView3.Rows(p).Cells(11).Value) & "</TD><TD>" & InterRate(DataGridView3.Rows(p).Cells(12).Value) & "</TD><TD>" & InterRate(DataGridView3.Rows(p).Cells(13).Value) & "</TD></TR>"
+                sting = sting & "<TR><TD>" & DataGridView3.Rows(p).Cells(0).Value & "/" & DataGridView3.Rows(p).Cells(1).Value & "/" & DataGridView3.Rows(p).Cells(2).Value & "</TD><TD>" & IC(DataGridView3.Rows(p).Cells(6).Value) & "</TD>" & _
+                    "<TD>" & IC(DataGridView3.Rows(p).Cells(7).Value) & "</TD><TD>" & IC(DataGridView3.Rows(p).Cells(8).Value) & _
+                    "</TD><TD>" & IC(DataGridView3.Rows(p).Cells(9).Value) & "</TD><TD>" & IC(DataGridView3.Rows(p).Cells(10).Value) & _
+                    "</TD><TD>" & IC(DataGridView3.Rows(p).Cells(11).Value) & "</TD><TD>" & IC(DataGridView3.Rows(p).Cells(12).Value) & "</TD><TD>" & IC(DataGridView3.Rows(p).Cells(13).Value) & "</TD></TR>"
 
             Next p
 
             ' The total row is read from the grid's last row, not summed here.
             Dim j1 As Integer = DataGridView3.Rows.Count - 1
-            sting = sting & "<th>" & "Total" & "</th><th>" & InterRate(DataGridView3.Rows(j1).Cells(6).Value) & "</th><th>" & InterRate(DataGridView3.Rows(j1).Cells(7).Value) & "</th><th>" & InterRate(DataGridView3.Rows(j1).Cells(8).Value) & "</th><th>" & InterRate(DataGridView3.Rows(j1).Cells(9).Value) & "</th><th>" & InterRate(DataGridView3.Rows(j1).Cells(10).Value) & "</th><th>" & InterRate(DataGridView3.Rows(j1).Cells(11).Value) & "</th><th>" & InterRate(DataGridView3.Rows(j1).Cells(12).Value) & "</th><th>" & InterRate(DataGridView3.Rows(j1).Cells(13).Value) & "</th>"
+            sting = sting & "<th>" & "Total" & "</th><th>" & IC(DataGridView3.Rows(j1).Cells(6).Value) & "</th><th>" & IC(DataGridView3.Rows(j1).Cells(7).Value) & "</th><th>" & IC(DataGridView3.Rows(j1).Cells(8).Value) & "</th><th>" & IC(DataGridView3.Rows(j1).Cells(9).Value) & "</th><th>" & IC(DataGridView3.Rows(j1).Cells(10).Value) & "</th><th>" & IC(DataGridView3.Rows(j1).Cells(11).Value) & "</th><th>" & IC(DataGridView3.Rows(j1).Cells(12).Value) & "</th><th>" & IC(DataGridView3.Rows(j1).Cells(13).Value) & "</th>"
         End If
         sting1 = "</table><BR><BR><BR></body></html>"
         WebBrowser1.DocumentText = sting & Sting2 & sting1

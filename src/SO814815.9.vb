@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Partial Public Class SO814815
     Inherits System.Windows.Forms.Form
 

@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports Perfect_Agent_Plus.PerFectNew
 
 Public Class SearchPolicyInRange

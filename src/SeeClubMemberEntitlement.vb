@@ -1,3 +1,4 @@
+Imports w = Perfect_Agent_Plus.Module3.q
 Imports System.Data.OleDb
 
 Public Class SeeClubMemberEntitlement

@@ -1,3 +1,4 @@
+Imports gblVariables = Perfect_Agent_Plus.Module8.u
 Imports System.Data.OleDb
 Imports System.Math
 

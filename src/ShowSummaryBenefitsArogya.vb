@@ -170,7 +170,7 @@ L0:
         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
         ' The 735 by 917 pixel cover is scaled to 571 by 718 points so it fits on A4 (595 by 842
         ' points) with a 10 point left margin.
-        gfx.DrawImage(PicCover.Image, 10, 50, 571, 718)
+        gfx.DrawImage(ToXImage(PicCover.Image), 10, 50, 571, 718)
 
     End Sub
     Private Sub NewPages2(ByVal document As PdfDocument)
@@ -338,7 +338,7 @@ L0:
         gCompany1.Clear(Color.White)
 
 
-        Dim imgCompany As XImage = imageCompany1
+        Dim imgCompany As XImage = ToXImage(imageCompany1)
         If Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") Then
             If File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & logoname & ".jpg") Then
                 Dim ximgCompany As XImage = XImage.FromFile(Application.StartupPath & "\Images\Cover\Perfect\" & logoname & ".jpg")

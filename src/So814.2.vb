@@ -211,7 +211,7 @@ Partial Public Class So814
         Next
         ' Runs before the loop below adds CALDAB results and applies the tax factor to cells 8 to
         ' 13.
-        DOsummary()
+        AllCal.DOsummary(DataGridView1, DataGridView2)
         ' Cells 8 to 12 get the CALDAB figures added before scaling. Cell 13 is only scaled, and
         ' cells 14 and 15 are left as they are. Math.Round rounds halves to even.
         For i As Integer = 0 To DataGridView3.Rows.Count - 1

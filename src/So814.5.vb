@@ -47,7 +47,7 @@ Partial Public Class So814
         graph = XGraphics.FromPdfPage(page1)
         ' The cover is one full-page image taken from PicPDF, so PicPDF must hold an image when
         ' this runs.
-        graph.DrawImage(PicPDF.Image, 8, 20, 578, 795)
+        graph.DrawImage(ToXImage(PicPDF.Image), 8, 20, 578, 795)
 
         page3 = pd.AddPage
         page3.Size = PageSize.A4

@@ -23,7 +23,7 @@ Partial Public Class So814
         Dim newb As Bitmap = New Bitmap(800, 800)
         Dim m As Graphics = Graphics.FromImage(newb)
         m.Clear(Color.White)
-        Dim xim As PdfSharp.Drawing.XImage = newb
+        Dim xim As PdfSharp.Drawing.XImage = ToXImage(newb)
 
         If Directory.Exists(Application.StartupPath & "\Images\Cover\" & lang & "\") Then
             If File.Exists(Application.StartupPath & "\Images\Cover\" & lang & "\" & a & ".jpg") Then
@@ -41,4 +41,26 @@ Partial Public Class So814
     Private Sub txtAge_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtAge.TextChanged
 
     End Sub
+
+    Private Sub txtAge_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAge.KeyPress
+        ' Only backspace (8) and the digits 0-9 (48-57) get through.
+        If Asc(e.KeyChar) <> 8 Then
+            If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
+                e.Handled = True
+            End If
+        End If
+    End Sub
+
+    Private Sub txtYlyPrmBudget_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtYlyPrmBudget.KeyPress
+        If Asc(e.KeyChar) <> 8 Then
+            If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
+                e.Handled = True
+            End If
+        End If
+    End Sub
+
+    Private Sub txtName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyUp
+        txtName.CharacterCasing = CharacterCasing.Upper
+    End Sub
+
 End Class

@@ -97,6 +97,27 @@ Partial Module TPrates
             Return D
         End Function
 
+        ' The rate rows of plans 14, 136, 165, 168, 186 and 190 are not in the source: their tables are empty
+        ' and, like the other tables on a code they do not list, leave B as it was.
+        Public Shared Function Plan14(A As String) As Double
+            Return B
+        End Function
+        Public Shared Function Plan136(A As String) As Double
+            Return B
+        End Function
+        Public Shared Function Plan165(A As String) As Double
+            Return B
+        End Function
+        Public Shared Function Plan168(A As String) As Double
+            Return B
+        End Function
+        Public Shared Function Plan186(A As String) As Double
+            Return B
+        End Function
+        Public Shared Function Plan190(A As String) As Double
+            Return B
+        End Function
+
         ''' <summary>
         ''' Uses the same key layout as TPratesNew, but returns the plan 186 result as a String.
         ''' </summary>

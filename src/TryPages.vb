@@ -4,6 +4,7 @@ Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
 Imports Perfect_Agent_Plus.PerFectNew.Module12
 Imports Perfect_Agent_Plus.Module8
+Imports Perfect_Agent_Plus.Common
 
 Public Class TryPages
     Dim conn As New OleDb.OleDbConnection(strConnAgent)
@@ -34,7 +35,7 @@ Public Class TryPages
     ''' character is empty. Any third character other than B or R leaves the style at Regular.
     ''' </summary>
     Private Function FS(ByVal stg As String) As XFont
-        Dim v As XFontStyle
+        Dim v As XFontStyleEx
         Dim sz As Integer = Val(Mid(stg, 1, 2))
         Dim t As String = Mid(stg, 3, 1)
         If t = "B" Then v = XFontStyleEx.Bold
@@ -86,8 +87,8 @@ Public Class TryPages
         Dim yp As Integer = Val(TextBox5.Text)
         Dim gfx As XGraphics = XGraphics.FromPdfPage(page)
         ' The header is drawn first so the logo and agency text land on top of it.
-        gfx.DrawImage(Images.picNewHeader.Image, 8, 18, 580, 117)
-        gfx.DrawImage(Images.PiclicLogo.Image, 418, 22, 150, 80)
+        gfx.DrawImage(ToXImage(Images.picNewHeader.Image), 8, 18, 580, 117)
+        gfx.DrawImage(ToXImage(Images.PiclicLogo.Image), 418, 22, 150, 80)
 
         thinpen.Width = 1.5
         thinpen2.Width = 1

@@ -137,7 +137,7 @@ Partial Public Class X
 
         ' Lapsed must return at least three elements. A shorter array throws here, outside any
         ' Try.
-        al1 = Lapsed()
+        al1 = utility.Lapsed()
 
         Dim lastPaid As String
         lastPaid = al1(2)
@@ -148,7 +148,7 @@ Partial Public Class X
 
             If xPremium.Contains(".") = False Then
 
-                tax = Convert.ToString(PremiumWithTax(DV(xPremium), 0, Convert.ToInt32(xPlanNo), xDOC, xFUP))
+                tax = Convert.ToString(Common.PremiumWithTax(DV(xPremium), 0, Convert.ToInt32(xPlanNo), xDOC, xFUP))
 
 
             End If
@@ -182,7 +182,7 @@ Partial Public Class X
                                     ' Convert.ToInt32 throws on an empty or decimal total or late
                                     ' fee, such as "1234.50". The Catch then blanks every revival
                                     ' value, so the message never shows partial figures.
-                                    abc = PremiumWithTax(Convert.ToInt32(xTotalPremium), Convert.ToInt32(xLateFee), Convert.ToInt32(xPlanNo), xDOC, xFUP)
+                                    abc = Common.PremiumWithTax(Convert.ToInt32(xTotalPremium), Convert.ToInt32(xLateFee), Convert.ToInt32(xPlanNo), xDOC, xFUP)
                                     xTotalPremium = Convert.ToString(abc)
 
                                 Catch ex As Exception

@@ -21,7 +21,7 @@ Partial Public Class X
     ''' navigates A to it. RG(1) to RG(3) carry step-specific values. Each step is its own If, not
     ''' ElseIf, so every block is tested. A code with no block leaves all three values empty.
     ''' </summary>
-    Public Shared Sub AP(ByVal T As String, ByVal A As Windows.Forms.WebBrowser, ByVal RG() As String)
+    Public Shared Sub AP(ByVal T As String, ByVal A As Windows.Forms.WebBrowser, ByVal ParamArray RG() As String)
         ' With On Error Resume Next, a statement that fails, such as a comparison on a non-numeric
         ' RG(0) or an index past the end of RG, is skipped and execution continues.
         On Error Resume Next

@@ -274,9 +274,9 @@ L0:
             ' "address1" and similar keys occur in the branch, person and agent blocks. Slicing
             ' the text between neighbouring keys makes each lookup read the right block. This
             ' relies on the response keeping that key order.
-            Dim xadd As String = GetStringBetween(s, """branch"":", """agencyCode"":")
-            Dim xCus As String = GetStringBetween(s, """person"":", """branchCode"":")
-            Dim xAgent As String = GetStringBetween(s, """agent"":", """billingInfo"":")
+            Dim xadd As String = NOPU.stringBetWeen(s, """branch"":", """agencyCode"":")
+            Dim xCus As String = NOPU.stringBetWeen(s, """person"":", """branchCode"":")
+            Dim xAgent As String = NOPU.stringBetWeen(s, """agent"":", """billingInfo"":")
 
             xPolicyNumber = GetJsonVal(s, "policyNumber")
             xPlanName = GetJsonVal(s, "planName")
@@ -328,11 +328,11 @@ L0:
             xAgentAdd2 = GetJsonVal(xAgent, "address2")
             xAgentAdd3 = GetJsonVal(xAgent, "address3")
             xMode = MD(xMode)
-            xPremium = DD(xPremium)
+            xPremium = SVD(xPremium)
             xDOC = REV(xDOC)
             xFUP = REV(xFUP)
-            xSA = DD(xSA)
-            xPPT = DD(xPPT)
+            xSA = SVD(xSA)
+            xPPT = SVD(xPPT)
             xLast = REV(xLast)
             xLastPaid = REV(xLastPaid)
             xDOB = REV(xDOB)
@@ -796,9 +796,9 @@ L0:
             End If
             s = s.Replace("'", "")
 
-            Dim xadd As String = GetStringBetween(s, """branch"":", """agencyCode"":")
-            Dim xCus As String = GetStringBetween(s, """person"":", """branchCode"":")
-            Dim xAgent As String = GetStringBetween(s, """agent"":", """billingInfo"":")
+            Dim xadd As String = NOPU.stringBetWeen(s, """branch"":", """agencyCode"":")
+            Dim xCus As String = NOPU.stringBetWeen(s, """person"":", """branchCode"":")
+            Dim xAgent As String = NOPU.stringBetWeen(s, """agent"":", """billingInfo"":")
 
             xPolicyNumber = GetJsonVal(s, "policyNumber")
             xPlanName = GetJsonVal(s, "planName")
@@ -846,11 +846,11 @@ L0:
             xAgentAdd2 = GetJsonVal(xAgent, "address2")
             xAgentAdd3 = GetJsonVal(xAgent, "address3")
             xMode = MD(xMode)
-            xPremium = DD(xPremium)
+            xPremium = SVD(xPremium)
             xDOC = REV(xDOC)
             xFUP = REV(xFUP)
-            xSA = DD(xSA)
-            xPPT = DD(xPPT)
+            xSA = SVD(xSA)
+            xPPT = SVD(xPPT)
             xLast = REV(xLast)
             xLastPaid = REV(xLastPaid)
             xDOB = REV(xDOB)

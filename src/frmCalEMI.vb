@@ -15,7 +15,7 @@ Public Class frmCalEMI
         comboMode.Items.Add("Half Yearly")
         comboMode.Items.Add("Quarterly")
         comboMode.Items.Add("Monthly")
-        ModuleEP.w.FrmControlClear(Me)
+        u.FrmControlClear(Me)
     End Sub
 
     Private Sub cmdCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalculate.Click
@@ -72,18 +72,18 @@ Public Class frmCalEMI
             ans = MsgBox("EMI  Can not be blank")
             Exit Sub
         End If
-        ' Both the schedule form's text boxes and the ModuleEP.w fields are set before ShowDialog,
+        ' Both the schedule form's text boxes and the Module3.q fields are set before ShowDialog,
         ' so the dialog has them when it opens. jpsRP receives the mode text, not the numeric
         ' repmode.
         frmEMIschedule.txtLoanAmount.Text = txtLoanAmt.Text
         frmEMIschedule.txtRepaymentTerm.Text = txtRterm.Text
         frmEMIschedule.txtRepaymentPeriodicity.Text = comboMode.Text
         frmEMIschedule.txtInterestRate.Text = txtiRate.Text
-        ModuleEP.w.jpsLa = Val(txtLoanAmt.Text)
-        ModuleEP.w.jpsRT = Val(txtRterm.Text)
-        ModuleEP.w.jpsRP = Trim(comboMode.Text)
-        ModuleEP.w.jpsi = Val(txtiRate.Text)
-        ModuleEP.w.jpsRinst = Val(txtEMI.Text)
+        Module3.q.jpsLa = Val(txtLoanAmt.Text)
+        Module3.q.jpsRT = Val(txtRterm.Text)
+        Module3.q.jpsRP = Trim(comboMode.Text)
+        Module3.q.jpsi = Val(txtiRate.Text)
+        Module3.q.jpsRinst = Val(txtEMI.Text)
         Dim ans1 As Integer
         ans1 = frmEMIschedule.ShowDialog
     End Sub

@@ -18,7 +18,7 @@ Public Class frmCalIntInEMI
 
     Private Sub frmCalIntInEMI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call ModeFill()
-        Call ModuleEP.w.FrmControlClear(Me)
+        Call u.FrmControlClear(Me)
     End Sub
 
     Private Sub ModeFill()

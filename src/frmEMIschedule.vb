@@ -1,3 +1,4 @@
+Imports w = Perfect_Agent_Plus.Module3.q
 Public Class frmEMIschedule
     Dim txtLoanDateDD As String = ""
     Dim txtLoanDateMM As String = ""

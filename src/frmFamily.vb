@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System
 Imports System.Data.OleDb
 Imports System.Windows.Forms.Application
@@ -646,7 +647,7 @@ Public Class frmFamily
         ' Fixes the horizontal position at 304 pixels regardless of the designer's CenterScreen
         ' setting.
         Me.Left = 304
-        Call FrmControlClear(Me)
+        Call u.FrmControlClear(Me)
         Call additem()
         Dim OleDbConn As OleDbConnection
 

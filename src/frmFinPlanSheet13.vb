@@ -1,7 +1,8 @@
+Imports w = Perfect_Agent_Plus.Module3.q
 Public Class frmFinPlanSheet13
 
     Private Sub frmFinPlanSheet13_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        w.FrmControlClear(Me)
+        u.FrmControlClear(Me)
 
         ' Clearing first keeps the lists from doubling if the load runs again on the same
         ' instance.
@@ -306,7 +307,7 @@ Public Class frmFinPlanSheet13
         e.Handled = Not n
         ' This value replaces the one set just above, so the result of z.NumbersOnly alone decides
         ' whether the key is dropped.
-        e.Handled = z.NumbersOnly(e.KeyChar, txtInterestRate)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, txtInterestRate)
     End Sub
 
 

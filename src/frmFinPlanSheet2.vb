@@ -113,7 +113,7 @@ Public Class frmFinPlanSheet2
         End If
 
         'check only numeric value
-        e.Handled = NumbersOnly(e.KeyChar, Me.txtInflationRate)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, Me.txtInflationRate)
     End Sub
 
     Private Sub txtAfterYears_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAfterYears.KeyPress
@@ -194,7 +194,7 @@ Public Class frmFinPlanSheet2
         End If
 
         'check only numeric value
-        e.Handled = NumbersOnly(e.KeyChar, Me.txtIntRate)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, Me.txtIntRate)
     End Sub
     ''' <summary>
     ''' Finds, for each deposit frequency, the deposit per unit of fund, then scales it by
@@ -561,7 +561,7 @@ Public Class frmFinPlanSheet2
             End If
 
             'check only numeric value
-            e.Handled = NumbersOnly(e.KeyChar, Me.txtReturnRate)
+            e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, Me.txtReturnRate)
         Else : MsgBox("Return should be more than 0")
         End If
     End Sub

@@ -86,7 +86,7 @@ Public Class frmFinPlanSheet3
             e.Handled = False
         End If
         ' Only this line decides e.Handled; the values set above are overwritten.
-        e.Handled = NumbersOnly(e.KeyChar, txtAIR)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, txtAIR)
     End Sub
 
     ''' <summary>
@@ -185,7 +185,7 @@ Public Class frmFinPlanSheet3
         Else
             e.Handled = False
         End If
-        e.Handled = NumbersOnly(e.KeyChar, txtROC)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, txtROC)
     End Sub
 
     Private Sub txtROC_TextChanged(sender As Object, e As EventArgs) Handles txtROC.TextChanged

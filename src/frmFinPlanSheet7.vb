@@ -72,7 +72,7 @@ Public Class frmFinPlanSheet7
             e.Handled = False
         End If
 
-        e.Handled = (ModuleEP2.NumbersOnly(e.KeyChar, txtDiscountRate))
+        e.Handled = (ModuleEP2.z.NumbersOnly(e.KeyChar, txtDiscountRate))
     End Sub
 
     Private Sub txtDueAfter_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDueAfter.KeyPress

@@ -145,7 +145,7 @@ Public Class frmFinPlanSheet8
         End If
 
         ' The final e.Handled comes from NumbersOnly, replacing the value worked out above.
-        e.Handled = NumbersOnly(e.KeyChar, txtDiscountRate)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, txtDiscountRate)
     End Sub
 
     Private Sub txtInstalment_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtInstalment.KeyPress

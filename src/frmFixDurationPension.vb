@@ -81,7 +81,7 @@ Public Class frmFixDurationPension
         Else
             e.Handled = False
         End If
-        e.Handled = z.NumbersOnly(e.KeyChar, txtInflationRate)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, txtInflationRate)
     End Sub
 
     Private Sub txtInflationRate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInflationRate.TextChanged
@@ -119,7 +119,7 @@ Public Class frmFixDurationPension
         Else
             e.Handled = False
         End If
-        e.Handled = z.NumbersOnly(e.KeyChar, txtIntRate)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, txtIntRate)
     End Sub
 
     Private Sub txtIntRate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIntRate.TextChanged

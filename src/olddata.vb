@@ -230,7 +230,7 @@ next1:
 
         strSEL = "select PolicyNumber from NewPolicyMaster where PolicyNumber=?"
 
-        cn = New OleDbConnection(PerFectNew.Module11.strConnAgent)
+        cn = New OleDbConnection(m.strConnAgent)
 
         If cn.State = ConnectionState.Closed Then cn.Open()
 
@@ -290,7 +290,7 @@ next1:
         BuildSQl = BuildSQl & "?,"
         BuildSQl = BuildSQl & "?)"
 
-        Dim cn As New OleDbConnection(PerFectNew.Module11.strConnAgent)
+        Dim cn As New OleDbConnection(m.strConnAgent)
 
         If cn.State = ConnectionState.Closed Then cn.Open()
 
@@ -360,7 +360,7 @@ next1:
         BuildSQl = BuildSQl & "?)"
 
 
-        Dim cn As New OleDbConnection(PerFectNew.Module11.strConnAgent)
+        Dim cn As New OleDbConnection(m.strConnAgent)
 
         If cn.State = ConnectionState.Closed Then cn.Open()
 

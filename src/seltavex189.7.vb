@@ -105,7 +105,7 @@ Partial Public Class seltavex189
                 Call dsdfds()
                 ' Penrate is reloaded from the table on every click, so the rate addition in
                 ' calannuity is applied only once per calculation.
-                Penrate = m.JeevanSeltavexFinalTable810(Val(txtAge1.Text), Val(PenType), (Mid(ComboPensionMode1.Text, 1, 1)))
+                Penrate = AllCal.JeevanSeltavexFinalTable810w(Val(txtAge1.Text), Val(PenType), (Mid(ComboPensionMode1.Text, 1, 1)))
                 txtYlyPenRate1.Text = Penrate
                 If RBJeevanSeltavexSinglePremium.Checked = False Then
                     Call calsinglepremium()
@@ -257,14 +257,14 @@ Partial Public Class seltavex189
         MPen = Math.Round(MT * Penrate1 / 12000)
     End Sub
     Private Sub calval(ByVal AGE As String, ByVal Modes As String, ByVal PType As Integer)
-        Penrate1 = m.JeevanSeltavexFinalTable810(Val(AGE), Val(PType), Modes)
+        Penrate1 = AllCal.JeevanSeltavexFinalTable810w(Val(AGE), Val(PType), Modes)
     End Sub
     Private Function ddd(ByVal Maturity As Integer, ByVal modes As String) As Double
         ddd = 0
         Dim urrentmode As String = modes
         ' The price is floored to thousands before the band lookup, the same as in calannuity.
         Maturity = Maturity - (Maturity Mod 1000)
-        ddd = m.plan810rateadditions(Maturity, modes)
+        ddd = AllCal.plan810rateadditions(Maturity, modes)
     End Function
 
 

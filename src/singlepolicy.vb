@@ -1,3 +1,4 @@
+Imports Perfect_Agent_Plus.Common
 Imports System.Data.OleDb
 Imports System.Security.Cryptography
 Imports Perfect_Agent_Plus.PerFectNew.Module11

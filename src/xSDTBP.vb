@@ -1,5 +1,12 @@
+' The rate rows of xSDTBP.R, STBP.R and TPRS.TBP (plan|age|term|rates..., read by ReadTextFile) are not in the source.
 Partial Public Class xSDTBP
-
+    Public Shared R() As String = {}
+End Class
+Public Class STBP
+    Public Shared R() As String = {}
+End Class
+Public Class TPRS
+    Public Shared TBP() As String = {}
 End Class
 ''' <summary>
 ''' Shared premium figures read by AnnualisedPremium. The field suffixes YP, HP, QP, EP and SP are
