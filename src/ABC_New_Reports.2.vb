@@ -262,7 +262,7 @@ Partial Public Class ABC_New_Reports
         ' leap year and 28 otherwise.
         Dim monthLastDay As Int32 = DateTime.DaysInMonth(dt.Year, dt.Month) 'For finding of how many days have in on month
         Dim lastDate As New DateTime(dt.Year, dt.Month, monthLastDay)
-        Dim llastdate As String = lastDate.ToString
+        Dim llastdate As String = lastDate.ToShortDateString
         ' Index 0 is the month's first day and index 1 is its last day, both as strings.
         Dim MonthFirstLastDay As String() = {todaydate, llastdate}
         Return MonthFirstLastDay

@@ -434,7 +434,6 @@ Partial Class ABC_New_Reports
         '
         'bw
         '
-        Me.bw.Name = "bw"
         '
         'ABC_New_Reports
         '
@@ -445,7 +444,6 @@ Partial Class ABC_New_Reports
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.Panel2)
-        Me.Controls.Add(Me.bw)
         Me.Name = "ABC_New_Reports"
         Me.Text = "Personal Reports"
         Me.Panel1.ResumeLayout(False)

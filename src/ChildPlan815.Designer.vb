@@ -495,6 +495,8 @@ Partial Class ChildPlan815
         '
         'txtDOBc
         '
+        Me.txtDOBc.CustomFormat = "dd/MM/yyyy"
+        Me.txtDOBc.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.txtDOBc.Location = New System.Drawing.Point(476, 42)
         Me.txtDOBc.Name = "txtDOBc"
         Me.txtDOBc.Size = New System.Drawing.Size(80, 20)
@@ -531,6 +533,8 @@ Partial Class ChildPlan815
         '
         'DOC
         '
+        Me.DOC.CustomFormat = "dd/MM/yyyy"
+        Me.DOC.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DOC.Location = New System.Drawing.Point(550, 14)
         Me.DOC.Name = "DOC"
         Me.DOC.Size = New System.Drawing.Size(80, 20)
@@ -538,6 +542,8 @@ Partial Class ChildPlan815
         '
         'txtDOB
         '
+        Me.txtDOB.CustomFormat = "dd/MM/yyyy"
+        Me.txtDOB.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.txtDOB.Location = New System.Drawing.Point(185, 42)
         Me.txtDOB.Name = "txtDOB"
         Me.txtDOB.Size = New System.Drawing.Size(80, 20)

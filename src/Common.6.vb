@@ -550,8 +550,8 @@ Partial Public Class Common
     ''' layout.
     ''' </summary>
     Public Shared Sub DateChangeSystemFormate()
-        Registry.CurrentUser.OpenSubKey("Control Panel\International", True).SetValue("sShortDate", "dd/MM/yyyy")
-        Registry.CurrentUser.OpenSubKey("Control Panel\International", True).SetValue("sLongDate", "dd/MM/yyyy")
+        Registry.CurrentUser.CreateSubKey("Control Panel\International").SetValue("sShortDate", "dd/MM/yyyy")
+        Registry.CurrentUser.CreateSubKey("Control Panel\International").SetValue("sLongDate", "dd/MM/yyyy")
 
     End Sub
 

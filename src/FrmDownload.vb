@@ -22,6 +22,7 @@ Public Class FrmDownload
     End Sub
 
     Private Sub FrmDownload_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        PortalStandIn.Start()
         RadioButton1.Checked = True
         dd()
     End Sub
@@ -275,23 +276,23 @@ L0:
         AddHandler wc.DownloadProgressChanged, New DownloadProgressChangedEventHandler(AddressOf pC)
         AddHandler wc.DownloadFileCompleted, New AsyncCompletedEventHandler(AddressOf pC2)
         If RadioButton1.Checked = True Then
-            wc.DownloadFileAsync(New Uri("http://www.docs-server.example/PAP/ECircular/" + FileName),
+            wc.DownloadFileAsync(New Uri(My.Settings.DownloadUrl + "/ECircular/" + FileName),
             Application.StartupPath() + "\ECircular\" + FileName)
         End If
         If RadioButton2.Checked = True Then
-            wc.DownloadFileAsync(New Uri("http://www.docs-server.example/PAP/Forms/" + FileName),
+            wc.DownloadFileAsync(New Uri(My.Settings.DownloadUrl + "/Forms/" + FileName),
             Application.StartupPath() + "\Forms\" + FileName)
         End If
         If RadioButton3.Checked = True Then
-            wc.DownloadFileAsync(New Uri("http://www.docs-server.example/PAP/Support/" + FileName),
+            wc.DownloadFileAsync(New Uri(My.Settings.DownloadUrl + "/Support/" + FileName),
             Application.StartupPath() + "\Support\" + FileName)
         End If
         If RadioButton4.Checked = True Then
-            wc.DownloadFileAsync(New Uri("http://www.docs-server.example/PAP/Support/dotnetfx2/" + FileName),
+            wc.DownloadFileAsync(New Uri(My.Settings.DownloadUrl + "/Support/dotnetfx2/" + FileName),
             Application.StartupPath() + "\Support\dotnetfx2\" + FileName)
         End If
         If RadioButton5.Checked = True Then
-            wc.DownloadFileAsync(New Uri("http://www.docs-server.example/PAP/Other/" + FileName),
+            wc.DownloadFileAsync(New Uri(My.Settings.DownloadUrl + "/Other/" + FileName),
             Application.StartupPath() + "\Other\" + FileName)
         End If
         waitplease()

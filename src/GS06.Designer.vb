@@ -328,6 +328,8 @@ Partial Class GS06
         '
         'txtDOB
         '
+        Me.txtDOB.CustomFormat = "dd/MM/yyyy"
+        Me.txtDOB.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.txtDOB.Location = New System.Drawing.Point(578, 18)
         Me.txtDOB.Name = "txtDOB"
         Me.txtDOB.Size = New System.Drawing.Size(90, 20)

@@ -708,6 +708,8 @@ Partial Class HigherRiskCover
         '
         'DOC
         '
+        Me.DOC.CustomFormat = "dd/MM/yyyy"
+        Me.DOC.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DOC.Location = New System.Drawing.Point(390, 10)
         Me.DOC.Name = "DOC"
         Me.DOC.Size = New System.Drawing.Size(80, 20)
@@ -746,6 +748,8 @@ Partial Class HigherRiskCover
         '
         'txtDOB
         '
+        Me.txtDOB.CustomFormat = "dd/MM/yyyy"
+        Me.txtDOB.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.txtDOB.Location = New System.Drawing.Point(573, 10)
         Me.txtDOB.Name = "txtDOB"
         Me.txtDOB.Size = New System.Drawing.Size(80, 20)

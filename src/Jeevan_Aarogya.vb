@@ -436,4 +436,10 @@ Public Class Jeevan_Aarogya
     Private Sub PictureBox4_Click(sender As Object, e As EventArgs)
 
     End Sub
+
+    ''' <summary>Arogya Benefits Summary Chart: opens the summary chart form, which writes its PDF.</summary>
+    Private Sub btnShowSummaryChart_Click(sender As Object, e As EventArgs) Handles btnShowSummaryChart.Click
+        ShowSummaryBenefitsArogya.Show()
+    End Sub
+
 End Class

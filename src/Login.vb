@@ -5,7 +5,8 @@ Public Class Login
     ''' NewFormMain stays hidden behind this window, so closing it ends the application.
     ''' </summary>
     Private Sub Login_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        ' Not while Exit itself closes the forms: Mono's Application.Exit would call itself again.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     ''' <summary>

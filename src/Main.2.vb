@@ -40,7 +40,7 @@ Partial Public Class Main
 
         ElseIf tickandtack = 2 Then
             backSldPanel()
-            OnlinePolSts.Show()
+            STATUS.Show()
         ElseIf tickandtack = 3 Then
             backSldPanel()
             ' ReportType must be set before Show so the report form sees it. The value is the
@@ -97,7 +97,7 @@ Partial Public Class Main
             backSldPanel()
         ElseIf tickandtack = 7 Then
             backSldPanel()
-            onlinereg.Show()
+            Registration.Show()
         ElseIf tickandtack = 8 Then
             backSldPanel()
             CLUBmember.Show()
@@ -115,7 +115,7 @@ Partial Public Class Main
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         If tickandtack = 1 Then
             backSldPanel()
-            Loan.Show()
+            loanInterest.Show()
         ElseIf tickandtack = 2 Then
             backSldPanel()
 
@@ -139,7 +139,7 @@ Partial Public Class Main
 
         ElseIf tickandtack = 8 Then
             backSldPanel()
-            CalculateMaturity.Show()
+            LSMCalculator.Show()
 
         ElseIf tickandtack = 9 Then
             backSldPanel()
@@ -444,7 +444,8 @@ Partial Public Class Main
     ''' NewFormMain and Login are only hidden, so closing the main menu ends the application.
     ''' </summary>
     Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        ' Not while Exit itself closes the forms: Mono's Application.Exit would call itself again.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     ''' <summary>
@@ -595,7 +596,7 @@ Partial Public Class Main
 
     Private Sub Button59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button59.Click
         ' This is the only slot button here that opens a form without calling backSldPanel first.
-        prmcalender.Show()
+        PolicyCalender.Show()
     End Sub
 
     Private Sub Button58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button58.Click
@@ -652,7 +653,7 @@ Partial Public Class Main
 
     End Sub
     Private Sub Button64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button64.Click
-        checkupdate.Show()
+        UpdateSoft.Show()
     End Sub
 
     Private Function cheknull(ByVal a As String)

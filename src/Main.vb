@@ -284,7 +284,7 @@ Partial Public Class Main
         End If
         cn.Open()
         rs = New OleDbCommand(sql, cn).ExecuteReader
-        ' An empty table leaves the text empty, and the timer is still started.
+        ' An empty table leaves the text empty, and the ticker stays still.
         Do While rs.Read()
             text = text & rs("PlanName")
             text = text & " (" & rs("PlanCode")
@@ -297,8 +297,11 @@ Partial Public Class Main
         Label1.Width = 200
         Label1.Text = text
         Label1.Width = 200
-        ' Timer3 is started only once the full text is in place.
-        Timer3.Start()
+        ' Timer3 is started only once the full text is in place, and only with text to scroll
+        ' (its tick needs at least one character).
+        If text <> "" Then
+            Timer3.Start()
+        End If
 
 
     End Sub
@@ -400,7 +403,7 @@ Partial Public Class Main
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
         If tickandtack = 1 Then
             backSldPanel()
-            NewClientMaster.Show()
+            CustomerMaster2.Show()
         ElseIf tickandtack = 2 Then
             backSldPanel()
             DocL.Show()
@@ -484,7 +487,7 @@ Partial Public Class Main
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         If tickandtack = 1 Then
             backSldPanel()
-            NewPolicyMaster.Show()
+            POLICY_MASTER.Show()
         ElseIf tickandtack = 2 Then
             backSldPanel()
             PanCard.Show()
@@ -516,7 +519,7 @@ Partial Public Class Main
             WebSetting.Show()
         ElseIf tickandtack = 8 Then
             backSldPanel()
-            OnlyLapsed.Show()
+            TotalLapsed.Show()
         ElseIf tickandtack = 9 Then
             backSldPanel()
             BackDateOld.Show()
@@ -534,7 +537,7 @@ Partial Public Class Main
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         If tickandtack = 1 Then
             backSldPanel()
-            CreateFamilyNew.Show()
+            frmFamily.Show()
         ElseIf tickandtack = 2 Then
             backSldPanel()
             DNAV.Show()

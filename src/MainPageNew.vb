@@ -6,7 +6,8 @@ Public Class MainPageNew
     ''' the end of every button handler below.
     ''' </summary>
     Private Sub MainPageNew_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        ' Not while Exit itself closes the forms: Mono's Application.Exit would call itself again.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     ''' <summary>

@@ -258,6 +258,13 @@ Partial Module m
         Mainpr.txtAgeExtraRate.Text = AgeExtraRate
     End Sub
 
+    ' The customer shown in CustomerMaster goes into Form1's name fields.
+    Public Sub TransferNameAndAddresstoForm1()
+        Form1.txtCustomerCode.Text = CustomerMaster.txtCustomerCode.Text
+        Form1.ComboNameTitle.Text = CustomerMaster.ComboNameTitle.Text
+        Form1.txtName.Text = CustomerMaster.txtName.Text
+    End Sub
+
     ' Loads the saved input row CSRNO/PSRNo1/PSRNo2 back into Mainpr (the inputs SaveCot stores), so it can be changed and saved again.
     Public Sub transferdatatoform3forcalculator()
         Dim conn As New OleDbConnection(strConnXLDB)

@@ -637,6 +637,8 @@ Partial Class MoneyBackWithPension821
         '
         'DOC
         '
+        Me.DOC.CustomFormat = "dd/MM/yyyy"
+        Me.DOC.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DOC.Location = New System.Drawing.Point(482, 17)
         Me.DOC.Name = "DOC"
         Me.DOC.Size = New System.Drawing.Size(80, 20)

@@ -5,7 +5,7 @@ Partial Public Class NOPU
     Inherits System.Windows.Forms.Form
 
     Public DataGried1_Index_2 As Integer
-    Public strConnAgent As String = Common.strConnAgent
+    Public strConnAgent As String = m.strConnAgent
 
     Friend WithEvents AgentPass As System.Windows.Forms.TextBox
 

@@ -92,6 +92,7 @@ Partial Public Class NOPU
         PictureBox4.Visible = False
     End Sub
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        PortalStandIn.Start()
         Net.ServicePointManager.Expect100Continue = True
         Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
         Dim Data, Data1, Data2 As String
@@ -112,6 +113,7 @@ Partial Public Class NOPU
         Data = NG.RB6.Text & NG.RB7.Text & NG.RB8.Text & NG.RB9.Text & NG.RB10.Text
         Dim rrr1 As String = NG.RBMain.Text
         Data1 = rrr1.Replace("AAAAAAAAAA", Data)
+        TempWeb = New WebBrowser
         TempWeb.ScriptErrorsSuppressed = True
         TempWeb.DocumentText = Data1
 
@@ -119,7 +121,7 @@ Partial Public Class NOPU
     End Sub
     Private Sub GDComboAgencyCode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles GDComboAgencyCode.SelectedIndexChanged
         Dim SqlCommand As OleDbCommand
-        Dim SqlConn As OleDbConnection = New OleDbConnection(Module11.strConnAgent)
+        Dim SqlConn As OleDbConnection = New OleDbConnection(m.strConnAgent)
         Dim dr As OleDbDataReader
 
         If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()

@@ -80,7 +80,7 @@ Partial Public Class NOPU
                 ' start date.
                 Dim sdate11 As String = xUrlEncode(xEncyript("1950-01-01", TempWeb), TempWeb)
                 Dim edate11 As String = xUrlEncode(xEncyript("2050-01-01", TempWeb), TempWeb)
-                Dim xurlloop As String = "https://ebiz.licindia.in/AgentBFFService/agents/policysearch?_dc=" + ss + "&context=" + ctxt + "&startDoc=" + sdate11 + "&endDoc=" + edate11 + "&count=0&page=1&start=0&limit=0"
+                Dim xurlloop As String = PortalBase() + "/AgentBFFService/agents/policysearch?_dc=" + ss + "&context=" + ctxt + "&startDoc=" + sdate11 + "&endDoc=" + edate11 + "&count=0&page=1&start=0&limit=0"
                 Try
                     If Me.lblStatus.InvokeRequired Then
                         Me.lblStatus.Invoke(Sub() Me.lblStatus.Text = "Serching Data")
@@ -156,7 +156,7 @@ Partial Public Class NOPU
                     xxxx = xList.Count & "/" & i + 1 & "  : " & mmdd
                     If GetDG(mmdd, DataGridView1) = False Then
                         Dim ss11 As String = CLng((DateTime.UtcNow - New DateTime(1970, 1, 1)).TotalMilliseconds)
-                        Dim xurll As String = "https://ebiz.licindia.in/AgentBFFService/agentpolicy/policyInfo?policyNumber=" + EncodeTo64(mmdd) + "&_dc=" + ss11 + ""
+                        Dim xurll As String = PortalBase() + "/AgentBFFService/agentpolicy/policyInfo?policyNumber=" + EncodeTo64(mmdd) + "&_dc=" + ss11 + ""
                         TP(xurll)
                         If rawresponse.Contains("policyNumber") And rawresponse.Contains("planName") Then
                             rawresponse = rawresponse.Replace("'", "")
@@ -316,7 +316,7 @@ Partial Public Class NOPU
                     ' Only policies for which GetDG returns True are requested.
                     If GetDG(mmdd, DataGridView1) = True Then
                         Dim ss11 As String = CLng((DateTime.UtcNow - New DateTime(1970, 1, 1)).TotalMilliseconds)
-                        Dim xurll As String = "https://ebiz.licindia.in/AgentBFFService/agentpolicy/policyInfo?policyNumber=" + EncodeTo64(mmdd) + "&_dc=" + ss11 + ""
+                        Dim xurll As String = PortalBase() + "/AgentBFFService/agentpolicy/policyInfo?policyNumber=" + EncodeTo64(mmdd) + "&_dc=" + ss11 + ""
                         TP(xurll)
                         If rawresponse.Contains("policyNumber") And rawresponse.Contains("planName") Then
                             ' Single quotes are removed from the response before DataFullNew

@@ -14,7 +14,7 @@ Partial Public Class NOPU_O
     ''' <summary>
     ''' OleDb connection string. Each insert opens and closes its own connection with it.
     ''' </summary>
-    Public strConnAgent As String = Common.strConnAgent
+    Public strConnAgent As String = m.strConnAgent
     Friend WithEvents AgentPass As System.Windows.Forms.TextBox
     Friend WithEvents WebBrowser2 As System.Windows.Forms.WebBrowser
     Friend WithEvents PB01 As System.Windows.Forms.ProgressBar

@@ -237,7 +237,7 @@ Partial Public Class NOPU_O
 
     Private Sub GDComboAgencyCode_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles GDComboAgencyCode.SelectedIndexChanged
         ' This reads the module's connection string, not this form's strConnAgent field.
-        Dim Connectionobj As New OleDbConnection(PerFectNew.Module11.strConnAgent)
+        Dim Connectionobj As New OleDbConnection(m.strConnAgent)
         If Connectionobj.State = ConnectionState.Closed Then Connectionobj.Open()
         Dim DbCommandObj As OleDbCommand = New OleDbCommand("select AgencyMF,AgencyNameTitle from AgencyMaster where AgencyCode=?", Connectionobj)
         DbCommandObj.Parameters.AddWithValue("@AgencyCode", GDComboAgencyCode.Text)

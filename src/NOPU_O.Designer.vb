@@ -189,6 +189,7 @@ Partial Class NOPU_O
         'DateEnd
         '
         Me.DateEnd.CalendarMonthBackground = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.DateEnd.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DateEnd.Location = New System.Drawing.Point(1072, 96)
         Me.DateEnd.Name = "DateEnd"
         Me.DateEnd.Size = New System.Drawing.Size(110, 20)
@@ -394,6 +395,7 @@ Partial Class NOPU_O
         'DateStart
         '
         Me.DateStart.CalendarMonthBackground = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.DateStart.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DateStart.Location = New System.Drawing.Point(1073, 46)
         Me.DateStart.Name = "DateStart"
         Me.DateStart.Size = New System.Drawing.Size(110, 20)

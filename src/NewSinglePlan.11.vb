@@ -151,8 +151,8 @@ Partial Public Class NewSinglePlan
     End Sub
 
 
-    Friend Shared Sub CallTR_CR(ByVal F As Object)
-        Dim CbPlan As ComboBox = F.CbPlan
+    Friend Shared Sub CallTR_CR(ByVal F As Form)
+        Dim CbPlan As ComboBox = F.Controls.Find("CbPlan", True)(0)
         ' The plan code is the first three characters of the combo text. This local hides the
         ' txtPlan field.
         Dim txtPlan As String = Mid(CbPlan.Text, 1, 3)
@@ -165,8 +165,8 @@ Partial Public Class NewSinglePlan
     End Sub
 
 
-    Private Shared Sub TR_CR_SHOW(ByVal F As Object)
-        Dim CheckTRSA As CheckBox = F.CheckTRSA, CheckCirSA As CheckBox = F.CheckCirSA
+    Private Shared Sub TR_CR_SHOW(ByVal F As Form)
+        Dim CheckTRSA As CheckBox = F.Controls.Find("CheckTRSA", True)(0), CheckCirSA As CheckBox = F.Controls.Find("CheckCirSA", True)(0)
         ' Unchecking fires the rider's CheckedChanged handler when the box was checked, so
         ' changing plan zeroes any rider and recomputes tax and totals.
         CheckTRSA.Checked = False
@@ -174,8 +174,8 @@ Partial Public Class NewSinglePlan
         CheckCirSA.Checked = False
         CheckCirSA.Enabled = True
     End Sub
-    Friend Shared Sub TR_CR_NOT_SHOW(ByVal F As Object)
-        Dim CheckTRSA As CheckBox = F.CheckTRSA, CheckCirSA As CheckBox = F.CheckCirSA
+    Friend Shared Sub TR_CR_NOT_SHOW(ByVal F As Form)
+        Dim CheckTRSA As CheckBox = F.Controls.Find("CheckTRSA", True)(0), CheckCirSA As CheckBox = F.Controls.Find("CheckCirSA", True)(0)
         CheckTRSA.Checked = False
         CheckTRSA.Enabled = False
         CheckCirSA.Checked = False

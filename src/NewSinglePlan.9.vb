@@ -5,8 +5,8 @@ Partial Public Class NewSinglePlan
     ''' Builds DataGridView2 with one row per policy year from the lowest to the highest year in
     ''' column 1 of DataGridView1, sums the matching source rows into it, then appends a Total row.
     ''' </summary>
-    Friend Shared Sub DoSummaryDV2(ByVal F As Object)
-        Dim DOC As DateTimePicker = F.DOC, DataGridView1 As DataGridView = F.DataGridView1, DataGridView2 As DataGridView = F.DataGridView2
+    Friend Shared Sub DoSummaryDV2(ByVal F As Form)
+        Dim DOC As DateTimePicker = F.Controls.Find("DOC", True)(0), DataGridView1 As DataGridView = F.Controls.Find("DataGridView1", True)(0), DataGridView2 As DataGridView = F.Controls.Find("DataGridView2", True)(0)
         Dim scn As String = DOC.Text
         Dim RowSumCount As Integer
         ' need to look through Datagrid to find ending year

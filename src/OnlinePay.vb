@@ -6,7 +6,8 @@ Public Class OnlinePay
     Private Sub OnlinePay_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing this form ends the whole application, including the Me.Close calls after Pay and
         ' Back return from their dialogs.
-        Application.Exit()
+        ' Not while Exit itself closes the forms: Mono's Application.Exit would call itself again.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
     Private Sub OnlinePay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RegistrationServerStandIn.Start()

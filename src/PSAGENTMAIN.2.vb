@@ -113,7 +113,7 @@ Partial Public Class PSAGENTMAIN
     End Sub
 
     Private Sub UpdateMaturityDateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateMaturityDateToolStripMenuItem.Click
-        CalculateMaturity.Show()
+        LSMCalculator.Show()
     End Sub
 
     Private Sub OutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingToolStripMenuItem.Click
@@ -209,7 +209,7 @@ Partial Public Class PSAGENTMAIN
     End Sub
 
     Private Sub OnlineRegistrationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnlineRegistrationToolStripMenuItem.Click
-        onlinereg.Show()
+        Registration.Show()
     End Sub
 
     Private Sub AgentPolicyDataUploadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgentPolicyDataUploadToolStripMenuItem.Click

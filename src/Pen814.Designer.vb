@@ -380,6 +380,8 @@ Partial Class Pen814
         '
         'DOC
         '
+        Me.DOC.CustomFormat = "dd/MM/yyyy"
+        Me.DOC.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DOC.Location = New System.Drawing.Point(333, 3)
         Me.DOC.Name = "DOC"
         Me.DOC.Size = New System.Drawing.Size(80, 20)

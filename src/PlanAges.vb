@@ -4,21 +4,24 @@
 ''' ComboPolTerm, and the maturity ages it gives go to the From and To age lists.
 ''' </summary>
 Module PlanAges
-    Public Sub FillTermAges(ByVal F As Object, ByVal MinTerm As Integer, ByVal MaxTerm As Integer, ByVal MaxMatAge As Integer)
-        Dim Age As Integer = Val(F.txtAge.Text)
-        F.ComboPolTerm.Items.Clear()
-        F.txtFromAge.Items.Clear()
-        F.txtToAge.Items.Clear()
+    Public Sub FillTermAges(ByVal F As Form, ByVal MinTerm As Integer, ByVal MaxTerm As Integer, ByVal MaxMatAge As Integer)
+        Dim Age As Integer = Val(F.Controls.Find("txtAge", True)(0).Text)
+        Dim ComboPolTerm As ComboBox = F.Controls.Find("ComboPolTerm", True)(0)
+        Dim txtFromAge As ComboBox = F.Controls.Find("txtFromAge", True)(0)
+        Dim txtToAge As ComboBox = F.Controls.Find("txtToAge", True)(0)
+        ComboPolTerm.Items.Clear()
+        txtFromAge.Items.Clear()
+        txtToAge.Items.Clear()
         For PolTerm As Integer = MinTerm To MaxTerm
             If PolTerm + Age <= MaxMatAge Then
-                F.ComboPolTerm.Items.Add(PolTerm)
-                F.txtFromAge.Items.Add(PolTerm + Age)
-                F.txtToAge.Items.Add(PolTerm + Age)
+                ComboPolTerm.Items.Add(PolTerm)
+                txtFromAge.Items.Add(PolTerm + Age)
+                txtToAge.Items.Add(PolTerm + Age)
             End If
         Next
-        If F.txtFromAge.Items.Count > 0 Then
-            F.txtFromAge.SelectedIndex = 0
-            F.txtToAge.SelectedIndex = F.txtToAge.Items.Count - 1
+        If txtFromAge.Items.Count > 0 Then
+            txtFromAge.SelectedIndex = 0
+            txtToAge.SelectedIndex = txtToAge.Items.Count - 1
         End If
     End Sub
 

@@ -12,7 +12,8 @@ Partial Public Class PSAGENTMAIN
     ''' explicitly rather than leaving hidden forms running.
     ''' </summary>
     Private Sub Intemation_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        ' Not while Exit itself closes the forms: Mono's Application.Exit would call itself again.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub PSAGENTMAIN_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -191,7 +192,7 @@ Partial Public Class PSAGENTMAIN
     End Sub
 
     Private Sub CategoryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CategoryToolStripMenuItem.Click
-        NewClientMaster.Show()
+        CustomerMaster2.Show()
     End Sub
 
     Private Sub ToolStripMenuItem15_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem15.Click
@@ -238,7 +239,7 @@ Partial Public Class PSAGENTMAIN
     End Sub
 
     Private Sub QuickPaymentToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles QuickPaymentToolStripMenuItem2.Click
-        OnlinePolSts.Show()
+        STATUS.Show()
     End Sub
 
     Private Sub AccountToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AccountToolStripMenuItem.Click
@@ -307,7 +308,7 @@ Partial Public Class PSAGENTMAIN
 
     Private Sub WaiterMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles WaiterMasterToolStripMenuItem.Click
 
-        NewPolicyMaster.Show()
+        POLICY_MASTER.Show()
 
 
     End Sub
@@ -326,7 +327,7 @@ Partial Public Class PSAGENTMAIN
     End Sub
 
     Private Sub OnlinePaymentToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OnlinePaymentToolStripMenuItem.Click
-        OnlyLapsed.Show()
+        TotalLapsed.Show()
     End Sub
 
     Private Sub InsuranceToNonResidentIndiansToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InsuranceToNonResidentIndiansToolStripMenuItem.Click
@@ -347,7 +348,7 @@ Partial Public Class PSAGENTMAIN
     End Sub
 
     Private Sub FamilyMasterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FamilyMasterToolStripMenuItem.Click
-        CreateFamilyNew.Show()
+        frmFamily.Show()
     End Sub
 
     Private Sub PurchaseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PurchaseToolStripMenuItem.Click

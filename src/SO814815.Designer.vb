@@ -302,6 +302,8 @@ Partial Class SO814815
         Me.Button2.Text = "Show Presentation"
         Me.Button2.UseVisualStyleBackColor = True
         'DOC
+        Me.DOC.CustomFormat = "dd/MM/yyyy"
+        Me.DOC.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DOC.Location = New System.Drawing.Point(333, 3)
         Me.DOC.Name = "DOC"
         Me.DOC.Size = New System.Drawing.Size(80, 20)

@@ -100,11 +100,14 @@ Partial Public Class X
 
     ''' <summary>
     ''' This pumps the message loop until the page finishes loading. Any error ends the wait
-    ''' silently.
+    ''' silently, and so does a browser that has not begun loading after two seconds (one with
+    ''' no page engine, as under Mono, stays Uninitialized).
     ''' </summary>
     Public Shared Sub waitplease(ByVal a As WebBrowser)
         On Error GoTo L0
+        Dim started As Date = Now
         While (a.ReadyState <> WebBrowserReadyState.Complete)
+            If a.ReadyState = WebBrowserReadyState.Uninitialized AndAlso (Now - started).TotalSeconds > 2 Then Exit While
             Application.DoEvents()
         End While
 L0:

@@ -357,6 +357,8 @@ Partial Class seltavex189
         '
         'txtDOB1
         '
+        Me.txtDOB1.CustomFormat = "dd/MM/yyyy"
+        Me.txtDOB1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.txtDOB1.Location = New System.Drawing.Point(578, 10)
         Me.txtDOB1.Name = "txtDOB1"
         Me.txtDOB1.Size = New System.Drawing.Size(85, 20)
@@ -800,6 +802,8 @@ Partial Class seltavex189
         '
         'txtDOC1
         '
+        Me.txtDOC1.CustomFormat = "dd/MM/yyyy"
+        Me.txtDOC1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.txtDOC1.Location = New System.Drawing.Point(395, 13)
         Me.txtDOC1.Name = "txtDOC1"
         Me.txtDOC1.Size = New System.Drawing.Size(85, 20)

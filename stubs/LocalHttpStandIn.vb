@@ -28,6 +28,8 @@ Public MustInherit Class LocalHttpStandIn
             Exit Sub
         End Try
         listener = l
+        ' Mono keeps a connection taken until its response is closed, which the callers never do.
+        ServicePointManager.FindServicePoint(place).ConnectionLimit = 1000
         listener.BeginGetContext(AddressOf Received, Nothing)
     End Sub
 
@@ -46,8 +48,6 @@ Public MustInherit Class LocalHttpStandIn
         listener.BeginGetContext(AddressOf Received, Nothing)
         Dim page() As Byte = Encoding.UTF8.GetBytes(Answer(context.Request))
         context.Response.ContentType = "text/html; charset=utf-8"
-        ' Callers read the page and leave the response open; a closed connection frees their slot.
-        context.Response.KeepAlive = False
         context.Response.ContentLength64 = page.Length
         context.Response.OutputStream.Write(page, 0, page.Length)
         context.Response.Close()

@@ -2,7 +2,10 @@
 ' Settings of the program. RegistrationServer and PaymentServer are where the code sends its
 ' requests to the vendor's registration (licence) server and to the payment gateway; here they
 ' point at the stand-ins on this machine (stubs/RegistrationServerStandIn.vb,
-' stubs/PaymentServerStandIn.vb).
+' stubs/PaymentServerStandIn.vb). MailServer is the mail server the presentations' Send Email
+' button uses; it points at stubs/MailServerStandIn.vb.
+' PortalUrl is the insurer's agent portal (NOPU's policy update) and DownloadUrl the download
+' server of FrmDownload; both point at stubs/PortalStandIn.vb.
 '------------------------------------------------------------------------------
 
 Option Strict On
@@ -38,6 +41,30 @@ Namespace My
         Public ReadOnly Property PaymentServer() As String
             Get
                 Return CType(Me("PaymentServer"), String)
+            End Get
+        End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("smtp://127.0.0.1:2525")> _
+        Public ReadOnly Property MailServer() As String
+            Get
+                Return CType(Me("MailServer"), String)
+            End Get
+        End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:47803")> _
+        Public ReadOnly Property PortalUrl() As String
+            Get
+                Return CType(Me("PortalUrl"), String)
+            End Get
+        End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:47803/PAP")> _
+        Public ReadOnly Property DownloadUrl() As String
+            Get
+                Return CType(Me("DownloadUrl"), String)
             End Get
         End Property
     End Class

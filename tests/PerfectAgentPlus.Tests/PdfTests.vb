@@ -38,7 +38,7 @@ Public Class PdfTests
             dg.Rows.Add("POL-" & r.ToString("000"), "Holder " & r, (r * 1000).ToString())
         Next
 
-        Dim doc As PdfDocument = Pdfpages.TestNew(dg, 30, 3, {0, 1, 2}, {50, 110, 300}, 70, 25, {"Policy No.", "Name", "Premium"},
+        Dim doc As PdfDocument = Perfect_Agent_Plus.Pdfpages.TestNew(dg, 30, 3, {0, 1, 2}, {50, 110, 300}, 70, 25, {"Policy No.", "Name", "Premium"},
                                                   "Closed Policies", "( 01/04/2024 - 31/03/2025 )", {"", "Total:", "465000"})
         Dim path As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "PdfTests_ClosedPolicies.pdf")
         doc.Save(path)

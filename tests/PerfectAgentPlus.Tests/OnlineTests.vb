@@ -1,0 +1,260 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports Perfect_Agent_Plus
+
+''' <summary>
+''' The online jobs: the policy update from the insurer's portal (NOPU's MPIN and OTP buttons, through the portal
+''' stand-in stubs/PortalStandIn.vb and its own store) and FrmDownload's file download, plus the JSON and string
+''' rules of X that the update reads the portal's answers with.
+''' </summary>
+<Collection("Forms")>
+Public Class OnlineTests
+    Implements IDisposable
+
+    Private Const Agency As String = "H3TEST01"
+    Private ReadOnly store As String = Path.Combine(Path.GetTempPath(), "h3-portal-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly savedCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        ' The program writes and reads its dates as dd/MM/yyyy.
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
+        Directory.CreateDirectory(store)
+        File.WriteAllLines(Path.Combine(store, "agents.txt"), {
+            "# mobile|dob|mpin|appId|deviceId|agency|name",
+            "9800000001|15/06/1975|4321|APP1|DEV1|" & Agency & "|Test Agent"})
+        File.WriteAllLines(Path.Combine(store, "policies.txt"), {
+            Agency & "|H3000001|Ravi Kumar|Jeevan Anand|915|1|Normal|2015-03-28|2024-09-28|500000|21|21|2|12000.40|1980-01-02|M|9811111111|ravi@example.in|12 Road|Kothrud|Pune|411038|B01|Pune City|Sita|Wife",
+            Agency & "|H3000002|Asha Rao|New Endowment|914|1|Normal|2019-07-10|2024-07-10|200000|15|15|12|1250|1985-05-06|F|||Lane 4||Mumbai|400001|B01|Pune City||",
+            "OTHER001|H3000003|Not Mine|Jeevan Anand|915|1|Normal|2016-01-01|2024-01-01|100000|20|20|1|5000|1970-01-01|M|||||||B02|Elsewhere||"})
+        PortalStandIn.Store = store
+        PortalStandIn.Start()
+        RemovePolicies()
+        If File.Exists(CacheFile()) Then File.Delete(CacheFile())
+        ' The agency, first in the list (lowest serial), with its MPIN registration and birth date.
+        Execute("insert into AgencyMaster (AgencySerial, AgencyCode, AgencyMF, AgencyNameTitle, agtdob, mpin, mobmpin, ukeynew, deviceid) values (?,?,?,?,?,?,?,?,?)", -31, Agency, Agency, "", "15/06/1975", "4321", "9800000001", "APP1", "DEV1")
+        ' A policy of the agency stored before, with an older FUP and premium.
+        Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC, FUP, Premium, PolCode, CusCode, AgencyCode) values (?,?,?,?,?,?,?,?)", "H3000002", "Asha Rao", "10/07/2019", "10/07/2023", 1000, "PC99999931", "CU99999931", Agency)
+        Execute("insert into NewCustomarMaster (PolCode, CusCode, CusName) values (?,?,?)", "PC99999931", "CU99999931", "Asha Rao")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemovePolicies()
+        If File.Exists(CacheFile()) Then File.Delete(CacheFile())
+        Try
+            Directory.Delete(store, True)
+        Catch ex As IOException
+        End Try
+        Thread.CurrentThread.CurrentCulture = savedCulture
+    End Sub
+
+    ' ---------------------------------------------------------------- jobs
+
+    <Fact>
+    Public Sub PolicyUpdateByMPIN_StoresTheAgencysPoliciesAndCustomers()
+        Dim f As NOPU = OpenPolicyUpdate()
+        Click(f, "Button1")
+        WaitForWorker(f)
+
+        Dim pol As DataTable = Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002','H3000003') order by PolicyNumber")
+        Assert.Equal(2, pol.Rows.Count)
+        Dim r As DataRow = pol.Rows(0)
+        Assert.Equal("H3000001", r("PolicyNumber"))
+        Assert.Equal("Ravi Kumar", r("CusName"))
+        Assert.Equal("28/03/2015", r("DOC"))
+        Assert.Equal("28/09/2024", r("FUP"))
+        Assert.Equal("Half-Yearly", r("Mode"))
+        Assert.Equal(12000.0, CDbl(r("Premium")))
+        Assert.Equal(500000.0, CDbl(r("SumAssured")))
+        Assert.Equal("28/03/2036", r("DOM"))
+        Assert.Equal(Agency, r("AgencyCode"))
+        Dim cus As DataTable = Query("select * from NewCustomarMaster where PolCode=?", r("PolCode"))
+        Assert.Equal(1, cus.Rows.Count)
+        Assert.Equal("Ravi Kumar", cus.Rows(0)("CusName"))
+        Assert.Equal(Replace(CStr(r("PolCode")), "PC", "CU"), cus.Rows(0)("CusCode"))
+        ' The policy stored before is updated, not added again.
+        Assert.Equal("10/07/2024", pol.Rows(1)("FUP"))
+        Assert.Equal(1250.0, CDbl(pol.Rows(1)("Premium")))
+        ' The grid shows the agency's policies again from the database.
+        Assert.Equal(2, CType(Member(f, "DataGridView1"), DataGridView).Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PolicyUpdateByOTP_LogsInWithTheSentCodeAndStoresPolicies()
+        Dim f As NOPU = OpenPolicyUpdate()
+        Click(f, "Button7")
+        WaitForWorker(f)
+        Assert.True(CType(Member(f, "Panel3"), Panel).Visible)
+        Assert.Equal(1, Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002')").Rows.Count)
+
+        CType(Member(f, "txtOTPs"), TextBox).Text = File.ReadAllText(Path.Combine(store, "otp.txt"))
+        Click(f, "Button51")
+        WaitForWorker(f)
+        Assert.Equal(2, Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002')").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MPINLogin_RefusesAWrongMpinWithThePortalsMessage()
+        NOPU.xMPIN = "1111"
+        NOPU.xMPINMob = "9800000001"
+        NOPU.xUKey = "APP1"
+        NOPU.xMatID = "DEV1"
+        X.LoginMPIN()
+        Assert.Equal("", X.accesstoken)
+        Assert.Contains("Invalid Mpin", NOPU.rawresponse)
+        NOPU.xMPINMob = "9000000000"
+        X.LoginMPIN()
+        Assert.Contains("Invalid Mobile Number", NOPU.rawresponse)
+    End Sub
+
+    <Fact>
+    Public Sub Download_FetchesTheChosenCircularFromTheServer()
+        Dim f As New FrmDownload
+        f.Show()
+        Dim list As ListBox = CType(Member(f, "LB_ECircular"), ListBox)
+        Dim name As String = CStr(list.Items(0))
+        Directory.CreateDirectory(Path.Combine(store, "PAP", "ECircular"))
+        File.WriteAllText(Path.Combine(store, "PAP", "ECircular", name), "circular " & name)
+        Dim target As String = Application.StartupPath() + "\ECircular\" + name
+        If File.Exists(target) Then File.Delete(target)
+        Try
+            GetType(FrmDownload).GetMethod("xDownload", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, New Object() {name})
+            Assert.Equal("circular " & name, File.ReadAllText(target))
+        Finally
+            f.Close()
+            If File.Exists(target) Then File.Delete(target)
+        End Try
+    End Sub
+
+    ' ---------------------------------------------------------------- rules of the helpers
+
+    <Fact>
+    Public Sub GetJsonVal_ReadsTheFirstKeyQuotedOrBare()
+        Dim s As String = "{""policyNumber"":""123"",""sumAssured"": 50000.0 ,""email"":null,""name"":""A \""B\"""",""x"":{""policyNumber"":""999""}}"
+        Assert.Equal("123", X.GetJsonVal(s, "policyNumber"))
+        Assert.Equal("50000.0", X.GetJsonVal(s, "sumAssured"))
+        Assert.Equal("null", X.GetJsonVal(s, "email"))
+        Assert.Equal("A ""B""", X.GetJsonVal(s, "name"))
+        Assert.Equal("", X.GetJsonVal(s, "missing"))
+    End Sub
+
+    <Fact>
+    Public Sub PortalValues_BecomeTheTablesForms()
+        Assert.Equal("28/03/2015", X.REV("2015-03-28"))
+        Assert.Equal("28/03/2015", X.REV("2015-03-28T00:00:00"))
+        Assert.Equal("00/00/0000", X.REV("00/00/0000"))
+        Assert.Equal("Yearly", X.MD("1"))
+        Assert.Equal("Half-Yearly", X.MD("2"))
+        Assert.Equal("Quarterly", X.MD("4"))
+        Assert.Equal("Monthly", X.MD("12"))
+        Assert.Equal("Single", X.MD("0"))
+        Assert.Equal("7", X.MD("7"))
+        Assert.Equal("1234", X.SVD("1234.99"))
+        Assert.Equal("Female", X.Sex("F"))
+        Assert.Equal("Wife", X.xRelation("4"))
+        Assert.Equal("Son", X.xRelation("SON"))
+    End Sub
+
+    <Fact>
+    Public Sub Answers_WorksOutThePortalsQuestion()
+        Assert.Equal("5", X.Answers("Whatis2+3"))
+        Assert.Equal("5", X.Answers("Whatis9-4"))
+        Assert.Equal("12", X.Answers("Whatis3x4"))
+        Assert.Equal("7", X.Answers("Whatis3plus4"))
+        Assert.Equal("", X.Answers("UserName:"))
+    End Sub
+
+    <Fact>
+    Public Sub StringBetween_TakesTheTextBetweenTheFirstMarks()
+        Assert.Equal("XYZ", NOPU.stringBetWeen("ab=XYZ?p", "b=", "?p"))
+        Assert.Equal("", NOPU.stringBetWeen("abc", "x", "c"))
+        Assert.Equal(3, X.word_frequency("policyNumber", "policyNumber,policyNumber;policyNumber"))
+        Assert.Equal("MTIz", X.EncodeTo64("123"))
+        Assert.Equal("a%2Bb%3D", X.xUrlEncode("a+b=", Nothing))
+    End Sub
+
+    ' ---------------------------------------------------------------- helpers
+
+    ''' <summary>Opens NOPU as Main does; it picks the first agency, the test's one.</summary>
+    Private Shared Function OpenPolicyUpdate() As NOPU
+        X.accesstoken = ""
+        Dim f As New NOPU
+        f.Show()
+        Application.DoEvents()
+        Assert.Equal(Agency, CType(Member(f, "GDComboAgencyCode"), ComboBox).Text)
+        Return f
+    End Function
+
+    Private Shared Sub Click(ByVal f As Form, ByVal button As String)
+        CType(Member(f, button), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Lets the form's download worker run to its end and its completion run.</summary>
+    Private Shared Sub WaitForWorker(ByVal f As NOPU)
+        Dim bw As System.ComponentModel.BackgroundWorker = CType(Member(f, "BackgroundWorker1"), System.ComponentModel.BackgroundWorker)
+        Dim t0 As Date = Now
+        While bw.IsBusy AndAlso (Now - t0).TotalSeconds < 60
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        For i As Integer = 1 To 20
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Next
+    End Sub
+
+    Private Shared Function Member(ByVal o As Object, ByVal name As String) As Object
+        Dim t As Type = o.GetType()
+        Dim p As PropertyInfo = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If p IsNot Nothing Then Return p.GetValue(o)
+        Return t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
+    End Function
+
+    ''' <summary>The cache NOPU keeps the day's policy list in (%TEMP%\agency date X.tmp).</summary>
+    Private Shared Function CacheFile() As String
+        Dim d As String = Today()
+        Return Path.GetTempPath + Agency + d.Replace("/", "").Replace("-", "") + "X.tmp"
+    End Function
+
+    Private Shared Function NewOleDb(ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return Activator.CreateInstance(GetType(Common).Assembly.GetType("System.Data.OleDb." & name), args)
+    End Function
+
+    Private Shared Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Dim da As Object = NewOleDb("OleDbDataAdapter", sql, X.strConnAgent)
+        For Each v As Object In values
+            da.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
+        Dim dt As New DataTable
+        da.Fill(dt)
+        Return dt
+    End Function
+
+    Private Shared Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
+        Dim cn As Object = NewOleDb("OleDbConnection", X.strConnAgent)
+        cn.Open()
+        Try
+            Dim c As Object = NewOleDb("OleDbCommand", sql, cn)
+            For Each v As Object In values
+                c.Parameters.AddWithValue("?", v)
+            Next
+            c.ExecuteNonQuery()
+        Finally
+            cn.Close()
+        End Try
+    End Sub
+
+    Private Shared Sub RemovePolicies()
+        Execute("delete from AgencyMaster where AgencyCode=?", Agency)
+        For Each p As String In {"H3000001", "H3000002", "H3000003"}
+            For Each r As DataRow In Query("select PolCode from NewPolicyMaster where PolicyNumber=?", p).Rows
+                Execute("delete from NewCustomarMaster where PolCode=?", r("PolCode"))
+            Next
+            Execute("delete from NewPolicyMaster where PolicyNumber=?", p)
+        Next
+    End Sub
+
+End Class

@@ -1,0 +1,201 @@
+Imports System.Data.Common
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+Imports Microsoft.Win32
+Imports Perfect_Agent_Plus
+
+''' <summary>
+''' The start chain: the licence gate NewFormMain with its 20-start trial and its registration
+''' code, and the Login window in front of Main. Each test drives the forms through their own
+''' handlers and puts the registry keys (HKCU\Software\SystemBackup) and the registration record
+''' (NewPerfectClient) back as they were.
+''' </summary>
+Public Class StartChainTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Keys() As String = {"Software\SystemBackup\Win89", "Software\SystemBackup\Win86", "Software\SystemBackup\Win2017"}
+    Private ReadOnly savedKeys As New Dictionary(Of String, Dictionary(Of String, Object))
+    Private ReadOnly savedClients As DataTable
+    Private ReadOnly savedCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+    Private ReadOnly forms As New List(Of Form)
+
+    Public Sub New()
+        ' The program writes and reads its dates as dd/MM/yyyy (DateChangeSystemFormate).
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-GB")
+        For Each k As String In Keys
+            Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(k)
+                If key IsNot Nothing Then
+                    savedKeys(k) = key.GetValueNames().ToDictionary(Function(n) n, Function(n) key.GetValue(n))
+                End If
+            End Using
+        Next
+        savedClients = Query("select * from NewPerfectClient")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In forms
+            f.Hide()
+        Next
+        For Each k As String In Keys
+            Registry.CurrentUser.DeleteSubKeyTree(k, False)
+            If savedKeys.ContainsKey(k) Then
+                Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(k)
+                    For Each v In savedKeys(k)
+                        key.SetValue(v.Key, v.Value)
+                    Next
+                End Using
+            End If
+        Next
+        Execute("delete from NewPerfectClient")
+        For Each row As DataRow In savedClients.Rows
+            Dim names = savedClients.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).ToArray()
+            Execute("insert into NewPerfectClient (" & String.Join(", ", names) & ") values (" & String.Join(", ", names.Select(Function(n) "?")) & ")", row.ItemArray)
+        Next
+        Thread.CurrentThread.CurrentCulture = savedCulture
+    End Sub
+
+    <Fact>
+    Public Sub TrialCounterStopsThe21stStart()
+        SetTrialCount("20")
+
+        Dim gate = Shown(New NewFormMain())
+
+        Assert.Equal("Trial Expired", gate.Text)
+        Assert.False(Find(Of Button)(gate, "Button2").Enabled)
+        Assert.Equal("20", TrialCount())
+    End Sub
+
+    <Fact>
+    Public Sub TwentiethStartIsTheLastTrial()
+        SetTrialCount("19")
+
+        Dim gate = Shown(New NewFormMain())
+
+        Assert.Equal("Number of Trials Left 1", gate.Text)
+        Assert.True(Find(Of Button)(gate, "Button2").Enabled)
+        Assert.Equal("20", TrialCount())
+    End Sub
+
+    <Fact>
+    Public Sub WrongRegistrationCodeIsRefused()
+        SetTrialCount("3")
+        Dim gate = Shown(New NewFormMain())
+        Find(Of TextBox)(gate, "PCName").Text = "TEST AGENT"
+        Find(Of TextBox)(gate, "PCAdd").Text = "12 TEST ROAD, TEST TOWN"
+        Find(Of TextBox)(gate, "PCMobile").Text = "9876543210"
+        Find(Of TextBox)(gate, "PCBranch").Text = "ABC1"
+        Find(Of TextBox)(gate, "PCAgtDoCode").Text = "AG12345"
+        Find(Of TextBox)(gate, "PCDealer").Text = "1234567890"
+        Find(Of DateTimePicker)(gate, "PCLicenseDate").Value = Today
+        Find(Of Button)(gate, "Button4").PerformClick()
+        Find(Of MaskedTextBox)(gate, "PCRegCode").Text = "1234512345123451234512345"
+
+        Dim messages = Answering(Sub() Find(Of Button)(gate, "Button1").PerformClick())
+
+        Assert.Contains("Wrong Registration Code.", messages)
+        Assert.False(Find(Of Button)(gate, "Button2").Enabled)
+        Assert.Equal(0, Query("select * from NewPerfectClient").Rows.Count)
+        Assert.Equal("4", TrialCount())
+    End Sub
+
+    <Fact>
+    Public Sub WrongPasswordDoesNotOpenMain()
+        Execute("delete from NewPerfectClient")
+        Execute("insert into NewPerfectClient (PCCode, PCName, PCPassword) values (?, ?, ?)", "PC1", "TEST AGENT", "right")
+        Dim window = Shown(New Login())
+        Find(Of TextBox)(window, "txtPassword").Text = "wrong"
+
+        Dim messages = Answering(Sub() Find(Of Button)(window, "Button1").PerformClick())
+
+        Assert.Contains("Invalid Password", messages)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is Main AndAlso f.Visible)
+        Assert.True(window.Visible)
+        Assert.Equal("", Find(Of TextBox)(window, "txtPassword").Text)
+    End Sub
+
+    ' ---- helpers ----
+
+    Private Shared Sub SetTrialCount(ByVal count As String)
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(Keys(0))
+            key.SetValue("C", count)
+        End Using
+        Execute("delete from NewPerfectClient")
+    End Sub
+
+    Private Shared Function TrialCount() As String
+        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(Keys(0))
+            Return CStr(key.GetValue("C"))
+        End Using
+    End Function
+
+    Private Function Shown(Of T As Form)(ByVal f As T) As T
+        forms.Add(f)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Find(Of T As Control)(ByVal f As Form, ByVal name As String) As T
+        Return CType(f.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>
+    ''' Runs action and answers every message box it shows with its default button; returns the
+    ''' texts of those boxes.
+    ''' </summary>
+    Private Shared Function Answering(ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                    Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    texts.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
+                    box.Close()
+                Next
+            End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Stop()
+            answer.Dispose()
+        End Try
+        Return texts
+    End Function
+
+    ' The program's database, opened through its own OleDb engine (stubs/OleDbConnection.vb).
+    Private Shared Function Connection() As DbConnection
+        Dim engine As Type = GetType(Common).Assembly.GetType("System.Data.OleDb.OleDbConnection", True)
+        Dim conn = CType(Activator.CreateInstance(engine, Common.strConnAgent), DbConnection)
+        conn.Open()
+        Return conn
+    End Function
+
+    Private Shared Function Command(ByVal conn As DbConnection, ByVal sql As String, ByVal values() As Object) As DbCommand
+        Dim cmd As DbCommand = conn.CreateCommand()
+        cmd.CommandText = sql
+        For Each v As Object In values
+            Dim p As DbParameter = cmd.CreateParameter()
+            p.Value = v
+            cmd.Parameters.Add(p)
+        Next
+        Return cmd
+    End Function
+
+    Private Shared Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Using conn = Connection(), cmd = Command(conn, sql, values), reader = cmd.ExecuteReader()
+            Dim table As New DataTable()
+            table.Load(reader)
+            Return table
+        End Using
+    End Function
+
+    Private Shared Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
+        Using conn = Connection(), cmd = Command(conn, sql, values)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+End Class
