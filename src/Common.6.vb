@@ -552,6 +552,12 @@ Partial Public Class Common
     Public Shared Sub DateChangeSystemFormate()
         Registry.CurrentUser.CreateSubKey("Control Panel\International").SetValue("sShortDate", "dd/MM/yyyy")
         Registry.CurrentUser.CreateSubKey("Control Panel\International").SetValue("sLongDate", "dd/MM/yyyy")
+        ' Where no date format is read from the registry (Mono), the program's own culture takes it.
+        Dim c As Globalization.CultureInfo = CType(Globalization.CultureInfo.CurrentCulture.Clone(), Globalization.CultureInfo)
+        c.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+        c.DateTimeFormat.LongDatePattern = "dd/MM/yyyy"
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = c
+        Threading.Thread.CurrentThread.CurrentCulture = c
 
     End Sub
 

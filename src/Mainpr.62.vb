@@ -308,26 +308,27 @@ repeatHBar1:
         Mainquery = Mainquery & "',"
         Mainquery = Mainquery & "0,"
 
-        ' Column 2, rows 1 to 3 hold the accident, term and CIR sums assured.
-        Mainquery = Mainquery & D1.Item(2, 1).Value & ","
-        Mainquery = Mainquery & D1.Item(2, 2).Value & ","
-        Mainquery = Mainquery & D1.Item(2, 3).Value & ","
+        ' Column 2, rows 1 to 3 hold the accident, term and CIR sums assured. Grid cells go in through
+        ' Val, so a cell the plan leaves blank is stored as 0 rather than leaving an empty value.
+        Mainquery = Mainquery & Val(D1.Item(2, 1).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(2, 2).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(2, 3).Value) & ","
 
         ' Columns 3 to 8 are yearly, half-yearly, quarterly, monthly ECS, monthly ordinary and
         ' single. Row 0 is the base plan.
-        Mainquery = Mainquery & D1.Item(3, 0).Value & ","
-        Mainquery = Mainquery & D1.Item(4, 0).Value & ","
-        Mainquery = Mainquery & D1.Item(5, 0).Value & ","
-        Mainquery = Mainquery & D1.Item(6, 0).Value & ","
-        Mainquery = Mainquery & D1.Item(7, 0).Value & ","
-        Mainquery = Mainquery & D1.Item(8, 0).Value & ","
+        Mainquery = Mainquery & Val(D1.Item(3, 0).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(4, 0).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(5, 0).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(6, 0).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(7, 0).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(8, 0).Value) & ","
 
         ' For plan 913, the first three accident premium slots hold the subsequent premium, the
         ' payment on death and the maturity amount instead.
         If txtPlanCode.Text <> "913" Then
-            Mainquery = Mainquery & D1.Item(3, 1).Value & ","
-            Mainquery = Mainquery & D1.Item(4, 1).Value & ","
-            Mainquery = Mainquery & D1.Item(5, 1).Value & ","
+            Mainquery = Mainquery & Val(D1.Item(3, 1).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(4, 1).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(5, 1).Value) & ","
         Else
 
             Mainquery = Mainquery & Val(txtSubsPrm.Text) & ","
@@ -335,35 +336,35 @@ repeatHBar1:
             Mainquery = Mainquery & Val(txtMatAmt.Text) & ","
         End If
 
-        Mainquery = Mainquery & D1.Item(6, 1).Value & ","
-        Mainquery = Mainquery & D1.Item(7, 1).Value & ","
-        Mainquery = Mainquery & D1.Item(8, 1).Value & ","
+        Mainquery = Mainquery & Val(D1.Item(6, 1).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(7, 1).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(8, 1).Value) & ","
 
 
         ' Row 2 holds the term rider and row 3 holds the CIR rider.
-        Mainquery = Mainquery & D1.Item(3, 2).Value & ","
-        Mainquery = Mainquery & D1.Item(4, 2).Value & ","
-        Mainquery = Mainquery & D1.Item(5, 2).Value & ","
-        Mainquery = Mainquery & D1.Item(6, 2).Value & ","
-        Mainquery = Mainquery & D1.Item(7, 2).Value & ","
-        Mainquery = Mainquery & D1.Item(8, 2).Value & ","
+        Mainquery = Mainquery & Val(D1.Item(3, 2).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(4, 2).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(5, 2).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(6, 2).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(7, 2).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(8, 2).Value) & ","
 
-        Mainquery = Mainquery & D1.Item(3, 3).Value & ","
-        Mainquery = Mainquery & D1.Item(4, 3).Value & ","
-        Mainquery = Mainquery & D1.Item(5, 3).Value & ","
-        Mainquery = Mainquery & D1.Item(6, 3).Value & ","
-        Mainquery = Mainquery & D1.Item(7, 3).Value & ","
-        Mainquery = Mainquery & D1.Item(8, 3).Value & ","
+        Mainquery = Mainquery & Val(D1.Item(3, 3).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(4, 3).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(5, 3).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(6, 3).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(7, 3).Value) & ","
+        Mainquery = Mainquery & Val(D1.Item(8, 3).Value) & ","
 
         ' Row 4 fills the CIRPWB columns for most plans. For plans 102, 41, 50, 184, 185 and 159
         ' it fills the CHLDPWB columns, and the other set is written as zeros. Both sets take only
         ' columns 3 to 7, with no single premium.
         If txtPlanCode.Text <> "102" And txtPlanCode.Text <> "41" And txtPlanCode.Text <> "50" And txtPlanCode.Text <> "184" And txtPlanCode.Text <> "185" And txtPlanCode.Text <> "159" Then
-            Mainquery = Mainquery & D1.Item(3, 4).Value & ","
-            Mainquery = Mainquery & D1.Item(4, 4).Value & ","
-            Mainquery = Mainquery & D1.Item(5, 4).Value & ","
-            Mainquery = Mainquery & D1.Item(6, 4).Value & ","
-            Mainquery = Mainquery & D1.Item(7, 4).Value & ","
+            Mainquery = Mainquery & Val(D1.Item(3, 4).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(4, 4).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(5, 4).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(6, 4).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(7, 4).Value) & ","
         Else
             Mainquery = Mainquery & 0 & ","
             Mainquery = Mainquery & 0 & ","
@@ -379,11 +380,11 @@ repeatHBar1:
             Mainquery = Mainquery & 0 & ","
             Mainquery = Mainquery & 0 & ",'"
         Else
-            Mainquery = Mainquery & D1.Item(3, 4).Value & ","
-            Mainquery = Mainquery & D1.Item(4, 4).Value & ","
-            Mainquery = Mainquery & D1.Item(5, 4).Value & ","
-            Mainquery = Mainquery & D1.Item(6, 4).Value & ","
-            Mainquery = Mainquery & D1.Item(7, 4).Value & ",'"
+            Mainquery = Mainquery & Val(D1.Item(3, 4).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(4, 4).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(5, 4).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(6, 4).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(7, 4).Value) & ",'"
         End If
 
 
@@ -567,12 +568,12 @@ repeatHBar1:
         ' Row 5 holds service tax. Its columns go in only when SerTax is checked, otherwise zeros
         ' go in. This value closes the VALUES list.
         If SerTax.Checked = True Then
-            Mainquery = Mainquery & D1.Item(3, 5).Value & ","
-            Mainquery = Mainquery & D1.Item(4, 5).Value & ","
-            Mainquery = Mainquery & D1.Item(5, 5).Value & ","
-            Mainquery = Mainquery & D1.Item(6, 5).Value & ","
-            Mainquery = Mainquery & D1.Item(7, 5).Value & ","
-            Mainquery = Mainquery & D1.Item(8, 5).Value & ")"
+            Mainquery = Mainquery & Val(D1.Item(3, 5).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(4, 5).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(5, 5).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(6, 5).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(7, 5).Value) & ","
+            Mainquery = Mainquery & Val(D1.Item(8, 5).Value) & ")"
         Else
             Mainquery = Mainquery & 0 & ","
             Mainquery = Mainquery & 0 & ","

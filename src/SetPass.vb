@@ -4,7 +4,8 @@ Public Class SetPass
     Dim Names As String = ""
     Dim r As Integer = 0
     Private Sub SetPass_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        ' Not while Exit itself closes the forms: Mono's Application.Exit would call itself again.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

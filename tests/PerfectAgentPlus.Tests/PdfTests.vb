@@ -5,9 +5,11 @@ Imports PdfSharp.Pdf.Content.Objects
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' PDF output: a report list written by Pdfpages and read back with PDFsharp's reader, and the
-''' rules of the font resolver the program sets at start.
+''' PDF output (H6): a report list written by Pdfpages and read back with PDFsharp's reader, the
+''' report viewer GeneratePresentationAllReport, and the rules of the font resolver the program
+''' sets at start.
 ''' </summary>
+<Collection("Forms")>
 Public Class PdfTests
 
     Public Sub New()
@@ -27,8 +29,8 @@ Public Class PdfTests
         Return s.ToString()
     End Function
 
-    <Fact>
-    Public Sub ReportListIsWrittenOnePagePer25RowsAndReadsBack()
+    ''' <summary>A closed-policy list of 30 policies, built as ClosedPolicy builds it.</summary>
+    Private Shared Function ClosedPolicyList() As PdfDocument
         Dim dg As New DataGridView()
         dg.AllowUserToAddRows = False
         dg.Columns.Add("PolicyNo", "Policy No.")
@@ -37,11 +39,14 @@ Public Class PdfTests
         For r As Integer = 1 To 30
             dg.Rows.Add("POL-" & r.ToString("000"), "Holder " & r, (r * 1000).ToString())
         Next
+        Return Perfect_Agent_Plus.Pdfpages.TestNew(dg, 30, 3, {0, 1, 2}, {50, 110, 300}, 70, 25, {"Policy No.", "Name", "Premium"},
+                                                   "Closed Policies", "( 01/04/2024 - 31/03/2025 )", {"", "Total:", "465000"})
+    End Function
 
-        Dim doc As PdfDocument = Perfect_Agent_Plus.Pdfpages.TestNew(dg, 30, 3, {0, 1, 2}, {50, 110, 300}, 70, 25, {"Policy No.", "Name", "Premium"},
-                                                  "Closed Policies", "( 01/04/2024 - 31/03/2025 )", {"", "Total:", "465000"})
+    <Fact>
+    Public Sub ReportListIsWrittenOnePagePer25RowsAndReadsBack()
         Dim path As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "PdfTests_ClosedPolicies.pdf")
-        doc.Save(path)
+        ClosedPolicyList().Save(path)
 
         Dim back As PdfDocument = PdfReader.Open(path, PdfDocumentOpenMode.Import)
         Assert.Equal(2, back.PageCount)
@@ -55,6 +60,25 @@ Public Class PdfTests
         Assert.DoesNotContain("POL-026", page1)
         Assert.Contains("POL-030", page2)
         Assert.Contains("30000", page2)
+        Assert.Contains("465000", page2)
+    End Sub
+
+    <Fact>
+    Public Sub ReportViewerSavesTheHandedOverListAndShowsIt()
+        Dim viewer As New GeneratePresentationAllReport()
+        Try
+            viewer.Heading = "Closed Policy"
+            viewer.myPDF = ClosedPolicyList()
+            viewer.Show()
+            Dim file As String = Application.StartupPath & "/ECircular/AllReport.pdf"
+            Assert.Equal(file, viewer.AxAcroPDF1.src)
+            Assert.Equal("Closed Policy", viewer.Text)
+            Assert.Equal(2, PdfReader.Open(file, PdfDocumentOpenMode.Import).PageCount)
+            ' Handed over once: the fields are cleared, so activating the viewer again saves nothing new.
+            Assert.Null(viewer.myPDF)
+        Finally
+            viewer.Close()
+        End Try
     End Sub
 
     <Fact>
@@ -65,7 +89,7 @@ Public Class PdfTests
         Assert.Contains(System.IO.Path.GetFileName(verdanaBold.FaceName), {"verdanab.ttf", "DejaVuSans-Bold.ttf"})
         Assert.Contains(System.IO.Path.GetFileName(arialBold.FaceName), {"arialbd.ttf", "LiberationSans-Bold.ttf"})
         Assert.False(verdanaBold.MustSimulateBold)
-        Assert.Equal(r.GetFont(arialBold.FaceName).Length, CInt(New System.IO.FileInfo(arialBold.FaceName).Length))
+        Assert.Equal(CInt(New System.IO.FileInfo(arialBold.FaceName).Length), r.GetFont(arialBold.FaceName).Length)
     End Sub
 
     <Fact>
@@ -80,7 +104,7 @@ Public Class PdfTests
         Dim dir As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "PdfTests_fonts")
         System.IO.Directory.CreateDirectory(dir)
         Try
-            ' Only the regular face is there: bold italic is drawn from it, slanted and thickened.
+            ' Only the regular face is there: bold italic is drawn from it, thickened and slanted.
             System.IO.File.Copy(New PdfFontResolver().ResolveTypeface("Verdana", False, False).FaceName, System.IO.Path.Combine(dir, "DejaVuSans.ttf"), True)
             PdfFontResolver.FontFolders = {dir}
             Dim r As New PdfFontResolver()

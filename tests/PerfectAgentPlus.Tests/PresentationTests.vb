@@ -11,6 +11,11 @@ Imports Perfect_Agent_Plus
 <Collection("Forms")>
 Public Class PresentationTests
 
+    Public Sub New()
+        ' The fonts for the PDF, as the program sets them at start.
+        PdfFontResolver.Register()
+    End Sub
+
     Private Shared ReadOnly Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     ''' <summary>Runs a private routine of a form, as its button would.</summary>
@@ -34,7 +39,7 @@ Public Class PresentationTests
         t.SetApartmentState(Threading.ApartmentState.STA)
         t.IsBackground = True
         t.Start()
-        If Not t.Join(TimeSpan.FromSeconds(120)) Then
+        If Not t.Join(TimeSpan.FromSeconds(60)) Then
             Throw New TimeoutException("The form did not finish (a message box waits for an answer).")
         End If
         If failure IsNot Nothing Then
@@ -63,20 +68,24 @@ Public Class PresentationTests
         End Try
     End Sub
 
-    ''' <summary>Mainpr (the default instance the modules use) filled for an endowment 14 proposal.</summary>
-    Private Shared Function Plan14Proposal(ByVal mode As String) As Mainpr
+    ''' <summary>Mainpr (the default instance the modules use) filled for an endowment (plan 103) proposal.</summary>
+    Private Shared Function Plan103Proposal(ByVal mode As String) As Mainpr
         Dim f As Mainpr = Perfect_Agent_Plus.My.MyProject.Forms.Mainpr
         m.SCType = "N"
+        ' Opened as from the Discontinued Plans menu: its Load lays out the premium grid D1.
+        f.Show()
         f.txtNameTitle1.Text = "Mr."
         f.txtLA.Text = "Ravi Kumar"
-        f.txtPlanCode.Text = "14"
+        f.txtPlanCode.Text = "103"
         Pick(f.ComboPolTerm, "20")
         Pick(f.ComboPPT, "20")
         Pick(f.ComboMode, mode)
         f.txtSA.Text = "100000"
         f.txtNBD.Text = "30"
         f.txtEntryAge.Text = "30"
-        f.txtDOC.Text = Today.ToString("dd/MM/yyyy")
+        ' A date picker gives its text once it has its window, as on the open form.
+        Dim docWindow As IntPtr = f.txtDOC.Handle
+        f.txtDOC.Value = Today
         f.txtBonusRate.Text = "40"
         f.RadioPrm.Checked = False
         f.RadioMat.Checked = False
@@ -85,31 +94,31 @@ Public Class PresentationTests
     End Function
 
     <Fact>
-    Public Sub Mainpr_Plan14Yearly_PremiumIsTabularRateLessLoadAndRebate()
+    Public Sub Mainpr_Plan103Yearly_PremiumIsTabularRateLessLoadAndRebate()
         OnFormThread(Sub()
-            Dim f As Mainpr = Plan14Proposal("Yearly")
+            Dim f As Mainpr = Plan103Proposal("Yearly")
             Invoke(f, "CalPremium")
             ' Tabular rate per 1000 SA, less 3 % for yearly mode and the rebate of 1 per 1000 for SA 55000-100000.
-            Dim rate As Double = TPrates.ah.TPratesNew("14", "20", "20", "30")
+            Dim rate As Double = TPrates.ah.TPratesNew("103", "20", "20", "30")
             Assert.True(rate > 0)
             Assert.Equal(Math.Round((rate - rate * 3 / 100 - 1) * 100000 / 1000), Val(f.txtPrm.Text))
                      End Sub)
     End Sub
 
     <Fact>
-    Public Sub Mainpr_Plan14HalfYearly_PremiumIsHalfOfTheRateLess1Point5Percent()
+    Public Sub Mainpr_Plan103HalfYearly_PremiumIsHalfOfTheRateLess1Point5Percent()
         OnFormThread(Sub()
-            Dim f As Mainpr = Plan14Proposal("Half-Yearly")
+            Dim f As Mainpr = Plan103Proposal("Half-Yearly")
             Invoke(f, "CalPremium")
-            Dim rate As Double = TPrates.ah.TPratesNew("14", "20", "20", "30")
+            Dim rate As Double = TPrates.ah.TPratesNew("103", "20", "20", "30")
             Assert.Equal(Math.Round((rate - rate * 1.5 / 100 - 1) * 100000 / 1000 / 2), Val(f.txtPrm.Text))
                      End Sub)
     End Sub
 
     <Fact>
-    Public Sub ShowReport_Plan14_WritesThePresentationPdfWithTheCashFlow()
+    Public Sub ShowReport_Plan103_WritesThePresentationPdfWithTheCashFlow()
         OnFormThread(Sub()
-            Dim f As Mainpr = Plan14Proposal("Yearly")
+            Dim f As Mainpr = Plan103Proposal("Yearly")
             Run("delete from InputToPresentation")
             ' Calculate, then the proposal row Show Report saves (SaveCot), then the cash flow and the PDF
             ' that the presentation form builds once its cover picture has loaded.
@@ -124,7 +133,7 @@ Public Class PresentationTests
             Invoke(g, "GenCashFlow", "0", "0", csrno)
             Invoke(g, "SummariseCashFlowSheet")
             System.IO.Directory.CreateDirectory(System.IO.Path.Combine(Application.StartupPath, "ECircular"))
-            Invoke(g, "showprentationInWeb", "14")
+            Invoke(g, "showprentationInWeb", "103")
 
             Dim pdf As String = System.IO.Path.Combine(Application.StartupPath, "ECircular", "sglplans.pdf")
             Assert.True(System.IO.File.Exists(pdf))
@@ -145,12 +154,14 @@ Public Class PresentationTests
     <Fact>
     Public Sub NewLSM_Plan14WithoutMaster_GivesLoanSurrenderAndMaturity()
         OnFormThread(Sub()
-            ' A 20-year endowment of 100000 from 10 years back, paid yearly up to date; rates the user fills.
-            Dim doc As Date = New Date(Today.Year - 10, 5, 15)
+            ' A 20-year endowment of 100000 started 10 years ago, paid yearly up to today; the rates the
+            ' user fills: the vested bonus of its start year (400 per 1000) and the SV factor at 10 years.
+            Dim doc As Date = Today.AddYears(-10)
+            Run("delete from bonusrates02 where Commyear=?", doc.Year)
+            Run("insert into bonusrates02 (BonusAmount, commmonth, Commyear, poltermfrom, poltermto, SAfrom, SAto) values (400, 'A', ?, 5, 50, 1000, 10000000)", doc.Year)
+            Run("insert into bonusrates02 (BonusAmount, commmonth, Commyear, poltermfrom, poltermto, SAfrom, SAto) values (400, 'J', ?, 5, 50, 1000, 10000000)", doc.Year)
             Run("delete from svtable where term=20")
             Run("insert into svtable (term, duration, svvalue) values (20, 10, 50)")
-            Run("delete from FAB_sach_2007 where polterm=20")
-            Run("insert into FAB_sach_2007 (FAB, polterm, safrom, sato) values (25, 20, 50000, 200000)")
 
             Dim f As New NewLSM()
             f.txtPolicyNumber.Text = "123456789"
@@ -158,24 +169,26 @@ Public Class PresentationTests
             f.cmbPolTerm.Text = "20"
             f.cmbPPT.Text = "20"
             f.txtSA.Text = "100000"
-            f.ComboMode.Text = "Yly"
+            f.ComboMode.Text = "Yearly"
             ' The form reads its date pickers as dd/MM/yyyy text (the short date the program sets at start).
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
             For Each picker As DateTimePicker In {f.DOCdate, f.FUPdate, f.TodayDate}
                 picker.Format = DateTimePickerFormat.Short
+                Dim pickerWindow As IntPtr = picker.Handle
             Next
             f.DOCdate.Value = doc
-            f.FUPdate.Value = New Date(Today.Year, 5, 15)
+            f.FUPdate.Value = Today
             f.TodayDate.Value = Today
             Invoke(f, "btnCal_Click", f, EventArgs.Empty)
 
-            Dim sv As Double = Val(f.txtSV.Text)
-            Dim lv As Double = Val(f.txtLV.Text)
-            Assert.True(sv > 0)
-            ' The loan is 90 % of the surrender value, rounded down to a multiple of 250.
-            Assert.Equal(sv * 0.9 - (sv * 0.9) Mod 250, lv, 0)
-            ' Maturity: SA + FAB (25 per 1000) + vested and future bonus.
-            Assert.True(Val(f.txtMatValue.Text) >= 100000 + 2500)
+            ' Vested bonus 400 per 1000; paid-up value = 10 of 20 years of SA plus the vested bonus.
+            Assert.Equal(40000.0, Val(f.txtVB.Text))
+            Assert.Equal(50000.0 + 40000.0, Val(f.txtPV.Text))
+            ' Surrender value = paid-up value x SV factor 50 %; loan = 90 % of it, down to a multiple of 250.
+            Assert.Equal(45000.0, Val(f.txtSV.Text))
+            Assert.Equal(40500.0 - 40500.0 Mod 250, Val(f.txtLV.Text))
+            ' Maturity: SA + FAB + vested bonus + bonus for the 10 years still to pay.
+            Assert.True(Val(f.txtMatValue.Text) >= 100000.0 + 40000.0)
                      End Sub)
     End Sub
 
