@@ -346,6 +346,8 @@ Partial Class NewBussines
         '
         'DTPFrom
         '
+        Me.DTPFrom.CustomFormat = "dd/MM/yyyy"
+        Me.DTPFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTPFrom.Location = New System.Drawing.Point(100, 19)
         Me.DTPFrom.Name = "DTPFrom"
         Me.DTPFrom.Size = New System.Drawing.Size(81, 20)
@@ -353,6 +355,8 @@ Partial Class NewBussines
         '
         'DTPTo
         '
+        Me.DTPTo.CustomFormat = "dd/MM/yyyy"
+        Me.DTPTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTPTo.Location = New System.Drawing.Point(100, 46)
         Me.DTPTo.Name = "DTPTo"
         Me.DTPTo.Size = New System.Drawing.Size(81, 20)

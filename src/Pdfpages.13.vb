@@ -92,7 +92,9 @@ Partial Module Pdfpages
         Dim DatTst1 As New DataGridView
 
         ' The cash-flow page is built from this grid, so it must be bound before AddPageCashFlow
-        ' runs.
+        ' runs. Its own (unbound) designer columns go first: binding adds the table's columns after
+        ' them, and DVColumn counts from the table's first column.
+        MoneyBackWithPension820.DataGridView1.Columns.Clear()
         MoneyBackWithPension820.DataGridView1.DataSource = dtInsured
 
         NewPDFReport.ac.AddPageCashFlow("asha", "30", "", "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, MoneyBackWithPension820.DataGridView1, document)

@@ -3,6 +3,58 @@ Imports Perfect_Agent_Plus.Common
 Partial Public Class PolicyCalender
     Inherits System.Windows.Forms.Form
 
+    Private Sub PolicyCalender_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim Con As New OleDbConnection(Module8.u.strConnAgent)
+        If Con.State = ConnectionState.Closed Then Con.Open()
+        Dim cmd As New OleDbCommand("select AgencyCode from AgencyMaster order by AgencySerial", Con)
+        Dim dr As OleDbDataReader = cmd.ExecuteReader
+        While dr.Read = True
+            ComboAgencyCode.Items.Add(dr.Item("AgencyCode"))
+        End While
+        dr.Close()
+        cmd.Dispose()
+        Con.Close()
+        Con.Dispose()
+        If ComboAgencyCode.Items.Count > 0 Then ComboAgencyCode.SelectedIndex = 0
+        RadioButton1.Checked = True
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        If RadioButton1.Checked = True Then btnShowAllPoliciesofSelectedCustomer.Text = "Show Family"
+        TotalFamily.Rows.Clear()
+        D3.Rows.Clear()
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+        If RadioButton2.Checked = True Then btnShowAllPoliciesofSelectedCustomer.Text = "Show Company"
+        TotalFamily.Rows.Clear()
+        D3.Rows.Clear()
+    End Sub
+
+    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+        If RadioButton3.Checked = True Then btnShowAllPoliciesofSelectedCustomer.Text = "Show Sub Agent"
+        TotalFamily.Rows.Clear()
+        D3.Rows.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' The calendar of the clicked family, company or sub-agent (row DR1 of TotalFamily, policies in
+    ''' D3) goes to the report viewer, whose Save button writes it out.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If D3.Rows.Count = 0 Then
+            MsgBox("No Polocies Found", MsgBoxStyle.Information, Module8.u.strCompany)
+            Exit Sub
+        End If
+        Dim document As New PdfSharp.Pdf.PdfDocument
+        NewPages1(document)
+        NewPages2(document)
+        saveFileName = "Premium Calender"
+        GeneratePresentationAllReport.b = "Premium Calender"
+        GeneratePresentationAllReport.a = document
+        GeneratePresentationAllReport.Show()
+    End Sub
+
     Private Sub btnShowAllPoliciesofSelectedCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowAllPoliciesofSelectedCustomer.Click
 
         D3.Rows.Clear()

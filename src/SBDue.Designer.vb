@@ -219,6 +219,8 @@ Partial Class SBDue
         '
         'DateFrom
         '
+        Me.DateFrom.CustomFormat = "dd/MM/yyyy"
+        Me.DateFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateFrom.Location = New System.Drawing.Point(75, 33)
         Me.DateFrom.Name = "DateFrom"
         Me.DateFrom.Size = New System.Drawing.Size(85, 20)
@@ -226,6 +228,8 @@ Partial Class SBDue
         '
         'DateTo
         '
+        Me.DateTo.CustomFormat = "dd/MM/yyyy"
+        Me.DateTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTo.Location = New System.Drawing.Point(235, 33)
         Me.DateTo.Name = "DateTo"
         Me.DateTo.Size = New System.Drawing.Size(85, 20)

@@ -164,6 +164,8 @@ Partial Class SearchPolicyInRange
         'DateFrom
         '
         Me.DateFrom.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DateFrom.CustomFormat = "dd/MM/yyyy"
+        Me.DateFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateFrom.Location = New System.Drawing.Point(126, 16)
         Me.DateFrom.Name = "DateFrom"
         Me.DateFrom.Size = New System.Drawing.Size(96, 21)
@@ -267,6 +269,8 @@ Partial Class SearchPolicyInRange
         '
         'DateTo
         '
+        Me.DateTo.CustomFormat = "dd/MM/yyyy"
+        Me.DateTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTo.Location = New System.Drawing.Point(126, 49)
         Me.DateTo.Name = "DateTo"
         Me.DateTo.Size = New System.Drawing.Size(96, 21)

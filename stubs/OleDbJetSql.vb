@@ -49,6 +49,10 @@ Namespace Global.System.Data.OleDb
             ' Text cut by a function compares without regard to case, as the column it came from.
             sql = Regex.Replace(sql, "\b(?:mid|left|ucase|trim|cstr)\s*" & Group, "($0 COLLATE NOCASE)", Ic)
 
+            ' Jet compares text with a number as numbers (mid(CusDOB,4,2)&mid(CusDOB,1,2) >= 1201); SQLite puts any
+            ' text above any number. A bare number compared is made NUMERIC, so the text it meets is read as a number.
+            sql = Regex.Replace(sql, "(?<=[=<>]\s*)-?\d+(?:\.\d+)?(?![\w.'""]|\s*[-+*/])|(?<![\w.'""]|[-+*/]\s*)\d+(?:\.\d+)?(?=\s*[=<>])", "CAST($0 AS NUMERIC)")
+
             ' Left( and IsNull( are SQLite keywords: quoted, they call the functions of AddFunctions.
             sql = Regex.Replace(sql, "\b(left|isnull)\s*\(", """$1""(", Ic)
 

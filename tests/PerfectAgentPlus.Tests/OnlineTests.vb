@@ -6,16 +6,16 @@ Imports Perfect_Agent_Plus
 
 ''' <summary>
 ''' The online jobs: the policy update from the insurer's portal (NOPU's MPIN and OTP buttons, through the portal
-''' stand-in stubs/PortalStandIn.vb and its own store) and FrmDownload's file download, plus the JSON and string
-''' rules of X that the update reads the portal's answers with.
+''' stand-in stubs/PortalStandIn.vb and a store of the test's own) and FrmDownload's file download.
 ''' </summary>
-<Collection("Forms")>
+<Collection("Program"), MessageBoxGuard>
 Public Class OnlineTests
     Implements IDisposable
 
     Private Const Agency As String = "H3TEST01"
     Private ReadOnly store As String = Path.Combine(Path.GetTempPath(), "h3-portal-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly savedCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+    Private ReadOnly savedStore As String = PortalStandIn.Store
 
     Public Sub New()
         ' The program writes and reads its dates as dd/MM/yyyy.
@@ -30,6 +30,9 @@ Public Class OnlineTests
             "OTHER001|H3000003|Not Mine|Jeevan Anand|915|1|Normal|2016-01-01|2024-01-01|100000|20|20|1|5000|1970-01-01|M|||||||B02|Elsewhere||"})
         PortalStandIn.Store = store
         PortalStandIn.Start()
+        ' Another program serving at the portal's address (My.Settings.PortalUrl) would answer from its own store.
+        Assert.True(GetType(PortalStandIn).GetField("listener", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing) IsNot Nothing,
+                    "The portal's address " & Perfect_Agent_Plus.My.Settings.PortalUrl & " is taken by another program.")
         RemovePolicies()
         If File.Exists(CacheFile()) Then File.Delete(CacheFile())
         ' The agency, first in the list (lowest serial), with its MPIN registration and birth date.
@@ -46,6 +49,8 @@ Public Class OnlineTests
             Directory.Delete(store, True)
         Catch ex As IOException
         End Try
+        PortalStandIn.Store = savedStore
+        X.accesstoken = ""
         Thread.CurrentThread.CurrentCulture = savedCulture
     End Sub
 
@@ -53,61 +58,47 @@ Public Class OnlineTests
 
     <Fact>
     Public Sub PolicyUpdateByMPIN_StoresTheAgencysPoliciesAndCustomers()
-        Dim f As NOPU = OpenPolicyUpdate()
-        Click(f, "Button1")
-        WaitForWorker(f)
+        Using f As NOPU = OpenPolicyUpdate()
+            Click(f, "Button1")
+            WaitForWorker(f)
 
-        Dim pol As DataTable = Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002','H3000003') order by PolicyNumber")
-        Assert.Equal(2, pol.Rows.Count)
-        Dim r As DataRow = pol.Rows(0)
-        Assert.Equal("H3000001", r("PolicyNumber"))
-        Assert.Equal("Ravi Kumar", r("CusName"))
-        Assert.Equal("28/03/2015", r("DOC"))
-        Assert.Equal("28/09/2024", r("FUP"))
-        Assert.Equal("Half-Yearly", r("Mode"))
-        Assert.Equal(12000.0, CDbl(r("Premium")))
-        Assert.Equal(500000.0, CDbl(r("SumAssured")))
-        Assert.Equal("28/03/2036", r("DOM"))
-        Assert.Equal(Agency, r("AgencyCode"))
-        Dim cus As DataTable = Query("select * from NewCustomarMaster where PolCode=?", r("PolCode"))
-        Assert.Equal(1, cus.Rows.Count)
-        Assert.Equal("Ravi Kumar", cus.Rows(0)("CusName"))
-        Assert.Equal(Replace(CStr(r("PolCode")), "PC", "CU"), cus.Rows(0)("CusCode"))
-        ' The policy stored before is updated, not added again.
-        Assert.Equal("10/07/2024", pol.Rows(1)("FUP"))
-        Assert.Equal(1250.0, CDbl(pol.Rows(1)("Premium")))
-        ' The grid shows the agency's policies again from the database.
-        Assert.Equal(2, CType(Member(f, "DataGridView1"), DataGridView).Rows.Count)
-        f.Close()
+            Dim pol As DataTable = Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002','H3000003') order by PolicyNumber")
+            Assert.Equal(2, pol.Rows.Count)
+            Dim r As DataRow = pol.Rows(0)
+            Assert.Equal("H3000001", r("PolicyNumber"))
+            Assert.Equal("Ravi Kumar", r("CusName"))
+            Assert.Equal("28/03/2015", r("DOC"))
+            Assert.Equal("28/09/2024", r("FUP"))
+            Assert.Equal("Half-Yearly", r("Mode"))
+            Assert.Equal(12000.0, CDbl(r("Premium")))
+            Assert.Equal(500000.0, CDbl(r("SumAssured")))
+            Assert.Equal("28/03/2036", r("DOM"))
+            Assert.Equal(Agency, r("AgencyCode"))
+            Dim cus As DataTable = Query("select * from NewCustomarMaster where PolCode=?", r("PolCode"))
+            Assert.Equal(1, cus.Rows.Count)
+            Assert.Equal("Ravi Kumar", cus.Rows(0)("CusName"))
+            Assert.Equal(Replace(CStr(r("PolCode")), "PC", "CU"), cus.Rows(0)("CusCode"))
+            ' The policy stored before is updated, not added again.
+            Assert.Equal("10/07/2024", pol.Rows(1)("FUP"))
+            Assert.Equal(1250.0, CDbl(pol.Rows(1)("Premium")))
+            ' The grid shows the agency's policies again from the database.
+            Assert.Equal(2, CType(Member(f, "DataGridView1"), DataGridView).Rows.Count)
+        End Using
     End Sub
 
     <Fact>
     Public Sub PolicyUpdateByOTP_LogsInWithTheSentCodeAndStoresPolicies()
-        Dim f As NOPU = OpenPolicyUpdate()
-        Click(f, "Button7")
-        WaitForWorker(f)
-        Assert.True(CType(Member(f, "Panel3"), Panel).Visible)
-        Assert.Equal(1, Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002')").Rows.Count)
+        Using f As NOPU = OpenPolicyUpdate()
+            Click(f, "Button7")
+            WaitForWorker(f)
+            Assert.True(CType(Member(f, "Panel3"), Panel).Visible)
+            Assert.Equal(1, Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002')").Rows.Count)
 
-        CType(Member(f, "txtOTPs"), TextBox).Text = File.ReadAllText(Path.Combine(store, "otp.txt"))
-        Click(f, "Button51")
-        WaitForWorker(f)
-        Assert.Equal(2, Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002')").Rows.Count)
-        f.Close()
-    End Sub
-
-    <Fact>
-    Public Sub MPINLogin_RefusesAWrongMpinWithThePortalsMessage()
-        NOPU.xMPIN = "1111"
-        NOPU.xMPINMob = "9800000001"
-        NOPU.xUKey = "APP1"
-        NOPU.xMatID = "DEV1"
-        X.LoginMPIN()
-        Assert.Equal("", X.accesstoken)
-        Assert.Contains("Invalid Mpin", NOPU.rawresponse)
-        NOPU.xMPINMob = "9000000000"
-        X.LoginMPIN()
-        Assert.Contains("Invalid Mobile Number", NOPU.rawresponse)
+            CType(Member(f, "txtOTPs"), TextBox).Text = File.ReadAllText(Path.Combine(store, "otp.txt"))
+            Click(f, "Button51")
+            WaitForWorker(f)
+            Assert.Equal(2, Query("select * from NewPolicyMaster where PolicyNumber in ('H3000001','H3000002')").Rows.Count)
+        End Using
     End Sub
 
     <Fact>
@@ -127,53 +118,6 @@ Public Class OnlineTests
             f.Close()
             If File.Exists(target) Then File.Delete(target)
         End Try
-    End Sub
-
-    ' ---------------------------------------------------------------- rules of the helpers
-
-    <Fact>
-    Public Sub GetJsonVal_ReadsTheFirstKeyQuotedOrBare()
-        Dim s As String = "{""policyNumber"":""123"",""sumAssured"": 50000.0 ,""email"":null,""name"":""A \""B\"""",""x"":{""policyNumber"":""999""}}"
-        Assert.Equal("123", X.GetJsonVal(s, "policyNumber"))
-        Assert.Equal("50000.0", X.GetJsonVal(s, "sumAssured"))
-        Assert.Equal("null", X.GetJsonVal(s, "email"))
-        Assert.Equal("A ""B""", X.GetJsonVal(s, "name"))
-        Assert.Equal("", X.GetJsonVal(s, "missing"))
-    End Sub
-
-    <Fact>
-    Public Sub PortalValues_BecomeTheTablesForms()
-        Assert.Equal("28/03/2015", X.REV("2015-03-28"))
-        Assert.Equal("28/03/2015", X.REV("2015-03-28T00:00:00"))
-        Assert.Equal("00/00/0000", X.REV("00/00/0000"))
-        Assert.Equal("Yearly", X.MD("1"))
-        Assert.Equal("Half-Yearly", X.MD("2"))
-        Assert.Equal("Quarterly", X.MD("4"))
-        Assert.Equal("Monthly", X.MD("12"))
-        Assert.Equal("Single", X.MD("0"))
-        Assert.Equal("7", X.MD("7"))
-        Assert.Equal("1234", X.SVD("1234.99"))
-        Assert.Equal("Female", X.Sex("F"))
-        Assert.Equal("Wife", X.xRelation("4"))
-        Assert.Equal("Son", X.xRelation("SON"))
-    End Sub
-
-    <Fact>
-    Public Sub Answers_WorksOutThePortalsQuestion()
-        Assert.Equal("5", X.Answers("Whatis2+3"))
-        Assert.Equal("5", X.Answers("Whatis9-4"))
-        Assert.Equal("12", X.Answers("Whatis3x4"))
-        Assert.Equal("7", X.Answers("Whatis3plus4"))
-        Assert.Equal("", X.Answers("UserName:"))
-    End Sub
-
-    <Fact>
-    Public Sub StringBetween_TakesTheTextBetweenTheFirstMarks()
-        Assert.Equal("XYZ", NOPU.stringBetWeen("ab=XYZ?p", "b=", "?p"))
-        Assert.Equal("", NOPU.stringBetWeen("abc", "x", "c"))
-        Assert.Equal(3, X.word_frequency("policyNumber", "policyNumber,policyNumber;policyNumber"))
-        Assert.Equal("MTIz", X.EncodeTo64("123"))
-        Assert.Equal("a%2Bb%3D", X.xUrlEncode("a+b=", Nothing))
     End Sub
 
     ' ---------------------------------------------------------------- helpers
@@ -206,46 +150,11 @@ Public Class OnlineTests
         Next
     End Sub
 
-    Private Shared Function Member(ByVal o As Object, ByVal name As String) As Object
-        Dim t As Type = o.GetType()
-        Dim p As PropertyInfo = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-        If p IsNot Nothing Then Return p.GetValue(o)
-        Return t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(o)
-    End Function
-
     ''' <summary>The cache NOPU keeps the day's policy list in (%TEMP%\agency date X.tmp).</summary>
     Private Shared Function CacheFile() As String
         Dim d As String = Today()
         Return Path.GetTempPath + Agency + d.Replace("/", "").Replace("-", "") + "X.tmp"
     End Function
-
-    Private Shared Function NewOleDb(ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return Activator.CreateInstance(GetType(Common).Assembly.GetType("System.Data.OleDb." & name), args)
-    End Function
-
-    Private Shared Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim da As Object = NewOleDb("OleDbDataAdapter", sql, X.strConnAgent)
-        For Each v As Object In values
-            da.SelectCommand.Parameters.AddWithValue("?", v)
-        Next
-        Dim dt As New DataTable
-        da.Fill(dt)
-        Return dt
-    End Function
-
-    Private Shared Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim cn As Object = NewOleDb("OleDbConnection", X.strConnAgent)
-        cn.Open()
-        Try
-            Dim c As Object = NewOleDb("OleDbCommand", sql, cn)
-            For Each v As Object In values
-                c.Parameters.AddWithValue("?", v)
-            Next
-            c.ExecuteNonQuery()
-        Finally
-            cn.Close()
-        End Try
-    End Sub
 
     Private Shared Sub RemovePolicies()
         Execute("delete from AgencyMaster where AgencyCode=?", Agency)

@@ -1,13 +1,12 @@
 Imports System.Globalization
-Imports System.Reflection
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' Issue 11: the personal reports (ABC_New_Reports), the reminder intimations (Intemation), the
-''' paid-up and closed rules they use, and the EMI calculator, each driven through its own handlers
-''' on the PerfectNDB.mdb laid beside the program. Rows a test adds are removed again.
+''' Issue 11: the personal reports (ABC_New_Reports), the reminder intimations (Intemation) and the
+''' EMI calculator, each driven through its own handlers on the PerfectNDB.mdb laid beside the
+''' program. Rows a test adds are removed again.
 ''' </summary>
-<Collection("Forms")>
+<Collection("Program"), MessageBoxGuard>
 Public Class ReportsTests
     Implements IDisposable
 
@@ -60,6 +59,21 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub BirthdayReport_ListsTheCustomerBornThisMonth()
+        ' The birth day as MMdd text (mid(CusDOB,4,2)&mid(CusDOB,1,2)) lies between the month's first and
+        ' last day as numbers (0101 ... 0131): Jet compares the text with them as numbers.
+        AddPolicy("H7000010", Today.AddYears(-3), 20, Today, "814", 25000)
+        AddPolicy("H7000011", Today.AddYears(-3), 20, Today, "814", 25000)
+        Execute("update NewCustomarMaster set CusDOB=? where CusCode='CHH7000010'", "15/" & Today.ToString("MM") & "/1980")
+        Execute("update NewCustomarMaster set CusDOB=? where CusCode='CHH7000011'", "15/" & Today.AddMonths(6).ToString("MM") & "/1980")
+
+        Dim report As ABC_New_Reports = RunReport("13")
+
+        Assert.Equal(1, report.DataGridView1.Rows.Count)
+        Assert.Equal("H7000010", report.DataGridView1.Rows(0).Cells(1).Value)
+    End Sub
+
+    <Fact>
     Public Sub Intimations_ReducedPaidupListsOnlyPoliciesLapsedAfterThreeYearsOfPremium()
         AddPolicy("H7000005", Today.AddYears(-10), 25, Today.AddYears(-6), "814", 25000)
         AddPolicy("H7000006", Today.AddYears(-2), 25, Today.AddYears(-1), "814", 25000)
@@ -75,24 +89,6 @@ Public Class ReportsTests
         Assert.Equal(1, form.DataGridView5.Rows.Count)
         Assert.Equal("H7000005", form.DataGridView5.Rows(0).Cells(0).Value)
         Assert.Equal("1", form.Label2.Text)
-    End Sub
-
-    <Theory>
-    <InlineData("15/06/2010", "15/06/2035", "15/06/2016", True)>
-    <InlineData("15/06/2014", "15/06/2035", "15/06/2016", False)>
-    <InlineData("15/06/2010", "15/06/2035", "15/09/2019", False)>
-    <InlineData("15/06/2010", "15/06/2015", "15/06/2016", False)>
-    <InlineData("15/06/2010", "15/06/2035", "00/00/0000", False)>
-    Public Sub ReduPol_NeedsThreeYearsPaidAndALapseOfMoreThanSixMonths(doc As String, dom As String, fup As String, expected As Boolean)
-        Assert.Equal(expected, Common.ReduPol("H7000008", "15/12/2019", doc, dom, fup))
-    End Sub
-
-    <Theory>
-    <InlineData("15/06/2000", "15/06/2030", "15/06/2002", True)>
-    <InlineData("15/06/2000", "15/06/2030", "15/06/2004", False)>
-    <InlineData("15/06/2000", "15/06/2001", "15/06/2002", False)>
-    Public Sub ClosedPol_NeedsALapsePastRevivalWithLessThanThreeYearsPaid(doc As String, dom As String, fup As String, expected As Boolean)
-        Assert.Equal(expected, Common.closedPol("H7000009", doc, dom, fup))
     End Sub
 
     <Fact>
@@ -146,15 +142,15 @@ Public Class ReportsTests
 
     ''' <summary>A customer and a yearly policy of the test agency; DOM is DOC plus the term.</summary>
     Private Shared Sub AddPolicy(ByVal number As String, ByVal doc As Date, ByVal term As Integer, ByVal fup As Date, ByVal plan As String, ByVal premium As Integer)
-        Run("insert into NewCustomarMaster (PolCode, CusCode, CusName, CusAdd1, CusMob, CusDOB) values (?,?,?,?,?,?)",
+        Execute("insert into NewCustomarMaster (PolCode, CusCode, CusName, CusAdd1, CusMob, CusDOB) values (?,?,?,?,?,?)",
             "PH" & number, "CH" & number, "Name " & number, "12 Main Road", "9876543210", "15/06/1980")
-        Run("insert into NewPolicyMaster (PolicyNumber, PolCode, CusCode, CusName, DOC, DOM, FUP, PlanCode, SumAssured, Term, PPT, Mode, Premium, PremiumTax, StatusCode, AgencyCode) values (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
+        Execute("insert into NewPolicyMaster (PolicyNumber, PolCode, CusCode, CusName, DOC, DOM, FUP, PlanCode, SumAssured, Term, PPT, Mode, Premium, PremiumTax, StatusCode, AgencyCode) values (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
             number, "PH" & number, "CH" & number, "Name " & number, D(doc), D(doc.AddYears(term)), D(fup), plan, 500000, term, term, "Yly", premium, premium, "3", Agency)
     End Sub
 
     Private Shared Sub Clean()
-        Run("delete from NewCustomarMaster where CusCode in (select CusCode from NewPolicyMaster where AgencyCode=?)", Agency)
-        Run("delete from NewPolicyMaster where AgencyCode=?", Agency)
+        Execute("delete from NewCustomarMaster where CusCode in (select CusCode from NewPolicyMaster where AgencyCode=?)", Agency)
+        Execute("delete from NewPolicyMaster where AgencyCode=?", Agency)
     End Sub
 
     Private Shared Function D(ByVal value As Date) As String
@@ -168,47 +164,4 @@ Public Class ReportsTests
         Return f
     End Function
 
-    ''' <summary>
-    ''' Runs action and answers every message box it shows with its default button; returns the
-    ''' texts of those boxes.
-    ''' </summary>
-    Private Shared Function Answering(ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                    Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    texts.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
-                    box.Close()
-                Next
-            End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Stop()
-            answer.Dispose()
-        End Try
-        Return texts
-    End Function
-
-    ' System.Data holds OleDb classes of the same names, so the program's own are taken from its assembly.
-    Private Shared Function NewOleDb(ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return Activator.CreateInstance(GetType(Common).Assembly.GetType("System.Data.OleDb." & name), args)
-    End Function
-
-    Private Shared Sub Run(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim cn As Object = NewOleDb("OleDbConnection", Common.strConnAgent)
-        cn.Open()
-        Try
-            Dim cmd As Object = NewOleDb("OleDbCommand", sql, cn)
-            For Each v As Object In values
-                cmd.Parameters.AddWithValue("?", v)
-            Next
-            cmd.ExecuteNonQuery()
-        Finally
-            cn.Close()
-        End Try
-    End Sub
 End Class

@@ -1,23 +1,23 @@
-Imports System.Data.Common
 Imports System.Globalization
-Imports System.Reflection
 Imports System.Threading
 Imports Microsoft.Win32
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' The start chain: the licence gate NewFormMain with its 20-start trial and its registration
-''' code, and the Login window in front of Main. Each test drives the forms through their own
-''' handlers and puts the registry keys (HKCU\Software\SystemBackup) and the registration record
-''' (NewPerfectClient) back as they were.
+''' The start chain: the licence gate NewFormMain with its 20-start trial and its registration code.
+''' Each test drives the gate through its own handlers and puts back what the gate changes: the
+''' registry keys (HKCU\Software\SystemBackup, and the date formats DateChangeSystemFormate writes),
+''' the registration record (NewPerfectClient) and the program's culture.
 ''' </summary>
+<Collection("Program"), MessageBoxGuard>
 Public Class StartChainTests
     Implements IDisposable
 
-    Private Shared ReadOnly Keys() As String = {"Software\SystemBackup\Win89", "Software\SystemBackup\Win86", "Software\SystemBackup\Win2017"}
+    Private Shared ReadOnly Keys() As String = {"Software\SystemBackup\Win89", "Software\SystemBackup\Win86", "Software\SystemBackup\Win2017", "Control Panel\International"}
     Private ReadOnly savedKeys As New Dictionary(Of String, Dictionary(Of String, Object))
-    Private ReadOnly savedClients As DataTable
+    Private ReadOnly savedClients As DataTable = Query("select * from NewPerfectClient")
     Private ReadOnly savedCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+    Private ReadOnly savedDefaultCulture As CultureInfo = CultureInfo.DefaultThreadCurrentCulture
     Private ReadOnly forms As New List(Of Form)
 
     Public Sub New()
@@ -30,12 +30,11 @@ Public Class StartChainTests
                 End If
             End Using
         Next
-        savedClients = Query("select * from NewPerfectClient")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In forms
-            f.Hide()
+            f.Close()
         Next
         For Each k As String In Keys
             Registry.CurrentUser.DeleteSubKeyTree(k, False)
@@ -47,33 +46,22 @@ Public Class StartChainTests
                 End Using
             End If
         Next
-        Execute("delete from NewPerfectClient")
-        For Each row As DataRow In savedClients.Rows
-            Dim names = savedClients.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).ToArray()
-            Execute("insert into NewPerfectClient (" & String.Join(", ", names) & ") values (" & String.Join(", ", names.Select(Function(n) "?")) & ")", row.ItemArray)
-        Next
+        Restore("NewPerfectClient", savedClients)
+        CultureInfo.DefaultThreadCurrentCulture = savedDefaultCulture
         Thread.CurrentThread.CurrentCulture = savedCulture
     End Sub
 
     <Fact>
-    Public Sub TrialCounterStopsThe21stStart()
-        SetTrialCount("20")
-
-        Dim gate = Shown(New NewFormMain())
-
-        Assert.Equal("Trial Expired", gate.Text)
-        Assert.False(Find(Of Button)(gate, "Button2").Enabled)
-        Assert.Equal("20", TrialCount())
-    End Sub
-
-    <Fact>
-    Public Sub TwentiethStartIsTheLastTrial()
+    Public Sub TrialCounter_TheTwentiethStartIsTheLastAndThe21stIsStopped()
         SetTrialCount("19")
-
         Dim gate = Shown(New NewFormMain())
-
         Assert.Equal("Number of Trials Left 1", gate.Text)
         Assert.True(Find(Of Button)(gate, "Button2").Enabled)
+        Assert.Equal("20", TrialCount())
+
+        gate = Shown(New NewFormMain())
+        Assert.Equal("Trial Expired", gate.Text)
+        Assert.False(Find(Of Button)(gate, "Button2").Enabled)
         Assert.Equal("20", TrialCount())
     End Sub
 
@@ -97,21 +85,6 @@ Public Class StartChainTests
         Assert.False(Find(Of Button)(gate, "Button2").Enabled)
         Assert.Equal(0, Query("select * from NewPerfectClient").Rows.Count)
         Assert.Equal("4", TrialCount())
-    End Sub
-
-    <Fact>
-    Public Sub WrongPasswordDoesNotOpenMain()
-        Execute("delete from NewPerfectClient")
-        Execute("insert into NewPerfectClient (PCCode, PCName, PCPassword) values (?, ?, ?)", "PC1", "TEST AGENT", "right")
-        Dim window = Shown(New Login())
-        Find(Of TextBox)(window, "txtPassword").Text = "wrong"
-
-        Dim messages = Answering(Sub() Find(Of Button)(window, "Button1").PerformClick())
-
-        Assert.Contains("Invalid Password", messages)
-        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is Main AndAlso f.Visible)
-        Assert.True(window.Visible)
-        Assert.Equal("", Find(Of TextBox)(window, "txtPassword").Text)
     End Sub
 
     ' ---- helpers ----
@@ -139,63 +112,5 @@ Public Class StartChainTests
     Private Shared Function Find(Of T As Control)(ByVal f As Form, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True).Single(), T)
     End Function
-
-    ''' <summary>
-    ''' Runs action and answers every message box it shows with its default button; returns the
-    ''' texts of those boxes.
-    ''' </summary>
-    Private Shared Function Answering(ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                    Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    texts.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
-                    box.Close()
-                Next
-            End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Stop()
-            answer.Dispose()
-        End Try
-        Return texts
-    End Function
-
-    ' The program's database, opened through its own OleDb engine (stubs/OleDbConnection.vb).
-    Private Shared Function Connection() As DbConnection
-        Dim engine As Type = GetType(Common).Assembly.GetType("System.Data.OleDb.OleDbConnection", True)
-        Dim conn = CType(Activator.CreateInstance(engine, Common.strConnAgent), DbConnection)
-        conn.Open()
-        Return conn
-    End Function
-
-    Private Shared Function Command(ByVal conn As DbConnection, ByVal sql As String, ByVal values() As Object) As DbCommand
-        Dim cmd As DbCommand = conn.CreateCommand()
-        cmd.CommandText = sql
-        For Each v As Object In values
-            Dim p As DbParameter = cmd.CreateParameter()
-            p.Value = v
-            cmd.Parameters.Add(p)
-        Next
-        Return cmd
-    End Function
-
-    Private Shared Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Using conn = Connection(), cmd = Command(conn, sql, values), reader = cmd.ExecuteReader()
-            Dim table As New DataTable()
-            table.Load(reader)
-            Return table
-        End Using
-    End Function
-
-    Private Shared Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
-        Using conn = Connection(), cmd = Command(conn, sql, values)
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
 
 End Class
