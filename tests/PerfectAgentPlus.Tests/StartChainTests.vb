@@ -4,8 +4,9 @@ Imports Microsoft.Win32
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' The start chain: the licence gate NewFormMain with its 20-start trial and its registration code.
-''' Each test drives the gate through its own handlers and puts back what the gate changes: the
+''' The start chain: the licence gate NewFormMain with its 20-start trial and its registration code,
+''' and the Login window in front of Main.
+''' Each test drives the forms through their own handlers and puts back what they change: the
 ''' registry keys (HKCU\Software\SystemBackup, and the date formats DateChangeSystemFormate writes),
 ''' the registration record (NewPerfectClient) and the program's culture.
 ''' </summary>
@@ -34,7 +35,8 @@ Public Class StartChainTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In forms
-            f.Close()
+            ' Closing Login ends the application (Login_FormClosing), so it is only put away.
+            If TypeOf f Is Login Then f.Dispose() Else f.Close()
         Next
         For Each k As String In Keys
             Registry.CurrentUser.DeleteSubKeyTree(k, False)
@@ -85,6 +87,21 @@ Public Class StartChainTests
         Assert.False(Find(Of Button)(gate, "Button2").Enabled)
         Assert.Equal(0, Query("select * from NewPerfectClient").Rows.Count)
         Assert.Equal("4", TrialCount())
+    End Sub
+
+    <Fact>
+    Public Sub WrongPasswordDoesNotOpenMain()
+        Execute("delete from NewPerfectClient")
+        Execute("insert into NewPerfectClient (PCCode, PCName, PCPassword) values (?, ?, ?)", "PC1", "TEST AGENT", "right")
+        Dim window = Shown(New Login())
+        Find(Of TextBox)(window, "txtPassword").Text = "wrong"
+
+        Dim messages = Answering(Sub() Find(Of Button)(window, "Button1").PerformClick())
+
+        Assert.Contains("Invalid Password", messages)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is Main)
+        Assert.True(window.Visible)
+        Assert.Equal("", Find(Of TextBox)(window, "txtPassword").Text)
     End Sub
 
     ' ---- helpers ----
