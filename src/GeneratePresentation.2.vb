@@ -53,6 +53,9 @@ Partial Public Class GeneratePresentation
 
     Private Sub btnSendEmail_Click(sender As Object, e As EventArgs) Handles btnSendEmail.Click
         If n.InternetConnection = True Then
+            ' The sender (agentprofile) and the customer's address (customernameandaddress) are read here.
+            GetAgentProfile()
+            CollectNameAndAddress(m.CSRNO)
             Dim MAIL As String
             Dim attachmentPath As String = Path.GetFullPath("C:/BRISATEC/temp/" & m.CSRNO & ".pdf")
             Dim objSMTP As SmtpClient = New SmtpClient

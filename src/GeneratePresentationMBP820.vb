@@ -67,7 +67,7 @@ Public Class GeneratePresentationMBP820
 
         ' The entries are positional: 13 values with two fixed literals. Adding or moving a field
         ' shifts every later entry.
-        Dim PolArray() As String = {"920", Duratio, PolicyTerm, "Yly", IntLifeAss, LifeAss, InitSumAss, InitTotalPrem, FinalSumAss, SumAssAge78, InitSurrVal, InitLoanVal, MatVal}
+        Dim PolArray() As String = {"1920", Duratio, PolicyTerm, "Yly", IntLifeAss, LifeAss, InitSumAss, InitTotalPrem, FinalSumAss, SumAssAge78, InitSurrVal, InitLoanVal, MatVal}
 
         AddPageCoverCP820(GDComboAgencyCode.Text, PolArray, OutputFile)
 

@@ -66,7 +66,7 @@ Public Class GeneratePresentationMBP821
         Dim Bn2 As String = DataGridView2(5, 1).Value.ToString
         Dim nbn As String = DataGridView2(9, DataGridView2.RowCount - 1).Value.ToString
         ' The first and fourth entries are fixed text. The rest are the values read above.
-        Dim Covers() As String = {"921", sum, totnap, "Yly", term, plan, snt1, snt2, snt3, maxbn, Bn1, Bn2, nbn}
+        Dim Covers() As String = {"1921", sum, totnap, "Yly", term, plan, snt1, snt2, snt3, maxbn, Bn1, Bn2, nbn}
         NewPDFReport.ac.AddPageCoverCP821(GDComboAgencyCode.Text, Covers, doc)
 
         ' The index array has one more entry than the letter string has characters, and index 0

@@ -5,8 +5,10 @@ Module Module2
         'Parmameter ///////////////////////////////////////////////////////////////////////////////////////////////
         Shared Function InternetConnection() As Boolean
             ' Runs synchronously, so the calling thread waits until a response arrives or the
-            ' request times out.
-            Dim request As WebRequest = WebRequest.Create("http://www.google.com/")
+            ' request times out. The web host asked is the vendor's site, the setting RegistrationServer
+            ' (here the stand-in on this machine, started as HTML starts it).
+            RegistrationServerStandIn.Start()
+            Dim request As WebRequest = WebRequest.Create(My.Settings.RegistrationServer)
 
             ' Any exception, including DNS failure or an HTTP error status, counts as no
             ' connection.

@@ -380,6 +380,8 @@ Partial Class NewLSM
         '
         'FUPdate
         '
+        Me.FUPdate.CustomFormat = "dd/MM/yyyy"
+        Me.FUPdate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.FUPdate.Location = New System.Drawing.Point(297, 351)
         Me.FUPdate.Name = "FUPdate"
         Me.FUPdate.Size = New System.Drawing.Size(93, 20)
@@ -397,6 +399,8 @@ Partial Class NewLSM
         '
         'DOCdate
         '
+        Me.DOCdate.CustomFormat = "dd/MM/yyyy"
+        Me.DOCdate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DOCdate.Location = New System.Drawing.Point(98, 351)
         Me.DOCdate.Name = "DOCdate"
         Me.DOCdate.Size = New System.Drawing.Size(93, 20)
@@ -404,6 +408,8 @@ Partial Class NewLSM
         '
         'TodayDate
         '
+        Me.TodayDate.CustomFormat = "dd/MM/yyyy"
+        Me.TodayDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.TodayDate.Location = New System.Drawing.Point(576, 274)
         Me.TodayDate.Name = "TodayDate"
         Me.TodayDate.Size = New System.Drawing.Size(93, 20)
@@ -411,6 +417,8 @@ Partial Class NewLSM
         '
         'DOBdate
         '
+        Me.DOBdate.CustomFormat = "dd/MM/yyyy"
+        Me.DOBdate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DOBdate.Location = New System.Drawing.Point(395, 387)
         Me.DOBdate.Name = "DOBdate"
         Me.DOBdate.Size = New System.Drawing.Size(93, 20)

@@ -108,7 +108,7 @@ Partial Public Class PremiumCalculation
                                                 End If
                                                 ' For plan 14, accident benefit is unticked below
                                                 ' entry age 18 before the rider is read.
-                                                If pmPLANCODE.Text = "14" Or pmPLANCODE.Text = "014 then" Then
+                                                If pmPLANCODE.Text = "14" Or pmPLANCODE.Text = "014" Then
                                                     If Val(EntryAge.Text) < 18 Then
                                                         cbAB.Checked = False
                                                     End If

@@ -58,7 +58,7 @@ Partial Public Class ShowMoneyBackRevivals
         myReader.Read()
 
         ' Column 4 of the grid holds the customer code used as PolCode in the customer query.
-        CustomerCode = CType(DGV.Item(4, rowNumber).Value, Integer)
+        CustomerCode = CType(DGV.Item(4, rowNumber).Value, String)
 
         txtPolicyNo.Text = CType(myReader.Item("PolicyNumber"), String)
         ' DOC and FUP text are expected with the day at characters 1-2, the month at 4-5 and the
@@ -254,7 +254,7 @@ top:    If doloop Or Not doloop2 Then
                         myConnection.Close()
 
                         'Second query to obtain Customer Information.
-                        strQuery = " select * from NewCustomarMaster where PolCode =" & CustomerCode
+                        strQuery = " select * from NewCustomarMaster where PolCode =?"
 
                         If myConnection.State = ConnectionState.Closed Then
                             myConnection.Open()
@@ -264,6 +264,7 @@ top:    If doloop Or Not doloop2 Then
                         Dim myCommand1 As OleDbCommand
 
                         myCommand1 = New OleDbCommand(strQuery, myConnection)
+                        myCommand1.Parameters.AddWithValue("?", CustomerCode)
                         myReader1 = myCommand1.ExecuteReader()
 
                         ' With no customer row for CustomerCode, nothing is inserted and the

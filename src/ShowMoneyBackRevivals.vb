@@ -33,7 +33,7 @@ Partial Public Class ShowMoneyBackRevivals
     ''' </summary>
     Dim dd2, mm2, yyyy2, modevalue As Integer
     Dim mode As String
-    Dim CustomerCode As Integer
+    Dim CustomerCode As String
 
     ''' <summary>
     ''' InitializeComponent must run before any control field is used; until then every WithEvents

@@ -58,7 +58,7 @@ Public Class inputtoPresentationNEW_EP
         rdr1 = cmd1.ExecuteReader()
 
         While True
-            If rdr1("premiummode") = "M-ORD" Then
+            If rdr1.Read Then
                 If rdr1.HasRows Then
                     If rdr1("premiummode") <> "M-ECS" Then
                         D1.Item(0, i).Value = rdr1("Plancode") & "-" & rdr1("PolicyTerm") & "-" & rdr1("PremiumTerm")

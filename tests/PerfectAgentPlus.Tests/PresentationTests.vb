@@ -4,24 +4,30 @@ Imports Perfect_Agent_Plus
 
 ''' <summary>
 ''' The discontinued-plan calculator (Mainpr), the presentation engine it feeds (GeneratePresentation,
-''' Pdfpages.SingleFile) and the loan / surrender / maturity calculator (NewLSM), each driven through
-''' the forms' own routines on the PerfectNDB.mdb laid beside the program. The tables the tests fill
-''' and the forms' default instances they use are put back afterwards.
+''' Pdfpages.SingleFile) with its Send Email button, and the loan / surrender / maturity calculator
+''' (NewLSM), each driven through the forms' own routines on the PerfectNDB.mdb laid beside the program.
+''' The tables, files, fields of m and default form instances the tests touch are put back afterwards.
 ''' </summary>
 <Collection("Program"), MessageBoxGuard>
 Public Class PresentationTests
     Implements IDisposable
 
-    Private Shared ReadOnly Tables() As String = {"inputtoPresentation", "bonusrates02", "svtable"}
+    Private Shared ReadOnly Tables() As String = {"inputtoPresentation", "bonusrates02", "svtable", "CashFlowSheet",
+        "cashflowsheetSUMMARY", "cashflowsheetTOTALS", "cashflowsheetULIP", "CashFlowSheetVARLIFE", "packagecompocombos",
+        "graphtable", "singledoublepresentations", "NewImageLocations", "AgencyMaster", "AgentProfile", "customernameandaddress"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
-    Private ReadOnly savedCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-    Private ReadOnly savedSCType As String = m.SCType
-    Private ReadOnly savedTaxSlab = m.TaxSlabSaved
-    Private ReadOnly savedMultiBit As String = m.MultiBit
+    Private ReadOnly savedFields As New Dictionary(Of Reflection.FieldInfo, Object)
+    Private ReadOnly savedContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+    Private ReadOnly files As New Dictionary(Of String, Byte())
+    Private ReadOnly folders As New List(Of String)
 
     Public Sub New()
         For Each t As String In Tables
             saved(t) = Query("select * from " & t)
+        Next
+        ' Calculate and Show Report set many of m's fields (SglSA, CSRNO, PSRNo1, MultiBit, TaxSlabSaved ...).
+        For Each field As Reflection.FieldInfo In GetType(m).GetFields(Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+            If Not field.IsLiteral AndAlso Not field.IsInitOnly Then savedFields(field) = field.GetValue(Nothing)
         Next
     End Sub
 
@@ -30,15 +36,44 @@ Public Class PresentationTests
             .Mainpr = Nothing
             .GeneratePresentation = Nothing
             .MoneyBackWithPension820 = Nothing
+            .DataGrid = Nothing
         End With
+        Threading.SynchronizationContext.SetSynchronizationContext(savedContext)
+        For Each file In files
+            If file.Value IsNot Nothing Then
+                System.IO.File.WriteAllBytes(file.Key, file.Value)
+            ElseIf System.IO.File.Exists(file.Key) Then
+                System.IO.File.Delete(file.Key)
+            End If
+        Next
+        For Each made As String In folders
+            If System.IO.Directory.Exists(made) Then System.IO.Directory.Delete(made, True)
+        Next
         For Each t As String In Tables
             Restore(t, saved(t))
         Next
-        m.SCType = savedSCType
-        m.TaxSlabSaved = savedTaxSlab
-        m.MultiBit = savedMultiBit
-        Threading.Thread.CurrentThread.CurrentCulture = savedCulture
+        For Each field In savedFields
+            field.Key.SetValue(Nothing, field.Value)
+        Next
     End Sub
+
+    ''' <summary>Puts the file back as it is now (or removes it) when the test ends.</summary>
+    Private Sub Keep(ByVal path As String)
+        files(path) = If(System.IO.File.Exists(path), System.IO.File.ReadAllBytes(path), Nothing)
+    End Sub
+
+    ''' <summary>The folder beside the program, made if absent and then removed when the test ends.</summary>
+    Private Function Folder(ByVal ParamArray names() As String) As String
+        Dim path As String = Application.StartupPath
+        For Each name As String In names
+            path = System.IO.Path.Combine(path, name)
+            If Not System.IO.Directory.Exists(path) Then
+                If folders.Count = 0 OrElse Not path.StartsWith(folders.Last()) Then folders.Add(path)
+                System.IO.Directory.CreateDirectory(path)
+            End If
+        Next
+        Return path
+    End Function
 
     ''' <summary>Chooses value in a drop-down list, as the user picks it.</summary>
     Private Shared Sub Pick(ByVal combo As ComboBox, ByVal value As String)
@@ -88,34 +123,65 @@ Public Class PresentationTests
 
     <Fact>
     Public Sub ShowReport_Plan103_WritesThePresentationPdfWithTheCashFlow()
-        Dim f As Mainpr = Plan103Proposal("Yearly")
+        ' What an installed copy holds for a presentation: the agency that makes it and the logo LogoSet stored.
+        Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencyAdd01, AgencyStreetCol, AgencyCity, AgencyPinCode, AgencyMobileNumber, AgencyEmailId, AgencySerial) values (?,?,?,?,?,?,?,?,?)",
+                "M2AG", "M2 Agency", "1 Road", "Colony", "Pune", "411001", "9800000000", "m2@agency.example", -917)
+        Execute("delete from NewImageLocations")
+        Execute("insert into NewImageLocations (imgCode, img1) values ('IC1', ?)", "M2Logo.png")
+        Dim logo As String = System.IO.Path.Combine(Folder("Images", "Cover", "Perfect"), "M2Logo.png")
+        Keep(logo)
+        Using picture As New System.Drawing.Bitmap(130, 75)
+            picture.Save(logo, System.Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim pdf As String = System.IO.Path.Combine(Folder("ECircular"), "sglplans.pdf")
+        Keep(pdf)
+        System.IO.File.Delete(pdf)
         Execute("delete from InputToPresentation")
-        ' Calculate, then what Show Report does first (SinglDelete empties the cash-flow tables, SaveCot
-        ' saves the proposal row), then the cash flow and the PDF that the presentation form builds once
-        ' its cover picture has loaded.
-        Invoke(f, "CalPremium")
-        Invoke(f, "SinglDelete")
-        Invoke(f, "SaveCot")
-        Dim csrno As Integer = CInt(Val(f.txtLA01CSRNO.Text))
-        m.TaxSlabSaved = 30
-        m.MultiBit = "N"
-        Dim g As GeneratePresentation = Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation
-        g.PicCover.Image = New System.Drawing.Bitmap(735, 917)
-        g.logos.Image = New System.Drawing.Bitmap(130, 75)
-        Invoke(g, "GenCashFlow", "0", "0", csrno)
-        Invoke(g, "SummariseCashFlowSheet")
-        System.IO.Directory.CreateDirectory(System.IO.Path.Combine(Application.StartupPath, "ECircular"))
-        Invoke(g, "showprentationInWeb", "103")
+        ' The presentation form builds the cash flow and the PDF when its logo has loaded, an event that
+        ' the program's message loop hands back to the form's thread.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
 
-        Dim pdf As String = System.IO.Path.Combine(Application.StartupPath, "ECircular", "sglplans.pdf")
+        Dim f As Mainpr = Plan103Proposal("Yearly")
+        f.btnCalculate.PerformClick()
+        ' Show Report (Button4) is hidden in the form's designer; its handler runs as its click would.
+        Invoke(f, "Button4_Click", f.Button4, EventArgs.Empty)
+        Dim started As Date = Now
+        Do Until System.IO.File.Exists(pdf) OrElse (Now - started).TotalSeconds > 20
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+
         Dim back As PdfDocument = PdfReader.Open(pdf, PdfDocumentOpenMode.Import)
         Assert.True(back.PageCount >= 2)
-
         ' The maturity row of the endowment: SA + 20 years' bonus at 40 per 1000 (+ FAB, none in an empty table).
         Dim summary As DataTable = Query("select xSBMatAmount, xAnnualisedPremium from cashflowsheetSUMMARY")
         Assert.Equal(21, summary.Rows.Count)
         Assert.Equal(100000 + 40 * 100000 * 20 / 1000, CDbl(summary.Rows(20)("xSBMatAmount")))
         Assert.Equal(Val(f.txtPrm.Text), CDbl(summary.Rows(0)("xAnnualisedPremium")))
+    End Sub
+
+    <Fact>
+    Public Sub SendEmail_MailsThePresentationNoteFromTheAgentToTheCustomer()
+        m.CSRNO = 99917
+        Execute("delete from AgentProfile")
+        Execute("insert into AgentProfile (AgntFirstName, AgntlastName, AgntEmail) values (?,?,?)", "Asha", "Rao", "asha.rao@agency.example")
+        Execute("insert into customernameandaddress (xcsrno, CSRNameTitle, CSRName, CSRadd, CSRMobileno, CSRemailid) values (?,?,?,?,?,?)",
+                99917, "Mr.", "Ravi Kumar", "1 Road", "9800000001", "ravi.kumar@client.example")
+        Dim mailFolder As String = Folder("SentMail")
+        Dim before As New HashSet(Of String)(System.IO.Directory.GetFiles(mailFolder))
+
+        Dim said As List(Of String)
+        Using g As New GeneratePresentation()
+            said = Answering(Sub() Invoke(g, "btnSendEmail_Click", g.btnSendEmail, EventArgs.Empty))
+        End Using
+
+        Assert.Equal({"Mail has been sent!"}, said)
+        Dim sent As String = System.IO.Directory.GetFiles(mailFolder).Single(Function(x) Not before.Contains(x))
+        Keep(sent)
+        Dim mail As String = System.IO.File.ReadAllText(sent)
+        Assert.Contains("From: asha.rao@agency.example", mail)
+        Assert.Contains("To: ravi.kumar@client.example", mail)
+        Assert.Contains("Subject: Daltenor Designer Plan Illustration", mail)
     End Sub
 
     <Fact>
@@ -136,10 +202,8 @@ Public Class PresentationTests
             f.cmbPPT.Text = "20"
             f.txtSA.Text = "100000"
             f.ComboMode.Text = "Yearly"
-            ' The form reads its date pickers as dd/MM/yyyy text (the short date the program sets at start).
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+            ' The form reads its date pickers as dd/MM/yyyy text; a picker gives its text once it has its window.
             For Each picker As DateTimePicker In {f.DOCdate, f.FUPdate, f.TodayDate}
-                picker.Format = DateTimePickerFormat.Short
                 Dim pickerWindow As IntPtr = picker.Handle
             Next
             f.DOCdate.Value = doc
