@@ -428,6 +428,7 @@ Partial Public Class Main
         Timer4.Start()
         Timer5.Start()
         ShwCustomerName()
+        PolicyMasterOld()
 
         NewKey()
 

@@ -1602,5 +1602,7 @@ INSERT INTO StatusCodes (StatusCode, StatusType) VALUES
     (91, 'Life Assd Married in Jeevan Sukanya'),
     (92, 'Surgical Claim in Asha Deep'),
     (93, 'Payment of death claim after maturity');
+-- the company of the policies (POLICY_MASTER.6.vb ComboCompany.Text = "LIC")
+INSERT INTO CompanyNames (CompanyName) VALUES ('LIC');
 -- the name titles of the forms' title lists
 INSERT INTO titlenames (TitleName) VALUES ('Mr.'), ('Mrs.'), ('Miss.'), ('Mast.'), ('Shri '), ('Smt.'), ('Doc.');

@@ -286,8 +286,8 @@ top:    If doloop Or Not doloop2 Then
                             ' example, FUP 3/2022 with 4 quarterly premiums gives 4*3 + 3 +
                             ' 2022*12 = 24279, which is year 2023 and month 3.
                             tempMM = (Val(txtPremiumCount.Text) * modevalue) + Val(txtFUPmm.Text) + (Val(txtFUPyyyy.Text) * 12)
-                            tempYY = Int(tempMM / 12)
-                            tempMM = tempMM Mod 12
+                            tempYY = Int((tempMM - 1) / 12)
+                            tempMM = (tempMM - 1) Mod 12 + 1
 
                             Dim tempMM2, tempYY2 As Integer
                             tempMM2 = 0 : tempYY2 = 0

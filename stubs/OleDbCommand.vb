@@ -59,6 +59,7 @@ Namespace Global.System.Data.OleDb
             If Connection Is Nothing OrElse Connection.State <> ConnectionState.Open Then
                 Throw New InvalidOperationException("The command requires an open and available Connection. The connection's current state is closed.")
             End If
+            If String.IsNullOrEmpty(CommandText) Then Throw New OleDbException("Command text was not set for the command object.")
             Dim cmd As New SQLiteCommand(OleDbJetSql.ToSQLite(CommandText, Connection.Engine), Connection.Engine)
             For Each p As OleDbParameter In params
                 cmd.Parameters.Add(New SQLiteParameter() With {.Value = p.Value})

@@ -2,9 +2,10 @@ Imports System.Globalization
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' Issue 11: the personal reports (ABC_New_Reports), the reminder intimations (Intemation) and the
-''' EMI calculator, each driven through its own handlers on the PerfectNDB.mdb laid beside the
-''' program. Rows a test adds are removed again.
+''' Issue 11: the personal reports (ABC_New_Reports), the reminder intimations (Intemation), the
+''' listings (policy register by range, business performance, paid-up, money-back revivals, SB due,
+''' closed policies) and the EMI calculator, each driven through its own handlers on the
+''' PerfectNDB.mdb laid beside the program. Rows a test adds are removed again.
 ''' </summary>
 <Collection("Program"), MessageBoxGuard>
 Public Class ReportsTests
@@ -128,6 +129,129 @@ Public Class ReportsTests
         Assert.Equal("100000", rows(11)(5))
     End Sub
 
+    <Fact>
+    Public Sub PolicyRegisterByRange_ListsThisMonthsPoliciesInDocOrderAndSavesThePdf()
+        AddAgency()
+        AddPolicy("H7000021", Today, 20, Today.AddYears(1), "814", 30000)
+        AddPolicy("H7000020", New Date(Today.Year, Today.Month, 1), 20, Today.AddYears(1), "936", 20000)
+        AddPolicy("H7000022", Today.AddYears(-1), 20, Today, "814", 25000)
+        Dim f As SearchPolicyInRange = Shown(New SearchPolicyInRange)
+        f.ComboAgencyCode.SelectedItem = Agency
+
+        Assert.Empty(Answering(Sub() f.btnSearch.PerformClick()))
+
+        Dim rows = f.DV.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        Assert.Equal({"H7000020", "H7000021"}, rows.Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.Equal("936.20.20", CStr(rows(0).Cells(5).Value))
+        Assert.Equal("2", f.txtNoOfPolicies.Text)
+        Assert.Equal("50000", f.txtPremium.Text)
+        Assert.Equal("1000000", f.txtSumAssured.Text)
+
+        ' "Save" writes the register where the save dialog points.
+        Dim pdf As String = IO.Path.Combine(IO.Path.GetTempPath(), "H7Register.pdf")
+        If IO.File.Exists(pdf) Then IO.File.Delete(pdf)
+        f.namewise.Checked = True
+        Dim said = SavingTo(pdf, Sub() f.Button2.PerformClick())
+        Assert.Equal({"File Has Been Successfully Saved..."}, said)
+        Dim back = PdfSharp.Pdf.IO.PdfReader.Open(pdf, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+        Assert.Equal(1, back.PageCount)
+        IO.File.Delete(pdf)
+    End Sub
+
+    <Fact>
+    Public Sub BusinessPerformance_CountsEachFinancialYearsPoliciesAndSumAssuredBands()
+        AddAgency()
+        AddPolicy("H7000030", New Date(2022, 5, 15), 20, Today, "814", 10000)
+        AddPolicy("H7000031", New Date(2023, 2, 10), 20, Today, "814", 12000)
+        AddPolicy("H7000032", New Date(2023, 6, 1), 20, Today, "814", 15000)
+        Execute("update NewPolicyMaster set SumAssured=1500000 where PolicyNumber='H7000032'")
+        Dim f As Performance = Shown(New Performance)
+        f.GDComboAgencyCode.SelectedItem = Agency
+        f.ComboBox1.Text = "New Business"
+
+        f.btnShow.PerformClick()
+
+        ' Newest year first: 2023-24 holds one policy, 2022-23 the two of May 2022 and February 2023.
+        Assert.Equal({"2023-2024", "2022-2023"}, f.DV1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.Equal("1", CStr(f.DV1(1, 0).Value))
+        Assert.Equal("15000", CStr(f.DV1(2, 0).Value))
+        Assert.Equal("2", CStr(f.DV1(1, 1).Value))
+        Assert.Equal("1000000", CStr(f.DV1(3, 1).Value))
+
+        f.ComboBox1.Text = "Sum Assured"
+        f.btnShow.PerformClick()
+        Assert.Equal("1000001 and Above", f.DV1.Columns(4).HeaderText)
+        Assert.Equal({"0", "0", "0", "1"}, Enumerable.Range(1, 4).Select(Function(c) CStr(f.DV1(c, 0).Value)))
+        Assert.Equal({"0", "2", "0", "0"}, Enumerable.Range(1, 4).Select(Function(c) CStr(f.DV1(c, 1).Value)))
+    End Sub
+
+    <Fact>
+    Public Sub PaidupPolicies_ListsOnlyPoliciesLapsedAfterThreeYearsOfPremium()
+        AddAgency()
+        AddPolicy("H7000040", Today.AddYears(-10), 25, Today.AddYears(-6), "814", 25000)
+        AddPolicy("H7000041", Today.AddYears(-2), 25, Today.AddYears(-1), "814", 25000)
+        AddPolicy("H7000042", Today.AddYears(-5), 25, Today.AddMonths(-2), "814", 25000)
+        Dim f As PaidupPolicy = Shown(New PaidupPolicy)
+        f.GDComboAgencyCode.SelectedItem = Agency
+
+        Assert.Empty(Answering(Sub() f.btnGenerateDues.PerformClick()))
+
+        Assert.Equal({"H7000040"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.Equal("9876543210", CStr(f.DataGridView1(8, 0).Value))
+        Assert.Equal("1", f.txtPolicies.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MoneyBackRevivals_ListsTheLapsed821WhoseSurvivalBenefitFellDueAndItsDues()
+        AddPolicy("H7000050", Today.AddYears(-6), 20, Today.AddYears(-2), "821", 20000)
+        AddPolicy("H7000051", Today.AddYears(-6), 20, Today.AddMonths(-1), "821", 20000)
+        Execute("update NewPolicyMaster set Mode='Yearly' where AgencyCode=?", Agency)
+        Execute("update NewCustomarMaster set CusTitale='Mr.', CusAdd2='Camp', CusAdd3='Pune', CusPIN='411001' where CusCode='CHH7000050'")
+        Dim f As ShowMoneyBackRevivals = Shown(New ShowMoneyBackRevivals)
+
+        Dim said = Answering(Sub() f.btnCreateFile.PerformClick())
+
+        Assert.Equal({"SB Revivals Cases=1"}, said)
+        Assert.Equal("H7000050", CStr(f.DGV(1, 0).Value))
+        ' Three yearly premiums are due (two years back, last year, this year); the 821 pays 15 % of
+        ' the sum assured at five years; the dues run to the month after the last premium due.
+        Dim row = Query("select MBRNameTitle, MBRPincode, MBRPrmCount1, MBROSPrmAmt1, MBRSBDue1, MBRduetoMM1, MBRduetoYYYY1 from MoneyBackRevivalTable where MBRPolicyno='H7000050'").Rows(0)
+        Assert.Equal({"Mr.", "411001", "3", "60000", "75000", CStr(Today.Month), CStr(Today.Year + 1)}, row.ItemArray.Select(Function(v) CStr(v)))
+    End Sub
+
+    <Fact>
+    Public Sub SurvivalBenefitDueList_ListsThe820PolicyWhoseFifthYearFallsThisMonth()
+        AddAgency()
+        AddPolicy("H7000060", Today.AddYears(-5), 20, Today.AddMonths(1), "820", 20000)
+        AddPolicy("H7000061", Today.AddYears(-4), 20, Today.AddMonths(1), "820", 20000)
+        Dim f As SBDue = Shown(New SBDue)
+        f.GDComboAgencyCode.SelectedItem = Agency
+
+        Assert.Empty(Answering(Sub() f.btnGenerateSB.PerformClick()))
+
+        Dim rows = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        Assert.Single(rows)
+        Assert.Contains(rows(0).Cells.Cast(Of DataGridViewCell)(), Function(c) CStr(c.Value) = "H7000060")
+        Assert.Equal("1", f.txtPolicies.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ClosedPolicies_ListsTheClosedAndThoseLapsedBeyondRevivalWithoutThreeYearsPremium()
+        AddAgency()
+        AddPolicy("H7000070", Today.AddYears(-12), 25, Today.AddYears(-11), "814", 25000)
+        AddPolicy("H7000071", Today.AddYears(-3), 25, Today.AddYears(1), "814", 25000)
+        AddPolicy("H7000072", Today.AddYears(-12), 25, Today.AddYears(-6), "814", 25000)
+        AddPolicy("H7000073", Today.AddYears(-2), 25, Today.AddMonths(-1), "814", 25000)
+        Execute("update NewPolicyMaster set StatusCode='1' where PolicyNumber='H7000071'")
+        Dim f As ClosedPolicy = Shown(New ClosedPolicy)
+        f.GDComboAgencyCode.SelectedItem = Agency
+
+        Assert.Empty(Answering(Sub() f.Button1.PerformClick()))
+
+        Assert.Equal({"H7000070", "H7000071"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.Equal("2", f.txtNoOfPolicies.Text)
+    End Sub
+
     ' ---- helpers ----
 
     Private Function RunReport(ByVal reportType As String) As ABC_New_Reports
@@ -148,7 +272,46 @@ Public Class ReportsTests
             number, "PH" & number, "CH" & number, "Name " & number, D(doc), D(doc.AddYears(term)), D(fup), plan, 500000, term, term, "Yly", premium, premium, "3", Agency)
     End Sub
 
+    Private Shared Sub AddAgency()
+        Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencySerial) values (?,?,?)", Agency, "H7 Agent", 0)
+    End Sub
+
+    ''' <summary>
+    ''' Runs action; types the file path into the save dialog it opens (Mono's dialog: its file-name box
+    ''' and Save button) and answers the message boxes, whose texts it returns.
+    ''' </summary>
+    Private Shared Function SavingTo(ByVal path As String, ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                    If box.GetType().Name = "DialogForm" Then
+                        Dim all As New List(Of Control)
+                        Dim walk As Action(Of Control) = Sub(c)
+                                                            all.Add(c)
+                                                            For Each child As Control In c.Controls : walk(child) : Next
+                                                        End Sub
+                        walk(box)
+                        all.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                        all.OfType(Of Button)().Single(Function(b) b.Text = "Save").PerformClick()
+                    Else
+                        texts.Add(MessageBoxGuardAttribute.TextOf(box))
+                        box.Close()
+                    End If
+                Next
+            End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Dispose()
+        End Try
+        Return texts
+    End Function
+
     Private Shared Sub Clean()
+        Execute("delete from AgencyMaster where AgencyCode=?", Agency)
         Execute("delete from NewCustomarMaster where CusCode in (select CusCode from NewPolicyMaster where AgencyCode=?)", Agency)
         Execute("delete from NewPolicyMaster where AgencyCode=?", Agency)
     End Sub

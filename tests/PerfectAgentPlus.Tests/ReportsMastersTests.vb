@@ -1,0 +1,369 @@
+Imports System.Globalization
+Imports Perfect_Agent_Plus
+
+''' <summary>
+''' Issue 11, master data and imports: each master saves through its own Save handler and the saved
+''' row is then read by the form that uses it (POLICY_MASTER through olddata into the personal
+''' reports, AgentMaster into the reports' agency list, BranchMaster into POLICY_MASTER, frmFamily
+''' into the premium calendar); the password forms SetPass and ReFreshMain; the two imports.
+''' The tables, files and default form instances the tests touch are put back afterwards.
+''' </summary>
+<Collection("Program"), MessageBoxGuard>
+Public Class ReportsMastersTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Tables() As String = {"AgencyMaster", "WebRro", "BranchMaster", "CompanyNames", "NewFamilyMaster",
+        "CustomerMaster", "PolicyMaster", "PolicymasterCOPY", "FamilyMaster", "NewPolicyMaster", "NewCustomarMaster", "NewPerfectClient", "TempPolMaster"}
+    Private ReadOnly saved As New Dictionary(Of String, DataTable)
+    Private ReadOnly savedCulture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+    Private ReadOnly forms As New List(Of Form)
+    Private ReadOnly files As New Dictionary(Of String, Byte())
+
+    Public Sub New()
+        ' The program sets the user's short and long date formats to dd/MM/yyyy (Common.DateChangeSystemFormate).
+        Dim culture As CultureInfo = CType(New CultureInfo("en-GB").Clone(), CultureInfo)
+        culture.DateTimeFormat.LongDatePattern = "dd/MM/yyyy"
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+        For Each t As String In Tables
+            saved(t) = Query("select * from " & t)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In forms
+            ' AgentMaster hides Main's panel and SetPass ends the program when they close, so they are only put away.
+            If TypeOf f Is AgentMaster OrElse TypeOf f Is SetPass Then f.Dispose() Else If Not f.IsDisposed Then f.Close()
+        Next
+        With Perfect_Agent_Plus.My.MyProject.Forms
+            .CustomerMaster = Nothing
+            .POLICY_MASTER = Nothing
+            .Form1 = Nothing
+            .olddata = Nothing
+        End With
+        For Each file In files
+            If file.Value IsNot Nothing Then
+                System.IO.File.WriteAllBytes(file.Key, file.Value)
+            ElseIf System.IO.File.Exists(file.Key) Then
+                System.IO.File.Delete(file.Key)
+            End If
+        Next
+        For Each t As String In Tables
+            Restore(t, saved(t))
+        Next
+        Threading.Thread.CurrentThread.CurrentCulture = savedCulture
+    End Sub
+
+    <Fact>
+    Public Sub PolicyMaster_SavedPolicyOfACustomerMasterCustomerIsListedInThePolicyRegister()
+        ' The customer, through CustomerMaster2.
+        Dim customers = Shown(New CustomerMaster2())
+        customers.ComboNameTitle.Text = "Mr."
+        customers.ComboMF.Text = "Male"
+        customers.ComboMUM.Text = "Unmarried"
+        customers.ComboReligion.Text = "Hindu"
+        customers.txtName.Text = "R2 HOLDER"
+        customers.txtAdd01.Text = "7 PARK ROAD"
+        customers.txtColonyName.Text = "GANDHI NAGAR"
+        customers.txtCity.Text = "PUNE"
+        customers.txtPinCode.Text = "411001"
+        customers.DTPDOB.Value = New Date(1980, 6, 15)
+        Assert.Empty(Answering(Sub() customers.btnSave.PerformClick()))
+        Dim code As String = CStr(Query("select CustomerCode from CustomerMaster where CustomerName='R2 HOLDER'").Rows(0)(0))
+
+        ' The policy, through POLICY_MASTER: the customer is picked by name, DOC stays today.
+        Dim master As POLICY_MASTER = Perfect_Agent_Plus.My.MyProject.Forms.POLICY_MASTER
+        Shown(master)
+        master.txtPMCustomerName.Text = "R2 HO"
+        Invoke(master, "txtPMCustomerName_KeyUp", master.txtPMCustomerName, New KeyEventArgs(Keys.O))
+        Assert.Equal(1, master.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+        master.DataGridView1.CurrentCell = master.DataGridView1(0, 0)
+        Invoke(master, "DataGridView1_CellClick", master.DataGridView1, New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal(code, master.txtPMCustomerCode.Text)
+        master.txtPolicyNumber.Text = "R2000001"
+        master.txtPlanCode.Text = "814"
+        master.txtSA.Text = "500000"
+        master.txtPolTerm.Text = "20"
+        master.txtPrmTerm.Text = "20"
+        master.ComboMode.Text = "Yearly"
+        master.txtFUPMM.Text = CStr(Today.Month)
+        master.txtFUPyyyy.Text = CStr(Today.Year + 1)
+        master.txtTotalModalPremium.Text = "26000"
+        master.ComboStatusCode.Text = "21-In force policy"
+        master.ComboAgencyCode.Text = "R2AG"
+        Assert.Equal({"Record Save successfully...."}, Answering(Sub() master.btnSAVE.PerformClick()))
+
+        ' olddata moves the policy with its customer's address into the new tables.
+        Dim mover As olddata = Perfect_Agent_Plus.My.MyProject.Forms.olddata
+        mover.Show()
+        Application.DoEvents()
+        Assert.Equal(0, Query("select * from PolicyMaster").Rows.Count)
+
+        Dim report As New ABC_New_Reports
+        report.ReportType = "6"
+        Shown(report)
+        report.GDComboAgencyCode.Text = "R2AG"
+        Assert.Empty(Answering(Sub() report.Button3.PerformClick()))
+        Assert.Equal(1, report.DataGridView1.Rows.Count)
+        Assert.Equal("R2000001", report.DataGridView1.Rows(0).Cells(1).Value)
+        Assert.Equal("R2 HOLDER", report.DataGridView1.Rows(0).Cells(2).Value)
+        Assert.Equal("814 20 20", report.DataGridView1.Rows(0).Cells(4).Value)
+        Assert.Equal(Today.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), report.DataGridView1.Rows(0).Cells(5).Value)
+        Assert.Equal("Address : 7 PARK ROAD,GANDHI NAGAR,PUNE PIN-411001", report.PDFArray(0)(13))
+    End Sub
+
+    <Fact>
+    Public Sub AgentMaster_SavedAgencyIsOfferedByTheReportsAndTheEmptyCodeIsRefused()
+        Dim f = Shown(New AgentMaster())
+        Assert.Contains("Agency Code should not blank.", Answering(Sub() f.btnSave.PerformClick()))
+
+        f.txtAgencyCode.Text = "R2AGT"
+        f.txtName.Text = "RAM AGENT"
+        f.txtAdd01.Text = "1 MAIN ROAD"
+        f.txtColonyName.Text = "SHIVAJI NAGAR"
+        f.txtCity.Text = "PUNE"
+        f.txtPinCode.Text = "411005"
+        f.txtMobileNo.Text = "9800000001"
+        Assert.Equal({"Record Inserted Successfully.."}, Answering(Sub() f.btnSave.PerformClick()))
+
+        Dim row = Query("select AgencyName, AgencyMobileNumber, AgencyEmailid, AgencyReligion from AgencyMaster where AgencyCode='R2AGT'").Rows(0)
+        Assert.Equal("RAM AGENT", row(0))
+        Assert.Equal("9800000001", row(1))
+        Assert.Equal("0", row(2))
+        Assert.Equal("Senior Business Associate", row(3))
+        Assert.Equal("N", Query("select TotalPolStatus from WebRro where AgencyCode='R2AGT'").Rows(0)(0))
+        Assert.Contains(f.DataGridView1.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(0).Value) = "R2AGT")
+
+        Dim report As New ABC_New_Reports
+        report.ReportType = "1"
+        Shown(report)
+        Assert.Contains("R2AGT", report.GDComboAgencyCode.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+    End Sub
+
+    <Fact>
+    Public Sub BranchMaster_SavedBranchIsOfferedByThePolicyMaster()
+        Execute("delete from CompanyNames")
+        Execute("insert into CompanyNames (CompanyName) values ('LIC')")
+        Dim f = Shown(New BranchMaster())
+        f.txtBranchCode.Text = "R2B1"
+        f.txtBranchName.Text = "PUNE CITY"
+        f.txtName.Text = "SHAH"
+        f.txtCity.Text = "PUNE"
+        Assert.Equal({"Record Saved Successfully....."}, Answering(Sub() f.btnSave.PerformClick()))
+
+        Dim row = Query("select BranchName, BranchCompanyName, BranchManagerNametitle, BranchPinCode from BranchMaster where BranchCode='R2B1'").Rows(0)
+        Assert.Equal("PUNE CITY", row(0))
+        Assert.Equal("LIC", row(1))
+        Assert.Equal("Mr.", row(2))
+        Assert.Equal("0", row(3))
+
+        Dim master As POLICY_MASTER = Perfect_Agent_Plus.My.MyProject.Forms.POLICY_MASTER
+        Shown(master)
+        Assert.Contains("R2B1", master.ComboBRANCHCODE.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+    End Sub
+
+    <Fact>
+    Public Sub FamilyMaster_SavedFamilyUnderTheNextCodeIsChartedByThePremiumCalendar()
+        Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencySerial) values (?,?,?)", "R2AG", "R2 Agent", 0)
+        Dim f = Shown(New frmFamily())
+        Dim code As String = f.txtFamilyCode.Text
+        Assert.StartsWith("FA", code)
+        f.txtName.Text = "R2 FAMILY"
+        f.txtAdd01.Text = "9 HILL ROAD"
+        f.txtColonyName.Text = "KOTHRUD"
+        f.txtCity.Text = "PUNE"
+        f.txtMobileNo.Text = "9800000002"
+        Assert.Equal({"Record has been Saved Successfully.. "}, Answering(Sub() f.btnSave.PerformClick()))
+        Assert.Equal("R2 FAMILY", Query("select FamilyName from NewFamilyMaster where FamilyCode=?", code).Rows(0)(0))
+
+        Execute("insert into NewPolicyMaster (PolicyNumber, CusName, CusFamilyCode, PlanCode, Term, PPT, DOC, FUP, SumAssured, Mode, Premium, StatusCode, AgencyCode) values (?,?,?,?,?,?,?,?,?,?,?,?,?)",
+                "R2FAM001", "R2 HOLDER", code, "814", 20, 20, "15/08/2020", "15/08/2024", 500000, "Yly", 25000, "3", "R2AG")
+        Dim calendar = Shown(New PolicyCalender())
+        calendar.ComboAgencyCode.SelectedItem = "R2AG"
+        calendar.btnShowAllPoliciesofSelectedCustomer.PerformClick()
+        Dim family = calendar.TotalFamily.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = code)
+        Assert.Equal("R2 FAMILY", CStr(family.Cells(1).Value))
+        Assert.Equal("9800000002", CStr(family.Cells(5).Value))
+        Assert.Equal("1", CStr(family.Cells(8).Value))
+    End Sub
+
+    <Fact>
+    Public Sub SetPass_WrongOldPasswordIsRefusedAndTheRightOneSetsTheNewPassword()
+        Execute("delete from NewPerfectClient")
+        Execute("insert into NewPerfectClient (PCCode, PCName, PCPassword) values (?, ?, ?)", "PC1", "R2 AGENT", "old")
+        Dim f = Shown(New SetPass())
+        f.S1.Text = "wrong" : f.S2.Text = "new1" : f.S3.Text = "new1"
+        Assert.Equal({"Invalid Old Password"}, Answering(Sub() f.Button3.PerformClick()))
+        Assert.Equal("old", Query("select PCPassword from NewPerfectClient").Rows(0)(0))
+
+        f.S1.Text = "old" : f.S3.Text = "new2"
+        Assert.Equal({"Confirm Password is Not Same.."}, Answering(Sub() f.Button3.PerformClick()))
+
+        f.S3.Text = "new1"
+        Assert.Equal({"Password Updated.."}, Answering(Sub() f.Button3.PerformClick()))
+        Assert.Equal("new1", Query("select PCPassword from NewPerfectClient").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAllData_WrongPasswordKeepsTheAgencysPoliciesAndTheRightOneDeletesThem()
+        Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencySerial) values (?,?,?)", "R2AG", "R2 Agent", 0)
+        Execute("insert into NewCustomarMaster (CusCode, PolCode, CusName) values (?,?,?)", "CUR2001", "PCR2001", "R2 HOLDER")
+        Execute("insert into NewPolicyMaster (PolicyNumber, PolCode, CusCode, CusName, AgencyCode) values (?,?,?,?,?)", "R2DEL001", "PCR2001", "CUR2001", "R2 HOLDER", "R2AG")
+        Execute("insert into NewPolicyMaster (PolicyNumber, PolCode, CusCode, CusName, AgencyCode) values (?,?,?,?,?)", "R2KEEP01", "PCR2002", "CUR2002", "R2 OTHER", "R2OTHER")
+        Dim f = Shown(New ReFreshMain())
+        f.GDComboAgencyCode.SelectedItem = "R2AG"
+        Assert.Equal(1, f.DataGridView1.Rows.Count)
+
+        f.txtPass.Text = "wrong"
+        Assert.Equal({"Please Enter Password"}, Answering(Sub() f.btnUpdate.PerformClick()))
+        Assert.Equal(1, Query("select * from NewPolicyMaster where PolicyNumber='R2DEL001'").Rows.Count)
+
+        f.txtPass.Text = "perfect"
+        Assert.Equal({"Completed.."}, Answering(Sub() f.btnUpdate.PerformClick()))
+        Assert.Equal(0, Query("select * from NewPolicyMaster where PolicyNumber='R2DEL001'").Rows.Count)
+        Assert.Equal(0, Query("select * from NewCustomarMaster where CusCode='CUR2001'").Rows.Count)
+        Assert.Equal(1, Query("select * from NewPolicyMaster where PolicyNumber='R2KEEP01'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ImportExcel_AddsTheSheetsPoliciesOnceAndTheInForceReportListsThem()
+        Dim workbook As String = System.IO.Path.Combine(Application.StartupPath, "Other", "ExcelPolicy.xls")
+        Keep(workbook)
+        Dim doc As Date = Today.AddYears(-3)
+        Dim fup As Date = Today.AddMonths(-1)
+        WriteSheet(workbook, {
+            {"PolicyNo", "Name", "Add1", "Add2", "Add3", "Email", "Mobile", "DOB", "Plan", "Term", "PPT", "SA", "Mode", "Premium", "DOC", "FUP", "Family", "FamilyCode"},
+            {"987000001", "sita devi", "1 road", "", "pune", "", "98", "01/01/1980", "814", "20", "20", "300000", "Yly", "15000", D(doc), D(fup), "", ""},
+            {"9870002", "too short", "", "", "", "", "", "", "814", "20", "20", "1", "Yly", "1", D(doc), D(fup), "", ""}})
+        Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencySerial) values (?,?,?)", "R2AG", "R2 Agent", 0)
+        Dim f = Shown(New ImportExel())
+        f.GDComboAgencyCode.SelectedItem = "R2AG"
+        f.cmd_import.PerformClick()
+        Assert.Equal(2, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+
+        Assert.Equal({"Process Completed"}, Answering(Sub() f.Button1.PerformClick()))
+        Assert.Equal({"Process Completed"}, Answering(Sub() f.Button1.PerformClick()))
+
+        Dim policies = Query("select PolicyNumber, CusName, DOM, StatusCode, Term from NewPolicyMaster where AgencyCode='R2AG'")
+        Assert.Equal(1, policies.Rows.Count)
+        Assert.Equal("987000001", policies.Rows(0)(0))
+        Assert.Equal("SITA DEVI", policies.Rows(0)(1))
+        Assert.Equal(D(doc.AddYears(20)), policies.Rows(0)(2))
+        Assert.Equal("3", CStr(policies.Rows(0)(3)))
+
+        Dim report As New ABC_New_Reports
+        report.ReportType = "11"
+        Shown(report)
+        report.GDComboAgencyCode.Text = "R2AG"
+        Assert.Empty(Answering(Sub() report.Button3.PerformClick()))
+        Assert.Equal(1, report.DataGridView1.Rows.Count)
+        Assert.Equal("987000001", report.DataGridView1.Rows(0).Cells(1).Value)
+        Assert.Equal("Total : 1", report.Totallbl.Text)
+    End Sub
+
+    <Fact(Skip:="stubs/OleDbDataReader.vb Close throws once its connection is closed; LICDATA closes its reader after its connection (valid with Jet)")>
+    Public Sub LicData_ImportsTheCdTextFileIntoThePolicyCustomerAndFamilyMasters()
+        Dim line As New Text.StringBuilder(New String(" "c, 260))
+        Dim put = Sub(position As Integer, value As String) line.Remove(position - 1, value.Length).Insert(position - 1, value)
+        put(1, "BR01")              ' branch
+        put(6, "R2L000001")         ' policy number
+        put(33, "21")               ' status
+        put(35, "15032015")         ' DOC dd mm yyyy
+        put(43, "814")              ' plan
+        put(46, "20")               ' term
+        put(48, "20")               ' premium term
+        put(50, "000500000")        ' sum assured
+        put(59, "Y")                ' mode
+        put(60, "0002600000")       ' premium in paise
+        put(70, "15061980")         ' DOB
+        put(78, "03")               ' FUP month
+        put(80, "2025")             ' FUP year
+        put(90, "MR. RAM KUMAR")    ' name with its title
+        put(130, "12 MG ROAD")
+        put(165, "CAMP")
+        put(200, "PUNE")
+        put(235, "411001")
+        put(243, "R2LAG001")        ' agency
+        put(251, "DO000001")        ' development officer
+        Dim text As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "R2LicCd.txt")
+        Keep(text)
+        System.IO.File.WriteAllText(text, line.ToString() & vbCrLf)
+
+        Dim f = Shown(New LICDATA())
+        ' The file dialog is given the file, the message boxes after it are answered.
+        Dim messages As New List(Of String)
+        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                    If box.GetType().Name = "DialogForm" Then f.OpenFileDialog1.FileName = text Else messages.Add(MessageBoxGuardAttribute.TextOf(box))
+                    box.Close()
+                Next
+            End Sub
+        answer.Start()
+        f.cmd_import.PerformClick()
+        answer.Dispose()
+
+        Assert.Equal({"Total No Of Records in Policy Master And Customer Master is 1", "Building Family Master", "Data has been Saved Successfully..."}, messages)
+        Dim policy = Query("select PMCustomerName, PMPlanCode, PMsumassured, PMPolicyTerm, PMMode, PMtotalModalpremium, PMfupMM, PMfupYYYY, PMagencyCode, PMstatuscode, PMCustomerCode from PolicyMaster where PMPolicyNumber='R2L000001'").Rows(0)
+        Assert.Equal("RAM KUMAR", policy(0))
+        Assert.Equal("814", CStr(policy(1)))
+        Assert.Equal(500000.0, CDbl(policy(2)))
+        Assert.Equal(20, CInt(policy(3)))
+        Assert.Equal("Yearly", policy(4))
+        Assert.Equal(26000.0, CDbl(policy(5)))
+        Assert.Equal(3, CInt(policy(6)))
+        Assert.Equal(2025, CInt(policy(7)))
+        Assert.Equal("R2LAG001", policy(8))
+        Dim customer = Query("select CustomerNameTitle, CustomerName, CustomerCity, CustomerPinCode, CustomerDOB, CustomerFamilyCode from CustomerMaster where CustomerCode=?", policy(10)).Rows(0)
+        Assert.Equal("MR.", customer(0))
+        Assert.Equal("RAM KUMAR", customer(1))
+        Assert.Equal("PUNE", customer(2))
+        Assert.Equal("15/06/1980", customer(4))
+        Assert.Equal(CStr(customer(5)), CStr(Query("select FamilyCode from FamilyMaster where FamilyName='RAM KUMAR'").Rows(0)(0)))
+    End Sub
+
+    ' ---- helpers ----
+
+    Private Function Shown(Of T As Form)(ByVal f As T) As T
+        forms.Add(f)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Notes a file's contents (Nothing when absent) so that Dispose puts it back.</summary>
+    Private Sub Keep(ByVal path As String)
+        files(path) = If(System.IO.File.Exists(path), System.IO.File.ReadAllBytes(path), Nothing)
+    End Sub
+
+    ''' <summary>A workbook of one sheet, Sheet1, with the rows given as text (an .xlsx package; the engine reads a workbook by its content).</summary>
+    Private Shared Sub WriteSheet(ByVal path As String, ByVal cells As String(,))
+        Dim rows As New Text.StringBuilder
+        For r As Integer = 0 To cells.GetLength(0) - 1
+            rows.Append("<row r=""" & (r + 1) & """>")
+            For c As Integer = 0 To cells.GetLength(1) - 1
+                If cells(r, c) <> "" Then rows.Append("<c r=""" & ChrW(65 + c) & (r + 1) & """ t=""inlineStr""><is><t>" & Security.SecurityElement.Escape(cells(r, c)) & "</t></is></c>")
+            Next
+            rows.Append("</row>")
+        Next
+        Dim parts As New Dictionary(Of String, String) From {
+            {"[Content_Types].xml", "<?xml version=""1.0"" encoding=""UTF-8""?><Types xmlns=""http://schemas.openxmlformats.org/package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Default Extension=""xml"" ContentType=""application/xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/><Override PartName=""/xl/worksheets/sheet1.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/></Types>"},
+            {"_rels/.rels", "<?xml version=""1.0"" encoding=""UTF-8""?><Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/officeDocument"" Target=""xl/workbook.xml""/></Relationships>"},
+            {"xl/workbook.xml", "<?xml version=""1.0"" encoding=""UTF-8""?><workbook xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships""><sheets><sheet name=""Sheet1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>"},
+            {"xl/_rels/workbook.xml.rels", "<?xml version=""1.0"" encoding=""UTF-8""?><Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"},
+            {"xl/worksheets/sheet1.xml", "<?xml version=""1.0"" encoding=""UTF-8""?><worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main""><sheetData>" & rows.ToString() & "</sheetData></worksheet>"}}
+        If System.IO.File.Exists(path) Then System.IO.File.Delete(path)
+        Using zip As IO.Compression.ZipArchive = IO.Compression.ZipFile.Open(path, IO.Compression.ZipArchiveMode.Create)
+            For Each part In parts
+                Using w As New IO.StreamWriter(zip.CreateEntry(part.Key).Open())
+                    w.Write(part.Value)
+                End Using
+            Next
+        End Using
+    End Sub
+
+    Private Shared Function D(ByVal value As Date) As String
+        Return value.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
+    End Function
+
+End Class
