@@ -40,7 +40,7 @@ Public Class DNAV
             dbConn.Close()
             dbConn.Dispose()
             dbConn = Nothing
-            Dim url As String = "https://customer.onlinelic.in/LICEPS/portlets/visitor/CurrentNAV/CurrentNAVDay/CurrentNAVDayController.jpf"
+            Dim url As String = X.PortalBase() & "/LICEPS/portlets/visitor/CurrentNAV/CurrentNAVDay/CurrentNAVDayController.jpf"
             ' Navigate returns at once; parsing, saving and the export run later in
             ' WB_DocumentCompleted.
             WB.Navigate(url)

@@ -72,7 +72,7 @@ Partial Public Class GeneratePresentation
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_ENDOW818(xpsrno1, xpsrno2, xcsrno)
+            GSF_816(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "89" Or myInputReader("Plancode") = "089" Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -103,7 +103,7 @@ Partial Public Class GeneratePresentation
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_103(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "114" Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -117,14 +117,14 @@ Partial Public Class GeneratePresentation
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_ENDOW149(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "815" Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_ENDOW815(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW814(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "162" And myInputReader("PremiumTerm") > 1 Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -199,14 +199,14 @@ Partial Public Class GeneratePresentation
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_171(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW165(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "175" Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_175(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW165(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "816" Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -315,14 +315,14 @@ Partial Public Class GeneratePresentation
             cmdInput = Nothing
             ' Plan 102 is split by PremiumTerm, with a term above 1 going to the R routine and a
             ' term of 1 to the S routine.
-            GSF_102R(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "102" And myInputReader("PremiumTerm") = 1 Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_102S(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW162S(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "817" And myInputReader("PremiumTerm") = 1 Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -331,7 +331,7 @@ Partial Public Class GeneratePresentation
             cmdInput = Nothing
             ' Plan 817 is matched only when PremiumTerm is 1; any other term leaves the cash flow
             ' unfilled.
-            GSF_817(xpsrno1, xpsrno2, xcsrno)
+            GSF_816(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "159" And myInputReader("PremiumTerm") > 1 Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -347,7 +347,7 @@ Partial Public Class GeneratePresentation
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_159S(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW162S(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "184" Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -406,14 +406,14 @@ Partial Public Class GeneratePresentation
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_805_VARLIFE(xpsrno1, xpsrno2, xcsrno)
+            GSF_807(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "806" Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_806_VARLIFE(xpsrno1, xpsrno2, xcsrno)
+            GSF_807(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "807" Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -431,14 +431,14 @@ Partial Public Class GeneratePresentation
         ElseIf myInputReader("Plancode") = "812" Then
             ' Plan 812 is split by premium mode, not by term. Only the first character is tested:
             ' a mode starting with "S" goes to GSF_812_S, while any other mode, including an empty
-            ' one, goes to GSF_812_R.
+            ' one, goes to GSF_812_S too (the regular mode has no routine of its own).
             If Mid(myInputReader("premiummode"), 1, 1) <> "S" Then
                 objConnXLDB.Close()
                 objConnXLDB.Dispose()
                 objConnXLDB = Nothing
                 cmdInput.Dispose()
                 cmdInput = Nothing
-                GSF_812_R(xpsrno1, xpsrno2, xcsrno)
+                GSF_812_S(xpsrno1, xpsrno2, xcsrno)
             Else
                 objConnXLDB.Close()
                 objConnXLDB.Dispose()
@@ -479,14 +479,14 @@ Partial Public Class GeneratePresentation
             cmdInput = Nothing
             ' Plan 178 is split by PremiumTerm, with a term of 1 going to the SP routine and a
             ' term above 1 to the RP routine.
-            GSF_178SP(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW162S(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "178" And myInputReader("premiumterm") > 1 Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_178RP(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "136" And myInputReader("premiumterm") > 1 Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
@@ -495,14 +495,14 @@ Partial Public Class GeneratePresentation
             cmdInput = Nothing
             ' Plan 136 is split by PremiumTerm, with a term above 1 going to the R routine and a
             ' term of 1 to the S routine.
-            GSF_136R(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW(xpsrno1, xpsrno2, xcsrno)
         ElseIf myInputReader("Plancode") = "136" And myInputReader("premiumterm") = 1 Then
             objConnXLDB.Close()
             objConnXLDB.Dispose()
             objConnXLDB = Nothing
             cmdInput.Dispose()
             cmdInput = Nothing
-            GSF_136S(xpsrno1, xpsrno2, xcsrno)
+            GSF_ENDOW162S(xpsrno1, xpsrno2, xcsrno)
         End If
     End Sub
 

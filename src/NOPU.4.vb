@@ -181,6 +181,9 @@ Partial Public Class NOPU
         If RG(0) = 103 Then
             chd = "https://customer.onlinelic.in/LICEPS/portlets/util/polView/showPolData.do"
         End If
+        ' The portal's host is the PortalUrl setting (X.PortalBase); the paths stay.
+        chd = chd.Replace("https://customer.onlinelic.in", X.PortalBase())
+        re = re.Replace("https://customer.onlinelic.in", X.PortalBase())
 
         ' From here on any error in Navigate is skipped silently and the method returns normally.
         On Error Resume Next

@@ -408,12 +408,13 @@ Partial Public Class NOPU
     ''' </summary>
     Public Function LoadImageWithReferer(ByVal ImageUrl As String) As System.Drawing.Image
         Dim TestUri As Uri = Nothing
+        ImageUrl = ImageUrl.Replace("https://customer.onlinelic.in", X.PortalBase())
 
         If Uri.TryCreate(ImageUrl, UriKind.Absolute, TestUri) Then
 
             Dim WebClient As New WebClient
 
-            WebClient.Headers.Add(HttpRequestHeader.Referer, "https://customer.onlinelic.in/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&_windowLabel=agentCustomerTrackingToolsPortletInstance3&_cuid=RC_t_848117&_pagechange=AgtPolicyTracker")
+            WebClient.Headers.Add(HttpRequestHeader.Referer, X.PortalBase() & "/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&_windowLabel=agentCustomerTrackingToolsPortletInstance3&_cuid=RC_t_848117&_pagechange=AgtPolicyTracker")
             WebClient.Headers.Add(HttpRequestHeader.Cookie, "JSESSIONID=" & xSession)
 
             Try

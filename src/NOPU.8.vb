@@ -257,7 +257,8 @@ Partial Public Class NOPU
         Dim ourSite As HttpWebRequest
         Dim serverResponse As HttpWebResponse
         Try
-            ourSite = CType(WebRequest.Create("http://www.google.com"), HttpWebRequest)
+            RegistrationServerStandIn.Start()
+            ourSite = CType(WebRequest.Create(My.Settings.RegistrationServer), HttpWebRequest)
             serverResponse = CType(ourSite.GetResponse(), HttpWebResponse)
             ourSite.Abort()
             If serverResponse.StatusCode = HttpStatusCode.OK Then rVal = True
@@ -433,11 +434,6 @@ Partial Public Class NOPU
 
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
 
-    End Sub
-
-    Private Sub RefreshImage2_Click(sender As Object, e As EventArgs) Handles RefreshImage2.Click
-        CapImage2.Image = LoadImageWithReferer("https://customer.onlinelic.in/LICEPS/Captcha.jpeg")
-        CaptchaPanel2.Visible = True
     End Sub
 
     ''' <summary>

@@ -171,6 +171,9 @@ Partial Public Class NOPU_O
         'POLICY STATUS --- POLICY DETAIL
         If RG(0) = 103 Then MainHeader = "Referer: " + HeaderText
         If RG(0) = 103 Then ReferAd1 = "https://customer.onlinelic.in/LICEPS/portlets/util/polView/showPolData.do"
+        ' The portal's host is the PortalUrl setting (X.PortalBase); the paths stay.
+        ReferAd1 = ReferAd1.Replace("https://customer.onlinelic.in", X.PortalBase())
+        MainHeader = MainHeader.Replace("https://customer.onlinelic.in", X.PortalBase())
 
         ' From here on, any error from Navigate is ignored and AP returns normally, so the
         ' caller's following waitplease runs either way. Errors in the selection above are not

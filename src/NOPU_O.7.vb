@@ -271,7 +271,8 @@ Partial Public Class NOPU_O
         RetVal = False
         Try
             ' Only an OK status gives True.
-            Dim Request As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create("http://www.google.com")
+            RegistrationServerStandIn.Start()
+            Dim Request As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(My.Settings.RegistrationServer)
             Dim Response As System.Net.HttpWebResponse = Request.GetResponse
             Request.Abort()
             If Response.StatusCode = System.Net.HttpStatusCode.OK Then
@@ -310,7 +311,7 @@ Partial Public Class NOPU_O
                 End If
                 PictureBox4.Visible = True
                 PolicyNumber = DataGridView1.Item(1, KK).Value
-                ' PolicyNumber and DataGried1_Index are set before SaveData runs.
+                ' PolicyNumber and DataGried1_Index are set before getdatafromimage2 runs.
                 DataGried1_Index = KK
                 lblStatus.Text = "Policy No." + PolicyNumber + " Image To Text"
 

@@ -1,5 +1,6 @@
 ''' <summary>
-''' Builds the portal page addresses that STATUS, Revival, TotalPl and TotalLapsed open in their browser.
+''' Builds the portal page addresses that STATUS, Revival, TotalPl and TotalLapsed open in their browser,
+''' on the portal of the PortalUrl setting (X.PortalBase).
 ''' </summary>
 Module WebLink
 
@@ -14,13 +15,13 @@ Module WebLink
             Dim login As String = "%7BactionForm.userName%7D=" & Uri.EscapeDataString(D) & "&%7BactionForm.password%7D=" & Uri.EscapeDataString(E)
             Select Case T
                 Case "j"
-                    Return "https://customer.onlinelic.in/LICEPS/appmanager/PolicyLookup/PolicyLookupHome?policyNo=" & Uri.EscapeDataString(A)
+                    Return X.PortalBase() & "/LICEPS/appmanager/PolicyLookup/PolicyLookupHome?policyNo=" & Uri.EscapeDataString(A)
                 Case "l"
-                    Return "https://customer.onlinelic.in/LICEPS/portlets/util/polView/getPolData.do?polNo=" & Uri.EscapeDataString(A)
+                    Return X.PortalBase() & "/LICEPS/portlets/util/polView/getPolData.do?polNo=" & Uri.EscapeDataString(A)
                 Case "o"
-                    Return "https://customer.onlinelic.in/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&Agnet_Pol_Search_portlet_43_2_actionOverride=%2Fportlets%2Fagent%2FAgentsPoliciesSearch%2FgetAgencyCode&_windowLabel=Agnet_Pol_Search_portlet_43_2&Agnet_Pol_Search_portlet_43_2wlw-radio_button_group_key:{actionForm.option}=2&Agnet_Pol_Search_portlet_43_2{actionForm.fromDOC}=" & B & "&Agnet_Pol_Search_portlet_43_2{actionForm.toDOC}=" & C & "&" & login
+                    Return X.PortalBase() & "/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&Agnet_Pol_Search_portlet_43_2_actionOverride=%2Fportlets%2Fagent%2FAgentsPoliciesSearch%2FgetAgencyCode&_windowLabel=Agnet_Pol_Search_portlet_43_2&Agnet_Pol_Search_portlet_43_2wlw-radio_button_group_key:{actionForm.option}=2&Agnet_Pol_Search_portlet_43_2{actionForm.fromDOC}=" & B & "&Agnet_Pol_Search_portlet_43_2{actionForm.toDOC}=" & C & "&" & login
                 Case "n"
-                    Return "https://customer.onlinelic.in/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&_windowLabel=Agent_laps_policy_portlet&Agent_laps_policy_portlet_actionOverride=%2Fportlets%2Fagent%2FAgentLapsedPolicies%2FpageSelector&Agent_laps_policy_portlet{actionForm.fromDate}=" & B & "&Agent_laps_policy_portlet{actionForm.toDate}=" & C & "&" & login
+                    Return X.PortalBase() & "/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&_windowLabel=Agent_laps_policy_portlet&Agent_laps_policy_portlet_actionOverride=%2Fportlets%2Fagent%2FAgentLapsedPolicies%2FpageSelector&Agent_laps_policy_portlet{actionForm.fromDate}=" & B & "&Agent_laps_policy_portlet{actionForm.toDate}=" & C & "&" & login
             End Select
             Return ""
         End Function

@@ -148,7 +148,7 @@ Partial Public Class X
 
             If xPremium.Contains(".") = False Then
 
-                tax = Convert.ToString(Common.PremiumWithTax(DV(xPremium), 0, Convert.ToInt32(xPlanNo), xDOC, xFUP))
+                tax = Convert.ToString(Common.PremiumWithTax(Val(xPremium), 0, Convert.ToInt32(xPlanNo), xDOC, xFUP))
 
 
             End If

@@ -186,7 +186,7 @@ Partial Public Class X
         End If
 
         If RG(0) = 10004 Then
-            U = "https://services.onlinelic.in/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&_windowLabel=agentLoanCalcPortlet_1&agentLoanCalcPortlet_1_actionOverride=%2Fportlets%2Fcustomer%2FLoanCalculator%2FshowPolicyDetails"
+            U = PortalBase() & "/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&_windowLabel=agentLoanCalcPortlet_1&agentLoanCalcPortlet_1_actionOverride=%2Fportlets%2Fcustomer%2FLoanCalculator%2FshowPolicyDetails"
             ' The referer for this step is on a different host from the target URL.
             R = "https://merchant.onlinelic.in/LICMerchant/appmanager/"
             D = "agentLoanCalcPortlet_1policyNo=" & RG(1)
@@ -276,6 +276,9 @@ Partial Public Class X
             D = "Agent_comm_cal_portlet{actionForm.pageSelect}=N&Agent_comm_cal_portlet{actionForm.goToPage}=" & RG(1)
         End If
 
+        ' The portal's host is the PortalUrl setting (PortalBase); the paths stay.
+        U = U.Replace("https://customer.onlinelic.in", PortalBase())
+        R = R.Replace("https://customer.onlinelic.in", PortalBase())
         ' SPS is applied only to the URL and the referer, never to the form body. It runs after
         ' every step block, so it sees the final values.
         If T.Equals("Y") Then

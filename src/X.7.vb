@@ -114,11 +114,6 @@ Partial Public Class X
         Return StatusCode
     End Function
 
-    ''' <summary>The numeric value of a text, 0 when it does not start with a number.</summary>
-    Public Shared Function DV(ByVal s As String) As Double
-        Return Val(s)
-    End Function
-
     ''' <summary>
     ''' Adds N "YEARS", "MONTHS" or "DAYS" to a dd/MM/yyyy date and gives dd/MM/yyyy; "15/03/2020", 5,
     ''' "YEARS" gives "15/03/2025". A text that is not a date throws.

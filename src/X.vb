@@ -119,6 +119,9 @@ L0:
     ''' </summary>
     Public Shared Sub APNEW(ByVal A As WebBrowser, ByVal Url As String, ByVal Ref As String, ByVal Method As String, ByVal Data As String)
         On Error Resume Next
+        ' The portal's host is the PortalUrl setting (PortalBase); the paths stay.
+        Url = Url.Replace("https://customer.onlinelic.in", PortalBase())
+        Ref = Ref.Replace("https://customer.onlinelic.in", PortalBase())
         If Method = "G" Then
             A.Navigate(Url, "_self", Nothing, "Referer: " & Ref)
         Else

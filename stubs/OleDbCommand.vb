@@ -88,7 +88,9 @@ Namespace Global.System.Data.OleDb
             End If
             Try
                 Dim cmd As SQLiteCommand = EngineCommand()
-                Return New OleDbDataReader(cmd.ExecuteReader(), cmd)
+                Dim reader As New OleDbDataReader(cmd.ExecuteReader(), cmd)
+                Connection.Readers.Add(reader)
+                Return reader
             Catch ex As SQLiteException
                 Throw New OleDbException(ex.Message, ex)
             End Try

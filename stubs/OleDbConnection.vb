@@ -93,7 +93,14 @@ Namespace Global.System.Data.OleDb
             isOpen = True
         End Sub
 
+        ''' <summary>The readers opened on the connection; closing the connection closes them, as OleDb does.</summary>
+        Friend ReadOnly Readers As New List(Of OleDbDataReader)
+
         Public Overrides Sub Close()
+            For Each reader As OleDbDataReader In Readers
+                reader.Close()
+            Next
+            Readers.Clear()
             If sqlite IsNot Nothing Then sqlite.Dispose()
             sqlite = Nothing
             isOpen = False

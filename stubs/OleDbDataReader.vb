@@ -58,6 +58,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Overrides Sub Close()
+            If inner.IsClosed Then Return
             inner.Close()
             If owner IsNot Nothing Then owner.Dispose()
         End Sub

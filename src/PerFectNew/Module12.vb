@@ -54,7 +54,8 @@ Module Module12
     ''' </summary>
     Public Function InternetConnection() As Boolean
         Dim objWebRequest As WebRequest
-        objWebRequest = WebRequest.Create("http://www.google.com/")
+        RegistrationServerStandIn.Start()
+        objWebRequest = WebRequest.Create(My.Settings.RegistrationServer)
 
         Try
             ' Closing the response returns its connection to the pool.
@@ -250,7 +251,9 @@ Module Module12
         End If
         On Error Resume Next
         ' Each header line in Head must end with CRLF for the browser to take it. When no case
-        ' matched, URL is still empty.
+        ' matched, URL is still empty. The portal's host is the PortalUrl setting (X.PortalBase).
+        URL = URL.Replace("https://customer.onlinelic.in", X.PortalBase())
+        Head = Head.Replace("https://customer.onlinelic.in", X.PortalBase())
         A.Navigate(URL, "_self", Nothing, Head)
     End Sub
     Public Function P149(ByVal Term As Integer, ByVal Mat As Integer)
@@ -278,7 +281,7 @@ Module Module12
         Return Per
     End Function
     Public Sub Back(ByVal A As System.Windows.Forms.WebBrowser)
-        A.Navigate("https://customer.onlinelic.in/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&_windowLabel=Agent_laps_policy_portlet&Agent_laps_policy_portlet_actionOverride=%2Fportlets%2Fcustomer%2FPolicyStatusView%2FprocessBackButton")
+        A.Navigate(X.PortalBase() & "/LICEPS/appmanager/Agent/AgentHome?_nfpb=true&_windowLabel=Agent_laps_policy_portlet&Agent_laps_policy_portlet_actionOverride=%2Fportlets%2Fcustomer%2FPolicyStatusView%2FprocessBackButton")
     End Sub
     Public Sub NEWLATEFEE(ByVal Plan As String, ByVal Percent As String, ByVal Mode As String, ByVal CalDate As String, ByVal FUPDate As String, ByVal PremAmt As String, ByRef ValidUpto As String, ByRef InsPd As String, ByRef LateFee_val As String, ByRef Total As String)
         ' Only the first letter of Mode counts. "S" returns zeros straight away.
