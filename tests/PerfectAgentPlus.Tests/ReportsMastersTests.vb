@@ -260,7 +260,7 @@ Public Class ReportsMastersTests
         Assert.Equal("Total : 1", report.Totallbl.Text)
     End Sub
 
-    <Fact(Skip:="stubs/OleDbDataReader.vb Close throws once its connection is closed; LICDATA closes its reader after its connection (valid with Jet)")>
+    <Fact>
     Public Sub LicData_ImportsTheCdTextFileIntoThePolicyCustomerAndFamilyMasters()
         Dim line As New Text.StringBuilder(New String(" "c, 260))
         Dim put = Sub(position As Integer, value As String) line.Remove(position - 1, value.Length).Insert(position - 1, value)
