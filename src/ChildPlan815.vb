@@ -331,7 +331,7 @@ Public Class ChildPlan815
                 RA = Val(DGchild.Rows(i).Cells(11).Value)
                 IAE = 0
                 EP = "No"
-                Dim Arr = PCfromMT(815, CA, PC, PPT, RA, IAE, EP, 0, "No", 0, "No")
+                Dim Arr = PCfromMT(915, CA, PC, PPT, RA, IAE, EP, 0, "No", 0, "No")
                 AA = Val(Arr(6))
                 ' PP is a running allowance of 5,000,000 for the accident cover in cell 3. Each
                 ' row takes its full sum assured while the allowance lasts, the row that crosses
@@ -348,7 +348,7 @@ Public Class ChildPlan815
                     IC = AA
                 End If
                 Dim PL As Double()
-                PL = calDAB(815, CA, PC, PPT, IC)
+                PL = calDAB(915, CA, PC, PPT, IC)
 
                 DGchild.Rows(i).Cells(2).Value = Arr(6)
                 DGchild.Rows(i).Cells(3).Value = IC
@@ -418,7 +418,7 @@ Public Class ChildPlan815
                 RA = Val(DGchild.Rows(i).Cells(10).Value)
                 IAE = 0
                 EP = "No"
-                Dim Arr = PCfromMT(815, CA, PC, PPT, RA, IAE, EP, 0, "No", 0, "No")
+                Dim Arr = PCfromMT(915, CA, PC, PPT, RA, IAE, EP, 0, "No", 0, "No")
                 AA = Val(Arr(6))
                 PP = PP - AA
                 If PP < 0 Then
@@ -431,7 +431,7 @@ Public Class ChildPlan815
                     IC = AA
                 End If
                 Dim PL As Double()
-                PL = calDAB(815, CA, PC, PPT, IC)
+                PL = calDAB(915, CA, PC, PPT, IC)
 
                 DGchild.Rows(i).Cells(2).Value = Arr(6)
                 DGchild.Rows(i).Cells(3).Value = IC

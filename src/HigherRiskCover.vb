@@ -173,9 +173,9 @@ Public Class HigherRiskCover
             Term = 25
         End If
         Dim MT As Double() = Nothing
-        MT = calMt(PlanNo, CalAge, Term, PPT, FirstSumAssurd, 40, "NO", 0, "No", 0, "No")
+        MT = calMt(PlanNo + 100, CalAge, Term, PPT, FirstSumAssurd, 40, "NO", 0, "No", 0, "No")
         Dim DAB As Double() = Nothing
-        DAB = calDAB(PlanNo, CalAge, Term, PPT, FirstSumAssurd)
+        DAB = calDAB(PlanNo + 100, CalAge, Term, PPT, FirstSumAssurd)
 
         Dim SS As String = "Yes"
         Dim MODE As String = "Yearly"
@@ -197,7 +197,7 @@ Public Class HigherRiskCover
         Dim PRE822 As Double()
         ' Plan 822 is priced with its premium term equal to the policy term, whatever the base
         ' plan's PPT is.
-        PRE822 = Pre_Cal(822, CalAge, Term, Term, SecoundSumAssurd)
+        PRE822 = Pre_Cal(922, CalAge, Term, Term, SecoundSumAssurd)
 
         Dim SST As String = Math.Round(PRE822(0) * FiserYear_Tax822 / 365)
 

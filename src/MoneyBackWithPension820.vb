@@ -73,11 +73,11 @@ Partial Public Class MoneyBackWithPension820
         rt = ComboTRH.Text
 
 
-        M = calMt(820, age, 20, 15, sa, 40, "NO", 0, "No", 0, "No")
+        M = calMt(920, age, 20, 15, sa, 40, "NO", 0, "No", 0, "No")
         TMB = Math.Round(M(7))
 
 
-        D = calDAB(820, age, 20, 15, sa)
+        D = calDAB(920, age, 20, 15, sa)
 
         ' Daily figure: first-year total of basic plus rider premium divided by 365, so 36500
         ' gives 100.

@@ -55,10 +55,10 @@ Public Class MoneyBackWithPension821
         Dim Tax As String = ComboTRH.Text
         Dim DAB() As Double
 
-        Dim CAMT() As Double = AllCal.calMt(821, CAge, 25, 20, CT, 40, "NO", 0, "No", 0, "No")
+        Dim CAMT() As Double = AllCal.calMt(921, CAge, 25, 20, CT, 40, "NO", 0, "No", 0, "No")
 
         Dim TotaMat As Double = Math.Round(CAMT(7))
-        DAB = AllCal.calDAB(821, CAge, 25, 20, CT)
+        DAB = AllCal.calDAB(921, CAge, 25, 20, CT)
 
         ' Per-day figure from the yearly premium with tax, stored in the Dly column.
         Dim YRTax As String = Math.Round((CAMT(0) + DAB(0)) * FirstYear_Tax / 365)

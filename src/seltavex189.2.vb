@@ -149,7 +149,7 @@ Partial Public Class seltavex189
 
     Private Sub CreateJeevanSeltavexCashFlow()
         ' Clears the whole table so that it only ever holds the current calculation.
-        Dim strsql1 As String = "delete from JeevanSeltavexCashFlow"
+        Dim strsql1 As String = "delete from jeevanakshaycashflow"
         Dim cmd As OleDbCommand
         Dim cn As OleDbConnection
         cn = New OleDbConnection(m.strConnAgent)

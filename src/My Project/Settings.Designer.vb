@@ -2,7 +2,7 @@
 ' Settings of the program. RegistrationServer and PaymentServer are where the code sends its
 ' requests to the vendor's registration (licence) server and to the payment gateway; here they
 ' point at the stand-ins on this machine (stubs/RegistrationServerStandIn.vb,
-' stubs/PaymentServerStandIn.vb). MailServer is the mail server the presentations' Send Email
+' stubs/PaymentServerStandIn.vb); the internet checks ask RegistrationServer too. MailServer is the mail server the presentations' Send Email
 ' button uses; it points at stubs/MailServerStandIn.vb.
 ' PortalUrl is the insurer's agent portal (NOPU's policy update) and DownloadUrl the download
 ' server of FrmDownload; both point at stubs/PortalStandIn.vb.
