@@ -87,9 +87,8 @@ Partial Public Class MoneyBackWithPension820
         ' reload in AllDetails both rely on.
         DVPlan.Rows.Add(820, age, 20, 15, dob, 1, M(6), M(0), D(5), AST, rt, T, RQ, cac, Math.Round((M(0) + D(0)) * FirstYear_Tax), Math.Round((M(1) + D(1)) * FirstYear_Tax), Math.Round((M(2) + D(2)) * FirstYear_Tax), Math.Round((M(4) + D(4)) * FirstYear_Tax), 0, Z, M(8), M(9), txttitle.Text, txtName.Text, 0, 0, 0, 0)
 
-        ' Keeps the first 6 characters of DOC and adds 20 to the 4-character year at position 7;
-        ' Str puts a space before the year.
-        dob = Mid(DOC.Text, 1, 6) & Str(Val(Mid(DOC.Text, 7, 4)) + 20)
+        ' Keeps the first 6 characters of DOC and adds 20 to the 4-character year at position 7.
+        dob = Mid(DOC.Text, 1, 6) & CStr(Val(Mid(DOC.Text, 7, 4)) + 20)
         Dim TI As String
         ' With TMB 100000 this gives 96618, used as both sum assured and premium of the 189 row.
         TI = Str(Math.Round(TMB * mo))
