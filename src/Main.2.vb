@@ -437,6 +437,7 @@ Partial Public Class Main
         MyBase.WindowState = FormWindowState.Maximized
 
         navd()
+        Controls.OfType(Of MdiClient)().Single().Visible = False
 
         Login.Hide()
     End Sub

@@ -79,13 +79,13 @@ Public Class NewFormMain
 
         RegUser = Registry.CurrentUser.OpenSubKey("Software\SystemBackup\Win89", True)
 
+        DateChangeSystemFormate()
         If RegUser Is Nothing Then
             NewFormMain2017.Show()
             Timer1.Start()
             Timer1.Interval = 100
             Exit Sub
         End If
-        DateChangeSystemFormate()
         CreateNewTable()
         PCStates.SelectedIndex = 9
         PCDivision.SelectedIndex = 33

@@ -300,7 +300,7 @@ Public Class NewFormMain2017
     Sub RegCode()
         deleteNewPerfectClient()
 
-        Dim cuntValue As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\SystemBackup\Win89", True)
+        Dim cuntValue As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\SystemBackup\Win89")
         cuntValue.SetValue("C", "20")
         cuntValue.Close()
         cuntValue = Nothing

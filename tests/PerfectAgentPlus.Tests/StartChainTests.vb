@@ -35,8 +35,8 @@ Public Class StartChainTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In forms
-            ' Closing Login ends the application (Login_FormClosing), so it is only put away.
-            If TypeOf f Is Login Then f.Dispose() Else f.Close()
+            ' Closing Login or Main ends the application (their FormClosing), so they are only put away.
+            If TypeOf f Is Login OrElse TypeOf f Is Main Then f.Dispose() Else f.Close()
         Next
         For Each k As String In Keys
             Registry.CurrentUser.DeleteSubKeyTree(k, False)
@@ -102,6 +102,23 @@ Public Class StartChainTests
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is Main)
         Assert.True(window.Visible)
         Assert.Equal("", Find(Of TextBox)(window, "txtPassword").Text)
+    End Sub
+
+    <Fact>
+    Public Sub FirstStartOnANewMachine_DatesAreDayFirstAndMainsButtonsAreNotCovered()
+        For Each k As String In Keys
+            Registry.CurrentUser.DeleteSubKeyTree(k, False)
+        Next
+        Execute("delete from NewPerfectClient")
+        Shown(New NewFormMain())
+        Dim trial As Form = Shown(Perfect_Agent_Plus.My.MyProject.Forms.NewFormMain2017)
+        Find(Of Button)(trial, "Button8").PerformClick()
+        Find(Of Button)(Shown(Perfect_Agent_Plus.My.MyProject.Forms.Login), "Button1").PerformClick()
+        Dim menu As Form = Shown(Perfect_Agent_Plus.My.MyProject.Forms.Main)
+
+        Assert.Equal("dd/MM/yyyy", CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern)
+        Assert.Equal("dd/MM/yyyy", CultureInfo.CurrentCulture.DateTimeFormat.LongDatePattern)
+        Assert.DoesNotContain(menu.Controls.OfType(Of MdiClient)(), Function(c) c.Visible)
     End Sub
 
     ' ---- helpers ----
