@@ -118,12 +118,11 @@ Partial Public Class ABC_New_Reports
         SQLWhere &= "(" & J_FUP & " < " & J_NDOM & ") AND "
         SQLWhere &= "(" & Current & " < " & J_NDOM & ") AND "
         SQLWhere &= "(" & Current & " < " & P_NDOM & ") AND "
-        ' 1825 days is 5 × 365, so leap days are not counted. Current and J_FUP are spliced in as
-        ' SQL expressions, so their difference is taken in the database.
-        SQLWhere &= "((" & Current & "-" & J_FUP & ") > 1825) AND "
-        ' The reduced paid-up report keeps rows where Current minus J_DOC is under 1095 days (3 ×
-        ' 365). The paid-up report instead needs J_FUP minus J_DOC to be at least 1095.
-        SQLWhere &= "((" & Current & "-" & J_DOC & ") < 1095) AND "
+        ' The rule of ReduPol in day counts: FUP more than six months (180) back and premiums paid
+        ' for at least three years (1095). Current and J_FUP are spliced in as SQL expressions, so
+        ' their difference is taken in the database.
+        SQLWhere &= "((" & Current & "-" & J_FUP & ") > 180) AND "
+        SQLWhere &= "((" & J_FUP & "-" & J_DOC & ") >= 1095) AND "
 
         OrderByString &= OrderBy()
         strselect = "Select NewPolicyMaster.*, NewCustomarMaster.* from  NewPolicyMaster INNER JOIN NewCustomarMaster On NewPolicyMaster.CusCode=NewCustomarMaster.CusCode where " & SQLWhere & " NewPolicyMaster.AgencyCode=? " & OrderByString & ""
@@ -199,8 +198,8 @@ Partial Public Class ABC_New_Reports
         SQLWhere &= "(" & Current & " < " & J_NDOM & ") AND "
         SQLWhere &= "(" & Current & " < " & P_NDOM & ") AND "
         SQLWhere &= "((" & Current & "-" & J_FUP & ") > 1825) AND "
-        ' This test replaces the reduced paid-up report's Current minus J_DOC test. The two
-        ' reports share all the other conditions.
+        ' The same three years of premium as the reduced paid-up report, which needs FUP only six
+        ' months back. The two reports share all the other conditions.
         SQLWhere &= "((" & J_FUP & "-" & J_DOC & ") >= 1095) AND "
 
         OrderByString &= OrderBy()

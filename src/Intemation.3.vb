@@ -236,7 +236,7 @@ Partial Public Class Intemation
         ' Button1_Click reads this label both as the row count passed to Test and as the check for
         ' whether there is anything to print.
         If DataGridView2.Rows.Count > 0 Then
-            Label2.Text = DataGridView2.Rows.Count - 1
+            Label2.Text = DataGridView2.Rows.Count
         Else
             Label2.Text = "0"
         End If
@@ -305,7 +305,7 @@ Partial Public Class Intemation
                 Dim Str As String
                 Str = "( " & so & " )"
                 main_Hdr = Str
-                Test(DataGridView4, Val(Label2.Text), 14, New Integer() {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14}, New Integer() {48, 98, 210, 259, 310, 362, 405, 435, 480, 510, 555, 612, 666, 725}, 70, 25, New String() {"Policy No.", "Name", "D.O.C.", "F.U.P.", "Plan", "Sum Ass.", "Mode", "Premium", "Inst.", "Late Fee", "Total Amount", "Valid Upto", "Mobile No.", "Agency Code"}, "Lapsed Policies Statement", main_Hdr, New String() {"", "", " ", " ", "", "", "", "", "", "", "", "", "", "", "", ""})
+                Test(DataGridView4, Val(Label2.Text), 14, New Integer() {0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13}, New Integer() {48, 98, 210, 259, 310, 362, 405, 435, 480, 510, 555, 612, 666, 725}, 70, 25, New String() {"Policy No.", "Name", "D.O.C.", "F.U.P.", "Plan", "Sum Ass.", "Mode", "Premium", "Inst.", "Late Fee", "Total Amount", "Valid Upto", "Mobile No.", "Agency Code"}, "Lapsed Policies Statement", main_Hdr, New String() {"", "", " ", " ", "", "", "", "", "", "", "", "", "", "", "", ""})
             End If
             If Label46.Text = "Reduced Paidup" Then
                 Dim main_Hdr As String

@@ -194,8 +194,9 @@ cont:
         End If
 
         Label2.Text = CStr(n)
-        ' The form-level totalPremium keeps the sum after the local total is reset below.
+        ' The form-level totalPremium and totalComm keep the sums after the locals are reset below.
         totalPremium = total
+        totalComm = totcommi
 
         total = 0
         totcommi = 0

@@ -113,7 +113,7 @@ Partial Public Class ShowMoneyBackRevivals
         Do While t < 2
             t = t + 1
             ' Only this query leaves out the all-zero FUP value.
-            sql = "select * from NemPolicyMaster where (PlanCode = '75' ) and (Not FUP='00/00/0000') and "
+            sql = "select * from NewPolicyMaster where (PlanCode = '75' ) and (Not FUP='00/00/0000') and "
             sql = sql & "( (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) + 61 > " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 & ") and "
             sql = sql & " ((Mid(FUP,1,2) + Mid(FUP,4,2) * 30 + Mid(FUP,7,4) * 365) + 180) < " & Val(txtDDtoday.Text) + Val(txtMMtoday.Text) * 30 + Val(txtYYYYtoday.Text) * 365 & " and  ("
             sql = sql & " ( (((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonth(t) & ") > (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) and ((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonth(t) & ") < " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 + 1 & " ))) and "
@@ -139,7 +139,7 @@ Partial Public Class ShowMoneyBackRevivals
         t = 0
         Do While t < 3
             t = t + 1
-            sql = "select * from NemPolicyMaster where (PlanCode = '107' ) and "
+            sql = "select * from NewPolicyMaster where (PlanCode = '107' ) and "
             sql = sql & "( (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) + 61 > " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 & ") and "
             sql = sql & " ((Mid(FUP,1,2) + Mid(FUP,4,2) * 30 + Mid(FUP,7,4) * 365) + 180) < " & Val(txtDDtoday.Text) + Val(txtMMtoday.Text) * 30 + Val(txtYYYYtoday.Text) * 365 & " and  ("
             sql = sql & " ( (((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonth(t) & ") > (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) and ((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonths(t) & ") < " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 + 1 & " ))) and "
@@ -165,7 +165,7 @@ Partial Public Class ShowMoneyBackRevivals
         t = 0
         Do While t < 4
             t = t + 1
-            sql = "select * from NemPolicyMaster where (PlanCode = '108' ) and "
+            sql = "select * from NewPolicyMaster where (PlanCode = '108' ) and "
             sql = sql & "( (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) + 61 > " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 & ") and "
             sql = sql & " ((Mid(FUP,1,2) + Mid(FUP,4,2) * 30 + Mid(FUP,7,4) * 365) + 180) < " & Val(txtDDtoday.Text) + Val(txtMMtoday.Text) * 30 + Val(txtYYYYtoday.Text) * 365 & " and  ("
             sql = sql & " ( (((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonth(t) & ") > (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) and ((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonths(t) & ") < " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 + 1 & " ))) and "
@@ -191,7 +191,7 @@ Partial Public Class ShowMoneyBackRevivals
         t = 0
         Do While t < 2
             t = t + 1
-            sql = "select * from NemPolicyMaster where (PlanCode = '154' or PlanCode = '123' ) and "
+            sql = "select * from NewPolicyMaster where (PlanCode = '154' or PlanCode = '123' ) and "
             sql = sql & "( (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) + 61 > " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 & ") and "
             sql = sql & " ((Mid(FUP,1,2) + Mid(FUP,4,2) * 30 + Mid(FUP,7,4) * 365) + 180) < " & Val(txtDDtoday.Text) + Val(txtMMtoday.Text) * 30 + Val(txtYYYYtoday.Text) * 365 & " and  ("
             sql = sql & " ( (((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonth(t) & ") > (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) and ((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonths(t) & ") < " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 + 1 & " ))) and "
@@ -217,7 +217,7 @@ Partial Public Class ShowMoneyBackRevivals
         t = 0
         Do While t < 2
             t = t + 1
-            sql = "select * from NemPolicyMaster where (PlanCode = '155' or PlanCode = '124' ) and "
+            sql = "select * from NewPolicyMaster where (PlanCode = '155' or PlanCode = '124' ) and "
             sql = sql & "( (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) + 61 > " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 & ") and "
             sql = sql & " ((Mid(FUP,1,2) + Mid(FUP,4,2) * 30 + Mid(FUP,7,4) * 365) + 180) < " & Val(txtDDtoday.Text) + Val(txtMMtoday.Text) * 30 + Val(txtYYYYtoday.Text) * 365 & " and  ("
             sql = sql & " ( (((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonth(t) & ") > (Mid(FUP,4,2)  + Mid(FUP,7,4) * 12) and ((Mid(DOC,4,2) + Mid(DOC,7,4) * 12) + " & diffMonths(t) & ") < " & Val(txtMMtoday.Text) + Val(txtYYYYtoday.Text) * 12 + 1 & " ))) and "

@@ -170,9 +170,9 @@ Partial Public Class ShowMoneyBackRevivals
                 If (txtDOCyyyy.Text & txtDOCmm.Text & txtDOCdd.Text) < "19720915" Then
                     intRate = 6
                 ElseIf (txtDOCyyyy.Text & txtDOCmm.Text & txtDOCdd.Text) > "19720914" And (txtDOCyyyy.Text & txtDOCmm.Text & txtDOCdd.Text) <= "19861231" Then
-                    intRate = 9.5
-                Else
                     intRate = 7.5
+                Else
+                    intRate = 9.5
                 End If
 
                 'Reading Mode of Premium Payment

@@ -14,6 +14,8 @@ Public Class ReportsTests
     Private Const Agency As String = "H7-RPT"
     Private ReadOnly savedCulture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private ReadOnly forms As New List(Of Form)
+    Private ReadOnly savedSB As DataTable = Query("select * from SBMaster")
+    Private ReadOnly savedLateFees As DataTable = Query("select * from lateFeeTable")
 
     Public Sub New()
         ' The program sets the user's short and long date formats to dd/MM/yyyy (Common.DateChangeSystemFormate).
@@ -28,6 +30,8 @@ Public Class ReportsTests
             f.Close()
         Next
         Clean()
+        Restore("SBMaster", savedSB)
+        Restore("lateFeeTable", savedLateFees)
         Threading.Thread.CurrentThread.CurrentCulture = savedCulture
     End Sub
 
@@ -90,6 +94,58 @@ Public Class ReportsTests
         Assert.Equal(1, form.DataGridView5.Rows.Count)
         Assert.Equal("H7000005", form.DataGridView5.Rows(0).Cells(0).Value)
         Assert.Equal("1", form.Label2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ReducedPaidUpReport_ListsThePolicyLapsedAfterThreeYearsOfPremium()
+        AddPolicy("H7000080", Today.AddYears(-10), 25, Today.AddYears(-6), "814", 25000)
+        AddPolicy("H7000081", Today.AddYears(-2), 25, Today.AddYears(-1), "814", 25000)
+        AddPolicy("H7000082", Today.AddYears(-5), 25, Today.AddMonths(-2), "814", 25000)
+
+        Dim report As ABC_New_Reports = RunReport("9")
+
+        Assert.Equal("Total : 1", report.Totallbl.Text)
+        Assert.Equal("H7000080", report.DataGridView1.Rows(0).Cells(1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub Intimations_LapsedLettersPrintEveryColumnOfTheLapsedPolicy()
+        AddPolicy("H7000083", Today.AddYears(-3), 20, Today.AddYears(-1), "814", 25000)
+        Dim form As Intemation = Shown(New Intemation)
+        form.GDComboAgencyCode.Text = Agency
+        Answering(Sub() form.Button16.PerformClick())
+
+        Dim text As String = Printed(form)
+
+        Assert.Contains("Lapsed Policies Statement", text)
+        Assert.Contains("1 H7000083 Name H7000083", text)
+        Assert.Contains("9876543210 " & Agency, text)
+    End Sub
+
+    <Fact>
+    Public Sub Intimations_PremiumDuePrintsTheDueCommission()
+        ' Plan 814 pays 5 % of the premium from the third year on.
+        AddPolicy("H7000084", Today.AddYears(-3), 20, Today, "814", 25000)
+        Dim form As Intemation = Shown(New Intemation)
+        form.GDComboAgencyCode.Text = Agency
+        Assert.Empty(Answering(Sub() form.Button13.PerformClick()))
+
+        Dim text As String = Printed(form)
+
+        Assert.Contains("Total Premium : 25000", text)
+        Assert.Contains("Total Due Commission : 1250", text)
+    End Sub
+
+    <Fact>
+    Public Sub Intimations_SurvivalBenefitDuePrintsTheOneRowOfSBMaster()
+        Execute("delete from SBMaster")
+        Execute("insert into SBMaster (SBPolNumber, SBName, SBfupdd, SBDueMM, SBDueYYYY, SBDOCdd, SBDOCmm, SBDOCyyyy, SBfupMM, sbfupyyyy, SBSA, SBPlanCode, SBPolTerm, SBPrmTerm, SBAmount, SBMobileNo, SBAgencyCode) values ('H7000085','Name H7000085',10,6,2026,10,6,2021,4,2026,500000,'820',20,20,100000,'9876543210',?)", Agency)
+        Dim form As Intemation = Shown(New Intemation)
+
+        Assert.Empty(Answering(Sub() form.Button14.PerformClick()))
+
+        Assert.Equal("1", form.Label2.Text)
+        Assert.Contains("1 H7000085 Name H7000085 10/06/2026", Printed(form))
     End Sub
 
     <Fact>
@@ -220,6 +276,24 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub MoneyBackRevivals_ListsTheLapsed107AndItsLateFeeAtNineAndAHalfPercent()
+        AddPolicy("H7000052", Today.AddYears(-6), 20, Today.AddYears(-3), "107", 15000)
+        Execute("update NewPolicyMaster set Mode='Yearly' where AgencyCode=?", Agency)
+        Execute("update NewCustomarMaster set CusTitale='Mr.', CusAdd2='Camp', CusAdd3='Pune', CusPIN='411001' where CusCode='CHH7000052'")
+        ' Four yearly premiums are due; a policy begun after 1986 takes the 9.5 % factors.
+        Execute("delete from lateFeeTable")
+        Execute("insert into lateFeeTable (mode, count, rate, Factor) values ('Y',4,9.5,4.6), ('Y',5,9.5,5.9), ('Y',4,7.5,4.4), ('Y',5,7.5,5.6)")
+        Dim f As ShowMoneyBackRevivals = Shown(New ShowMoneyBackRevivals)
+        Assert.Equal({"SB Revivals Cases=1"}, Answering(Sub() f.btnCreateFile.PerformClick()))
+        Assert.Equal("H7000052", CStr(f.DGV(1, 0).Value))
+
+        Assert.Empty(Answering(Sub() f.btnShowPMdata.PerformClick()))
+
+        Assert.Equal("9000", f.txtlatefee.Text)
+        Assert.Equal("69000", f.txtTotalDues.Text)
+    End Sub
+
+    <Fact>
     Public Sub SurvivalBenefitDueList_ListsThe820PolicyWhoseFifthYearFallsThisMonth()
         AddAgency()
         AddPolicy("H7000060", Today.AddYears(-5), 20, Today.AddMonths(1), "820", 20000)
@@ -308,6 +382,18 @@ Public Class ReportsTests
             answer.Dispose()
         End Try
         Return texts
+    End Function
+
+    ''' <summary>Prints the intimation shown (Print) where the save dialog points; the PDF's text, spaces folded.</summary>
+    Private Shared Function Printed(ByVal form As Intemation) As String
+        Dim pdf As String = IO.Path.Combine(IO.Path.GetTempPath(), "H7Intimation.pdf")
+        If IO.File.Exists(pdf) Then IO.File.Delete(pdf)
+        Assert.Equal({"File Has Been Successfully Saved..."}, SavingTo(pdf, Sub() form.Button1.PerformClick()))
+        Dim pdftotext As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = pdftotext.StandardOutput.ReadToEnd()
+        pdftotext.WaitForExit()
+        IO.File.Delete(pdf)
+        Return System.Text.RegularExpressions.Regex.Replace(text, "\s+", " ")
     End Function
 
     Private Shared Sub Clean()
