@@ -184,7 +184,7 @@ Partial Public Class NOPU
         CN.Open()
 
         Dim CMD As New OleDbCommand(Str, CN)
-        CMD.Parameters.AddWithValue("?", txtAgency.Text)
+        CMD.Parameters.AddWithValue("?", GDComboAgencyCode.Text)
         DR = CMD.ExecuteReader
 
         While DR.Read
@@ -311,6 +311,7 @@ Partial Public Class NOPU
             xPTval = xPolicyPPT
         End If
         xPolicyDOM = Mid(xPremiumTaxFrom, 1, 6) & Convert.ToString(Convert.ToInt32(Mid(xPremiumTaxFrom, 7, 4)) + Convert.ToInt32(xPTval))
+        DataUpdateInDataBase(xPolicyNo, xPolicyName, xPolicyDOM, xPolicyTerm, xPolicyPPT, xPolicyPremium, xFUP, "3", "XXXXX", xPremiumTaxFrom, textPolicyMode.Text, DataGridView1.Item(5, DataGried_1_Index).Value)
         Call StopStatus()
         CaptchaPanel.Visible = False
         PolBaseImage.Image = PictureBox1.Image

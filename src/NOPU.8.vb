@@ -276,6 +276,10 @@ Partial Public Class NOPU
         PictureBox7.Image = LoadImageWithReferer("https://customer.onlinelic.in/LICEPS/Captcha.jpeg")
         CaptchaPanel.Visible = True
     End Sub
+    Private Sub RefreshImage2_Click(sender As Object, e As EventArgs) Handles RefreshImage2.Click
+        CapImage2.Image = LoadImageWithReferer("https://customer.onlinelic.in/LICEPS/Captcha.jpeg")
+        CaptchaPanel2.Visible = True
+    End Sub
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Dim CellValue As String
         For i As Integer = 0 To DataGridView1.Rows.Count - 1
@@ -300,7 +304,7 @@ Partial Public Class NOPU
                 ' Only rows with a matching jpg in the "Policy Images (agency)" folder are saved.
                 ' Others are skipped silently.
                 If System.IO.File.Exists(Application.StartupPath & "\Policy Images (" & txtAgency.Text & ")\" & PolicyNumber & ".jpg") = True Then
-                    Dim Image1 As System.Drawing.Bitmap = Bitmap.FromFile(Application.StartupPath & "\Policy Images (" & txtAgency.Text & ")\" & PolicyNumber & ".jpg", True)
+                    Dim Image1 As System.Drawing.Bitmap = Bitmap.FromFile(Path.Combine(Application.StartupPath, "Policy Images (" & txtAgency.Text & ")", PolicyNumber & ".jpg"), True)
                     SaveData()
                     ' Sleep runs on the UI thread, so the form is unresponsive for half a second
                     ' per saved row.

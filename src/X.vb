@@ -391,7 +391,9 @@ L0:
         If (DataGridView1.InvokeRequired = True) Then
             DataGridView1.Invoke(New MethodInvoker(
                                                           Sub()
-
+                                                              For i As Integer = 0 To DataGridView1.Rows.Count - 1
+                                                                  If "" & DataGridView1.Rows(i).Cells(1).Value = xPolicyNumber Then RETVAL = True
+                                                              Next
                                                           End Sub))
         End If
         Return RETVAL

@@ -33,7 +33,7 @@ Namespace Global.MODI
         ''' <summary>Reads the text of the image; a missing file or a failing tesseract raises, as MODI did.</summary>
         Public Sub OCR(Optional ByVal LangId As MiLANGUAGES = MiLANGUAGES.miLANG_ENGLISH, Optional ByVal OCROrientImage As Boolean = True, Optional ByVal OCRStraightenImage As Boolean = True)
             If Not System.IO.File.Exists(_file) Then Throw New System.IO.FileNotFoundException("OCR: image not found", _file)
-            Dim psi As New System.Diagnostics.ProcessStartInfo("tesseract", """" & _file & """ stdout -l eng")
+            Dim psi As New System.Diagnostics.ProcessStartInfo("tesseract", """" & _file.Replace("\"c, System.IO.Path.DirectorySeparatorChar) & """ stdout -l eng")
             psi.UseShellExecute = False
             psi.RedirectStandardOutput = True
             psi.RedirectStandardError = True

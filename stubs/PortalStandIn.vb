@@ -9,6 +9,7 @@
 '                 birth date (yyyy-MM-dd)|sex (M/F)|mobile|email|address 1|address 2|address 3|PIN|branch code|
 '                 branch name|nominee|nominee relation
 '   PAP\...       the files of the download server, e.g. PAP\ECircular\CF814.pdf
+'   Captcha.jpeg  the captcha image of the older portal's pages (/LICEPS/Captcha.jpeg)
 ' Lines starting with # are notes. An OTP is "sent" by writing it to otp.txt in the store.
 Imports System.IO
 Imports System.Net
@@ -79,6 +80,9 @@ Public Class PortalStandIn
                     body = Encoding.UTF8.GetBytes("Not Found")
                     kind = "text/plain"
                 End If
+            ElseIf p = "/LICEPS/Captcha.jpeg" Then
+                body = File.ReadAllBytes(Path.Combine(Store, "Captcha.jpeg"))
+                kind = "image/jpeg"
             Else
                 Dim form As Specialized.NameValueCollection = Nothing
                 If context.Request.HttpMethod = "POST" Then

@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
@@ -13,6 +14,7 @@ Public Class OnlineTests
     Implements IDisposable
 
     Private Const Agency As String = "H3TEST01"
+    Private Const PortalId As String = "H3PORTAL"
     Private ReadOnly store As String = Path.Combine(Path.GetTempPath(), "h3-portal-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly savedCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private ReadOnly savedStore As String = PortalStandIn.Store
@@ -36,7 +38,7 @@ Public Class OnlineTests
         RemovePolicies()
         If File.Exists(CacheFile()) Then File.Delete(CacheFile())
         ' The agency, first in the list (lowest serial), with its MPIN registration and birth date.
-        Execute("insert into AgencyMaster (AgencySerial, AgencyCode, AgencyMF, AgencyNameTitle, agtdob, mpin, mobmpin, ukeynew, deviceid) values (?,?,?,?,?,?,?,?,?)", -31, Agency, Agency, "", "15/06/1975", "4321", "9800000001", "APP1", "DEV1")
+        Execute("insert into AgencyMaster (AgencySerial, AgencyCode, AgencyMF, AgencyNameTitle, agtdob, mpin, mobmpin, ukeynew, deviceid) values (?,?,?,?,?,?,?,?,?)", -31, Agency, PortalId, "", "15/06/1975", "4321", "9800000001", "APP1", "DEV1")
         ' A policy of the agency stored before, with an older FUP and premium.
         Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC, FUP, Premium, PolCode, CusCode, AgencyCode) values (?,?,?,?,?,?,?,?)", "H3000002", "Asha Rao", "10/07/2019", "10/07/2023", 1000, "PC99999931", "CU99999931", Agency)
         Execute("insert into NewCustomarMaster (PolCode, CusCode, CusName) values (?,?,?)", "PC99999931", "CU99999931", "Asha Rao")
@@ -102,6 +104,71 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
+    Public Sub AddressByMPIN_StoresTheListedPoliciesAddresses()
+        Using f As NOPU = OpenPolicyUpdate()
+            Click(f, "Button1")
+            WaitForWorker(f)
+            Click(f, "Button12")
+            WaitForWorker(f, "BackgroundWorker2")
+            Dim cus As DataRow = Query("select * from NewCustomarMaster where PolCode=(select PolCode from NewPolicyMaster where PolicyNumber=?)", "H3000001").Rows(0)
+            Assert.Equal("12 Road", cus("CusAdd1"))
+            Assert.Equal("411038", cus("CusPIN"))
+            Assert.Equal("02/01/1980", cus("CusDOB"))
+            Assert.Equal("Sita", Query("select Nominee from NewPolicyMaster where PolicyNumber=?", "H3000001").Rows(0)(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RowEditorUpdate_StoresTheEditedPremiumAndTerm()
+        Using f As NOPU = OpenPolicyUpdate()
+            Dim g As DataGridView = CType(Member(f, "DataGridView1"), DataGridView)
+            g.CurrentCell = g.Rows(0).Cells(1)
+            Invoke(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
+            CType(Member(f, "txtPolicyTerm"), TextBox).Text = "18"
+            CType(Member(f, "txtPolicyPremium"), TextBox).Text = "1500"
+            Click(f, "Button5")
+            Dim r As DataRow = Query("select * from NewPolicyMaster where PolicyNumber=?", "H3000002").Rows(0)
+            Assert.Equal(1500.0, CDbl(r("Premium")))
+            Assert.Equal(18, CInt(r("Term")))
+            Assert.Equal("10/07/2037", r("DOM"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Refresh_FillsANamelessRowFromItsImage()
+        Execute("update NewPolicyMaster set CusName='' where PolicyNumber=?", "H3000002")
+        Dim folder As String = Path.Combine(Application.StartupPath, "Policy Images (" & PortalId & ")")
+        Directory.CreateDirectory(folder)
+        Using b As New Bitmap(400, 200), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            g.DrawString("Meena Joshi" & vbLf & "20(15" & vbLf & "12345.00" & vbLf & "28032025", New Font("DejaVu Sans", 20), Brushes.Black, 10, 10)
+            b.Save(Path.Combine(folder, "H3000002.jpg"), Imaging.ImageFormat.Jpeg)
+        End Using
+        Try
+            Using f As NOPU = OpenPolicyUpdate()
+                Answering(Sub() Click(f, "Button4"))
+                Dim row As DataGridViewRow = CType(Member(f, "DataGridView1"), DataGridView).Rows(0)
+                Assert.Equal("Meena Joshi", row.Cells(2).Value)
+                Assert.Equal("12345", row.Cells(9).Value)
+            End Using
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RefreshImage2_ShowsThePortalsCaptcha()
+        Using b As New Bitmap(120, 40)
+            b.Save(Path.Combine(store, "Captcha.jpeg"), Imaging.ImageFormat.Jpeg)
+        End Using
+        Using f As NOPU = OpenPolicyUpdate()
+            Invoke(Member(f, "RefreshImage2"), "OnClick", EventArgs.Empty)
+            Assert.True(CType(Member(f, "CaptchaPanel2"), Panel).Visible)
+            Assert.NotNull(CType(Member(f, "CapImage2"), PictureBox).Image)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Download_FetchesTheChosenCircularFromTheServer()
         Dim f As New FrmDownload
         f.Show()
@@ -137,8 +204,8 @@ Public Class OnlineTests
     End Sub
 
     ''' <summary>Lets the form's download worker run to its end and its completion run.</summary>
-    Private Shared Sub WaitForWorker(ByVal f As NOPU)
-        Dim bw As System.ComponentModel.BackgroundWorker = CType(Member(f, "BackgroundWorker1"), System.ComponentModel.BackgroundWorker)
+    Private Shared Sub WaitForWorker(ByVal f As NOPU, Optional ByVal worker As String = "BackgroundWorker1")
+        Dim bw As System.ComponentModel.BackgroundWorker = CType(Member(f, worker), System.ComponentModel.BackgroundWorker)
         Dim t0 As Date = Now
         While bw.IsBusy AndAlso (Now - t0).TotalSeconds < 60
             Application.DoEvents()
@@ -153,7 +220,7 @@ Public Class OnlineTests
     ''' <summary>The cache NOPU keeps the day's policy list in (%TEMP%\agency date X.tmp).</summary>
     Private Shared Function CacheFile() As String
         Dim d As String = Today()
-        Return Path.GetTempPath + Agency + d.Replace("/", "").Replace("-", "") + "X.tmp"
+        Return Path.GetTempPath + PortalId + d.Replace("/", "").Replace("-", "") + "X.tmp"
     End Function
 
     Private Shared Sub RemovePolicies()
