@@ -272,7 +272,7 @@ Partial Public Class NOPU
 
             Pic_Path = Application.StartupPath + "\Policy Images (" + txtAgency.Text + ")\" + txtPolicyNo.Text + ".jpg"
 
-            Img = System.Drawing.Image.FromFile(Pic_Path)
+            Img = System.Drawing.Image.FromFile(Pic_Path.Replace("\"c, Path.DirectorySeparatorChar))
             PictureBox6.Image = Img
         Else
             PictureBox6.Image = Nothing
