@@ -191,7 +191,7 @@ Public Class CreateCompany
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         For mem = 0 To D3.Rows.Count - 1
-            For Each gridRow As DataGridViewRow In D3.Rows
+            For Each gridRow As DataGridViewRow In D3.Rows.Cast(Of DataGridViewRow)().ToList()
                 If gridRow.Cells(0).Value = True Then
                     UpdateFamily2("CO0", gridRow.Cells(1).Value)
                     D3.Rows.Remove(gridRow)

@@ -115,7 +115,7 @@ Partial Public Class Main
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
         If tickandtack = 1 Then
             backSldPanel()
-            loanInterest.Show()
+            Loan.Show()
         ElseIf tickandtack = 2 Then
             backSldPanel()
 

@@ -306,9 +306,9 @@ Partial Public Class POLICY_MASTER
                                                                "PMplanName, PMplanCode,PMSumAssured, PMPolicyTerm, PMPremiumTerm," & _
                                                                "PMDefermentPeriod, PMmode, PMtotalmodalpremium, PMbasicmodalpremium, PMageproof," & _
                                                                "PMnominee, PMnomineeRelationship, PMfupMM, PMfupYYYY, PMvdDD, PMvdMM, PMvdYYYY," & _
-                                                               "PMAgencyCode, PMBranchCode, PMStatusCode, PMAppointee, PMMinorLAname, PMDevOfficerCode)values("
+                                                               "PMAgencyCode, PMBranchCode, PMStatusCode, DownloadType4, PMAppointee, PMMinorLAname, PMDevOfficerCode)values("
                                                                 ' OLE DB binds each ? by position and ignores the
-                                                                ' parameter names, so the 32 AddWithValue calls
+                                                                ' parameter names, so the 33 AddWithValue calls
                                                                 ' below must follow the column order exactly.
                                                                 ' PMUliporNot and PMpolicytype are written as '' and
                                                                 ' PMbasicmodalpremium as 0 in the SQL itself, so
@@ -318,7 +318,7 @@ Partial Public Class POLICY_MASTER
                                                                 sq = sq & "?,?,?,?,?,"
                                                                 sq = sq & "?,?,?,0,?,"
                                                                 sq = sq & "?,?,?,?,?,?,?,"
-                                                                sq = sq & "?,?,?,?,?,?)"
+                                                                sq = sq & "?,?,?,?,?,?,?)"
 
 
                                                                 Dim xc As New OleDbConnection(u.strConnAgent)
@@ -353,6 +353,7 @@ Partial Public Class POLICY_MASTER
                                                                 xx.Parameters.AddWithValue("@PMAgencyCode", ComboAgencyCode.Text)
                                                                 xx.Parameters.AddWithValue("@PMBranchCode", ComboBRANCHCODE.Text)
                                                                 xx.Parameters.AddWithValue("@PMStatusCode", stcode)
+                                                                xx.Parameters.AddWithValue("@DownloadType4", stcode)
                                                                 xx.Parameters.AddWithValue("@PMAppointee", txtAppointeeName.Text)
                                                                 xx.Parameters.AddWithValue("@PMMinorLAname", txtMinorsName.Text)
                                                                 xx.Parameters.AddWithValue("@PMDevOfficerCode", COMBODOCODE.Text)
@@ -361,9 +362,9 @@ Partial Public Class POLICY_MASTER
                                                                 xc.Dispose()
                                                                 MsgBox("Record Save successfully....", vbInformation, u.strCompany)
                                                             Else
-                                                                ' Binding is positional here too. The 29
+                                                                ' Binding is positional here too. The 30
                                                                 ' placeholders in the SET list plus the one in the
-                                                                ' WHERE make 30 parameters, added below in the same
+                                                                ' WHERE make 31 parameters, added below in the same
                                                                 ' order. PMcustomername and PMageproof are not in
                                                                 ' this list, so an update keeps their stored values.
                                                                 sq = "Update PolicyMaster set " & _
@@ -392,6 +393,7 @@ Partial Public Class POLICY_MASTER
                                                                   " PMAgencyCode=?," & _
                                                                   " PMBranchcode=?," & _
                                                                   " PMstatuscode=?," & _
+                                                                  " DownloadType4=?," & _
                                                                   " PMappointee=?," & _
                                                                   " PMminorLAname=?," & _
                                                                   " PMDevOfficerCode=?," & _
@@ -426,6 +428,7 @@ Partial Public Class POLICY_MASTER
                                                                 xx.Parameters.AddWithValue("@PMAgencyCode", ComboAgencyCode.Text)
                                                                 xx.Parameters.AddWithValue("@PMBranchcode", ComboBRANCHCODE.Text)
                                                                 xx.Parameters.AddWithValue("@PMstatuscode", stcode)
+                                                                xx.Parameters.AddWithValue("@DownloadType4", stcode)
                                                                 xx.Parameters.AddWithValue("@PMappointee", txtAppointeeName.Text)
                                                                 xx.Parameters.AddWithValue("@PMminorLAname", txtMinorsName.Text)
                                                                 xx.Parameters.AddWithValue("@PMDevOfficerCode", COMBODOCODE.Text)

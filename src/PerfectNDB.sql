@@ -186,9 +186,10 @@ CREATE TABLE bonusrates133 (
     poltermto INTEGER
 );
 CREATE TABLE BranchMaster (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    BranchCompanyName TEXT COLLATE NOCASE,
     BranchCode TEXT COLLATE NOCASE,
     BranchName TEXT COLLATE NOCASE,
-    BranchCompanyName TEXT COLLATE NOCASE,
     BranchManagerNametitle TEXT COLLATE NOCASE,
     BranchManagerName TEXT COLLATE NOCASE,
     BranchManagerDesignation TEXT COLLATE NOCASE,

@@ -628,9 +628,9 @@ Public Class frmFamily
 
             txtEmailId.Text = DataGridView1.Item(13, DataGridView1.CurrentRow.Index).Value.ToString
 
-            ComboMF.Text = DataGridView1.Item(10, DataGridView1.CurrentRow.Index).Value.ToString
-            ComboMUM.Text = DataGridView1.Item(12, DataGridView1.CurrentRow.Index).Value.ToString
-            ComboReligion.Text = DataGridView1.Item(11, DataGridView1.CurrentRow.Index).Value.ToString
+            ComboMF.Text = DataGridView1.Item(11, DataGridView1.CurrentRow.Index).Value.ToString
+            ComboMUM.Text = DataGridView1.Item(10, DataGridView1.CurrentRow.Index).Value.ToString
+            ComboReligion.Text = DataGridView1.Item(12, DataGridView1.CurrentRow.Index).Value.ToString
 
 
         Catch ex As Exception

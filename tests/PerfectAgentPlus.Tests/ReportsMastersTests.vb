@@ -13,7 +13,8 @@ Public Class ReportsMastersTests
     Implements IDisposable
 
     Private Shared ReadOnly Tables() As String = {"AgencyMaster", "WebRro", "BranchMaster", "CompanyNames", "NewFamilyMaster",
-        "CustomerMaster", "PolicyMaster", "PolicymasterCOPY", "FamilyMaster", "NewPolicyMaster", "NewCustomarMaster", "NewPerfectClient", "TempPolMaster"}
+        "CustomerMaster", "PolicyMaster", "PolicymasterCOPY", "FamilyMaster", "NewPolicyMaster", "NewCustomarMaster", "NewPerfectClient", "TempPolMaster",
+        "NewCompanyMaster", "LoanMaster"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedCulture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private ReadOnly forms As New List(Of Form)
@@ -39,6 +40,7 @@ Public Class ReportsMastersTests
             .POLICY_MASTER = Nothing
             .Form1 = Nothing
             .olddata = Nothing
+            .loanInterest = Nothing
         End With
         For Each file In files
             If file.Value IsNot Nothing Then
@@ -97,6 +99,7 @@ Public Class ReportsMastersTests
         mover.Show()
         Application.DoEvents()
         Assert.Equal(0, Query("select * from PolicyMaster").Rows.Count)
+        Assert.Equal("21", Query("select StatusCode from NewPolicyMaster where PolicyNumber='R2000001'").Rows(0)(0))
 
         Dim report As New ABC_New_Reports
         report.ReportType = "6"
@@ -159,6 +162,109 @@ Public Class ReportsMastersTests
         Dim master As POLICY_MASTER = Perfect_Agent_Plus.My.MyProject.Forms.POLICY_MASTER
         Shown(master)
         Assert.Contains("R2B1", master.ComboBRANCHCODE.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
+    End Sub
+
+    <Fact>
+    Public Sub BranchMaster_ClickedRowFillsTheBoxesAndDeleteRemovesTheBranch()
+        Execute("delete from BranchMaster")
+        Dim f = Shown(New BranchMaster())
+        f.txtBranchCode.Text = "201"
+        f.txtBranchName.Text = "PUNE CITY"
+        f.txtName.Text = "SHAH"
+        f.txtCity.Text = "PUNE"
+        f.txtPinCode.Text = "411004"
+        Answering(Sub() f.btnSave.PerformClick())
+        f.DataGridView1.CurrentCell = f.DataGridView1(1, 0)
+        Invoke(f, "DataGridView1_CellClick1", f.DataGridView1, New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal({"201", "PUNE CITY", "Mr.", "SHAH", "PUNE", "411004"}, {f.txtBranchCode.Text, f.txtBranchName.Text, f.ComboNameTitle.Text, f.txtName.Text, f.txtCity.Text, f.txtPinCode.Text})
+
+        Assert.Equal({"Do you want to Delete this Record ?", "Record Deleted Successfully......"}, AnsweringYes(Sub() f.btnDelete.PerformClick()))
+        Assert.Equal(0, Query("select * from BranchMaster").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub FamilyMaster_ClickedRowShowsGenderMaritalStatusAndReligionInTheirBoxes()
+        Execute("delete from NewFamilyMaster")
+        Dim f = Shown(New frmFamily())
+        f.txtName.Text = "R2 FAMILY"
+        f.txtAdd01.Text = "9 HILL ROAD"
+        f.txtColonyName.Text = "KOTHRUD"
+        f.txtCity.Text = "PUNE"
+        f.ComboMF.Text = "Female"
+        f.ComboMUM.Text = "Unmarried"
+        f.ComboReligion.Text = "Jain"
+        Answering(Sub() f.btnSave.PerformClick())
+        f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
+        Invoke(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal({"R2 FAMILY", "Female", "Unmarried", "Jain"}, {f.txtName.Text, f.ComboMF.Text, f.ComboMUM.Text, f.ComboReligion.Text})
+    End Sub
+
+    <Fact>
+    Public Sub CompanyMaster_DetachFreesTheCheckedPoliciesOfThePickedCompany()
+        Execute("insert into NewCompanyMaster (ComCode, ComName, ComAdd1, ComAdd2, ComAdd3, ComPIN, ComConPersionName, ComConPersionMob, ComLand, ComEmail) values (?,?,'','','','','','','','')", "CO9", "R2 TRADERS")
+        For Each policy As String In {"R2CO0001", "R2CO0002"}
+            Execute("insert into NewPolicyMaster (PolicyNumber, CusName, CusCompanyCode, PlanCode, Term, PPT, DOC, FUP, SumAssured, Mode, StatusCode) values (?,?,?,?,?,?,?,?,?,?,?)",
+                    policy, "R2 HOLDER", "CO9", "814", 20, 20, "15/03/2015", "15/03/2025", 500000, "Yly", "3")
+        Next
+        Dim f = Shown(New CreateCompany())
+        f.Button12.PerformClick()
+        Dim company = f.ClosePol.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = "CO9")
+        f.ClosePol.CurrentCell = company.Cells(0)
+        Invoke(f, "ClosePol_CellClick", f.ClosePol, New DataGridViewCellEventArgs(0, company.Index))
+        Assert.Equal(2, f.D3.Rows.Count)
+        For Each r As DataGridViewRow In f.D3.Rows
+            r.Cells(0).Value = True
+        Next
+        f.Button2.PerformClick()
+        Assert.Equal(0, f.D3.Rows.Count)
+        Assert.Equal({"CO0", "CO0"}, Query("select CusCompanyCode from NewPolicyMaster where CusName='R2 HOLDER'").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+    End Sub
+
+    <Fact>
+    Public Sub Loan_SavedLoanIsListedAndLoanInterestCalculatesOnIt()
+        Execute("delete from LoanMaster")
+        Dim doc As Date = Today.AddYears(-5)
+        Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0001", "R2 HOLDER", D(doc))
+        Dim f = Shown(New Loan())
+        f.ComboPolicyNo.SelectedItem = "R2LN0001"
+        Assert.Equal("R2 HOLDER", f.txtName.Text)
+        f.txtLoanAmount.Text = "50000"
+        f.txtRate.Text = "9"
+        f.DTPLoanDate.Value = Today.AddMonths(-2)
+        f.DTPBPIDue.Value = Today.AddMonths(1)
+        f.txtBPIAmount.Text = "1561.64"
+        Assert.Equal({"Record Saved"}, Answering(Sub() f.btnSave.PerformClick()))
+        Dim loan = Query("select LMPolicyNumber, LMname, LMLoanAmount, LMlirate, LMDDMMYYYY, LMdocDDMMYYYY, LMnxtDDMMYYYY, LMBPIdueMM from LoanMaster").Rows.Cast(Of DataRow)().Single()
+        Assert.Equal({"R2LN0001", "R2 HOLDER", "50000", "9", D(Today.AddMonths(-2)), D(doc), D(Today.AddMonths(1)), CStr(Today.AddMonths(1).Month)}, loan.ItemArray.Select(Function(v) CStr(v)))
+        Assert.Equal("R2LN0001", f.DataGridView1(1, 0).Value)
+
+        ' Loan Interest, from the Loan form: the interest of a loan whose BPI is not yet due is its BPI amount.
+        f.btnInterest.PerformClick()
+        Dim interest As loanInterest = Perfect_Agent_Plus.My.MyProject.Forms.loanInterest
+        forms.Add(interest)
+        interest.ComboLIDpolicyNo.Text = "R2LN0001"
+        Answering(Sub() interest.btnCALCULATE.PerformClick())
+        Assert.Equal("1561.64", interest.txtLIDinterestAMOUNT.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Loan_ClickedLoanIsChangedBySaveAndRemovedByDelete()
+        Execute("delete from LoanMaster")
+        Execute("insert into LoanMaster (LMid, LMPolicyNumber, LMname, LMLoanAmount, LMlirate, LMDDMMYYYY, LMdocDDMMYYYY, LMnxtDDMMYYYY, LMbpiAmtDue) values (?,?,?,?,?,?,?,?,?)",
+                "7", "R2LN0002", "R2 HOLDER", 20000, 9, "10/02/2024", "15/12/2015", "15/06/2024", 600)
+        Dim f = Shown(New Loan())
+        f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
+        Invoke(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal({"7", "R2LN0002", "20000", "10/02/2024", "15/06/2024"}, {f.txtId.Text, f.ComboPolicyNo.Text, f.txtLoanAmount.Text, f.DTPLoanDate.Text, f.DTPBPIDue.Text})
+        f.txtRate.Text = "9.5"
+        Answering(Sub() f.btnSave.PerformClick())
+        Assert.Equal({"7", "9.5", "600"}, Query("select LMid, LMlirate, LMbpiAmtDue from LoanMaster").Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CStr(v)))
+
+        f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
+        Invoke(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(0, 0))
+        AnsweringYes(Sub() f.btnDelete.PerformClick())
+        Assert.Equal(0, Query("select * from LoanMaster").Rows.Count)
+        Assert.Equal(0, f.DataGridView1.Rows.Count)
     End Sub
 
     <Fact>
@@ -329,6 +435,24 @@ Public Class ReportsMastersTests
         f.Show()
         Application.DoEvents()
         Return f
+    End Function
+
+    ''' <summary>Runs action and presses Yes on every message box it shows; returns their texts.</summary>
+    Private Shared Function AnsweringYes(ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                    texts.Add(MessageBoxGuardAttribute.TextOf(box))
+                    Dim yes = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                    If yes IsNot Nothing Then yes.PerformClick() Else box.Close()
+                Next
+            End Sub
+        answer.Start()
+        action()
+        answer.Dispose()
+        Return texts
     End Function
 
     ''' <summary>Notes a file's contents (Nothing when absent) so that Dispose puts it back.</summary>
