@@ -4,6 +4,8 @@ Public Class ChildPlan815
     Dim Lines(50) As String
     Dim dobLength As Integer
     Dim ageBoolewn As Boolean
+    Protected PlanNo As Integer = 815
+    Protected FirstTerm As Integer = 15
 
     Private Sub ChildEdu1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' This is the ID Button3 saves under.
@@ -211,12 +213,12 @@ Public Class ChildPlan815
         Dim maxPolicyTerm As Integer
         Dim PolMaturityAge As Integer
         ComboPolTerm.Items.Clear()
-        policyTerm = 15
+        policyTerm = FirstTerm
         maxPolicyTerm = 35
         PolMaturityAge = 75
         Do
-            ' With child age capped at 17, term plus age never exceeds 52, so all 21 terms from 15
-            ' to 35 are always listed.
+            ' With child age capped at 17, term plus age never exceeds 52, so all terms from
+            ' FirstTerm to 35 are always listed.
             If policyTerm + Val(txtAgeC.Text) <= PolMaturityAge Then
                 ComboPolTerm.Items.Add(policyTerm)
                 policyTerm = policyTerm + 1
@@ -230,9 +232,9 @@ Public Class ChildPlan815
         Loop
 
         For i As Integer = 0 To ComboPolTerm.Items.Count - 1
-            ' Row i stands for term 15 + i. The year adds i + 15 and cell 5 holds 15 + i, which
-            ' matches the combo item only because terms start at 15 and none are skipped.
-            DGchild.Rows.Add((Val(Mid(DOC.Text, 7, 4)) + i + 15), (Val(ComboPolTerm.Items.Item(i).ToString) + Val(txtAgeC.Text)), "", "", "", (15 + i), "", "", "", "", "", "", "", "", "")
+            ' Row i stands for term FirstTerm + i. The year adds i + FirstTerm and cell 5 holds
+            ' FirstTerm + i, which matches the combo item only because none are skipped.
+            DGchild.Rows.Add((Val(Mid(DOC.Text, 7, 4)) + i + FirstTerm), (Val(ComboPolTerm.Items.Item(i).ToString) + Val(txtAgeC.Text)), "", "", "", (FirstTerm + i), "", "", "", "", "", "", "", "", "")
         Next
     End Sub
 
@@ -331,7 +333,7 @@ Public Class ChildPlan815
                 RA = Val(DGchild.Rows(i).Cells(11).Value)
                 IAE = 0
                 EP = "No"
-                Dim Arr = PCfromMT(915, CA, PC, PPT, RA, IAE, EP, 0, "No", 0, "No")
+                Dim Arr = PCfromMT(PlanNo + 100, CA, PC, PPT, RA, IAE, EP, 0, "No", 0, "No")
                 AA = Val(Arr(6))
                 ' PP is a running allowance of 5,000,000 for the accident cover in cell 3. Each
                 ' row takes its full sum assured while the allowance lasts, the row that crosses
@@ -348,7 +350,7 @@ Public Class ChildPlan815
                     IC = AA
                 End If
                 Dim PL As Double()
-                PL = calDAB(915, CA, PC, PPT, IC)
+                PL = calDAB(PlanNo + 100, CA, PC, PPT, IC)
 
                 DGchild.Rows(i).Cells(2).Value = Arr(6)
                 DGchild.Rows(i).Cells(3).Value = IC
@@ -418,7 +420,7 @@ Public Class ChildPlan815
                 RA = Val(DGchild.Rows(i).Cells(10).Value)
                 IAE = 0
                 EP = "No"
-                Dim Arr = PCfromMT(915, CA, PC, PPT, RA, IAE, EP, 0, "No", 0, "No")
+                Dim Arr = PCfromMT(PlanNo + 100, CA, PC, PPT, RA, IAE, EP, 0, "No", 0, "No")
                 AA = Val(Arr(6))
                 PP = PP - AA
                 If PP < 0 Then
@@ -431,7 +433,7 @@ Public Class ChildPlan815
                     IC = AA
                 End If
                 Dim PL As Double()
-                PL = calDAB(915, CA, PC, PPT, IC)
+                PL = calDAB(PlanNo + 100, CA, PC, PPT, IC)
 
                 DGchild.Rows(i).Cells(2).Value = Arr(6)
                 DGchild.Rows(i).Cells(3).Value = IC
@@ -475,7 +477,7 @@ Public Class ChildPlan815
 
     Private Sub ThirdRound()
         DVPlan.Rows.Clear()
-        Dim PN As String = "815"
+        Dim PN As String = PlanNo
         Dim Age, ClientAge, DOC, SO, SA, DAB, Mode, Bonus, YlyBPrem, AccSA, DABYes, TotYlyPrem, Yly, Hly, Qly, ECS As String
         Dim Tax As Double
         Dim InCaM As String = ""
@@ -541,7 +543,7 @@ Public Class ChildPlan815
     Private Sub FourthRound()
         DataGridView1.Rows.Clear()
         DataGridView2.Rows.Clear()
-        Dim PN As String = "815"
+        Dim PN As String = PlanNo + 100
         Dim ClientAge, spolicyTerm, DOC As String
         Dim LetterTaxRate As Double
         spolicyTerm = ""
@@ -564,7 +566,11 @@ Public Class ChildPlan815
 
             ' Nothing else here adds rows to DataGridView1, so this call is the source of what
             ' LastRound reads.
-            GSF_ENDOW815(PN, ClientAge, SA, spolicyTerm, Me.DOC.Text, 1, Yly, Hly, Qly, "Yes", LetterTaxRate, 40, "No", "Y", "No", "No", DataGridView1)
+            If PlanNo = 814 Then
+                GSF_ENDOW814(PN, ClientAge, SA, spolicyTerm, Me.DOC.Text, 1, Yly, Hly, Qly, "Yes", LetterTaxRate, 40, "No", "Y", "No", "No", DataGridView1)
+            Else
+                GSF_ENDOW815(PN, ClientAge, SA, spolicyTerm, Me.DOC.Text, 1, Yly, Hly, Qly, "Yes", LetterTaxRate, 40, "No", "Y", "No", "No", DataGridView1)
+            End If
         Next
     End Sub
 
@@ -645,7 +651,11 @@ Public Class ChildPlan815
             MsgBox("Please Enter Name.....", MsgBoxStyle.Critical, q.strCompany)
             Exit Sub
         End If
-        GeneratePresentationCF815.Show()
+        If PlanNo = 814 Then
+            GeneratePresentationCF814.Show()
+        Else
+            GeneratePresentationCF815.Show()
+        End If
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -664,13 +674,14 @@ Public Class ChildPlan815
                 dobT = txtDOB.Text
                 ageT = txtDOBc.Text
                 anhtT = ""
-                ' Each plan row becomes one record under the same QID, and "CP815" is the QPID
-                ' that Button6 lists by. dobT holds the parent DOB and ageT the child DOB, which
-                ' AllDetails reads back into txtDOB and txtDOBc from CDOB and DDOB.
-                iq = {QID.Text, "CP815", DVPlan.Item(0, i).Value, DVPlan.Item(1, i).Value, DVPlan.Item(2, i).Value, DVPlan.Item(3, i).Value, DVPlan.Item(4, i).Value, DVPlan.Item(5, i).Value, DVPlan.Item(6, i).Value,
+                ' Each plan row becomes one record under the same QID, and "CP" with the plan
+                ' ("CP815", "CP814") is the QPID that Button6 lists by. dobT holds the parent DOB
+                ' and ageT the child DOB, which AllDetails reads back into txtDOB and txtDOBc from
+                ' CDOB and DDOB.
+                iq = {QID.Text, "CP" & PlanNo, DVPlan.Item(0, i).Value, DVPlan.Item(1, i).Value, DVPlan.Item(2, i).Value, DVPlan.Item(3, i).Value, DVPlan.Item(4, i).Value, DVPlan.Item(5, i).Value, DVPlan.Item(6, i).Value,
                         DVPlan.Item(7, i).Value, DVPlan.Item(8, i).Value, DVPlan.Item(9, i).Value, DVPlan.Item(10, i).Value, DVPlan.Item(11, i).Value, DVPlan.Item(12, i).Value, DVPlan.Item(13, i).Value, DVPlan.Item(14, i).Value,
                         DVPlan.Item(15, i).Value, DVPlan.Item(16, i).Value, DVPlan.Item(17, i).Value, DVPlan.Item(18, i).Value, DVPlan.Item(19, i).Value, DVPlan.Item(20, i).Value, DVPlan.Item(21, i).Value, DVPlan.Item(22, i).Value,
-                        DVPlan.Item(23, i).Value, DVPlan.Item(24, i).Value, DVPlan.Item(25, i).Value, DVPlan.Item(26, i).Value, DVPlan.Item(27, i).Value, dobT, ageT, anhtT, "CP815", "", ""}
+                        DVPlan.Item(23, i).Value, DVPlan.Item(24, i).Value, DVPlan.Item(25, i).Value, DVPlan.Item(26, i).Value, DVPlan.Item(27, i).Value, dobT, ageT, anhtT, "CP" & PlanNo, "", ""}
                 InsertQuotation(iq)
             Next
             MsgBox("Quotation Saved successfully..", MsgBoxStyle.Information, q.strCompany)
@@ -687,7 +698,7 @@ Public Class ChildPlan815
         Dim i As Integer = 0
         ' DISTINCT folds the several rows of one quotation into one entry, since they share
         ' QTCode, CName and CAge.
-        Dim qry1 As String = "select DISTINCT QTCode,CName,CAge from NewQuotations where QPID='CP815'"
+        Dim qry1 As String = "select DISTINCT QTCode,CName,CAge from NewQuotations where QPID=?"
         Dim dr1 As OleDb.OleDbDataReader
         Dim cmd1 As OleDb.OleDbCommand
         Dim conn1 As OleDb.OleDbConnection
@@ -696,6 +707,7 @@ Public Class ChildPlan815
             conn1.Open()
         End If
         cmd1 = New OleDb.OleDbCommand(qry1, conn1)
+        cmd1.Parameters.AddWithValue("@QPID", "CP" & PlanNo)
         dr1 = cmd1.ExecuteReader
         While dr1.Read()
             OldQT.Rows.Add()

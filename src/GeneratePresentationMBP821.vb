@@ -22,7 +22,7 @@ Public Class GeneratePresentationMBP821
         Dim MBP821 As DataGridView
         MBP821 = MoneyBackWithPension821.DataGridView1Pen
         For i = 0 To MBP821.Rows.Count - 1
-            DataGridView1Pen.Rows.Add(MBP821.Item(0, i).Value, MBP821.Item(1, i).Value, MBP821.Item(2, i).Value, MBP821.Item(3, i).Value, MBP821.Item(4, i).Value, MBP821.Item(5, i).Value, MBP821.Item(6, i).Value, MBP821.Item(7, i).Value, MBP821.Item(8, i).Value, MBP821.Item(9, i).Value, MBP821.Item(10, i).Value)
+            DataGridView1Pen.Rows.Add(MBP821.Item(0, i).Value, MBP821.Item(1, i).Value, MBP821.Item(2, i).Value, MBP821.Item(3, i).Value, MBP821.Item(4, i).Value, MBP821.Item(5, i).Value, MBP821.Item(6, i).Value, MBP821.Item(7, i).Value, MBP821.Item(8, i).Value, MBP821.Item(9, i).Value)
         Next
 
         MBP821 = MoneyBackWithPension821.DataGridView2

@@ -310,13 +310,13 @@ Public Class HigherRiskCover
             Dim MODE As String = "Yearly"
 
             If PlanNo = 814 Then
-                GSF_ENDOW814(PlanNo, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, "NO", "NO", DataGridView1)
+                GSF_ENDOW814(PlanNo + 100, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, "NO", "NO", DataGridView1)
             ElseIf PlanNo = 815 Then
-                GSF_ENDOW815(PlanNo, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, "NO", "NO", DataGridView1)
+                GSF_ENDOW815(PlanNo + 100, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, "NO", "NO", DataGridView1)
             ElseIf PlanNo = 820 Then
-                GSF_MB820(PlanNo, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, DataGridView1)
+                GSF_MB820(PlanNo + 100, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, DataGridView1)
             ElseIf PlanNo = 821 Then
-                GSF_MB821(PlanNo, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, DataGridView1)
+                GSF_MB821(PlanNo + 100, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, DataGridView1)
             ElseIf PlanNo = 822 Then
                 GSF_ENDOW822(PlanNo, Term, Age, PPT, SBB, FRBB, TotBon, FSA, YPre, withDAB, Paras, AY, DABB, HBB, DataGridView1)
             End If

@@ -67,8 +67,8 @@ Public Class MoneyBackWithPension821
         ' take CAMT indexes 0, 1, 2 and 4.
         DVPlan.Rows.Add(821, CAge, 25, 20, StrDOC, 1, CAMT(6), CAMT(0), DAB(5), DABYes, Tax, YlyBPrem, Bonus, BonusYes, Math.Round((CAMT(0) + DAB(0)) * FirstYear_Tax), Math.Round((CAMT(1) + DAB(1)) * FirstYear_Tax), Math.Round((CAMT(2) + DAB(2)) * FirstYear_Tax), Math.Round((CAMT(4) + DAB(4)) * FirstYear_Tax), 0, YRTax, CAMT(8), CAMT(9), txttitle.Text, txtName.Text, 0)
         ' Assumes DOC.Text is dd/mm/yyyy with the year at characters 7 to 10. Plan 189 starts 25
-        ' years later, and Str puts a leading space before the year.
-        StrDOC = Mid(DOC.Text, 1, 6) + Str(Val(Mid(DOC.Text, 7, 4)) + 25)
+        ' years later.
+        StrDOC = Mid(DOC.Text, 1, 6) + CStr(Val(Mid(DOC.Text, 7, 4)) + 25)
         ' Example: a rounded maturity of 1,000,000 times mo gives a plan 189 sum assured of
         ' 966,184.
         Dim SumAsured As String = Str(Math.Round(TotaMat * mo))
@@ -248,8 +248,8 @@ Public Class MoneyBackWithPension821
             ' Writes one record per plan row, all under the same QID, and skips the Total row.
             For X As Integer = 0 To .Rows.Count - 2
 
-                ' Holds indexes 0 to 32, which is 33 fields.
-                Dim CH(32) As String
+                ' Holds indexes 0 to 35, the 36 fields InsertQuotation reads.
+                Dim CH(35) As String
                 CH(0) = QID.Text
                 CH(1) = "MBP821"
                 CH(2) = .Item(0, X).Value
@@ -277,12 +277,15 @@ Public Class MoneyBackWithPension821
                 CH(24) = .Item(22, X).Value
                 CH(25) = .Item(23, X).Value
                 CH(26) = .Item(24, X).Value
-                CH(27) = txtDOB.Text
-                CH(28) = 0
-                CH(29) = ""
-                CH(30) = "MBP821"
-                CH(31) = ""
+                CH(27) = .Item(25, X).Value
+                CH(28) = .Item(26, X).Value
+                CH(29) = .Item(27, X).Value
+                CH(30) = txtDOB.Text
+                CH(31) = 0
                 CH(32) = ""
+                CH(33) = "MBP821"
+                CH(34) = ""
+                CH(35) = ""
 
                 InsertQuotation(CH)
             Next

@@ -228,7 +228,7 @@ Partial Public Class Pen815
         ' schedule row.
         sss(4) = DataGridView5.Rows(DataGridView5.Rows.Count - 2).Cells(3).Value
 
-        sss(6) = DataGridView6.Rows(0).Cells(2).Value
+        sss(6) = DataGridView6.Rows(0).Cells(0).Value
         sss(9) = DataGridView6.Rows(0).Cells(9).Value
 
         sss(15) = DataGridView5.Rows(0).Cells(4).Value

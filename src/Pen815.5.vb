@@ -63,7 +63,7 @@ Partial Public Class Pen815
         gfx.DrawString("Rs. " & sss(2) & " / - starting from  the age of " & sss(3) & " and finally growing to a hefty amount ", smallBoldFont, XBrushes.Black, New XRect(190, 300, 0, 0), XStringFormats.TopLeft)
         ' sss(1) is reused from the premium line, so both sentences show the same age.
         gfx.DrawString("of Rs. " & sss(4) & " as the age of " & sss(1) & ".", smallBoldFont, XBrushes.Black, New XRect(190, 320, 0, 0), XStringFormats.TopLeft)
-        gfx.DrawString("when you attain " & sss(6) & " years of age in the year " & sss(7) & " you start receiving tax free annual", smallBoldFont, XBrushes.Black, New XRect(35, 370, 0, 0), XStringFormats.TopLeft)
+        gfx.DrawString("when you attain " & sss(7) & " years of age in the year " & sss(6) & " you start receiving tax free annual", smallBoldFont, XBrushes.Black, New XRect(35, 370, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString("income till " & sss(8) & " years of  age. Annual  income  starts from Rs." & sss(9) & " /-  per  annum", smallBoldFont, XBrushes.Black, New XRect(35, 390, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString("with yearly incremental growth taking care of the inflating costs of living. In addition", smallBoldFont, XBrushes.Black, New XRect(35, 410, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString("it provides for a risk cover premium also during this period with a lump sum amount", smallBoldFont, XBrushes.Black, New XRect(35, 430, 0, 0), XStringFormats.TopLeft)

@@ -204,7 +204,7 @@ Partial Public Class SO814815
         ' Reads the second-to-last row, above the totals row that ShowTwoParts appends.
         sss(4) = DataGridView5.Rows(DataGridView5.Rows.Count - 2).Cells(3).Value
 
-        sss(6) = DataGridView6.Rows(0).Cells(2).Value
+        sss(6) = DataGridView6.Rows(0).Cells(0).Value
 
         sss(9) = DataGridView6.Rows(0).Cells(9).Value
 

@@ -71,7 +71,7 @@ Partial Public Class SO814815
         gfx1.DrawString("Rs. " & sss(2) & " / - starting from  the age of " & sss(3) & " and finally growing to a hefty amount ", font3, XBrushes.Black, New XRect(190, 300, 0, 0), XStringFormats.TopLeft)
         gfx1.DrawString("of Rs. " & sss(4) & " as the age of " & sss(1) & ".", font3, XBrushes.Black, New XRect(190, 320, 0, 0), XStringFormats.TopLeft)
         ' From here the paragraph starts at x = 35 instead of 190, so these lines are wider.
-        gfx1.DrawString("when you attain " & sss(6) & " years of age in the year " & sss(7) & " you start receiving tax free annual", font3, XBrushes.Black, New XRect(35, 370, 0, 0), XStringFormats.TopLeft)
+        gfx1.DrawString("when you attain " & sss(7) & " years of age in the year " & sss(6) & " you start receiving tax free annual", font3, XBrushes.Black, New XRect(35, 370, 0, 0), XStringFormats.TopLeft)
         gfx1.DrawString("income till " & sss(8) & " years of  age. Annual  income  starts from Rs." & sss(9) & " /-  per  annum", font3, XBrushes.Black, New XRect(35, 390, 0, 0), XStringFormats.TopLeft)
         gfx1.DrawString("with yearly incremental growth taking care of the inflating costs of living. In addition", font3, XBrushes.Black, New XRect(35, 410, 0, 0), XStringFormats.TopLeft)
         gfx1.DrawString("it provides for a risk cover premium also during this period with a lump sum amount", font3, XBrushes.Black, New XRect(35, 430, 0, 0), XStringFormats.TopLeft)

@@ -70,7 +70,7 @@ Partial Public Class So814
 
 
         graph3.DrawString("Age", FontPara, XBrushes.Black, New XRect(350, 50, 0, 0), XStringFormats.TopLeft)
-        graph3.DrawString(Mainpr.txtEntryAge.Text, FontP, XBrushes.Black, New XRect(400, 50, 0, 0), XStringFormats.TopLeft)
+        graph3.DrawString(txtAge.Text, FontP, XBrushes.Black, New XRect(400, 50, 0, 0), XStringFormats.TopLeft)
 
         graph3.DrawString("Premium", FontPara, XBrushes.Black, New XRect(350, 70, 0, 0), XStringFormats.TopLeft)
         graph3.DrawString(IC(Val(DataGridView3.Rows(2).Cells(8).Value)), FontP, XBrushes.Black, New XRect(400, 70, 0, 0), XStringFormats.TopLeft)
@@ -106,8 +106,8 @@ Partial Public Class So814
 
         Dim j, j2, j3 As Integer
         j = 0
-        ' j is the index of the last grid row, one less than the row count.
-        j = DataGridView2.Rows.Count - 1
+        ' j is the row count, so the table loops below draw rows 0 to j - 1, the last one too.
+        j = DataGridView2.Rows.Count
 
 
         ' Column totals for the Total row and the summary: premium, tax saved, net premium,
@@ -115,10 +115,9 @@ Partial Public Class So814
         pp2 = 0 : pp3 = 0 : pp4 = 0 : pp10 = 0 : pp11 = 0
 
 
-        ' Totals include every row, the last one too, while the table loops below draw only up to
-        ' index j - 1. Val turns blank or non-numeric cells into 0. Each sum is stored back in an
-        ' Integer, so fractions are rounded on every step, and a total above Integer.MaxValue
-        ' throws OverflowException.
+        ' Totals include every row, as the table loops below draw them. Val turns blank or
+        ' non-numeric cells into 0. Each sum is stored back in an Integer, so fractions are rounded
+        ' on every step, and a total above Integer.MaxValue throws OverflowException.
         For i = 0 To DataGridView2.Rows.Count - 1
             pp2 = pp2 + Val(DataGridView2(4, i).Value) : pp3 = pp3 + Val(DataGridView2(5, i).Value)
             pp4 = pp4 + Val(DataGridView2(6, i).Value) : pp10 = pp10 + Val(DataGridView2(9, i).Value)
@@ -135,11 +134,11 @@ Partial Public Class So814
         ElseIf j < 107 Then
             indexrr = 3
         End If
-        ' One page holds rows 0 to j - 1. For example, 25 grid rows give j = 24 and 24 printed
-        ' rows. An empty grid gives j = -1, and the loop does not run.
+        ' One page holds rows 0 to j - 1. For example, 25 grid rows give j = 25 and 25 printed
+        ' rows. An empty grid gives j = 0, and the loop does not run.
         If indexrr = 1 Then : j2 = j : j3 = 0 : nn = 0 : End If
-        ' Two pages: 30 rows here, then j - 30 rows from index 30. For 50 grid rows, j = 49, so 30
-        ' + 19 rows are printed, indices 0 to 48.
+        ' Two pages: 30 rows here, then j - 30 rows from index 30. For 50 grid rows, j = 50, so 30
+        ' + 20 rows are printed, indices 0 to 49.
         If indexrr = 2 Then : j2 = 30 : j3 = j - 30 : nn = 0 : End If
         ' Three pages: 30 rows here and 38 on the second page, then j - 68 rows from index 68.
         If indexrr = 3 Then : j2 = 30 : j3 = 38 : nn = j - 68 : End If
@@ -148,7 +147,7 @@ Partial Public Class So814
         For i = 0 To j2 - 1
             pp6 = i + 0
 
-            graph3.DrawString(DataGridView2(10, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(0), pp, 0, 0), XStringFormats.TopLeft)
+            graph3.DrawString(DataGridView2(0, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(0), pp, 0, 0), XStringFormats.TopLeft)
             graph3.DrawString(DataGridView2(1, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(1), pp, 0, 0), XStringFormats.TopLeft)
             graph3.DrawString(IC(DataGridView2(2, pp6).Value), FontP, XBrushes.Black, New XRect(arrX(2), pp, 0, 0), XStringFormats.TopLeft)
             graph3.DrawString(IC(DataGridView2(3, pp6).Value), FontP, XBrushes.Black, New XRect(arrX(3), pp, 0, 0), XStringFormats.TopLeft)
@@ -188,7 +187,7 @@ Partial Public Class So814
             For i = 0 To j3 - 1
                 ' Offset 30 continues from the last row printed on the first page.
                 pp6 = i + 30
-                graph.DrawString(DataGridView2(10, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(0), pp, 0, 0), XStringFormats.TopLeft)
+                graph.DrawString(DataGridView2(0, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(0), pp, 0, 0), XStringFormats.TopLeft)
                 graph.DrawString(DataGridView2(1, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(1), pp, 0, 0), XStringFormats.TopLeft)
                 graph.DrawString(IC(DataGridView2(2, pp6).Value), FontP, XBrushes.Black, New XRect(arrX(2), pp, 0, 0), XStringFormats.TopLeft)
                 graph.DrawString(IC(DataGridView2(3, pp6).Value), FontP, XBrushes.Black, New XRect(arrX(3), pp, 0, 0), XStringFormats.TopLeft)
@@ -230,7 +229,7 @@ Partial Public Class So814
 
                 ' Offset 68 is the 30 rows on the first page plus the 38 on the second.
                 pp6 = i + 68
-                graph2.DrawString(DataGridView2(10, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(0), pp, 0, 0), XStringFormats.TopLeft)
+                graph2.DrawString(DataGridView2(0, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(0), pp, 0, 0), XStringFormats.TopLeft)
                 graph2.DrawString(DataGridView2(1, pp6).Value, FontP, XBrushes.Black, New XRect(arrX(1), pp, 0, 0), XStringFormats.TopLeft)
                 graph2.DrawString(IC(DataGridView2(2, pp6).Value), FontP, XBrushes.Black, New XRect(arrX(2), pp, 0, 0), XStringFormats.TopLeft)
                 graph2.DrawString(IC(DataGridView2(3, pp6).Value), FontP, XBrushes.Black, New XRect(arrX(3), pp, 0, 0), XStringFormats.TopLeft)

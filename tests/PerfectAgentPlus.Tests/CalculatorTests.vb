@@ -10,7 +10,7 @@ Imports Perfect_Agent_Plus
 Public Class CalculatorTests
     Implements IDisposable
 
-    Private Shared ReadOnly Tables() As String = {"AgencyMaster", "jeevanakshaycashflow", "TPrates", "GScashflowtable", "GScashflowtablesummary", "plansofferedtablewithtermrider"}
+    Private Shared ReadOnly Tables() As String = {"AgencyMaster", "jeevanakshaycashflow", "TPrates", "GScashflowtable", "GScashflowtablesummary", "plansofferedtablewithtermrider", "NewQuotations"}
     Private Shared ReadOnly Holders() As Type = {GetType(m), GetType(Module3.q), GetType(Module8.u), GetType(X), GetType(Z), GetType(Common), GetType(AllCal)}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedFields As New Dictionary(Of Reflection.FieldInfo, Object)
@@ -73,6 +73,14 @@ Public Class CalculatorTests
     Private Shared Function Pages(ByVal path As String) As Integer
         Assert.True(IO.File.Exists(path), path)
         Return PdfSharp.Pdf.IO.PdfReader.Open(path, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).PageCount
+    End Function
+
+    ''' <summary>The text of a written PDF, as pdftotext -layout reads it.</summary>
+    Private Shared Function PdfText(ByVal path As String) As String
+        Assert.True(IO.File.Exists(path), path)
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & path & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+            Return p.StandardOutput.ReadToEnd()
+        End Using
     End Function
 
     ''' <summary>
@@ -144,6 +152,8 @@ Public Class CalculatorTests
                 Assert.True(Val(summary.Rows(0).Cells(4).Value) > 0)
                 Assert.True(IO.File.Exists(pdf))
                 Assert.True(PdfSharp.Pdf.IO.PdfReader.Open(pdf, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).PageCount >= 5)
+                ' The income starts at the first maturity age, in the year of the income part's first row.
+                Assert.Contains("when you attain 42 years of age in the year " & CStr(Member(f, "DataGridView6").Rows(0).Cells(0).Value), PdfText(pdf))
             End Using
         Finally
             Execute("delete from AgencyMaster where AgencyCode='H5-814'")
@@ -327,6 +337,11 @@ Public Class CalculatorTests
 
         Assert.Equal({"File Has Been Successfully Saved..."}, SavingAs(pdf, Sub() f.Button1.PerformClick()).ToArray())
         Assert.True(Pages(pdf) >= 2)
+        ' The entry age, and every year of the cash flow to the last, by its year and age.
+        Dim last As DataGridViewRow = f.DataGridView2.Rows(f.DataGridView2.Rows.Count - 1)
+        Dim text As String = PdfText(pdf)
+        Assert.Matches("Age\s+30\s", text)
+        Assert.Matches("(?m)^\s*" & CStr(last.Cells(0).Value) & "\s+" & CStr(last.Cells(1).Value) & "\s", text)
     End Sub
 
     <Fact>
@@ -350,6 +365,7 @@ Public Class CalculatorTests
         Assert.Equal("35", CStr(f.DataGridView3.Rows(23).Cells(1).Value))
         Assert.True(Val(f.DataGridView3.Rows(0).Cells(8).Value) > 0)
         Assert.True(Pages(pdf) >= 5)
+        Assert.Contains("when you attain 42 years of age in the year " & CStr(f.DataGridView6.Rows(0).Cells(0).Value), PdfText(pdf))
     End Sub
 
     <Fact>
@@ -375,6 +391,7 @@ Public Class CalculatorTests
         Assert.Equal("18", CStr(f.DataGridView3.Rows(3).Cells(1).Value))
         Assert.True(Val(f.DataGridView2.Rows(0).Cells(4).Value) > 0)
         Assert.True(Pages(pdf) >= 5)
+        Assert.Contains("when you attain 45 years of age in the year " & CStr(f.DataGridView6.Rows(0).Cells(0).Value), PdfText(pdf))
     End Sub
 
     <Fact>
@@ -402,6 +419,42 @@ Public Class CalculatorTests
         f.Button2.PerformClick()
 
         Assert.True(Pages(pdf) >= 3)
+        ' Each policy matures in the presentation at the form's own maturity, its bonus included.
+        Assert.Contains(AllCal.IC(CStr(f.DGchild.Rows(3).Cells(6).Value)), PdfText(pdf))
+        Assert.Contains(AllCal.IC(CStr(f.DGchild.Rows(5).Cells(6).Value)), PdfText(pdf))
+    End Sub
+
+    <Fact>
+    Public Sub ChildEducation814_PricesEachNeededAmountWithPlan814AndShowWritesCF814()
+        Dim pdf As String = Output("CF814.pdf")
+        Dim f As ChildPlan814 = Perfect_Agent_Plus.My.MyProject.Forms.ChildPlan814
+        f.Show()
+        f.txtName.Text = "RAVI"
+        f.txtAge.Text = "30"
+        ' Plan 814's terms run from 12 to 35: the child's ages 17 to 40.
+        f.txtAgeC.Text = "5"
+        Assert.Equal(24, f.DGchild.Rows.Count)
+        f.DGchild.Rows(0).Cells(11).Value = "500000"
+        f.DGchild.Rows(3).Cells(11).Value = "800000"
+
+        f.Button1.PerformClick()
+
+        ' One 814 policy for each amount, terms 12 and 15, then the total row; the cash flow pays the maturities the form shows.
+        Assert.Equal({"814", "814", "Total"}, f.DVPlan.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
+        Assert.Equal({12, 15}, {CInt(f.DVPlan.Rows(0).Cells(2).Value), CInt(f.DVPlan.Rows(1).Cells(2).Value)})
+        Dim received As Double = Val(f.DataGridView2.Rows(f.DataGridView2.Rows.Count - 1).Cells(10).Value)
+        Assert.Equal(Val(f.DGchild.Rows(0).Cells(6).Value) + Val(f.DGchild.Rows(3).Cells(6).Value), received)
+
+        f.Button2.PerformClick()
+
+        Dim text As String = PdfText(pdf)
+        Assert.Contains("914-New Endowment", text)
+        Assert.Contains("Total Amount Received : " & AllCal.IC(received.ToString()), text)
+        ' The quotation is stored and listed under CP814.
+        Assert.Equal({"Quotation Saved successfully.."}, Answering(Sub() f.Button3.PerformClick()).ToArray())
+        Assert.Equal({"CP814", "CP814"}, Query("select QPID from NewQuotations where QTCode=?", f.QID.Text).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        f.Button6.PerformClick()
+        Assert.Contains(f.QID.Text, f.OldQT.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
     End Sub
 
     <Fact>
@@ -433,6 +486,26 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub MoneyBackWithPension821_ShowWritesThePensionYearsAndSaveStoresTheQuotation()
+        Dim pdf As String = Output("MBP821.pdf")
+        Dim f As MoneyBackWithPension821 = Perfect_Agent_Plus.My.MyProject.Forms.MoneyBackWithPension821
+        f.Show()
+        f.txtName.Text = "RAVI"
+        f.txtAge.Text = "30"
+        f.txtSA.Text = "200000"
+
+        f.Button1.PerformClick()
+        f.Button2.PerformClick()
+
+        ' The pension is bought when the 25-year plan matures, at 55; its second year is 56.
+        Dim start As Integer = f.DOC.Value.Year + 25
+        Assert.Equal(start, CInt(f.DataGridView1Pen.Rows(0).Cells(0).Value))
+        Assert.Matches("(?m)^\s*" & (start + 1) & "\s+56\s", PdfText(pdf))
+        Assert.Equal({"Quotation Saved successfully.."}, Answering(Sub() f.Button3.PerformClick()).ToArray())
+        Assert.Equal({"821", "189"}, Query("select Plan from NewQuotations where QTCode=?", f.QID.Text).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub HigherRiskCover_SplitsTheCoverWith822AndShowWritesThePresentation()
         Dim pdf As String = Output("HRC.pdf")
         Dim f As HigherRiskCover = Perfect_Agent_Plus.My.MyProject.Forms.HigherRiskCover
@@ -453,6 +526,8 @@ Public Class CalculatorTests
 
         Assert.True(f.DataGridView2.Rows.Count > 12)
         Assert.True(Pages(pdf) >= 2)
+        ' The maturity the form shows, its bonus included, is what the presentation says is received.
+        Assert.Contains("Total Amount Received : " & AllCal.IC(f.txtMat.Text), PdfText(pdf))
     End Sub
 
     <Fact>
