@@ -98,7 +98,7 @@ Partial Class BackDateOld
         '
         'Combomode
         '
-        Me.Combomode.Enabled = False
+        Me.Combomode.Items.AddRange(New Object() {"Yearly", "Half-Yearly", "Quarterly", "Monthly", "Single"})
         Me.Combomode.FormattingEnabled = True
         Me.Combomode.Location = New System.Drawing.Point(170, 188)
         Me.Combomode.Name = "Combomode"
@@ -107,7 +107,7 @@ Partial Class BackDateOld
         '
         'ComboPlan
         '
-        Me.ComboPlan.Enabled = False
+        Me.ComboPlan.Items.AddRange(New Object() {"002", "005", "008", "041", "043", "048", "088", "089", "090", "091", "102", "103", "106", "107", "108", "114", "133", "147", "148", "150", "152", "159", "160", "162", "165", "167", "168", "169", "171", "174", "178", "184", "185", "814", "815", "816", "820", "821", "822", "823"})
         Me.ComboPlan.FormattingEnabled = True
         Me.ComboPlan.Location = New System.Drawing.Point(169, 38)
         Me.ComboPlan.Name = "ComboPlan"

@@ -2,7 +2,7 @@ Public Class Comparision
     Public soldavik As String
     ''' <summary>
     ''' Turns the entered premium into the sum assured passed to PCfromPR. Spe replaces it for plans
-    ''' 822 and 823. Example: 10000 * Nor rounds to 9662.
+    ''' 922 and 923. Example: 10000 * Nor rounds to 9662.
     ''' </summary>
     Private Nor As Double = 0.9661835749
     Private Spe As Double = 0.8900704
@@ -34,9 +34,9 @@ Public Class Comparision
             For i As Integer = 0 To ComboBox1.Items.Count - 1
                 ' The first three characters of each item are the plan code. Only plans whose term
                 ' rules accept txtTerm get a row of plan, term and PPT.
-                If PlanFinal(Mid(ComboBox1.Items(i), 1, 3)) = True Then
+                If PlanFinal(Mid(ComboBox1.Items(i), 1, 3) - 100) = True Then
                     Term = Val(txtTerm.Text)
-                    PPT = addPPT(Mid(ComboBox1.Items(i), 1, 3))
+                    PPT = addPPT(Mid(ComboBox1.Items(i), 1, 3) - 100)
                     DataGridView1.Rows.Add(Mid(ComboBox1.Items(i), 1, 3), Term, PPT)
                 End If
             Next
@@ -50,11 +50,11 @@ Public Class Comparision
                     Dim Ary() As Double = AllCal.Pre_Cal(Plan, age, TERM1, PPT1, PRE)
                     Dim bpre As Integer = Ary(0)
                     Dim Tax As Double = Common.FirstYear_Tax
-                    If Plan = 822 Or Plan = 823 Then Tax = Common.FiserYear_Tax822
+                    If Plan = 922 Or Plan = 923 Then Tax = Common.FiserYear_Tax822
                     If Plan = 189 Then Tax = Common.FirstYear_Tax189
-                    ' For 816 and 817 the premium comes from Ary(5) instead of Ary(0). Ary(6) is
+                    ' For 916 and 917 the premium comes from Ary(5) instead of Ary(0). Ary(6) is
                     ' the sum assured in both branches.
-                    If Plan = 817 Or Plan = 816 Then bpre = Ary(5)
+                    If Plan = 917 Or Plan = 916 Then bpre = Ary(5)
                     DataGridView1.Rows(i).Cells(3).Value = Math.Round(bpre * Tax)
                     DataGridView1.Rows(i).Cells(4).Value = Ary(6)
                 Next
@@ -78,7 +78,7 @@ Public Class Comparision
                     Dim TERM1 As Integer = DataGridView1.Rows(i).Cells(1).Value
                     Dim PPT1 As Integer = DataGridView1.Rows(i).Cells(2).Value
                     Dim sanor As Double = Nor
-                    If Plan = 822 Or Plan = 823 Then sanor = Spe
+                    If Plan = 922 Or Plan = 923 Then sanor = Spe
                     Dim sa1 As Integer = Math.Round(Val(txtPre.Text) * sanor)
                     Dim mode As String = "Yearly"
                     ' A PPT of 1 from addPPT selects single-premium mode.
@@ -88,8 +88,8 @@ Public Class Comparision
                     ' These are fixed factors, not the Common values used by the other branch.
                     ' Math.Round rounds halves to even, so 10000 * 1.03625 = 10362.5 gives 10362.
                     Dim Tax As Double = 1.03625
-                    If Plan = 822 Or Plan = 823 Then Tax = 1.14
-                    If Plan = 817 Or Plan = 816 Then aPre = Ary(5)
+                    If Plan = 922 Or Plan = 923 Then Tax = 1.14
+                    If Plan = 917 Or Plan = 916 Then aPre = Ary(5)
                     DataGridView1.Rows(i).Cells(3).Value = Math.Round(aPre * Tax)
                     DataGridView1.Rows(i).Cells(4).Value = Ary(6)
                 Next
@@ -97,7 +97,7 @@ Public Class Comparision
                     Dim Plan As Integer = DataGridView1.Rows(i).Cells(0).Value
                     Dim PRE As Integer = DataGridView1.Rows(i).Cells(3).Value
                     Dim Tax As Double = 1.03625
-                    If Plan = 822 Or Plan = 823 Then Tax = 1.14
+                    If Plan = 922 Or Plan = 923 Then Tax = 1.14
                     Dim sa1 As Integer = Math.Round(Val(txtPre.Text))
                     Dim sa2 As Integer = sa1 + 1000
                     ' Keeps plans whose taxed premium lies from the entered amount up to 1000
@@ -119,7 +119,7 @@ Public Class Comparision
                 Dim Ary() As Double = AllCal.calMt(Plan, age1, Term1, PPT1, SA1, 40, "NO", 0, "No", 0, "No")
                 Dim Mt As Double = Ary(7)
                 DataGridView2.Rows(i).Cells(8).Value = Mt
-                Dim Ary1() As String = addMB(Plan, Term1, SA1)
+                Dim Ary1() As String = addMB(Plan - 100, Term1, SA1)
                 ' addMB returns the amount first and the count second, matching SB Amount and No.
                 ' of SB.
                 DataGridView2.Rows(i).Cells(5).Value = Ary1(0)

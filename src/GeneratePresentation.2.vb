@@ -57,7 +57,7 @@ Partial Public Class GeneratePresentation
             GetAgentProfile()
             CollectNameAndAddress(m.CSRNO)
             Dim MAIL As String
-            Dim attachmentPath As String = Path.GetFullPath("C:/BRISATEC/temp/" & m.CSRNO & ".pdf")
+            Dim attachmentPath As String = AxAcroPDF1.src
             Dim objSMTP As SmtpClient = New SmtpClient
             ' The mail server's address comes from the setting MailServer (here the stand-in,
             ' stubs/MailServerStandIn.vb, on this machine).
@@ -79,6 +79,7 @@ Partial Public Class GeneratePresentation
 
             Dim msg As New MailMessage(MAIL, csremailid)
             msg.Subject = "Daltenor Designer Plan Illustration"
+            msg.Attachments.Add(New Attachment(attachmentPath))
             ' The body uses <BR> tags, so IsBodyHtml must stay True or the tags will show up as
             ' literal text.
             Dim MALBODY As String = "Dear Sir/Madam,<BR><Br>"

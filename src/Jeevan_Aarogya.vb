@@ -412,7 +412,7 @@ Public Class Jeevan_Aarogya
             If DV_Add.Rows(i).Cells(11).Value.ToString = "0" Then
                 xHI = "NO"
             End If
-            Call Common.JeevanArogyaCashFlow("12/01/2014", YEAR, Age, xDesigcode, Mid(name, 1, 1), HCB, xCriticalCover, xHI, PIrelationType, D1)
+            Call Common.JeevanArogyaCashFlow(Date.Today.ToString("dd'/'MM'/'yyyy"), YEAR, Age, xDesigcode, Mid(name, 1, 1), HCB, xCriticalCover, xHI, PIrelationType, D1)
         Next
         Dim Str As String = "No"
         If Str = "Yes" Then

@@ -28,6 +28,7 @@ Partial Public Class Mainpr
         ' needs at least one from the designer.
         Comsex.SelectedIndex = 0
         ComPlanSts.SelectedIndex = 0
+        m.SCType = "N"
         AddFieldsInAccess()
         NextCR()
 
@@ -71,8 +72,8 @@ Partial Public Class Mainpr
         ComboNameTitle2.Visible = False
         lblMonths.Visible = False
 
-        ' The row count must be set before the labels below index rows 0 to 7.
-        D1.RowCount = 8
+        ' The row count must be set before the labels below index rows 0 to 6.
+        D1.RowCount = 7
 
         D1(1, 0).Value = "Base S.A."
         D1(1, 1).Value = "Acc. S.A."
@@ -80,8 +81,7 @@ Partial Public Class Mainpr
         D1(1, 3).Value = "CIR S.A."
         D1(1, 4).Value = "CIR-PWB"
         D1(1, 5).Value = "Age Extra"
-        D1(1, 6).Value = "Service Tax"
-        D1(1, 7).Value = "Total"
+        D1(1, 6).Value = "Total"
 
         ' D1 needs at least nine columns for these widths.
         D1.Columns(0).Width = 41
@@ -102,7 +102,7 @@ Partial Public Class Mainpr
         D1.Columns(5).HeaderText = "Quarterly"
         D1.Columns(6).HeaderText = "ECS/SSS"
 
-        ' With eight rows the last one is the Total row, which gets the highlight.
+        ' With seven rows the last one is the Total row, which gets the highlight.
         D1.Rows(D1.Rows.Count - 1).DefaultCellStyle.BackColor = Color.FromArgb(98, 165, 164)
         D1.Rows(D1.Rows.Count - 1).DefaultCellStyle.ForeColor = Color.White
 

@@ -653,7 +653,6 @@ Partial Class Mainpr
         Me.Button4.TabIndex = 17
         Me.Button4.Text = "Show Report"
         Me.Button4.UseVisualStyleBackColor = False
-        Me.Button4.Visible = False
         '
         'DataGridView2
         '
@@ -1322,6 +1321,7 @@ Partial Class Mainpr
         '
         'D1
         '
+        Me.D1.AllowUserToAddRows = False
         DataGridViewCellStyle5.BackColor = System.Drawing.Color.White
         Me.D1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle5
         Me.D1.BackgroundColor = System.Drawing.Color.White
@@ -1874,7 +1874,6 @@ Partial Class Mainpr
         Me.Button5.TabIndex = 16
         Me.Button5.Text = "Comm."
         Me.Button5.UseVisualStyleBackColor = False
-        Me.Button5.Visible = False
         '
         'pensionType
         '

@@ -23,11 +23,12 @@ Partial Class commission
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label()
+        Me.WebBrowser1 = New System.Windows.Forms.WebBrowser()
         Me.SuspendLayout()
         '
         'Label1
         '
-        Me.Label1.AutoSize = True
+        Me.Label1.Visible = False
         Me.Label1.Font = New System.Drawing.Font("Courier New", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(12, 12)
         Me.Label1.Name = "Label1"
@@ -35,11 +36,18 @@ Partial Class commission
         Me.Label1.TabIndex = 0
         Me.Label1.Text = ""
         '
+        'WebBrowser1
+        '
+        Me.WebBrowser1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.WebBrowser1.Name = "WebBrowser1"
+        Me.WebBrowser1.TabIndex = 1
+        '
         'commission
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(520, 420)
+        Me.Controls.Add(Me.WebBrowser1)
         Me.Controls.Add(Me.Label1)
         Me.Name = "commission"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
@@ -49,4 +57,5 @@ Partial Class commission
 
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
 End Class

@@ -109,7 +109,7 @@ Public Class frmCalIntInEMI
         ElseIf Trim(comboMode.Text) = "Half Yearly" Then
             repmode = 2
         ElseIf Trim(comboMode.Text) = "Quarterly" Then
-            repmode = 3
+            repmode = 4
         ElseIf Trim(comboMode.Text) = "Monthly" Then
             repmode = 12
         Else

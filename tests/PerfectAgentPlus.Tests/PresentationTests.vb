@@ -37,6 +37,8 @@ Public Class PresentationTests
             .GeneratePresentation = Nothing
             .MoneyBackWithPension820 = Nothing
             .DataGrid = Nothing
+            .BDI = Nothing
+            .commission = Nothing
         End With
         Threading.SynchronizationContext.SetSynchronizationContext(savedContext)
         For Each file In files
@@ -75,6 +77,14 @@ Public Class PresentationTests
         Return path
     End Function
 
+    ''' <summary>The text of a PDF, as pdftotext reads it.</summary>
+    Private Shared Function PdfText(ByVal pdf As String) As String
+        Dim start As New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p As Process = Process.Start(start)
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
     ''' <summary>Chooses value in a drop-down list, as the user picks it.</summary>
     Private Shared Sub Pick(ByVal combo As ComboBox, ByVal value As String)
         If Not combo.Items.Contains(value) Then combo.Items.Add(value)
@@ -84,7 +94,6 @@ Public Class PresentationTests
     ''' <summary>Mainpr (the default instance the modules use) filled for an endowment (plan 103) proposal.</summary>
     Private Shared Function Plan103Proposal(ByVal mode As String) As Mainpr
         Dim f As Mainpr = Perfect_Agent_Plus.My.MyProject.Forms.Mainpr
-        m.SCType = "N"
         ' Opened as from the Discontinued Plans menu: its Load lays out the premium grid D1.
         f.Show()
         f.txtNameTitle1.Text = "Mr."
@@ -143,8 +152,7 @@ Public Class PresentationTests
 
         Dim f As Mainpr = Plan103Proposal("Yearly")
         f.btnCalculate.PerformClick()
-        ' Show Report (Button4) is hidden in the form's designer; its handler runs as its click would.
-        Invoke(f, "Button4_Click", f.Button4, EventArgs.Empty)
+        f.Button4.PerformClick()
         Dim started As Date = Now
         Do Until System.IO.File.Exists(pdf) OrElse (Now - started).TotalSeconds > 20
             Application.DoEvents()
@@ -158,6 +166,42 @@ Public Class PresentationTests
         Assert.Equal(21, summary.Rows.Count)
         Assert.Equal(100000 + 40 * 100000 * 20 / 1000, CDbl(summary.Rows(20)("xSBMatAmount")))
         Assert.Equal(Val(f.txtPrm.Text), CDbl(summary.Rows(0)("xAnnualisedPremium")))
+        ' The cash-flow page is headed with the customer, the age and the agency of the presentation.
+        Dim text As String = PdfText(pdf)
+        Assert.Contains("Mr. Ravi Kumar", text)
+        Assert.Contains("Age 30", text)
+        Assert.Contains("M2 Agency", text)
+    End Sub
+
+    <Fact>
+    Public Sub Mainpr_ServiceTaxAndBackDatingInterest_TakeTheTotalsRow()
+        Dim f As Mainpr = Plan103Proposal("Y")
+        f.btnCalculate.PerformClick()
+        Dim premium As Double = Val(f.txtPrm.Text)
+
+        f.SerTax.Checked = True
+
+        ' 3.625 % service tax in row 5, added to the yearly total in row 6.
+        Dim tax As Double = Math.Round(premium * 0.03625)
+        Assert.Equal(tax, Val(f.D1(3, 5).Value))
+        Assert.Equal(premium + tax, Val(f.D1(3, 6).Value))
+        f.chBDint.Checked = True
+        Assert.Equal(CStr(premium + tax), Perfect_Agent_Plus.My.MyProject.Forms.BDI.txtPrmAmount.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Mainpr_Comm_ShowsTheCommissionChartPage()
+        Dim f As Mainpr = Plan103Proposal("Y")
+        f.btnCalculate.PerformClick()
+
+        f.Button5.PerformClick()
+        Application.DoEvents()
+
+        Dim c As commission = Perfect_Agent_Plus.My.MyProject.Forms.commission
+        ' The chart page goes to a browser that fills the window (Mono's renders nothing).
+        Assert.True(c.Visible)
+        Assert.Equal(c.ClientSize, c.WebBrowser1.Size)
+        Assert.Contains("Commission Flow Summary", c.Label1.Text)
     End Sub
 
     <Fact>
@@ -170,8 +214,17 @@ Public Class PresentationTests
         Dim mailFolder As String = Folder("SentMail")
         Dim before As New HashSet(Of String)(System.IO.Directory.GetFiles(mailFolder))
 
+        ' The presentation the form's viewer holds.
+        Dim pdf As String = System.IO.Path.Combine(Folder("ECircular"), "sglplans.pdf")
+        Keep(pdf)
+        Using doc As New PdfDocument()
+            doc.AddPage()
+            doc.Save(pdf)
+        End Using
+
         Dim said As List(Of String)
         Using g As New GeneratePresentation()
+            g.AxAcroPDF1.src = pdf
             said = Answering(Sub() Invoke(g, "btnSendEmail_Click", g.btnSendEmail, EventArgs.Empty))
         End Using
 
@@ -182,6 +235,9 @@ Public Class PresentationTests
         Assert.Contains("From: asha.rao@agency.example", mail)
         Assert.Contains("To: ravi.kumar@client.example", mail)
         Assert.Contains("Subject: Daltenor Designer Plan Illustration", mail)
+        Dim attached As String = mail.Substring(mail.IndexOf("filename=sglplans.pdf"))
+        attached = attached.Substring(0, attached.IndexOf("--")).Substring(attached.IndexOf(vbCrLf & vbCrLf))
+        Assert.Equal(System.IO.File.ReadAllBytes(pdf), Convert.FromBase64String(attached))
     End Sub
 
     <Fact>

@@ -4,7 +4,8 @@ Imports Perfect_Agent_Plus
 ''' <summary>
 ''' Issue 11, calculators: the premium calculator opened from the policy master, the late fee on a
 ''' stored policy, the dating-back interest and the fixed-duration pension, each through its own
-''' handlers. Rows, globals and default form instances the tests touch are put back afterwards.
+''' handlers; issue 18: the premium calculator on the program's own rates, the EMI interest and the
+''' plan comparison. Rows, globals and default form instances the tests touch are put back afterwards.
 ''' </summary>
 <Collection("Program"), MessageBoxGuard>
 Public Class ReportsCalculatorsTests
@@ -69,6 +70,58 @@ Public Class ReportsCalculatorsTests
     End Sub
 
     <Fact>
+    Public Sub PremiumCalculator_FromCalculators_TakesTheProgramsRateWhereTheTableHasNone()
+        Execute("delete from TPrates")
+        Dim calc As PremiumCalculation = Shown(Perfect_Agent_Plus.My.MyProject.Forms.PremiumCalculation)
+        calc.pmPLANCODE.Text = "075"
+        calc.pmMODE.Text = "Yearly"
+        calc.PMSumAssured.Text = "200000"
+        calc.pmpolicyterm.Text = "20"
+        calc.pmpremiumterm.Text = "20"
+        calc.pmdobdd.Text = "10" : calc.pmdobmm.Text = "03" : calc.pmdobyyyy.Text = "1995"
+        calc.pmdocdd.Text = "10" : calc.pmdocmm.Text = "01" : calc.pmdocyyyy.Text = "2025"
+
+        Assert.Empty(Answering(Sub() calc.btncAL.PerformClick()))
+
+        ' Plan 75, age 30, term 20: the program's rate 66.8 a thousand, less 3 % for yearly mode and 2 for
+        ' a sum assured over 1 lakh = 62.796; 200 thousands give 12559.2.
+        Assert.Equal(66.8, TPrates.ah.TPratesNew("75", "20", "20", "30"))
+        Assert.Equal("30", calc.EntryAge.Text)
+        Assert.Equal("12559", calc.txtBasicSAModalPremium.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EmiInterest_Quarterly_FindsTheYearlyRateOfFourInstalments()
+        Dim f As frmCalIntInEMI = Shown(New frmCalIntInEMI)
+        f.txtLoanAmt.Text = "100000"
+        f.txtRterm.Text = "5"
+        ' 20 quarterly instalments at 12 % a year: 100000 * 0.03 / (1 - 1.03 ^ -20) = 6721.57.
+        f.txtEMI.Text = "6721.57"
+        f.comboMode.SelectedItem = "Quarterly"
+
+        f.cmdCalculate.PerformClick()
+
+        Assert.Equal("12 %", f.txtiRate.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PlanComparison_SumAssuredWise_ListsTheOfferedPlansWithTheirFirstYearPremiums()
+        Dim f As Comparision = Shown(New Comparision)
+        f.txtAge.Text = "30"
+        f.txtTerm.Text = "20"
+        f.txtPre.Text = "200000"
+
+        f.Button1.PerformClick()
+
+        Dim plans As List(Of String) = f.DataGridView2.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList()
+        Assert.Equal({"914", "915", "917", "920"}, plans)
+        ' 914: rate 51.65 a thousand less 2 % for yearly mode and 2 for 2 lakh = 48.617; 200 thousands give
+        ' 9723, and 4.5 % first-year tax 10161.
+        Assert.Equal(51.65, CTPrate.l.TPratesNew("914", "20", "20", "30"))
+        Assert.Equal(10161.0, CDbl(f.DataGridView2(3, 0).Value))
+    End Sub
+
+    <Fact>
     Public Sub LateFee_OnAStoredPolicy_CountsDuePremiumsWithSixMonthlyCompoundedInterest()
         Execute("insert into NewPolicyMaster (PolicyNumber, CusName, PlanCode, Term, PPT, DOC, FUP, SumAssured, Mode, Premium, AgencyCode) values (?,?,?,?,?,?,?,?,?,?,?)",
                 "R2LFC001", "R2 HOLDER", "814", 20, 20, "15/06/2010", "15/06/2024", 200000, "Yearly", 10000, "R2AG")
@@ -97,8 +150,10 @@ Public Class ReportsCalculatorsTests
         f.BackToday.Value = New Date(2026, 12, 15)
         Invoke(f, "BackToday_Leave", f.BackToday, EventArgs.Empty)
         Assert.Equal("01/04/2026", f.BackStart.Text)
-        f.ComboPlan.Text = "814"
-        f.Combomode.Text = "Yearly"
+        ' Opened from the Calculators list, the user picks the plan and the mode.
+        Assert.True(f.ComboPlan.Enabled And f.Combomode.Enabled)
+        f.ComboPlan.SelectedItem = "814"
+        f.Combomode.SelectedItem = "Yearly"
         f.txtPremium.Text = "24000"
 
         f.BackDOC.Value = New Date(2026, 3, 15)
