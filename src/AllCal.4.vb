@@ -68,7 +68,7 @@ Partial Public Class AllCal
             ' Cover is rounded down to the plan's step. The loop below then adds steps until the
             ' budget is met.
             Select Case True
-                Case PN = 822, PN = 823
+                Case PN = 822, PN = 823, PN = 922, PN = 923
                     PCTemp = (tempPC) - (tempPC Mod 100000)
                 Case PN = 830 Or PN = 831 Or PN = 932 Or PN = 933, PN = 934 And PCTemp >= 100000, PN = 936, PN = 938
                     PCTemp = (tempPC) - (tempPC Mod 10000)
@@ -106,7 +106,7 @@ Partial Public Class AllCal
                 ' These steps should match the rounding steps above, so cover stays a multiple of
                 ' the plan's step.
                 Select Case True
-                    Case PN = 822, PN = 823
+                    Case PN = 822, PN = 823, PN = 922, PN = 923
                         PCTemp = (PCTemp) + 100000
                     Case PN = 830, PN = 831, PN = 932, PN = 933, PN = 934 And PCTemp >= 100000, PN = 936, PN = 938
                         PCTemp = (PCTemp) + 10000
@@ -192,7 +192,7 @@ Partial Public Class AllCal
                     ' Here N5 is taken off the whole premium, not off the rate.
                     Y = Math.Round((CC * (PCTemp / 1000)) - N5)
                     CCIncrPP = ((CC * (PCTemp / 1000)) - 0)
-                ElseIf PN = 822 OrElse PN = 823 OrElse PN = 905 Then
+                ElseIf PN = 822 OrElse PN = 823 OrElse PN = 922 OrElse PN = 923 OrElse PN = 905 Then
                     T00 = Math.Round(((CC - (CC * 0 / 100) - N5) * PCTemp) / 1000 / 1)
                     Y00 = Math.Round(((CC - (CC * -2 / 100) - N5) * PCTemp) / 1000 / 2)
 

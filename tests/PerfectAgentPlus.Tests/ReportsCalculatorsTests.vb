@@ -122,6 +122,21 @@ Public Class ReportsCalculatorsTests
     End Sub
 
     <Fact>
+    Public Sub PlanComparison_PremiumWise_PricesTheTermPlan922InLakhsOfCover()
+        Dim f As Comparision = Shown(New Comparision)
+        f.txtAge.Text = "30"
+        f.txtTerm.Text = "20"
+        f.txtPre.Text = "10000"
+        f.RedPre.Checked = True
+
+        f.Button1.PerformClick()
+
+        Dim row As DataGridViewRow = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = "922")
+        Assert.True(CDbl(row.Cells(3).Value) > 0)
+        Assert.Equal(0.0, CDbl(row.Cells(4).Value) Mod 100000)
+    End Sub
+
+    <Fact>
     Public Sub LateFee_OnAStoredPolicy_CountsDuePremiumsWithSixMonthlyCompoundedInterest()
         Execute("insert into NewPolicyMaster (PolicyNumber, CusName, PlanCode, Term, PPT, DOC, FUP, SumAssured, Mode, Premium, AgencyCode) values (?,?,?,?,?,?,?,?,?,?,?)",
                 "R2LFC001", "R2 HOLDER", "814", 20, 20, "15/06/2010", "15/06/2024", 200000, "Yearly", 10000, "R2AG")
