@@ -588,9 +588,10 @@ Public Class CalculatorTests
 
         f.btnReport.PerformClick()
 
-        ' The cash flow of the member from age 35, year by year.
+        ' The cash flow of the member from age 35 and from this year, year by year.
         Assert.True(f.D1.Rows.Count > 10)
         Assert.Equal(35, CInt(f.D1.Rows(1).Cells(1).Value))
+        Assert.Equal(Today.Year, CInt(f.D1.Rows(1).Cells(0).Value))
         Dim a As ArogyaPresentation = Perfect_Agent_Plus.My.MyProject.Forms.ArogyaPresentation
         Assert.Equal({"File Has Been Successfully Saved..."}, SavingAs(pdf, Sub() a.btnCompose.PerformClick()).ToArray())
         Assert.True(Pages(pdf) >= 2)
