@@ -241,10 +241,18 @@ Partial Public Class NOPU
 
     ''' <summary>
     ''' This runs on every exit from DoWork, including early exits after a failed login, so the
-    ''' spinner is always hidden.
+    ''' spinner is always hidden. After an OTP request the OTP panel is shown, as for the download.
     ''' </summary>
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
         PictureBox4.Visible = False
+        If xLOGINTYPE = "OTP" Then
+            If otpReference = "" Then
+                lblStatus.Text = "OTP Not Sent, Check Mobile No./Date Of Birth...."
+            Else
+                lblStatus.Text = "Please Enter OTP...."
+                Me.Panel3.Visible = True
+            End If
+        End If
     End Sub
 
     ''' <summary>

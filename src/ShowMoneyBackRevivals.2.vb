@@ -271,13 +271,13 @@ top:    If doloop Or Not doloop2 Then
                         ' grid's net amount is left unchanged.
                         If myReader1.Read() Then
                             Dim CusTitle, CusName, CusAdd1, CusAdd2, CusAdd3, CusPin, CusMob As String
-                            CusTitle = CType(myReader1.Item("CusTitale"), String)
-                            CusName = CType(myReader1.Item("CusName"), String)
-                            CusAdd1 = CType(myReader1.Item("CusAdd1"), String)
-                            CusAdd2 = CType(myReader1.Item("CusAdd2"), String)
-                            CusAdd3 = CType(myReader1.Item("CusAdd3"), String)
-                            CusPin = CType(myReader1.Item("CusPIN"), String)
-                            CusMob = CType(myReader1.Item("CusMob"), String)
+                            CusTitle = myReader1.Item("CusTitale").ToString
+                            CusName = myReader1.Item("CusName").ToString
+                            CusAdd1 = myReader1.Item("CusAdd1").ToString
+                            CusAdd2 = myReader1.Item("CusAdd2").ToString
+                            CusAdd3 = myReader1.Item("CusAdd3").ToString
+                            CusPin = myReader1.Item("CusPIN").ToString
+                            CusMob = myReader1.Item("CusMob").ToString
 
                             Dim tempMM, tempYY As Integer
                             tempMM = 0 : tempYY = 0

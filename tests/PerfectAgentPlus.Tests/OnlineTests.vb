@@ -119,6 +119,24 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
+    Public Sub AddressByOTP_AsksForTheSentCodeAndStoresTheAddresses()
+        Using f As NOPU = OpenPolicyUpdate()
+            Click(f, "Button1")
+            WaitForWorker(f)
+            Click(f, "Button13")
+            WaitForWorker(f, "BackgroundWorker2")
+            Assert.True(CType(Member(f, "Panel3"), Panel).Visible)
+
+            CType(Member(f, "txtOTPs"), TextBox).Text = File.ReadAllText(Path.Combine(store, "otp.txt"))
+            Click(f, "Button51")
+            WaitForWorker(f, "BackgroundWorker2")
+            Dim sql As String = "select CusAdd1 from NewCustomarMaster where PolCode=(select PolCode from NewPolicyMaster where PolicyNumber=?)"
+            Assert.Equal("12 Road", Query(sql, "H3000001").Rows(0)(0))
+            Assert.Equal("Lane 4", Query(sql, "H3000002").Rows(0)(0))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RowEditorUpdate_StoresTheEditedPremiumAndTerm()
         Using f As NOPU = OpenPolicyUpdate()
             Dim g As DataGridView = CType(Member(f, "DataGridView1"), DataGridView)

@@ -294,6 +294,24 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub MoneyBackRevivals_ListsThePoliciesOfCustomersTheProgramMade()
+        AddPolicy("H7000053", Today.AddYears(-6), 20, Today.AddYears(-2), "821", 20000)
+        AddPolicy("H7000054", Today.AddYears(-6), 20, Today.AddYears(-2), "821", 20000)
+        Execute("update NewPolicyMaster set Mode='Yearly' where AgencyCode=?", Agency)
+        ' Client Master + Policy Master (olddata) store the address but no title; Online Policy Update
+        ' stores only the codes and the name until Address is fetched.
+        Execute("update NewCustomarMaster set CusAdd2='Camp', CusAdd3='Pune', CusPIN='411001' where CusCode='CHH7000053'")
+        Execute("update NewCustomarMaster set CusAdd1=Null, CusMob=Null, CusDOB=Null where CusCode='CHH7000054'")
+        Dim f As ShowMoneyBackRevivals = Shown(New ShowMoneyBackRevivals)
+
+        Assert.Equal({"SB Revivals Cases=2"}, Answering(Sub() f.btnCreateFile.PerformClick()))
+
+        Dim rows = Query("select MBRPolicyno, MBRNameTitle, MBRPincode, MBRPrmCount1, MBROSPrmAmt1, MBRSBDue1 from MoneyBackRevivalTable order by MBRPolicyno").Rows
+        Assert.Equal({"H7000053", "", "411001", "3", "60000", "75000"}, rows(0).ItemArray.Select(Function(v) v.ToString))
+        Assert.Equal({"H7000054", "", "", "3", "60000", "75000"}, rows(1).ItemArray.Select(Function(v) v.ToString))
+    End Sub
+
+    <Fact>
     Public Sub SurvivalBenefitDueList_ListsThe820PolicyWhoseFifthYearFallsThisMonth()
         AddAgency()
         AddPolicy("H7000060", Today.AddYears(-5), 20, Today.AddMonths(1), "820", 20000)
