@@ -353,7 +353,7 @@ Partial Public Class POLICY_MASTER
                                                                 xx.Parameters.AddWithValue("@PMAgencyCode", ComboAgencyCode.Text)
                                                                 xx.Parameters.AddWithValue("@PMBranchCode", ComboBRANCHCODE.Text)
                                                                 xx.Parameters.AddWithValue("@PMStatusCode", stcode)
-                                                                xx.Parameters.AddWithValue("@DownloadType4", stcode)
+                                                                xx.Parameters.AddWithValue("@DownloadType4", NewStatusCode(stcode))
                                                                 xx.Parameters.AddWithValue("@PMAppointee", txtAppointeeName.Text)
                                                                 xx.Parameters.AddWithValue("@PMMinorLAname", txtMinorsName.Text)
                                                                 xx.Parameters.AddWithValue("@PMDevOfficerCode", COMBODOCODE.Text)
@@ -428,7 +428,7 @@ Partial Public Class POLICY_MASTER
                                                                 xx.Parameters.AddWithValue("@PMAgencyCode", ComboAgencyCode.Text)
                                                                 xx.Parameters.AddWithValue("@PMBranchcode", ComboBRANCHCODE.Text)
                                                                 xx.Parameters.AddWithValue("@PMstatuscode", stcode)
-                                                                xx.Parameters.AddWithValue("@DownloadType4", stcode)
+                                                                xx.Parameters.AddWithValue("@DownloadType4", NewStatusCode(stcode))
                                                                 xx.Parameters.AddWithValue("@PMappointee", txtAppointeeName.Text)
                                                                 xx.Parameters.AddWithValue("@PMminorLAname", txtMinorsName.Text)
                                                                 xx.Parameters.AddWithValue("@PMDevOfficerCode", COMBODOCODE.Text)
@@ -490,4 +490,22 @@ Partial Public Class POLICY_MASTER
             MsgBox("YYYY of DOB incorrect", vbInformation, u.strCompany)
         End If
     End Sub
+
+    ''' <summary>
+    ''' DownloadType4 becomes NewPolicyMaster.StatusCode at Main's start (olddata), and its readers
+    ''' use Online Policy Update's scale (NOPU RetStatus, 1 to 18). This gives the code there whose
+    ''' name is the picked StatusCodes status's name, and 18 "Other" where that list has no such name.
+    ''' </summary>
+    Private Function NewStatusCode(ByVal stcode As String) As String
+        Select Case stcode
+            Case "21" : Return "3"  ' In force policy = Normal Premium Paying Policy
+            Case "41" : Return "2"  ' Lapsed without SV = Lapsed Without Surrender Value
+            Case "31" : Return "13" ' Reduced Paid Up
+            Case "32" : Return "10" ' Fully Paid Up
+            Case "33" : Return "14" ' Single Premium
+            Case "82" : Return "5"  ' Death Claim Paid
+            Case "83" : Return "11" ' Maturity Claim Paid
+        End Select
+        Return "18"
+    End Function
 End Class

@@ -99,7 +99,7 @@ Public Class ReportsMastersTests
         mover.Show()
         Application.DoEvents()
         Assert.Equal(0, Query("select * from PolicyMaster").Rows.Count)
-        Assert.Equal("21", Query("select StatusCode from NewPolicyMaster where PolicyNumber='R2000001'").Rows(0)(0))
+        Assert.Equal("3", Query("select StatusCode from NewPolicyMaster where PolicyNumber='R2000001'").Rows(0)(0))
 
         Dim report As New ABC_New_Reports
         report.ReportType = "6"
@@ -112,6 +112,57 @@ Public Class ReportsMastersTests
         Assert.Equal("814 20 20", report.DataGridView1.Rows(0).Cells(4).Value)
         Assert.Equal(Today.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), report.DataGridView1.Rows(0).Cells(5).Value)
         Assert.Equal("Address : 7 PARK ROAD,GANDHI NAGAR,PUNE PIN-411001", report.PDFArray(0)(13))
+    End Sub
+
+    <Fact>
+    Public Sub PolicyMaster_InForceAndLapsedPoliciesAreFoundByCompanyMastersSearchAfterTheMove()
+        Dim customers = Shown(New CustomerMaster2())
+        customers.ComboNameTitle.Text = "Mr."
+        customers.ComboMF.Text = "Male"
+        customers.ComboMUM.Text = "Unmarried"
+        customers.ComboReligion.Text = "Hindu"
+        customers.txtName.Text = "R2 STATUS"
+        customers.txtAdd01.Text = "7 PARK ROAD"
+        customers.txtColonyName.Text = "GANDHI NAGAR"
+        customers.txtCity.Text = "PUNE"
+        customers.txtPinCode.Text = "411001"
+        customers.DTPDOB.Value = New Date(1980, 6, 15)
+        Assert.Empty(Answering(Sub() customers.btnSave.PerformClick()))
+
+        ' Two policies through POLICY_MASTER, one picked as in force (21) and one as lapsed (41).
+        Dim master As POLICY_MASTER = Perfect_Agent_Plus.My.MyProject.Forms.POLICY_MASTER
+        Shown(master)
+        For Each policy In {({"R2S00001", "21-In force policy"}), ({"R2S00002", "41-Lapsed without SV"})}
+            master.txtPMCustomerName.Text = "R2 ST"
+            Invoke(master, "txtPMCustomerName_KeyUp", master.txtPMCustomerName, New KeyEventArgs(Keys.T))
+            master.DataGridView1.CurrentCell = master.DataGridView1(0, 0)
+            Invoke(master, "DataGridView1_CellClick", master.DataGridView1, New DataGridViewCellEventArgs(0, 0))
+            master.txtPolicyNumber.Text = policy(0)
+            master.txtDOCdd.Text = CStr(Today.Day)
+            master.txtDOCmm.Text = CStr(Today.Month)
+            master.txtDOCyyyy.Text = CStr(Today.Year)
+            master.txtPlanCode.Text = "814"
+            master.txtSA.Text = "500000"
+            master.txtPolTerm.Text = "20"
+            master.txtPrmTerm.Text = "20"
+            master.ComboMode.Text = "Yearly"
+            master.txtFUPMM.Text = CStr(Today.Month)
+            master.txtFUPyyyy.Text = CStr(Today.Year + 1)
+            master.txtTotalModalPremium.Text = "26000"
+            master.ComboStatusCode.Text = policy(1)
+            master.ComboAgencyCode.Text = "R2AG"
+            Assert.Equal({"Record Save successfully...."}, Answering(Sub() master.btnSAVE.PerformClick()))
+        Next
+        Assert.Equal({"21", "41"}, Query("select PMStatusCode from PolicyMaster where PMPolicyNumber like 'R2S%' order by PMPolicyNumber").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+        ' The move at Main's start, then Company Master's search by the customer's name.
+        Dim mover As olddata = Perfect_Agent_Plus.My.MyProject.Forms.olddata
+        mover.Show()
+        Application.DoEvents()
+        Dim f = Shown(New CreateCompany())
+        f.txtPolName.Text = "R2 STATUS"
+        Invoke(f, "txtPolName_KeyUp", f.txtPolName, New KeyEventArgs(Keys.S))
+        Assert.Equal({"R2S00001 INFORCED", "R2S00002 LAPSED"}, f.D2.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(1).Value & " " & r.Cells(9).Value).OrderBy(Function(x) x))
     End Sub
 
     <Fact>
