@@ -3,8 +3,8 @@ Partial Module TPrates
     Partial Class ah
         ''' <summary>
         ''' B holds the rate the last table lookup found. A table method writes it only when the key
-        ''' matches, so an unmatched key returns the previous lookup's rate, or 0 if nothing has
-        ''' matched since start-up.
+        ''' matches; TPratesNew sets B and D to 0 first, so a key this class's tables do not list, or
+        ''' a plan TPratesNew does not list, gives 0, as on a fresh start.
         ''' </summary>
         Public Shared B As Double = 0
         Public Shared D As Double = 0
@@ -38,8 +38,10 @@ Partial Module TPrates
             X = NumCode(Term)
             Y = NumCode(PPT)
             Z = NumCode(Age)
+            B = 0
+            D = 0
             ' Each check is a separate If, so every line is tested. A plan number not listed here
-            ' leaves D at the previous lookup's rate.
+            ' leaves D at 0.
             If (E = 2) Then D = Plan2(X + Y + Z)
             If (E = 5) Then D = Plan5(X + Y + Z)
             If (E = 8) Then D = Plan8(X + Y + Z)
@@ -98,7 +100,7 @@ Partial Module TPrates
         End Function
 
         ' The rate rows of plans 14, 136, 165, 168, 186 and 190 are not in the source: their tables are empty
-        ' and, like the other tables on a code they do not list, leave B as it was.
+        ' and, like the other tables on a code they do not list, leave B as it was (0 from TPratesNew).
         Public Shared Function Plan14(A As String) As Double
             Return B
         End Function

@@ -435,19 +435,14 @@ Public Class loanInterest
                         TotUnits = NonBPIunits
 
                         nonBPIint = 0
-                        ' Adds the compound interest for TotUnits, TotUnits - 1, ... down to 1.
-                        ' For 2 units at the rates above, that is 920.25 + 450 = 1370.25.
-                        While TotUnits > 0
                             ' Compounds the half-yearly rate (annual rate/200) over TotUnits
-                            ' periods and keeps only the interest. For example, 10000 at 9% over 2
-                            ' units gives 10000 * 1.045^2 - 10000 = 920.25.
+                            ' periods once, as the bulk update does, and keeps only the interest.
+                            ' For example, 10000 at 9% over 2 units gives 10000 * 1.045^2 - 10000 = 920.25.
                             nonBPIint = Val(txtLIDLoanAmount.Text) * ((1 + (Val(txtLIDintRATE.Text) / 200)) ^ TotUnits)
                             nonBPIint = nonBPIint - Val(txtLIDLoanAmount.Text)
                             ' provinterest is zeroed only before the loop over rows, so several
                             ' open loans under one policy number add together.
                             provinterest = provinterest + nonBPIint
-                            TotUnits = TotUnits - 1
-                        End While
                         MsgBox("NonBPIint=" + provinterest.ToString, MsgBoxStyle.Information, u.strCompany)
                     Else
                         nonBPIint = 0
@@ -754,8 +749,8 @@ SkipPol:
                         TotUnits = NonBPIunits
                         nonBPIint = 0
                         provinterest = 0
-                        ' Unlike the single-policy calculation, this takes only the compound
-                        ' interest for the full TotUnits and does not add the smaller terms.
+                        ' Like the single-policy calculation, this takes the compound interest
+                        ' for the full TotUnits once.
                         nonBPIint = Val(txtLIDLoanAmount.Text) * ((1 + (Val(txtLIDintRATE.Text) / 200)) ^ TotUnits)
                         nonBPIint = nonBPIint - Val(txtLIDLoanAmount.Text)
                         provinterest = provinterest + nonBPIint

@@ -225,6 +225,10 @@ Public Class ReportsMastersTests
         Execute("delete from LoanMaster")
         Dim doc As Date = Today.AddYears(-5)
         Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0001", "R2 HOLDER", D(doc))
+        ' A second policy whose loan's BPI fell due 15 months ago, on the DOC day.
+        Dim due As Date = Today.AddMonths(-15)
+        due = New Date(due.Year, due.Month, 28)
+        Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0003", "R2 HOLDER", D(due.AddYears(-5)))
         Dim f = Shown(New Loan())
         f.ComboPolicyNo.SelectedItem = "R2LN0001"
         Assert.Equal("R2 HOLDER", f.txtName.Text)
@@ -245,6 +249,19 @@ Public Class ReportsMastersTests
         interest.ComboLIDpolicyNo.Text = "R2LN0001"
         Answering(Sub() interest.btnCALCULATE.PerformClick())
         Assert.Equal("1561.64", interest.txtLIDinterestAMOUNT.Text)
+
+        ' A loan of 50000 at 10 % taken on the 10th four months before that BPI due date: two whole
+        ' half-years have passed since, so the interest is the BPI plus 50000 * (1.05 ^ 2 - 1), once.
+        f.ComboPolicyNo.SelectedItem = "R2LN0003"
+        f.txtLoanAmount.Text = "50000"
+        f.txtRate.Text = "10"
+        f.DTPLoanDate.Value = New Date(due.AddMonths(-4).Year, due.AddMonths(-4).Month, 10)
+        f.DTPBPIDue.Value = due
+        f.txtBPIAmount.Text = "1913.24"
+        Answering(Sub() f.btnSave.PerformClick())
+        interest.ComboLIDpolicyNo.Text = "R2LN0003"
+        Answering(Sub() interest.btnCALCULATE.PerformClick())
+        Assert.Equal("7038.24", interest.txtLIDinterestAMOUNT.Text)
     End Sub
 
     <Fact>
