@@ -57,7 +57,8 @@ Partial Public Class Pen814
             DataGridView3.Rows(index).Cells(12).Value = rtnVal(4)
             DataGridView3.Rows(index).Cells(13).Value = rtnVal(5)
             DataGridView3.Rows(index).Cells(14).Value = rtnVal(8)
-            DataGridView3.Rows(index).Cells(15).Value = rtnVal(9)
+            ' Priced as 814, which Bonus2013 does not know; the rate shown is 914's, as in the cash flow.
+            DataGridView3.Rows(index).Cells(15).Value = m.Bonus2013(Val(DataGridView3.Rows(index).Cells(1).Value), plancode + 100)
 
             total1 = total1 + rtnVal(0)
         Next
@@ -94,7 +95,7 @@ Partial Public Class Pen814
             prm = Val(DataGridView3.Rows(index).Cells(8).Value)
             ' This loop must run before the DAB loop, because that loop overwrites column 8 with
             ' taxed values.
-            AllCal.GSF_ENDOW814(plancode, age, av, tyear, DOC.Text, 1, _
+            AllCal.GSF_ENDOW814(plancode + 100, age, av, tyear, DOC.Text, 1, _
                                 tpremium, prm, cpay, "Yes", trh, 40, "No", "Y", "No", "No", DataGridView1)
         Next
         AllCal.DOsummary(DataGridView1, DataGridView2)

@@ -71,7 +71,8 @@ Partial Public Class Pen815
             DataGridView3.Rows(i).Cells(12).Value = results1(4)
             DataGridView3.Rows(i).Cells(13).Value = results1(5)
             DataGridView3.Rows(i).Cells(14).Value = results1(8)
-            DataGridView3.Rows(i).Cells(15).Value = results1(9)
+            ' Priced as 815, which Bonus2013 does not know; the rate shown is 915's, as in the cash flow.
+            DataGridView3.Rows(i).Cells(15).Value = m.Bonus2013(Val(DataGridView3.Rows(i).Cells(1).Value), planid1 + 100)
             totYearlytamtatendu = totYearlytamtatendu + results1(0)
         Next
 
@@ -111,7 +112,7 @@ Partial Public Class Pen815
             PPT1 = Val(DataGridView3.Rows(i).Cells(6).Value)
             PAmt1 = Val(DataGridView3.Rows(i).Cells(7).Value)
             suma1 = Val(DataGridView3.Rows(i).Cells(8).Value)
-            AllCal.GSF_ENDOW815(planid1, iAge, membid_J1, membid_id1, DOC.Text, 1, PPT1, suma1, PAmt1, "Yes", TRH, 40, "No", "Y", "No", "No", DataGridView1)
+            AllCal.GSF_ENDOW815(planid1 + 100, iAge, membid_J1, membid_id1, DOC.Text, 1, PPT1, suma1, PAmt1, "Yes", TRH, 40, "No", "Y", "No", "No", DataGridView1)
 
         Next i
         Call AllCal.DOsummary(DataGridView1, DataGridView2)

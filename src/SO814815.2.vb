@@ -166,7 +166,8 @@ Partial Public Class SO814815
             DataGridView3.Rows(i).Cells(12).Value = V(4)
             DataGridView3.Rows(i).Cells(13).Value = V(5)
             DataGridView3.Rows(i).Cells(14).Value = V(8)
-            DataGridView3.Rows(i).Cells(15).Value = V(9)
+            ' Priced as 814/815, which Bonus2013 does not know; the rate shown is 914/915's, as in the cash flow.
+            DataGridView3.Rows(i).Cells(15).Value = m.Bonus2013(Val(DataGridView3.Rows(i).Cells(1).Value), Plan + 100)
 
             Zbasic_PUA_ANN += V(0)
         Next
@@ -224,19 +225,19 @@ Partial Public Class SO814815
             ' SO value. Results are written into DataGridView1.
             If i < Val(DataGridView3.Rows.Count - 1) Then
                 If txtPlan.Text = "815" Then
-                    Call AllCal.GSF_ENDOW815(Plan, Age, i_BaseCalYear, i_BaseCalMonth, DOC.Text, 1, i_Year, Rate40, i_Month, "Yes", d_RateFromTRH, 40, "No", "Y", "No", "No", DataGridView1)
+                    Call AllCal.GSF_ENDOW815(Plan + 100, Age, i_BaseCalYear, i_BaseCalMonth, DOC.Text, 1, i_Year, Rate40, i_Month, "Yes", d_RateFromTRH, 40, "No", "Y", "No", "No", DataGridView1)
 
                 Else
-                    Call AllCal.GSF_ENDOW814(Plan, Age, i_BaseCalYear, i_BaseCalMonth, DOC.Text, 1, i_Year, Rate40, i_Month, "Yes", d_RateFromTRH, 40, "No", "Y", "No", "No", DataGridView1)
+                    Call AllCal.GSF_ENDOW814(Plan + 100, Age, i_BaseCalYear, i_BaseCalMonth, DOC.Text, 1, i_Year, Rate40, i_Month, "Yes", d_RateFromTRH, 40, "No", "Y", "No", "No", DataGridView1)
 
                 End If
 
             Else
                 If txtPlan.Text = "815" Then
-                    Call AllCal.GSF_ENDOW815(Plan, Age, i_BaseCalYear, i_BaseCalMonth, DOC.Text, Val(txtSO.Text), i_Year, Rate40, i_Month, "Yes", d_RateFromTRH, 40, "No", "Y", "No", "No", DataGridView1)
+                    Call AllCal.GSF_ENDOW815(Plan + 100, Age, i_BaseCalYear, i_BaseCalMonth, DOC.Text, Val(txtSO.Text), i_Year, Rate40, i_Month, "Yes", d_RateFromTRH, 40, "No", "Y", "No", "No", DataGridView1)
 
                 Else
-                    Call AllCal.GSF_ENDOW814(Plan, Age, i_BaseCalYear, i_BaseCalMonth, DOC.Text, Val(txtSO.Text), i_Year, Rate40, i_Month, "Yes", d_RateFromTRH, 40, "No", "Y", "No", "No", DataGridView1)
+                    Call AllCal.GSF_ENDOW814(Plan + 100, Age, i_BaseCalYear, i_BaseCalMonth, DOC.Text, Val(txtSO.Text), i_Year, Rate40, i_Month, "Yes", d_RateFromTRH, 40, "No", "Y", "No", "No", DataGridView1)
 
                 End If
             End If

@@ -206,7 +206,7 @@ Partial Public Class So814
             PBnow = Val(DataGridView3.Rows(i).Cells(7).Value)
             MTVal = Val(DataGridView3.Rows(i).Cells(8).Value)
 
-            AllCal.GSF_ENDOW814(PlanCode, PAge, MITerm, Term, DOC.Text, 10, PB1984, MTVal, PBnow, "Yes", tRH, 40, "No", "Y", "No", "No", DataGridView1)
+            AllCal.GSF_ENDOW814(PlanCode + 100, PAge, MITerm, Term, DOC.Text, 10, PB1984, MTVal, PBnow, "Yes", tRH, 40, "No", "Y", "No", "No", DataGridView1)
 
         Next
         ' Runs before the loop below adds CALDAB results and applies the tax factor to cells 8 to

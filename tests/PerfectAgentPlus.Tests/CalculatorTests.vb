@@ -153,7 +153,12 @@ Public Class CalculatorTests
                 Assert.True(IO.File.Exists(pdf))
                 Assert.True(PdfSharp.Pdf.IO.PdfReader.Open(pdf, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).PageCount >= 5)
                 ' The income starts at the first maturity age, in the year of the income part's first row.
-                Assert.Contains("when you attain 42 years of age in the year " & CStr(Member(f, "DataGridView6").Rows(0).Cells(0).Value), PdfText(pdf))
+                Dim text As String = PdfText(pdf)
+                Assert.Contains("when you attain 42 years of age in the year " & CStr(Member(f, "DataGridView6").Rows(0).Cells(0).Value), text)
+                ' It is the 12-year policy's sum assured with the bonus of the 914 rows, 38 a thousand a year (no final addition before 15 years).
+                Dim sa As Double = Val(policies.Rows(0).Cells(6).Value)
+                Assert.Matches("814/12/12\s+" & sa & "\s+0\s+38\s", text)
+                Assert.Matches("(?m)^\s*12\s+42\s.*\s" & (sa + sa * 38 * 12 / 1000) & "\s", text)
             End Using
         Finally
             Execute("delete from AgencyMaster where AgencyCode='H5-814'")
@@ -342,6 +347,10 @@ Public Class CalculatorTests
         Dim text As String = PdfText(pdf)
         Assert.Matches("Age\s+30\s", text)
         Assert.Matches("(?m)^\s*" & CStr(last.Cells(0).Value) & "\s+" & CStr(last.Cells(1).Value) & "\s", text)
+        ' The 12-year policy's maturity, with the bonus of the 914 rows (38 a thousand a year), is paid from age 42 in ten yearly instalments of 128.18 a thousand.
+        Dim sa As Double = Val(f.DataGridView3.Rows(0).Cells(6).Value)
+        Assert.Equal(42, CInt(f.DataGridView2.Rows(12).Cells(1).Value))
+        Assert.Equal(Math.Round((sa + sa * 38 * 12 / 1000) * 128.18 / 1000), CDbl(f.DataGridView2.Rows(12).Cells(9).Value))
     End Sub
 
     <Fact>
@@ -365,7 +374,13 @@ Public Class CalculatorTests
         Assert.Equal("35", CStr(f.DataGridView3.Rows(23).Cells(1).Value))
         Assert.True(Val(f.DataGridView3.Rows(0).Cells(8).Value) > 0)
         Assert.True(Pages(pdf) >= 5)
-        Assert.Contains("when you attain 42 years of age in the year " & CStr(f.DataGridView6.Rows(0).Cells(0).Value), PdfText(pdf))
+        Dim text As String = PdfText(pdf)
+        Assert.Contains("when you attain 42 years of age in the year " & CStr(f.DataGridView6.Rows(0).Cells(0).Value), text)
+        ' The income at 54 is the 24-year policy's sum assured, the bonus of the 914 rows (48 a thousand a year) and its final addition.
+        Dim sa As Double = Val(f.DataGridView3.Rows(12).Cells(6).Value)
+        Dim fab As Double = Val(f.DataGridView3.Rows(12).Cells(14).Value)
+        Assert.Matches("814 / 24 / 24\s+" & sa & "\s+" & fab & "\s+48\s", text)
+        Assert.Matches("(?m)^\s*\d+\s+54\s.*\s" & (sa + sa * 48 * 24 / 1000 + sa * fab / 1000) & "\s", text)
     End Sub
 
     <Fact>
@@ -391,7 +406,12 @@ Public Class CalculatorTests
         Assert.Equal("18", CStr(f.DataGridView3.Rows(3).Cells(1).Value))
         Assert.True(Val(f.DataGridView2.Rows(0).Cells(4).Value) > 0)
         Assert.True(Pages(pdf) >= 5)
-        Assert.Contains("when you attain 45 years of age in the year " & CStr(f.DataGridView6.Rows(0).Cells(0).Value), PdfText(pdf))
+        Dim text As String = PdfText(pdf)
+        Assert.Contains("when you attain 45 years of age in the year " & CStr(f.DataGridView6.Rows(0).Cells(0).Value), text)
+        ' The income at 45 is the 15-year policy's sum assured, the bonus of the 915 rows (41 a thousand a year) and the final addition (10 a thousand).
+        Dim sa As Double = Val(f.DataGridView3.Rows(0).Cells(6).Value)
+        Assert.Matches("815/15/15\s+" & sa & "\s+10\s+41\s", text)
+        Assert.Matches("(?m)^\s*\d+\s+45\s.*\s" & (sa + sa * 41 * 15 / 1000 + sa * 10 / 1000) & "\s", text)
     End Sub
 
     <Fact>
