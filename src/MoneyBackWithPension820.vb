@@ -128,7 +128,7 @@ Partial Public Class MoneyBackWithPension820
         ' Needs numeric text; ComboTRH is a drop-down list set to "0" on load.
         RT = ComboTRH.Text
 
-        GSF_MB820(820, age, 20, 15, cac, 1, sa, ar, TMB, "Yes", RT, 40, "No", "Yearly", DataGridView1)
+        GSF_MB820(920, age, 20, 15, cac, 1, sa, ar, TMB, "Yes", RT, 40, "No", "Yearly", DataGridView1)
         cac = DVPlan.Rows(1).Cells(4).Value
         ar = DVPlan.Rows(1).Cells(7).Value
         ' The 189 plan is run from entry age plus 20 for 10 years.
@@ -234,7 +234,7 @@ Partial Public Class MoneyBackWithPension820
         DataGridView2.Rows.Add("Total", "", "", "", a2, a1, a, "", "", tp, pa)
         ' Pension start is shown 21 years after entry age and DOC year.
         txtPAge.Text = Val(txtAge.Text) + 21
-        txtPYear.Text = Mid(DOC.Text, 1, 6) & Str(Val(Mid(DOC.Text, 7, 4)) + 21)
+        txtPYear.Text = Mid(DOC.Text, 1, 6) & CStr(Val(Mid(DOC.Text, 7, 4)) + 21)
         txtPAmount.Text = DataGridView2.Item(9, DataGridView2.RowCount - 2).Value
         txtPlAge.Text = DataGridView2.Item(1, DataGridView2.RowCount - 2).Value
         txtPlYear.Text = Mid(DOC.Text, 1, 6) & DataGridView2.Item(0, DataGridView2.RowCount - 2).Value

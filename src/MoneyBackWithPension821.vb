@@ -96,7 +96,7 @@ Public Class MoneyBackWithPension821
         Dim CAge As Integer = Val(txtAge.Text)
         Dim Tax As Double = ComboTRH.Text
 
-        AllCal.GSF_MB821(821, CAge, 25, 20, DOC, 1, Term, SA, DAB, "Yes", Tax, 40, "No", "Yearly", Me.DataGridView1)
+        AllCal.GSF_MB821(921, CAge, 25, 20, DOC, 1, Term, SA, DAB, "Yes", Tax, 40, "No", "Yearly", Me.DataGridView1)
 
         ' Row 1 must be the plan 189 row added by FirstRound or loaded from the database.
         DOC = DVPlan.Rows(1).Cells(4).Value
@@ -184,7 +184,7 @@ Public Class MoneyBackWithPension821
 
         txtPAge.Text = Val(txtAge.Text) + 26
         ' Pension starts 26 years after DOC, one year after the plan 189 start.
-        txtPYear.Text = Mid(DOC.Text, 1, 6) + Str(Val(Mid(DOC.Text, 7, 4)) + 26)
+        txtPYear.Text = Mid(DOC.Text, 1, 6) + CStr(Val(Mid(DOC.Text, 7, 4)) + 26)
         ' RowCount - 2 is the last age row, because the Total row was just added.
         txtPAmount.Text = DataGridView2.Item(9, DataGridView2.RowCount - 2).Value
         txtPlAge.Text = DataGridView2.Item(1, DataGridView2.RowCount - 2).Value

@@ -477,10 +477,15 @@ Public Class CalculatorTests
         ' The pension runs from 50 to 100, its years counted from the pension's start.
         Assert.Equal(51, f.DataGridView1Pen.Rows.Count)
         Assert.Equal(f.DOC.Value.Year + 20, CInt(f.DataGridView1Pen.Rows(0).Cells(0).Value))
+        ' The risk cover is 1.25 times the sum assured plus the bonus so far, 39 a thousand a year at term 20: 2,89,000 in year 5.
+        Assert.Equal(250000 + 39 * 200 * 5, CDbl(f.DataGridView2.Rows(4).Cells(2).Value))
+        ' The pension starts the year after, at 51.
+        Assert.Equal(Mid(f.DOC.Text, 1, 6) & (f.DOC.Value.Year + 21).ToString(), f.txtPYear.Text)
 
         f.Button2.PerformClick()
 
         Assert.True(Pages(pdf) >= 3)
+        Assert.Matches("(?m)^\s*" & (f.DOC.Value.Year + 4) & "\s+34\s+2,89,000\s", PdfText(pdf))
         Dim cover As String = TextOf(PdfSharp.Pdf.Content.ContentReader.ReadContent(PdfSharp.Pdf.IO.PdfReader.Open(pdf, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)))
         Assert.Contains("Money Back With Pension", cover)
     End Sub
@@ -500,7 +505,11 @@ Public Class CalculatorTests
         ' The pension is bought when the 25-year plan matures, at 55; its second year is 56.
         Dim start As Integer = f.DOC.Value.Year + 25
         Assert.Equal(start, CInt(f.DataGridView1Pen.Rows(0).Cells(0).Value))
-        Assert.Matches("(?m)^\s*" & (start + 1) & "\s+56\s", PdfText(pdf))
+        Dim text As String = PdfText(pdf)
+        Assert.Matches("(?m)^\s*" & (start + 1) & "\s+56\s", text)
+        ' The risk cover grows by the bonus, 44 a thousand a year at term 25: 2,50,000 + 8,800 in year 1.
+        Assert.Matches("(?m)^\s*" & f.DOC.Value.Year & "\s+30\s+2,58,800\s", text)
+        Assert.Equal(Mid(f.DOC.Text, 1, 6) & (start + 1).ToString(), f.txtPYear.Text)
         Assert.Equal({"Quotation Saved successfully.."}, Answering(Sub() f.Button3.PerformClick()).ToArray())
         Assert.Equal({"821", "189"}, Query("select Plan from NewQuotations where QTCode=?", f.QID.Text).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
     End Sub
