@@ -498,11 +498,16 @@ Partial Public Class POLICY_MASTER
     ''' </summary>
     Private Function NewStatusCode(ByVal stcode As String) As String
         Select Case stcode
+            Case "11" : Return "9"  ' Cancelled Policy -FP cheque Dishonoured = First Premium Cheque Dishonoured
+            Case "12" : Return "17" ' Cancelled during cooling off period = Cancellation of Policy During The Cooling Period
             Case "21" : Return "3"  ' In force policy = Normal Premium Paying Policy
             Case "41" : Return "2"  ' Lapsed without SV = Lapsed Without Surrender Value
             Case "31" : Return "13" ' Reduced Paid Up
             Case "32" : Return "10" ' Fully Paid Up
             Case "33" : Return "14" ' Single Premium
+            Case "70" : Return "7"  ' Death Claim reported in lapsed policy = Death Claim Reported Under Pure Lapse Policies
+            Case "71" : Return "6"  ' Death Claim reported where policy is not in lapsed = Death Claim Reported
+            Case "81" : Return "12" ' Policy Surrendered/Discounted = Policy Surrendered / Discounted Claim
             Case "82" : Return "5"  ' Death Claim Paid
             Case "83" : Return "11" ' Maturity Claim Paid
         End Select
