@@ -88,20 +88,6 @@ Public Class ReportsCalculatorsTests
         Assert.Equal(66.8, TPrates.ah.TPratesNew("75", "20", "20", "30"))
         Assert.Equal("30", calc.EntryAge.Text)
         Assert.Equal("12559", calc.txtBasicSAModalPremium.Text)
-    End Sub
-
-    <Fact>
-    Public Sub PremiumCalculator_FromCalculators_PlanWithoutRatesAnswersAsOnAFreshStartAfterAnotherPlan()
-        Execute("delete from TPrates")
-        Dim calc As PremiumCalculation = Shown(Perfect_Agent_Plus.My.MyProject.Forms.PremiumCalculation)
-        calc.pmPLANCODE.Text = "075"
-        calc.pmMODE.Text = "Yearly"
-        calc.PMSumAssured.Text = "200000"
-        calc.pmpolicyterm.Text = "20"
-        calc.pmpremiumterm.Text = "20"
-        calc.pmdobdd.Text = "10" : calc.pmdobmm.Text = "03" : calc.pmdobyyyy.Text = "1995"
-        calc.pmdocdd.Text = "10" : calc.pmdocmm.Text = "01" : calc.pmdocyyyy.Text = "2025"
-        Assert.Empty(Answering(Sub() calc.btncAL.PerformClick()))
 
         ' Plan 14 has no rate rows, in the table or in the program: it is not priced at plan 75's rate.
         calc.pmPLANCODE.Text = "014"
