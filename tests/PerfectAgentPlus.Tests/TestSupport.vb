@@ -15,8 +15,17 @@ Public Class ProgramCollection
 End Class
 
 Public Class ProgramStart
+    Implements IDisposable
+
     Public Sub New()
         PdfFontResolver.Register()
+    End Sub
+
+    ' The forms' fonts left to the finalizer are freed here, while GDI+ still runs: freed by the finalizer
+    ' thread during Mono's exit, libgdiplus now and then aborts the runner after the results are written.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 End Class
 
