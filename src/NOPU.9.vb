@@ -245,14 +245,7 @@ Partial Public Class NOPU
     ''' </summary>
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
         PictureBox4.Visible = False
-        If xLOGINTYPE = "OTP" Then
-            If otpReference = "" Then
-                lblStatus.Text = "OTP Not Sent, Check Mobile No./Date Of Birth...."
-            Else
-                lblStatus.Text = "Please Enter OTP...."
-                Me.Panel3.Visible = True
-            End If
-        End If
+        If xLOGINTYPE = "OTP" Then ShowOtpRequestStatus()
     End Sub
 
     ''' <summary>
@@ -384,14 +377,19 @@ Partial Public Class NOPU
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         PictureBox4.Visible = False
         If xLOGINTYPE = "OTP" Then
-            If otpReference = "" Then
-                lblStatus.Text = "OTP Not Sent, Check Mobile No./Date Of Birth...."
-            Else
-                lblStatus.Text = "Please Enter OTP...."
-                Me.Panel3.Visible = True
-            End If
+            ShowOtpRequestStatus()
         Else
             filldgv1newone()
+        End If
+    End Sub
+
+    ''' <summary>After an OTP request: the OTP panel, or why no OTP was sent.</summary>
+    Private Sub ShowOtpRequestStatus()
+        If otpReference = "" Then
+            lblStatus.Text = "OTP Not Sent, Check Mobile No./Date Of Birth...."
+        Else
+            lblStatus.Text = "Please Enter OTP...."
+            Me.Panel3.Visible = True
         End If
     End Sub
 
