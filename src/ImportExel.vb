@@ -268,7 +268,7 @@ Public Class ImportExel
                         BuildNewCusMaster(CustomersCode, PolCode, c, add1, add2, add3)
                         ' The raw CPre is passed, not the digit-only pre, and it fills both
                         ' Premium and PremiumTax.
-                        BuildNewPolMaster(n, PolCode, CustomersCode, c, CDOC, matdo, CFUP, pno, sa, term, ppt, CMode, CPre, aCode, aterm, mode)
+                        BuildNewPolMaster(n, PolCode, CustomersCode, c, CDOC, CDOB, matdo, CFUP, pno, sa, term, ppt, CMode, CPre, aCode, aterm, mode)
                     End If
                     ' With late binding, "5" + 1 gives 6. The count includes rows that were
                     ' already present and skipped. Label3 is never reset, so it accumulates across
@@ -307,18 +307,19 @@ L0:
         OleDbConn.Dispose()
         OleDbConn = Nothing
     End Sub
-    Private Sub BuildNewPolMaster(ByVal polNo As String, ByVal PolCode As String, ByVal CusCode As String, ByVal CusName As String, ByVal DOC As String, ByVal MatDate As String, ByVal FUP As String, ByVal PlanNo As String, ByVal SA As String, ByVal NTerm As String, ByVal NPPT As String, ByVal Mode As String, ByVal Premium As String, ByVal Agent As String, ByVal AcTerm As String, ByRef Statuss As String)
+    Private Sub BuildNewPolMaster(ByVal polNo As String, ByVal PolCode As String, ByVal CusCode As String, ByVal CusName As String, ByVal DOC As String, ByVal DOB As String, ByVal MatDate As String, ByVal FUP As String, ByVal PlanNo As String, ByVal SA As String, ByVal NTerm As String, ByVal NPPT As String, ByVal Mode As String, ByVal Premium As String, ByVal Agent As String, ByVal AcTerm As String, ByRef Statuss As String)
         Dim strSQL As String
         ' The family, company and sub-agent codes are fixed as FA0, CO0 and SA0 in the SQL text,
-        ' so they take no parameters. The 17 parameters below must follow the remaining columns in
+        ' so they take no parameters. The 18 parameters below must follow the remaining columns in
         ' order.
-        strSQL = "insert into NewPolicyMaster (PolicyNumber, PolCode, CusCode, CusFamilyCode, CusCompanyCode, CusSubAgentCode, CusName, DOC, DOM, FUP, PlanCode, SumAssured, Term, PPT, Mode, Premium, PremiumTax, StatusCode, AgencyCode, AccTerm)" & "values("
+        strSQL = "insert into NewPolicyMaster (PolicyNumber, PolCode, CusCode, CusFamilyCode, CusCompanyCode, CusSubAgentCode, CusName, DOC, DOB, DOM, FUP, PlanCode, SumAssured, Term, PPT, Mode, Premium, PremiumTax, StatusCode, AgencyCode, AccTerm)" & "values("
         strSQL = strSQL & "?,"
         strSQL = strSQL & "?,"
         strSQL = strSQL & "?,"
         strSQL = strSQL & "'" & "FA0" & "',"
         strSQL = strSQL & "'" & "CO0" & "',"
         strSQL = strSQL & "'" & "SA0" & "',"
+        strSQL = strSQL & "?,"
         strSQL = strSQL & "?,"
         strSQL = strSQL & "?,"
         strSQL = strSQL & "?,"
@@ -342,6 +343,7 @@ L0:
         OleDbCOMM.Parameters.AddWithValue("@CusCode", CusCode & "")
         OleDbCOMM.Parameters.AddWithValue("@CusName", CusName & "")
         OleDbCOMM.Parameters.AddWithValue("@DOC", DOC & "")
+        OleDbCOMM.Parameters.AddWithValue("@DOB", DOB & "")
         OleDbCOMM.Parameters.AddWithValue("@DOM", MatDate & "")
         OleDbCOMM.Parameters.AddWithValue("@FUP", FUP & "")
         OleDbCOMM.Parameters.AddWithValue("@PlanCode", PlanNo & "")

@@ -192,8 +192,8 @@ L0:
             xBranchName = ""
             xBranchCity = ""
             xBranchCode = ""
-            ' The arguments carry no birth date, so this literal is what the customer update
-            ' writes as CusDOB.
+            ' The arguments carry no birth date, so this literal is what the update writes as
+            ' CusDOB and the policy's DOB.
             xDOB = "00/00/0000"
             xName = k_fullName
             xSex = ""
@@ -492,9 +492,9 @@ L0:
             Dim sql As String = ""
 
             ' StatusCode is always the literal '3' on update, and Premium and PremiumTax both
-            ' receive xPremium. Twelve placeholders are bound in the order of the AddParam calls
+            ' receive xPremium. Thirteen placeholders are bound in the order of the AddParam calls
             ' below.
-            sql = "update NewPolicyMaster set Term=?, Premium=?, PremiumTax=?, FUP=?, PPT=?, Nominee=?, NomineeRelationship=?, BranchCode=?, StatusCode='3', AgencyCode=?, FullAddress=?, NewStatusCode=? Where PolicyNumber=? "
+            sql = "update NewPolicyMaster set Term=?, Premium=?, PremiumTax=?, FUP=?, PPT=?, Nominee=?, NomineeRelationship=?, BranchCode=?, StatusCode='3', AgencyCode=?, FullAddress=?, NewStatusCode=?, DOB=? Where PolicyNumber=? "
 
             Dim strConn As New OleDbConnection(strConnAgent)
             Dim objCmdInsert As OleDbCommand
@@ -517,6 +517,7 @@ L0:
             ' "", "" and "400001" give "12 Road,,,400001".
             AddParam(objCmdInsert, xCusAdd1 & "," & xCusAdd2 & "," & xCusAdd3 & "," & xCusPIN)
             AddParam(objCmdInsert, xpolicyStatus)
+            AddParam(objCmdInsert, xDOB)
             AddParam(objCmdInsert, xPolicyNumber)
             objCmdInsert.ExecuteNonQuery()
             strConn.Close()

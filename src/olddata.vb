@@ -23,9 +23,9 @@ Public Class olddata
 
     Private Sub olddata_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' The column count must match the 35 values passed to Rows.Add and the fixed cell indices
+        ' The column count must match the 36 values passed to Rows.Add and the fixed cell indices
         ' used below.
-        DataGridView1.ColumnCount = 35
+        DataGridView1.ColumnCount = 36
 
         DataGridView1.Columns(0).HeaderText = "PolicyNo" : DataGridView1.Columns(0).Width = 80
         DataGridView1.Columns(1).HeaderText = "CusName" : DataGridView1.Columns(1).Width = 80
@@ -67,6 +67,7 @@ Public Class olddata
         DataGridView1.Columns(32).HeaderText = "Landline" : DataGridView1.Columns(32).Width = 80
         DataGridView1.Columns(33).HeaderText = "Email" : DataGridView1.Columns(33).Width = 80
         DataGridView1.Columns(34).HeaderText = "Fax" : DataGridView1.Columns(34).Width = 80
+        DataGridView1.Columns(35).HeaderText = "DOB" : DataGridView1.Columns(35).Width = 80
         ' Without this the placeholder new row would be counted in Rows.Count, and its cells would
         ' be Nothing in the loops.
         DataGridView1.AllowUserToAddRows = False
@@ -91,6 +92,8 @@ Public Class olddata
             Dim xfup1 As String = rdrxl.Item("PMDOCDD").ToString
             Dim xfup2 As String = rdrxl.Item("PMfupMM").ToString
             Dim xfup3 As String = rdrxl.Item("PMFUPYYYY").ToString
+            Dim xdob1 As String = rdrxl.Item("PMdobDD").ToString
+            Dim xdob2 As String = rdrxl.Item("PMdobMM").ToString
 
             ' Pad day and month to two digits so DOC keeps fixed positions. The maturity date
             ' below reads it by character position with Mid.
@@ -98,6 +101,8 @@ Public Class olddata
             If xxMM.Length < 2 Then xxMM = "0" & xxMM
             If xfup1.Length < 2 Then xfup1 = "0" & xfup1
             If xfup2.Length < 2 Then xfup2 = "0" & xfup2
+            If xdob1.Length < 2 Then xdob1 = "0" & xdob1
+            If xdob2.Length < 2 Then xdob2 = "0" & xdob2
             ' A follow-up month of 0 means there is no follow-up date, so the whole value becomes
             ' "00/00/0000".
             If xfup2 = "00" Then xfup1 = "00" : xfup3 = "0000"
@@ -111,7 +116,8 @@ Public Class olddata
                                    rdrxl.Item("PMtotalModalpremium").ToString, "", rdrxl.Item("DownloadType1").ToString, "", "", "", _
                                    rdrxl.Item("PMStatusCode").ToString, rdrxl.Item("PMagencyCode").ToString, "", "", "", "", "", "", "", "", _
                                    rdrxl.Item("DownloadType2").ToString, rdrxl.Item("DownloadType3").ToString, rdrxl.Item("DownloadType4").ToString, _
-                                   rdrxl.Item("PMCustomerCode").ToString, "", "", "", "", "")
+                                   rdrxl.Item("PMCustomerCode").ToString, "", "", "", "", "", _
+                                   xdob1 & "/" & xdob2 & "/" & rdrxl.Item("PMdobYYYY").ToString)
 
         End While
 
@@ -169,6 +175,7 @@ Public Class olddata
             Dim xLandline As String = DataGridView1.Rows(i).Cells(32).Value
             Dim xEmail As String = DataGridView1.Rows(i).Cells(33).Value
             Dim xFax As String = DataGridView1.Rows(i).Cells(34).Value
+            Dim xDOB As String = DataGridView1.Rows(i).Cells(35).Value
 
             ' Cells 24 and 25 are loaded as empty strings, so Term and PPT are used whenever no
             ' new term is present.
@@ -196,7 +203,7 @@ next1:
                 ' "PC0012". A value without "CU" passes through unchanged, and both codes are then
                 ' equal.
                 xCusCode = Replace(xPolCode, "CU", "PC")
-                BuildNewPolMaster(xpoliyNu, xCusCode, xPolCode, xcusName, xDOC, xMatDate, xFup, _
+                BuildNewPolMaster(xpoliyNu, xCusCode, xPolCode, xcusName, xDOC, xDOB, xMatDate, xFup, _
                              xplanNo, xSA, xNterm, xNppt, xMode, xPrem, xAgent, xActerm, xStatus)
                 BuildNewCusMaster(xPolCode, xCusCode, xcusName, xAdd1, xAdd2, xAdd3, xPINcode, xTel, xLandline, xEmail, xFax)
 
@@ -327,23 +334,24 @@ next1:
 
 
     Private Sub BuildNewPolMaster(ByVal polNo As String, ByVal PolCode As String, ByVal CusCode As String, _
-                                  ByVal CusName As String, ByVal DOC As String, ByVal MatDate As String, _
+                                  ByVal CusName As String, ByVal DOC As String, ByVal DOB As String, ByVal MatDate As String, _
                                   ByVal FUP As String, ByVal PlanNo As String, ByVal SA As String, ByVal NTerm As String, _
                                   ByVal NPPT As String, ByVal Mode As String, ByVal Premium As String, _
                                   ByVal Agent As String, ByVal AcTerm As String, ByRef Statuss As String)
 
         Dim BuildSQl As String
         BuildSQl = "insert into NewPolicyMaster (PolicyNumber, PolCode, CusCode, CusFamilyCode, CusCompanyCode, " & _
-                                               "CusSubAgentCode, CusName, DOC, DOM, FUP, PlanCode, " & _
+                                               "CusSubAgentCode, CusName, DOC, DOB, DOM, FUP, PlanCode, " & _
                                                 "SumAssured, Term, PPT, Mode, Premium, PremiumTax, StatusCode, AgencyCode, AccTerm)values("
         BuildSQl = BuildSQl & "?,"
         BuildSQl = BuildSQl & "?,"
         BuildSQl = BuildSQl & "?,"
-        ' Family, company and sub-agent codes are always written as fixed literals. That leaves 17
-        ' placeholders, which must match the 17 parameters added below, in order.
+        ' Family, company and sub-agent codes are always written as fixed literals. That leaves 18
+        ' placeholders, which must match the 18 parameters added below, in order.
         BuildSQl = BuildSQl & "'FA0',"
         BuildSQl = BuildSQl & "'CO0',"
         BuildSQl = BuildSQl & "'SA0',"
+        BuildSQl = BuildSQl & "?,"
         BuildSQl = BuildSQl & "?,"
         BuildSQl = BuildSQl & "?,"
         BuildSQl = BuildSQl & "?,"
@@ -370,6 +378,7 @@ next1:
         cmd.Parameters.AddWithValue("@CusCode", NullSt(CusCode))
         cmd.Parameters.AddWithValue("@CusName", NullSt(CusName))
         cmd.Parameters.AddWithValue("@DOC", NullSt(DOC))
+        cmd.Parameters.AddWithValue("@DOB", NullSt(DOB))
         cmd.Parameters.AddWithValue("@DOM", NullSt(MatDate))
         cmd.Parameters.AddWithValue("@FUP", NullSt(FUP))
         cmd.Parameters.AddWithValue("@PlanCode", NullSt(PlanNo))

@@ -114,7 +114,9 @@ Public Class OnlineTests
             Assert.Equal("12 Road", cus("CusAdd1"))
             Assert.Equal("411038", cus("CusPIN"))
             Assert.Equal("02/01/1980", cus("CusDOB"))
-            Assert.Equal("Sita", Query("select Nominee from NewPolicyMaster where PolicyNumber=?", "H3000001").Rows(0)(0))
+            Dim pol As DataRow = Query("select Nominee, DOB from NewPolicyMaster where PolicyNumber=?", "H3000001").Rows(0)
+            Assert.Equal("Sita", pol("Nominee"))
+            Assert.Equal("02/01/1980", pol("DOB"))
         End Using
     End Sub
 

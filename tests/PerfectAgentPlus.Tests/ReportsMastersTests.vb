@@ -100,6 +100,8 @@ Public Class ReportsMastersTests
         Application.DoEvents()
         Assert.Equal(0, Query("select * from PolicyMaster").Rows.Count)
         Assert.Equal("3", Query("select StatusCode from NewPolicyMaster where PolicyNumber='R2000001'").Rows(0)(0))
+        ' The customer's birth date (Policy Master's PMdobDD/MM/YYYY) as the SV/Maturity Calculator reads it.
+        Assert.Equal("15/06/1980", Query("select DOB from NewPolicyMaster where PolicyNumber='R2000001'").Rows(0)(0))
 
         Dim report As New ABC_New_Reports
         report.ReportType = "6"
@@ -406,7 +408,7 @@ Public Class ReportsMastersTests
         Dim fup As Date = Today.AddMonths(-1)
         WriteSheet(workbook, {
             {"PolicyNo", "Name", "Add1", "Add2", "Add3", "Email", "Mobile", "DOB", "Plan", "Term", "PPT", "SA", "Mode", "Premium", "DOC", "FUP", "Family", "FamilyCode"},
-            {"987000001", "sita devi", "1 road", "", "pune", "", "98", "01/01/1980", "814", "20", "20", "300000", "Yly", "15000", D(doc), D(fup), "", ""},
+            {"987000001", "sita devi", "1 road", "", "pune", "", "98", "15/06/1980", "814", "20", "20", "300000", "Yly", "15000", D(doc), D(fup), "", ""},
             {"9870002", "too short", "", "", "", "", "", "", "814", "20", "20", "1", "Yly", "1", D(doc), D(fup), "", ""}})
         Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencySerial) values (?,?,?)", "R2AG", "R2 Agent", 0)
         Dim f = Shown(New ImportExel())
@@ -417,12 +419,13 @@ Public Class ReportsMastersTests
         Assert.Equal({"Process Completed"}, Answering(Sub() f.Button1.PerformClick()))
         Assert.Equal({"Process Completed"}, Answering(Sub() f.Button1.PerformClick()))
 
-        Dim policies = Query("select PolicyNumber, CusName, DOM, StatusCode, Term from NewPolicyMaster where AgencyCode='R2AG'")
+        Dim policies = Query("select PolicyNumber, CusName, DOM, StatusCode, DOB from NewPolicyMaster where AgencyCode='R2AG'")
         Assert.Equal(1, policies.Rows.Count)
         Assert.Equal("987000001", policies.Rows(0)(0))
         Assert.Equal("SITA DEVI", policies.Rows(0)(1))
         Assert.Equal(D(doc.AddYears(20)), policies.Rows(0)(2))
         Assert.Equal("3", CStr(policies.Rows(0)(3)))
+        Assert.Equal("15/06/1980", policies.Rows(0)(4))
 
         Dim report As New ABC_New_Reports
         report.ReportType = "11"
