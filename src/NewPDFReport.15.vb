@@ -258,11 +258,11 @@ Partial Module NewPDFReport
                 Dim SA As Integer
                 Dim CI As Integer
                 Dim OL As Integer
-                ' SA comes from column 6 of the last grid row and CI from column 1 of the row
-                ' before it. The grid therefore needs at least two rows, and both cells must
-                ' convert to Integer. The values are the same on every page.
-                SA = DGV.Item(6, DGV.Rows.Count - 1).Value
-                CI = DGV(1, DGV.Rows.Count - 2).Value
+                ' SA comes from column 6 and CI from column 1 of the plan row, the grid's first
+                ' (the V.P.B.Y. grid has no Total row); both cells must convert to Integer. The
+                ' values are the same on every page.
+                SA = DGV.Item(6, 0).Value
+                CI = DGV(1, 0).Value
                 ' OtherInfo must be an array. When it is empty, no extra lines are printed and the
                 ' medical block follows straight after the footnotes.
                 OL = OtherInfo.Length

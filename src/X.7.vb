@@ -52,7 +52,7 @@ Partial Public Class X
 
     ''' <summary>
     ''' The portal's payment mode (instalments a year, or its short name) as the mode names the policy
-    ''' tables hold: 1/Y Yearly, 2/H Half-Yearly, 4/Q Quarterly, 12/M Monthly, 0/S Single. Anything else
+    ''' tables hold: 1/Y Yearly, 2/H Half Yearly, 4/Q Quarterly, 12/M Monthly, 0/S Single. Anything else
     ''' is returned unchanged.
     ''' </summary>
     Public Shared Function MD(ByVal m As String) As String
@@ -60,7 +60,7 @@ Partial Public Class X
             Case "1", "01", "Y", "YLY", "YEARLY"
                 Return "Yearly"
             Case "2", "02", "H", "HLY", "HALF YEARLY", "HALFYEARLY", "HALF-YEARLY"
-                Return "Half-Yearly"
+                Return "Half Yearly"
             Case "4", "04", "Q", "QLY", "QUARTERLY"
                 Return "Quarterly"
             Case "12", "M", "MLY", "MONTHLY", "ECS", "SSS", "NACH"

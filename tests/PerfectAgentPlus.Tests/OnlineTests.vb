@@ -18,6 +18,8 @@ Public Class OnlineTests
     Private ReadOnly store As String = Path.Combine(Path.GetTempPath(), "h3-portal-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly savedCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private ReadOnly savedStore As String = PortalStandIn.Store
+    ' H3000001, a half-yearly money back (821) begun ten years ago to the day, unpaid for the last year.
+    Private ReadOnly doc As Date = Today.AddYears(-10)
 
     Public Sub New()
         ' The program writes and reads its dates as dd/MM/yyyy.
@@ -27,7 +29,7 @@ Public Class OnlineTests
             "# mobile|dob|mpin|appId|deviceId|agency|name",
             "9800000001|15/06/1975|4321|APP1|DEV1|" & Agency & "|Test Agent"})
         File.WriteAllLines(Path.Combine(store, "policies.txt"), {
-            Agency & "|H3000001|Ravi Kumar|Jeevan Anand|915|1|Normal|2015-03-28|2024-09-28|500000|21|21|2|12000.40|1980-01-02|M|9811111111|ravi@example.in|12 Road|Kothrud|Pune|411038|B01|Pune City|Sita|Wife",
+            Agency & "|H3000001|Ravi Kumar|New Money Back-20|821|1|Normal|" & doc.ToString("yyyy-MM-dd") & "|" & doc.AddYears(9).ToString("yyyy-MM-dd") & "|500000|20|15|2|12000.40|1980-01-02|M|9811111111|ravi@example.in|12 Road|Kothrud|Pune|411038|B01|Pune City|Sita|Wife",
             Agency & "|H3000002|Asha Rao|New Endowment|914|1|Normal|2019-07-10|2024-07-10|200000|15|15|12|1250|1985-05-06|F|||Lane 4||Mumbai|400001|B01|Pune City||",
             "OTHER001|H3000003|Not Mine|Jeevan Anand|915|1|Normal|2016-01-01|2024-01-01|100000|20|20|1|5000|1970-01-01|M|||||||B02|Elsewhere||"})
         PortalStandIn.Store = store
@@ -69,12 +71,12 @@ Public Class OnlineTests
             Dim r As DataRow = pol.Rows(0)
             Assert.Equal("H3000001", r("PolicyNumber"))
             Assert.Equal("Ravi Kumar", r("CusName"))
-            Assert.Equal("28/03/2015", r("DOC"))
-            Assert.Equal("28/09/2024", r("FUP"))
-            Assert.Equal("Half-Yearly", r("Mode"))
+            Assert.Equal(doc.ToString("dd/MM/yyyy"), r("DOC"))
+            Assert.Equal(doc.AddYears(9).ToString("dd/MM/yyyy"), r("FUP"))
+            Assert.Equal("Half Yearly", r("Mode"))
             Assert.Equal(12000.0, CDbl(r("Premium")))
             Assert.Equal(500000.0, CDbl(r("SumAssured")))
-            Assert.Equal("28/03/2036", r("DOM"))
+            Assert.Equal(doc.AddYears(20).ToString("dd/MM/yyyy"), r("DOM"))
             Assert.Equal(Agency, r("AgencyCode"))
             Dim cus As DataTable = Query("select * from NewCustomarMaster where PolCode=?", r("PolCode"))
             Assert.Equal(1, cus.Rows.Count)
@@ -85,6 +87,14 @@ Public Class OnlineTests
             Assert.Equal(1250.0, CDbl(pol.Rows(1)("Premium")))
             ' The grid shows the agency's policies again from the database.
             Assert.Equal(2, CType(Member(f, "DataGridView1"), DataGridView).Rows.Count)
+        End Using
+        ' Money Back Revival's Search gives it its figures, as one entered in Policy Master: the premiums
+        ' of a year ago, six months ago and today (3 x 12000) and the tenth year's benefit (15 % of 500000).
+        Using mbr As New ShowMoneyBackRevivals
+            mbr.Show()
+            Assert.Equal({"SB Revivals Cases=1"}, Answering(Sub() mbr.btnCreateFile.PerformClick()))
+            Dim row As DataRow = Query("select MBRMode, MBRPrmCount1, MBROSPrmAmt1, MBRSBDue1 from MoneyBackRevivalTable where MBRPolicyno='H3000001'").Rows(0)
+            Assert.Equal({"H", "3", "36000", "75000"}, row.ItemArray.Select(Function(v) CStr(v)))
         End Using
     End Sub
 

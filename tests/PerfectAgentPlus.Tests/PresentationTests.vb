@@ -39,6 +39,8 @@ Public Class PresentationTests
             .DataGrid = Nothing
             .BDI = Nothing
             .commission = Nothing
+            .Varishthbimayozna = Nothing
+            .GeneratePresentations828 = Nothing
         End With
         Threading.SynchronizationContext.SetSynchronizationContext(savedContext)
         For Each file In files
@@ -238,6 +240,30 @@ Public Class PresentationTests
         Dim attached As String = mail.Substring(mail.IndexOf("filename=sglplans.pdf"))
         attached = attached.Substring(0, attached.IndexOf("--")).Substring(attached.IndexOf(vbCrLf & vbCrLf))
         Assert.Equal(System.IO.File.ReadAllBytes(pdf), Convert.FromBase64String(attached))
+    End Sub
+
+    <Fact>
+    Public Sub VPBY828_AgentCopy_AddsThePageWithThePurchasePriceAndThePension()
+        Dim pdf As String = System.IO.Path.Combine(Folder("ECircular"), "Sgl828.pdf")
+        Keep(pdf)
+        Dim f As Varishthbimayozna = Perfect_Agent_Plus.My.MyProject.Forms.Varishthbimayozna
+        f.Show()
+        f.txtName.Text = "Ravi Kumar"
+        f.txtAge.Text = "62"
+        f.DOC.Text = "01/04/2024"
+        f.txtPurchase.Text = "500000"
+        f.ComboPenMode.Text = "Monthly"
+        f.txtPension.Text = "3083"
+        f.btnCalculate.PerformClick()
+        f.btnShow.PerformClick()
+
+        Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentations828.Acopy.Checked = True
+
+        ' The 828 row: purchase price 5,00,000 as the sum assured; the pension (column 8) with 3.625 % tax as
+        ' the single premium, 3083 x 1.03625 = 3,195; the monthly pension 3,083 and 0 in the other modes.
+        Dim text As String = System.Text.RegularExpressions.Regex.Replace(PdfText(pdf), "\s+", " ")
+        Assert.Contains("Modewise Summary of Installment Premiums", text)
+        Assert.Contains("01/04/2024 828 0 1 5,00,000 0 3,195 0 0 0 3,083", text)
     End Sub
 
     <Fact>
