@@ -54,9 +54,9 @@ Partial Public Class Mainpr
                 Days = Math.Round(Val(txtNBD.Text))
             End If
 
-            ' The rate is looked up once with the starting amount and reused for every candidate
-            ' amount below.
-            TPrate = TPrates.ah.TPratesNew(PlanCode, PolicyTerm, SumAssured, Days)
+            ' The rate is looked up once by term, paying term and age, and reused for every
+            ' candidate amount below.
+            TPrate = TPrates.ah.TPratesNew(PlanCode, PolicyTerm, PremiumPayingTerm, Days)
             ' This is a pre-test loop, so a target of 0 or less takes no step. The back-off after
             ' it then leaves the amount 1,000,000 below the start.
             Do While Prm < TargetPrm

@@ -256,10 +256,7 @@ Partial Public Class ShowMoneyBackRevivals
         ' Printing and PM data buttons come back only after every row has been built.
         btnPrintLetter.Enabled = True
         btnShowPMdata.Enabled = True
+        ' con is closed, not disposed, so the open check above reopens it for the next Search.
         con.Close()
-        con.Dispose()
-        ' con is left Nothing, so it must be assigned again before this method runs, because the
-        ' open check above reads its State.
-        con = Nothing
     End Sub
 End Class

@@ -131,6 +131,22 @@ Public Class PresentationTests
     End Sub
 
     <Fact>
+    Public Sub Mainpr_Plan48_PremiumGiven_FindsTheFirstSumAssuredWhosePremiumReachesIt()
+        ' Term 20, paying term 15, age 30: rate row UPe is 60.4 per 1000; less 3 % yearly and the rebate of 2
+        ' above 100000 it is 56.588. On the 5000 steps 175000 costs 9903 and 180000 costs 10186.
+        Dim f As Mainpr = Plan103Proposal("Yearly")
+        f.txtPlanCode.Text = "48"
+        Pick(f.ComboPPT, "15")
+        f.RadioSA.Checked = False
+        f.RadioPrm.Checked = True
+        f.txtPrm.Text = "10000"
+
+        f.btnCalculate.PerformClick()
+
+        Assert.Equal({"180000", "10186"}, {f.txtSA.Text, f.txtPrm.Text})
+    End Sub
+
+    <Fact>
     Public Sub ShowReport_Plan103_WritesThePresentationPdfWithTheCashFlow()
         ' What an installed copy holds for a presentation: the agency that makes it and the logo LogoSet stored.
         Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencyAdd01, AgencyStreetCol, AgencyCity, AgencyPinCode, AgencyMobileNumber, AgencyEmailId, AgencySerial) values (?,?,?,?,?,?,?,?,?)",

@@ -273,6 +273,10 @@ Public Class ReportsTests
         ' the sum assured at five years; the dues run to the month after the last premium due.
         Dim row = Query("select MBRNameTitle, MBRPincode, MBRPrmCount1, MBROSPrmAmt1, MBRSBDue1, MBRduetoMM1, MBRduetoYYYY1 from MoneyBackRevivalTable where MBRPolicyno='H7000050'").Rows(0)
         Assert.Equal({"Mr.", "411001", "3", "60000", "75000", CStr(Today.Month), CStr(Today.Year + 1)}, row.ItemArray.Select(Function(v) CStr(v)))
+
+        ' Search again in the same window: the same case is listed.
+        Assert.Equal({"SB Revivals Cases=1"}, Answering(Sub() f.btnCreateFile.PerformClick()))
+        Assert.Equal("H7000050", CStr(f.DGV(1, 0).Value))
     End Sub
 
     <Fact>
