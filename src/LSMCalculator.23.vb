@@ -193,8 +193,7 @@ Partial Public Class LSMCalculator
 
     ''' <summary>
     ''' Clears ComboPolicy and refills it, storing each policy number from index 1 of policynumbers.
-    ''' count ends as the number of rows read. Only rows with download types '1', '0' and '3' are
-    ''' listed.
+    ''' count ends as the number of rows read.
     ''' </summary>
     Private Sub FillAllPoliciesinCombo()
 
@@ -219,9 +218,9 @@ Partial Public Class LSMCalculator
         Query = ""
         If PlanCode = "" Then
             ' Only the all-plans query sorts by policy number.
-            Query = "select * from NewPolicyMaster where DownloadType1='1' and DownloadType2='0' and DownloadType3='3' order by PolicyNumber"
+            Query = "select * from NewPolicyMaster order by PolicyNumber"
         Else
-            Query = "select * from NewPolicyMaster where PlanCode=? and DownloadType1='1' and DownloadType2='0' and DownloadType3='3'"
+            Query = "select * from NewPolicyMaster where PlanCode=?"
         End If
 
         ocmd = New OleDbCommand(Query, oCon)
@@ -334,7 +333,7 @@ Partial Public Class LSMCalculator
 
         If oCon.State = ConnectionState.Closed Then oCon.Open()
 
-        Query = "select * from NewPolicyMaster where CusCode =? and DownloadType1='1' and DownloadType2='0' and DownloadType3='3'"
+        Query = "select * from NewPolicyMaster where CusCode =?"
 
 
         ocmd = New OleDb.OleDbCommand(Query, oCon)

@@ -333,31 +333,20 @@ Partial Public Class LSMCalculator
         If conAgentListing.State = ConnectionState.Closed Then
             conAgentListing.Open()
         End If
-        Dim strSelectPolicy As String = "select * from policymaster where  PMpolicynumber=?"
+        Dim strSelectPolicy As String = "select * from NewPolicyMaster where PolicyNumber=?"
         cmdFindPolicy = New OleDbCommand(strSelectPolicy, conAgentListing)
-        cmdFindPolicy.Parameters.AddWithValue("@PMpolicynumber", ComboPolicy.Text)
+        cmdFindPolicy.Parameters.AddWithValue("@PolicyNumber", ComboPolicy.Text)
         Dim DTRPolicy As OleDbDataReader
         DTRPolicy = cmdFindPolicy.ExecuteReader
         Call DTRPolicy.Read()
-        txtPlan.Text = DTRPolicy.Item("PMPlancode")
-        txtPolTerm.Text = DTRPolicy.Item("PMpolicyterm")
-        txtPPT.Text = DTRPolicy.Item("PMpremiumterm")
-        txtSA.Text = DTRPolicy.Item("PMsumAssured")
-        ComboMode.Text = Mid(DTRPolicy.Item("PMmode"), 1, 1)
-        DD = DTRPolicy.Item("PMdocDD")
-        MM = DTRPolicy.Item("PMdocMM")
-        YYYY = DTRPolicy.Item("PMdocYYYY")
-        ' Padding keeps txtDOC in dd/mm/yyyy so the fixed-position cuts in getage and getEntryAge
-        ' land on the right digits; 5/3/2010 becomes 05/03/2010.
-        If Len(DD) < 2 Then DD = "0" & DD
-        If Len(MM) < 2 Then MM = "0" & MM
-        txtDOC.Text = DD & "/" & MM & "/" & YYYY
-        ' MM and YYYY are reused for the first unpaid premium date, so the commencement values
-        ' they held are overwritten here.
-        MM = DTRPolicy.Item("PMfupMM")
-        YYYY = DTRPolicy.Item("PMfupYYYY")
-        If Len(MM) < 2 Then MM = "0" & MM
-        txtFUP.Text = MM & "/" & YYYY
+        txtPlan.Text = DTRPolicy.Item("PlanCode")
+        txtPolTerm.Text = DTRPolicy.Item("Term")
+        txtPPT.Text = DTRPolicy.Item("PPT")
+        txtSA.Text = DTRPolicy.Item("SumAssured")
+        ComboMode.Text = Mid(DTRPolicy.Item("Mode"), 1, 1)
+        ' DOC and FUP are stored as dd/mm/yyyy; txtFUP takes the FUP's mm/yyyy.
+        txtDOC.Text = DTRPolicy.Item("DOC")
+        txtFUP.Text = Mid(DTRPolicy.Item("FUP"), 4, 7)
         cmdFindPolicy.Dispose()
         cmdFindPolicy = Nothing
         conAgentListing.Close()

@@ -38,6 +38,7 @@ Partial Public Class LSMCalculator
         cmdDOC.Parameters.AddWithValue("@SAto", CDbl(xsa))
         rsFup = cmdDOC.ExecuteReader
         rsFup.Read()
+        VBonDOC = 0
         ' HasRows reports whether the query matched any row, independent of the Read call above.
         If Not rsFup.HasRows Then
             Dim mymessage() = New String() {"No Vested Bonus in Table WL Year =",
@@ -113,6 +114,7 @@ Partial Public Class LSMCalculator
         cmdDOC.Parameters.AddWithValue("@poltermto", CDbl(xpolterm))
         rsDOC = cmdDOC.ExecuteReader
         rsDOC.Read()
+        VBonDOC = 0
         If Not rsDOC.HasRows Then
             Dim mymessage() = New String() {"No Vested Bonus in Table Endowment Year =",
                Mid(xDOC, 7, 4), "Plan:", txtPlan.Text, "-", txtPolTerm.Text, "-", txtPPT.Text,
@@ -187,6 +189,7 @@ Partial Public Class LSMCalculator
         cmdDOC.Parameters.AddWithValue("@poltermto", CDbl(xpolterm))
         rsDOC = cmdDOC.ExecuteReader
         rsDOC.Read()
+        VBonDOC = 0
         If Not rsDOC.HasRows Then
             Dim mymessage() = New String() {"No Vested Bonus in Table Endowment Year =",
                 Mid(xDOC, 7, 4), "Plan:", txtPlan.Text, "-", txtPolTerm.Text, "-", txtPPT.Text, "POL NO ", ComboPolicy.Text}

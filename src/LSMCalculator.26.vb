@@ -32,6 +32,7 @@ Partial Public Class LSMCalculator
         cmdTable.Parameters.AddWithValue("@poltermto", Val(xpolterm))
         RSTable = cmdTable.ExecuteReader
         RSTable.Read()
+        VBonDOC = 0
         If Not RSTable.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) &
                   "Plan:" & txtPlan.Text & "-" &
@@ -112,6 +113,7 @@ Partial Public Class LSMCalculator
         cmdTable.Parameters.AddWithValue("@poltermto", Val(xpolterm))
         RSTable = cmdTable.ExecuteReader
         RSTable.Read()
+        VBonDOC = 0
         If Not RSTable.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(CStr(xDOC), 7, 4) &
                   "Plan:" & txtPlan.Text & "-" &
@@ -185,6 +187,7 @@ Partial Public Class LSMCalculator
         cmdTable.Parameters.AddWithValue("@pptto", Val(xpolterm))
         RSTable = cmdTable.ExecuteReader
         RSTable.Read()
+        VBonDOC = 0
         If Not RSTable.HasRows Then
             MsgBox("No Vested Bonus in Table Plan:" & txtPlan.Text & "-" &
                   txtPolTerm.Text & "-" & txtPPT.Text & " Year =" & Mid(CStr(xDOC), 7, 4) & "POL NO " & ComboPolicy.Text,

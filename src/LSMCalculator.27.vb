@@ -30,8 +30,8 @@ Partial Public Class LSMCalculator
         CmdJ.Parameters.AddWithValue("?", Val(xpolterm))
         drJ = CmdJ.ExecuteReader
         drJ.Read()
-        ' When no row matches, only a message is shown and VBonDOC keeps whatever value it already
-        ' held.
+        ' When no row matches, only a message is shown and VBonDOC stays 0.
+        VBonDOC = 0
         If Not drJ.HasRows Then
             MsgBox("No Vested Bonus in Table Jeevan Anurag Year =" & Mid(xDOC, 7, 4) & "Plan:" & txtPlan.Text & "-" & txtPolTerm.Text & "-" & txtPPT.Text & "POL NO " & ComboPolicy.Text)
         Else
@@ -95,6 +95,7 @@ Partial Public Class LSMCalculator
         CmdJ.Parameters.AddWithValue("?", Val(xppt))
         drJ = CmdJ.ExecuteReader
         drJ.Read()
+        VBonDOC = 0
         If Not drJ.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & txtPlan.Text & "-" & txtPolTerm.Text & "-" & txtPPT.Text & "POL NO " & ComboPolicy.Text)
         Else
@@ -150,6 +151,7 @@ Partial Public Class LSMCalculator
         CmdJ.Parameters.AddWithValue("?", Val(xpolterm))
         drJ = CmdJ.ExecuteReader
         drJ.Read()
+        VBonDOC = 0
         If Not drJ.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & txtPlan.Text & "-" & txtPolTerm.Text & "-" & txtPPT.Text & "POL NO " & ComboPolicy.Text)
         Else

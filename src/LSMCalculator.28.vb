@@ -4,14 +4,6 @@ Partial Public Class LSMCalculator
     Inherits System.Windows.Forms.Form
 
     Private Sub btnCalculateSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculateSelect.Click
-        ' Set True only after the plan-113 entry age is worked out. That triggers the second pass.
-        Dim gotandmodeidentified As Boolean = False
-        Dim DOBblanked As Boolean = False
-        Dim DOCblanked As Boolean = False
-        Dim PlanCodeidentified As Boolean = False
-        Dim DOBblankedinDB As Boolean = False
-        Dim todayMM_YYYY As Boolean = False
-        Dim policyretrieved As Boolean = False
         ' These are reset on every click, before any plan calculation runs.
         LA179_12 = 275
         LA179_16 = 325
@@ -22,6 +14,23 @@ Partial Public Class LSMCalculator
         ' result.
         D1.RowCount = 1
         RN = -1
+        ' The policy number typed in ComboPolicy becomes the query parameter.
+        CalculatePolicy(ComboPolicy.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Works out one NewPolicyMaster policy, saves its values and adds its row to the grid.
+    ''' Calculate All runs it for each listed policy.
+    ''' </summary>
+    Private Sub CalculatePolicy(ByVal xToday As String)
+        ' Set True only after the plan-113 entry age is worked out. That triggers the second pass.
+        Dim gotandmodeidentified As Boolean = False
+        Dim DOBblanked As Boolean = False
+        Dim DOCblanked As Boolean = False
+        Dim PlanCodeidentified As Boolean = False
+        Dim DOBblankedinDB As Boolean = False
+        Dim todayMM_YYYY As Boolean = False
+        Dim policyretrieved As Boolean = False
         Dim xPlan As String = ""
         Dim Term As Integer = 0
         Dim PPT As Integer = 0
@@ -30,8 +39,6 @@ Partial Public Class LSMCalculator
         Dim xDOC As String = ""
         Dim xFUP As String = ""
         Dim xDOB As String
-        ' Holds the policy number typed in ComboPolicy. It becomes the query parameter.
-        Dim xToday As String = ComboPolicy.Text
         xDOB = ""
         Dim retrieveinfo As String
         Dim RetrievePolInfo As OleDbCommand
@@ -63,8 +70,17 @@ Partial Public Class LSMCalculator
 
                 If Not (gotandmodeidentified = False AndAlso todayMM_YYYY = True) Then
                     If gotandmodeidentified = False Then
-                        ' StatusCode is Public and keeps its value after the click.
-                        StatusCode = DRPol.Item("StatusCode")
+                        ' StatusCode is Public and keeps its value after the click. NewPolicyMaster holds
+                        ' Online Policy Update's scale, mapped back here to the codes the calculations
+                        ' know, as POLICY_MASTER.NewStatusCode maps them forward.
+                        Select Case DRPol.Item("StatusCode")
+                            Case "3" : StatusCode = "21"
+                            Case "2" : StatusCode = "41"
+                            Case "13" : StatusCode = "31"
+                            Case "10" : StatusCode = "32"
+                            Case "14" : StatusCode = "33"
+                            Case Else : StatusCode = DRPol.Item("StatusCode")
+                        End Select
                         xPlan = DRPol.Item("PlanCode")
                         Term = DRPol.Item("Term")
                         PPT = DRPol.Item("PPT")

@@ -22,8 +22,8 @@ Partial Public Class LSMCalculator
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
     ''' <summary>
     ''' Works out vested bonus, surrender, loan and maturity values into the public fields
-    ''' VestedBonus, SV, LV and MV. It expects xDOC as dd/mm/yyyy, xFUP as mm/yyyy and txttoday as
-    ''' dd/mm/yyyy. StatusCode must be set before the call.
+    ''' VestedBonus, SV, LV and MV, then saves and shows them. It expects xDOC as dd/mm/yyyy, xFUP
+    ''' as mm/yyyy and txttoday as dd/mm/yyyy. StatusCode must be set before the call.
     ''' </summary>
     Public Sub docalculations14(ByVal xPol, ByVal xPlanCode, ByVal xPolTerm, ByVal xPPT, ByVal xSA, ByVal xMode, ByVal xDOC, ByVal xFUP)
         Dim MVBasic As Double, TempString As String, AnaPolFound As Boolean, PYFU As Boolean,
@@ -196,16 +196,15 @@ Partial Public Class LSMCalculator
                             End If
                         End If
 
-                        ' Results are written only when no flag was raised.
+                        ' Results are saved and shown only when no flag was raised.
                         If Not AnaPolFound Then
                             If Not PYFU Then
                                 If Not PYDoc Then
                                     If AnaBonusFound OrElse Not DocFUMisMatch Then
                                         AnaBonusFound = False
                                         MV = MVBasic
-                                        VestedBonus = VestedBonus
-                                        SV = SV
-                                        LV = LV
+                                        DoUpdatePolmasWithvalues(xPol, VestedBonus, CurrentVB, SV, LV, MV)
+                                        ShowData(xPol)
                                     End If
                                 End If
                             End If

@@ -5,13 +5,14 @@ Imports Perfect_Agent_Plus
 ''' Issue 11, calculators: the premium calculator opened from the policy master, the late fee on a
 ''' stored policy, the dating-back interest and the fixed-duration pension, each through its own
 ''' handlers; issue 18: the premium calculator on the program's own rates, the EMI interest and the
-''' plan comparison. Rows, globals and default form instances the tests touch are put back afterwards.
+''' plan comparison; issue 29: the SV/maturity calculator on NewPolicyMaster's policies. Rows, globals and
+''' default form instances the tests touch are put back afterwards.
 ''' </summary>
 <Collection("Program"), MessageBoxGuard>
 Public Class ReportsCalculatorsTests
     Implements IDisposable
 
-    Private Shared ReadOnly Tables() As String = {"TPrates", "NewPolicyMaster"}
+    Private Shared ReadOnly Tables() As String = {"TPrates", "NewPolicyMaster", "bonusrates02", "svtable"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedCulture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private ReadOnly forms As New List(Of Form)
@@ -207,7 +208,93 @@ Public Class ReportsCalculatorsTests
         Assert.InRange(Enumerable.Range(1, 120).Sum(Function(i) mly * (1 + 0.09 / 12) ^ i), corpus * 0.9998, corpus * 1.0002)
     End Sub
 
+    <Fact>
+    Public Sub SvMaturityCalculator_CalculateSingle_WorksOutAPickedPlan14PolicyOnTheBonusAndSurrenderRows()
+        AddPolicies()
+        Dim f As LSMCalculator = Shown(New LSMCalculator)
+        f.ComboPolMasterPresent.SelectedItem = "Show All Policies."
+        f.ComboPolicy.SelectedItem = "I29A01"
+        Assert.Equal({"014", "20", Today.ToString("MM/yyyy")}, {f.txtPlan.Text, f.txtPolTerm.Text, f.txtFUP.Text})
+
+        f.btnCalculateSelect.PerformClick()
+
+        ' In force (Online Policy Update's 3, the calculation's 21); 10 of 20 yearly premiums paid and the
+        ' DOC year's bonus row 400 a thousand: vested bonus 40000; paid-up value 10/20 * 100000 + 40000 = 90000;
+        ' S.V. at the surrender row's 40 % 36000, loan 90 % of it (32400) down to a multiple of 250; maturity
+        ' 100000 + 40000 + 10 years more at plan 14's current 42 a thousand (42000). ShowData reads the
+        ' row back from NewPolicyMaster's New... columns.
+        Assert.Equal({40000.0, 90000, 36000, 32250, 182000}, Values(f, "I29A01"))
+        Assert.Equal("21", f.D1(12, 0).Value)
+
+        ' Lapsed (2, here 41), 5 of 20 paid, and no bonus row for its DOC year: no bonus carried over from
+        ' the policy before; long unpaid, its maturity is its paid-up value 5/20 * 100000.
+        f.ComboPolicy.SelectedItem = "I29A02"
+        f.btnCalculateSelect.PerformClick()
+        Assert.Equal({0.0, 25000, 0, 0, 25000}, Values(f, "I29A02"))
+    End Sub
+
+    <Fact>
+    Public Sub SvMaturityCalculator_CalculateAll_ListsTheProgramsPoliciesAndGivesEachItsSingleValues()
+        AddPolicies()
+        Dim f As LSMCalculator = Shown(New LSMCalculator)
+        f.txtSelectedPlan.Text = "48"
+        f.ComboPolMasterPresent.SelectedItem = "Show All Policies."
+        Assert.Equal({"I29A04"}, f.ComboPolicy.Items.Cast(Of Object)().Select(Function(p) CStr(p)))
+        f.txtSelectedPlan.Text = ""
+        Invoke(f, "ComboPolMasterPresent_SelectedIndexChanged", f.ComboPolMasterPresent, EventArgs.Empty)
+        Dim policies() As String = {"I29A01", "I29A02", "I29A03", "I29A04"}
+        Assert.Equal(policies, f.ComboPolicy.Items.Cast(Of Object)().Select(Function(p) CStr(p)))
+
+        Assert.Equal({"Calculation Completed"}, Answering(Sub() f.btnCalculateALL.PerformClick()))
+
+        Dim rows As List(Of String) = GridRows(f)
+        Assert.Equal(policies, rows.Select(Function(r) r.Split("|"c)(0)))
+        ' Reduced paid-up (13, here 31): 8 of 25 paid on 200000, no bonus row for its year.
+        Assert.Equal({0.0, 64000, 0, 0, 64000}, Values(f, "I29A03"))
+        ' Single premium (14, here 33) of plan 48: the sum assured stands paid up; maturity 100000 and the
+        ' 4 years from the next anniversary to the term at plan 88's 40 a thousand (16000).
+        Assert.Equal({0.0, 100000, 0, 0, 116000}, Values(f, "I29A04"))
+        For Each row As String In rows
+            f.ComboPolicy.Text = row.Split("|"c)(0)
+            f.btnCalculateSelect.PerformClick()
+            Assert.Equal(row, GridRows(f).Single())
+        Next
+    End Sub
+
     ' ---- helpers ----
+
+    ''' <summary>
+    ''' Puts in NewPolicyMaster (its DOB as dd/mm/yyyy) an in-force, a lapsed and a reduced paid-up plan-14
+    ''' policy and a single-premium plan-48 one, on the first of this month; a bonus row for the first's DOC
+    ''' year and a surrender row for its term and duration.
+    ''' </summary>
+    Private Shared Sub AddPolicies()
+        Execute("delete from NewPolicyMaster")
+        ' Number, Online Policy Update's status, plan, mode, sum assured, term, premium term, years since DOC
+        ' and since FUP.
+        For Each p As Object() In {New Object() {"I29A01", "3", "014", "Yearly", 100000, 20, 20, 10, 0},
+                                   New Object() {"I29A02", "2", "014", "Yearly", 100000, 20, 20, 12, 7},
+                                   New Object() {"I29A03", "13", "014", "Yearly", 200000, 25, 25, 15, 7},
+                                   New Object() {"I29A04", "14", "048", "Single", 100000, 10, 1, 5, 5}}
+            Execute("insert into NewPolicyMaster (PolicyNumber, StatusCode, PlanCode, Mode, SumAssured, Term, PPT, DOC, FUP, DOB, Premium, PolCode, AccTerm) values (?,?,?,?,?,?,?,?,?,?,?,?,?)",
+                    p(0), p(1), p(2), p(3), p(4), p(5), p(6), Today.AddYears(-p(7)).ToString("01/MM/yyyy"), Today.AddYears(-p(8)).ToString("01/MM/yyyy"), "10/05/1980", 5000, "PC" & p(0), p(5))
+        Next
+        Execute("insert into bonusrates02 (BonusAmount, commmonth, Commyear, poltermfrom, poltermto, SAfrom, SAto) values (400, ?, ?, 16, 25, 50000, 500000)",
+                If(Today.Month >= 4, "A", "J"), Today.Year - 10)
+        Execute("insert into svtable (term, duration, svvalue) values (20, 10, 40)")
+    End Sub
+
+    ''' <summary>The vested bonus, paid-up, surrender, loan and maturity values of a policy's grid row.</summary>
+    Private Shared Function Values(ByVal f As LSMCalculator, ByVal policy As String) As Double()
+        Dim row As DataGridViewRow = f.D1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(1).Value) = policy)
+        Return Enumerable.Range(6, 5).Select(Function(i) CDbl(row.Cells(i).Value)).ToArray()
+    End Function
+
+    ''' <summary>The filled grid rows, their cells from the policy number on joined by "|".</summary>
+    Private Shared Function GridRows(ByVal f As LSMCalculator) As List(Of String)
+        Return f.D1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.Cells(1).Value IsNot Nothing) _
+            .Select(Function(r) String.Join("|", Enumerable.Range(1, 13).Select(Function(i) CStr(r.Cells(i).Value)))).ToList()
+    End Function
 
     Private Function Shown(Of T As Form)(ByVal f As T) As T
         forms.Add(f)
