@@ -4,6 +4,14 @@ Partial Public Class LSMCalculator
     Inherits System.Windows.Forms.Form
 
     Private Sub btnCalculateSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculateSelect.Click
+        ' Set True only after the plan-113 entry age is worked out. That triggers the second pass.
+        Dim gotandmodeidentified As Boolean = False
+        Dim DOBblanked As Boolean = False
+        Dim DOCblanked As Boolean = False
+        Dim PlanCodeidentified As Boolean = False
+        Dim DOBblankedinDB As Boolean = False
+        Dim todayMM_YYYY As Boolean = False
+        Dim policyretrieved As Boolean = False
         ' These are reset on every click, before any plan calculation runs.
         LA179_12 = 275
         LA179_16 = 325
@@ -14,23 +22,6 @@ Partial Public Class LSMCalculator
         ' result.
         D1.RowCount = 1
         RN = -1
-        ' The policy number typed in ComboPolicy becomes the query parameter.
-        CalculatePolicy(ComboPolicy.Text)
-    End Sub
-
-    ''' <summary>
-    ''' Works out one NewPolicyMaster policy, saves its values and adds its row to the grid.
-    ''' Calculate All runs it for each listed policy.
-    ''' </summary>
-    Private Sub CalculatePolicy(ByVal xToday As String)
-        ' Set True only after the plan-113 entry age is worked out. That triggers the second pass.
-        Dim gotandmodeidentified As Boolean = False
-        Dim DOBblanked As Boolean = False
-        Dim DOCblanked As Boolean = False
-        Dim PlanCodeidentified As Boolean = False
-        Dim DOBblankedinDB As Boolean = False
-        Dim todayMM_YYYY As Boolean = False
-        Dim policyretrieved As Boolean = False
         Dim xPlan As String = ""
         Dim Term As Integer = 0
         Dim PPT As Integer = 0
@@ -39,6 +30,8 @@ Partial Public Class LSMCalculator
         Dim xDOC As String = ""
         Dim xFUP As String = ""
         Dim xDOB As String
+        ' Holds the policy number typed in ComboPolicy. It becomes the query parameter.
+        Dim xToday As String = ComboPolicy.Text
         xDOB = ""
         Dim retrieveinfo As String
         Dim RetrievePolInfo As OleDbCommand
@@ -70,17 +63,8 @@ Partial Public Class LSMCalculator
 
                 If Not (gotandmodeidentified = False AndAlso todayMM_YYYY = True) Then
                     If gotandmodeidentified = False Then
-                        ' StatusCode is Public and keeps its value after the click. NewPolicyMaster holds
-                        ' Online Policy Update's scale, mapped back here to the codes the calculations
-                        ' know, as POLICY_MASTER.NewStatusCode maps them forward.
-                        Select Case DRPol.Item("StatusCode")
-                            Case "3" : StatusCode = "21"
-                            Case "2" : StatusCode = "41"
-                            Case "13" : StatusCode = "31"
-                            Case "10" : StatusCode = "32"
-                            Case "14" : StatusCode = "33"
-                            Case Else : StatusCode = DRPol.Item("StatusCode")
-                        End Select
+                        ' StatusCode is Public and keeps its value after the click.
+                        StatusCode = CalcStatusCode(DRPol.Item("StatusCode"))
                         xPlan = DRPol.Item("PlanCode")
                         Term = DRPol.Item("Term")
                         PPT = DRPol.Item("PPT")
@@ -417,5 +401,20 @@ Partial Public Class LSMCalculator
             gotandmodeidentified = True
         Loop While gotandmodeidentified
     End Sub
+
+    ''' <summary>
+    ''' Maps NewPolicyMaster's status, on Online Policy Update's scale, back to the codes the calculations
+    ''' know, as POLICY_MASTER.NewStatusCode maps them forward. Any other code is kept.
+    ''' </summary>
+    Private Function CalcStatusCode(ByVal stcode As String) As String
+        Select Case stcode
+            Case "3" : Return "21"
+            Case "2" : Return "41"
+            Case "13" : Return "31"
+            Case "10" : Return "32"
+            Case "14" : Return "33"
+        End Select
+        Return stcode
+    End Function
 
 End Class
