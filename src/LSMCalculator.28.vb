@@ -64,7 +64,7 @@ Partial Public Class LSMCalculator
                 If Not (gotandmodeidentified = False AndAlso todayMM_YYYY = True) Then
                     If gotandmodeidentified = False Then
                         ' StatusCode is Public and keeps its value after the click.
-                        StatusCode = DRPol.Item("StatusCode")
+                        StatusCode = CalcStatusCode(DRPol.Item("StatusCode"))
                         xPlan = DRPol.Item("PlanCode")
                         Term = DRPol.Item("Term")
                         PPT = DRPol.Item("PPT")
@@ -401,5 +401,20 @@ Partial Public Class LSMCalculator
             gotandmodeidentified = True
         Loop While gotandmodeidentified
     End Sub
+
+    ''' <summary>
+    ''' Maps NewPolicyMaster's status, on Online Policy Update's scale, back to the codes the calculations
+    ''' know, as POLICY_MASTER.NewStatusCode maps them forward. Any other code is kept.
+    ''' </summary>
+    Private Function CalcStatusCode(ByVal stcode As String) As String
+        Select Case stcode
+            Case "3" : Return "21"
+            Case "2" : Return "41"
+            Case "13" : Return "31"
+            Case "10" : Return "32"
+            Case "14" : Return "33"
+        End Select
+        Return stcode
+    End Function
 
 End Class

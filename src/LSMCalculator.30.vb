@@ -58,10 +58,10 @@ Partial Public Class LSMCalculator
         Do While Rnum <= count
             PB()
             POLICYNO = policynumbers(Rnum)
-            Dim cmdPolicy As New OleDbCommand("select * from policymaster where PMpolicynumber=? and DownloadType1='1' and DownloadType2='0' and DownloadType3='3'", SQLConn)
+            Dim cmdPolicy As New OleDbCommand("select * from NewPolicyMaster where PolicyNumber=?", SQLConn)
             ' OleDb matches "?" placeholders by position and ignores the parameter name. A Nothing
             ' policy number is sent as an empty string, not as a null.
-            cmdPolicy.Parameters.AddWithValue("@PMpolicynumber", If(POLICYNO, ""))
+            cmdPolicy.Parameters.AddWithValue("@PolicyNumber", If(POLICYNO, ""))
             drdr = cmdPolicy.ExecuteReader()
             ' The result of Read is not checked here. The HasRows test below covers a missing row,
             ' and AndAlso stops any field from being read when there is no row.
@@ -72,37 +72,37 @@ Partial Public Class LSMCalculator
             ' DOC year times 12. That total is then compared with the current year times 12 plus
             ' the current month.
             If drdr.HasRows = True AndAlso Not (IsDBNull(drdr("StatusCode")) Or IsNothing(drdr("StatusCode"))) _
-                AndAlso Not (IsNothing(drdr("PMmode")) Or IsDBNull(drdr("PMMode"))) _
-                AndAlso drdr("PMStatuscode") <> "43" _
-                AndAlso (drdr("PMstatuscode") = "21" Or drdr("PMstatuscode") = "31" Or drdr("PMstatuscode") = "41" Or drdr("PMstatuscode") = "42" Or drdr("PMStatuscode") = "33") _
+                AndAlso Not (IsNothing(drdr("Mode")) Or IsDBNull(drdr("Mode"))) _
+                AndAlso CalcStatusCode(drdr("StatusCode")) <> "43" _
+                AndAlso (CalcStatusCode(drdr("StatusCode")) = "21" Or CalcStatusCode(drdr("StatusCode")) = "31" Or CalcStatusCode(drdr("StatusCode")) = "41" Or CalcStatusCode(drdr("StatusCode")) = "42" Or CalcStatusCode(drdr("StatusCode")) = "33") _
                 AndAlso (Not (Premiummode = "S" Or Premiummode = "Y" Or Premiummode = "H" Or Premiummode = "Q" Or Premiummode = "M") _
-                OrElse Not (drdr("PMDOCMM") + drdr("PMdocYYYY") * 12 + drdr("PMPolicyTerm") * 12 < Today.Year * 12 + Today.Month)) Then
+                OrElse Not (Mid(drdr("DOC"), 4, 2) + Mid(drdr("DOC"), 7, 4) * 12 + drdr("Term") * 12 < Today.Year * 12 + Today.Month)) Then
 
-                StatusCode = drdr("PMStatusCode")
-                PLANCODE = drdr("PMplancode")
+                StatusCode = CalcStatusCode(drdr("StatusCode"))
+                PLANCODE = drdr("PlanCode")
 
                 ' Policies with these plan codes are skipped without any message.
                 If Not (PLANCODE = "181" Or PLANCODE = "187" Or PLANCODE = "188" Or PLANCODE = "191" Or _
                     PLANCODE = "193" Or PLANCODE = "194" Or _
                      PLANCODE = "802" Or PLANCODE = "803" Or PLANCODE = "804" Or PLANCODE = "902" Or PLANCODE = "903" Or PLANCODE = "197") Then
-                    PolTerm = drdr("PMpolicyterm")
-                    PremTerm = drdr("PMpremiumterm")
-                    SumAssured = drdr("PMsumassured")
+                    PolTerm = drdr("Term")
+                    PremTerm = drdr("PPT")
+                    SumAssured = drdr("SumAssured")
                     ' Only the first letter of the mode is kept, in upper case. The checks below
                     ' compare it with single letters such as "S".
-                    Premiummode = UCase(Mid(drdr("PMMode"), 1, 1))
+                    Premiummode = UCase(Mid(drdr("Mode"), 1, 1))
 
-                    xModalprm = drdr("PMtotalmodalPremium")
-                    ' For plan 113, the entry age is worked out only when the DOB day is present.
+                    xModalprm = drdr("Premium")
+                    ' For plan 113, the entry age is worked out only when the DOB is present.
                     ' Otherwise the policy is skipped without a message.
-                    If (drdr("PMPlancode") = "113") Then
-                        If Not IsDBNull(drdr("PMdobdd")) Then
-                            DOBdd113 = CInt(drdr("PMdobdd"))
-                            DOBmm113 = CInt(drdr("PMdobmm"))
-                            DOByyyy113 = CInt(drdr("PMdobyyyy"))
-                            docDD113 = CInt(drdr("PMdocdd"))
-                            docMM113 = CInt(drdr("PMdocmm"))
-                            docYYYY113 = CInt(drdr("PMdocyyyy"))
+                    If (drdr("PlanCode") = "113") Then
+                        If Not IsDBNull(drdr("DOB")) Then
+                            DOBdd113 = CInt(Mid(drdr("DOB"), 1, 2))
+                            DOBmm113 = CInt(Mid(drdr("DOB"), 4, 2))
+                            DOByyyy113 = CInt(Mid(drdr("DOB"), 7, 4))
+                            docDD113 = CInt(Mid(drdr("DOC"), 1, 2))
+                            docMM113 = CInt(Mid(drdr("DOC"), 4, 2))
+                            docYYYY113 = CInt(Mid(drdr("DOC"), 7, 4))
                             EntryAge113 = getentryage113(docDD113, docMM113, docYYYY113, DOBdd113, DOBmm113, DOByyyy113)
                         Else
                             GoTo NotWorkedOn
@@ -112,9 +112,9 @@ Partial Public Class LSMCalculator
                     ' POLICYNUMBER and FUPMonth temporarily hold the DOC month and DOC year, and
                     ' FUPYear holds the FUP month. These names do not describe their contents
                     ' here.
-                    documentdate = drdr("PMdocDD")
-                    POLICYNUMBER = drdr("PMdocMM")
-                    FUPMonth = drdr("PMdocYYYY")
+                    documentdate = Mid(drdr("DOC"), 1, 2)
+                    POLICYNUMBER = Mid(drdr("DOC"), 4, 2)
+                    FUPMonth = Mid(drdr("DOC"), 7, 4)
 
                     ' Day and month are padded to two digits because later code reads STR at fixed
                     ' positions: Mid(STR, 4, 2) is the month and Mid(STR, 7, 4) is the year. For
@@ -128,25 +128,25 @@ Partial Public Class LSMCalculator
                     End If
                     STR = documentdate & "/" & POLICYNUMBER & "/" & FUPMonth
 
-                    FUPYear = drdr("PMfupMM")
+                    FUPYear = Mid(drdr("FUP"), 4, 2)
                     If FUPYear.Length < 2 Then
                         FUPYear = "0" & FUPYear
                     End If
 
-                    FUPYYYY = drdr("PMfupYYYY")
+                    FUPYYYY = Mid(drdr("FUP"), 7, 4)
                     ' Fupdate has the form "mm/yyyy". Mid(Fupdate, 1, 2) and Mid(Fupdate, 4, 4)
                     ' depend on the month having been padded.
                     Fupdate = FUPYear & "/" & FUPYYYY
-                    ' Plans 805, 806, 808 and 809 need a full DOB. A null part is reported, and
+                    ' Plans 805, 806, 808 and 809 need a full DOB. A null DOB is reported, and
                     ' the policy is skipped.
                     If (PLANCODE = "805" Or PLANCODE = "806" Or PLANCODE = "808" Or PLANCODE = "809") _
-                        AndAlso (IsDBNull(drdr("PMdobdd")) Or IsDBNull(drdr("PMdobmm")) Or IsDBNull(drdr("PMdobYYYY"))) Then
+                        AndAlso IsDBNull(drdr("DOB")) Then
                         update = MsgBox("DOB incorrect : Policy no:" & POLICYNO & ".", MsgBoxStyle.Information, u.strCompany)
                         GoTo NotWorkedOn
                     End If
-                    DOBdd = drdr("PMdobDD")
-                    DOBmm = drdr("PMdobMM")
-                    DOByyyy = drdr("PMdobYYYY")
+                    DOBdd = Mid(drdr("DOB"), 1, 2)
+                    DOBmm = Mid(drdr("DOB"), 4, 2)
+                    DOByyyy = Mid(drdr("DOB"), 7, 4)
                     ' Val gives 0 for a zero part and also for a non-numeric part, so both are
                     ' rejected for these plans.
                     If (PLANCODE = "805" Or PLANCODE = "806" Or PLANCODE = "808" Or PLANCODE = "809") _
@@ -163,7 +163,7 @@ Partial Public Class LSMCalculator
                     End If
                     DOB = DOBdd & "/" & DOBmm & "/" & DOByyyy
                     getage(DOB)
-                    POLICYNO = drdr("PMpolicynumber")
+                    POLICYNO = drdr("PolicyNumber")
                     txtPlan.Text = PLANCODE
                     txtSA.Text = SumAssured
                     txtPolTerm.Text = PolTerm
@@ -311,35 +311,35 @@ Partial Public Class LSMCalculator
                         ' The DOB parts used here were checked for null and zero above for exactly
                         ' these plan codes. The DOC parts have no such check.
                         If PLANCODE = "805" Or PLANCODE = "806" Then
-                            DOBdd805 = CInt(drdr("PMDOBdd"))
-                            DOBmm805 = CInt(drdr("PMdobMM"))
-                            DOByyyy805 = CInt(drdr("PMdobYYYY"))
-                            DOCdd805 = CInt(drdr("PMdocDD"))
-                            DOCmm805 = CInt(drdr("PMdocMM"))
-                            DOCyyyy805 = CInt(drdr("PMdocYYYY"))
+                            DOBdd805 = CInt(Mid(drdr("DOB"), 1, 2))
+                            DOBmm805 = CInt(Mid(drdr("DOB"), 4, 2))
+                            DOByyyy805 = CInt(Mid(drdr("DOB"), 7, 4))
+                            DOCdd805 = CInt(Mid(drdr("DOC"), 1, 2))
+                            DOCmm805 = CInt(Mid(drdr("DOC"), 4, 2))
+                            DOCyyyy805 = CInt(Mid(drdr("DOC"), 7, 4))
                             CalEntryAge805()
                             docalculations805(POLICYNO, xModalprm, PolTerm, PremTerm, Premiummode, STR, Fupdate)
                         End If
 
                         If PLANCODE = "808" Then
-                            DOBdd805 = CInt(drdr("PMDOBdd"))
-                            DOBmm805 = CInt(drdr("PMdobMM"))
-                            DOByyyy805 = CInt(drdr("PMdobYYYY"))
-                            DOCdd805 = CInt(drdr("PMdocDD"))
-                            DOCmm805 = CInt(drdr("PMdocMM"))
-                            DOCyyyy805 = CInt(drdr("PMdocYYYY"))
+                            DOBdd805 = CInt(Mid(drdr("DOB"), 1, 2))
+                            DOBmm805 = CInt(Mid(drdr("DOB"), 4, 2))
+                            DOByyyy805 = CInt(Mid(drdr("DOB"), 7, 4))
+                            DOCdd805 = CInt(Mid(drdr("DOC"), 1, 2))
+                            DOCmm805 = CInt(Mid(drdr("DOC"), 4, 2))
+                            DOCyyyy805 = CInt(Mid(drdr("DOC"), 7, 4))
                             CalEntryAge805()
                             ' Unlike 805/806, plan 808 is not passed Fupdate.
                             docalculations808(POLICYNO, xModalprm, PolTerm, PremTerm, Premiummode, STR)
                         End If
 
                         If PLANCODE = "809" Then
-                            DOBdd805 = CInt(drdr("PMDOBdd"))
-                            DOBmm805 = CInt(drdr("PMdobMM"))
-                            DOByyyy805 = CInt(drdr("PMdobYYYY"))
-                            DOCdd805 = CInt(drdr("PMdocDD"))
-                            DOCmm805 = CInt(drdr("PMdocMM"))
-                            DOCyyyy805 = CInt(drdr("PMdocYYYY"))
+                            DOBdd805 = CInt(Mid(drdr("DOB"), 1, 2))
+                            DOBmm805 = CInt(Mid(drdr("DOB"), 4, 2))
+                            DOByyyy805 = CInt(Mid(drdr("DOB"), 7, 4))
+                            DOCdd805 = CInt(Mid(drdr("DOC"), 1, 2))
+                            DOCmm805 = CInt(Mid(drdr("DOC"), 4, 2))
+                            DOCyyyy805 = CInt(Mid(drdr("DOC"), 7, 4))
                             CalEntryAge805()
                             ' Plan 809 is the only one of these plans that is also passed the sum
                             ' assured.
