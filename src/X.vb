@@ -192,8 +192,8 @@ L0:
             xBranchName = ""
             xBranchCity = ""
             xBranchCode = ""
-            ' The arguments carry no birth date, so this literal is what the update writes as
-            ' CusDOB and the policy's DOB.
+            ' The arguments carry no birth date, so this literal is what the update and the insert
+            ' write as CusDOB and the policy's DOB.
             xDOB = "00/00/0000"
             xName = k_fullName
             xSex = ""
@@ -574,7 +574,7 @@ L0:
             sql = sql & "insert into NewPolicyMaster "
             sql = sql & "(CusName,StatusCode,NewStatusCode,PolicyNumber, DOC, SumAssured, PlanCode, Mode, "
             sql = sql & "PolCode, CusCode, CusFamilyCode, CusCompanyCode, CusSubAgentCode, Term, PPT, Premium, "
-            sql = sql & "PremiumTax, DOM, FUP, BranchCode,Nominee,NomineeRelationship,AgencyCode)values("
+            sql = sql & "PremiumTax, DOM, FUP, BranchCode,Nominee,NomineeRelationship,AgencyCode,DOB)values("
 
             sql = sql & "?,"
             sql = sql & "?,"
@@ -586,11 +586,12 @@ L0:
             sql = sql & "?,"
             sql = sql & "?,"
             sql = sql & "?,"
-            ' These three codes are SQL literals, not placeholders. The insert names 23 columns
-            ' but has only 20 "?" marks, which the 20 AddParam calls below fill in order.
+            ' These three codes are SQL literals, not placeholders. The insert names 24 columns
+            ' but has only 21 "?" marks, which the 21 AddParam calls below fill in order.
             sql = sql & "'" & "FA0" & "',"
             sql = sql & "'" & "CO0" & "',"
             sql = sql & "'" & "SA0" & "',"
+            sql = sql & "?,"
             sql = sql & "?,"
             sql = sql & "?,"
             sql = sql & "?,"
@@ -630,6 +631,7 @@ L0:
             AddParam(objCmdInsert, xNomName)
             AddParam(objCmdInsert, xNomRel)
             AddParam(objCmdInsert, xAgentCode)
+            AddParam(objCmdInsert, xDOB)
             objCmdInsert.ExecuteNonQuery()
             objCmdInsert.Dispose()
             objCmdInsert = Nothing
