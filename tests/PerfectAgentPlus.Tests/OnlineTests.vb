@@ -31,6 +31,7 @@ Public Class OnlineTests
         File.WriteAllLines(Path.Combine(store, "policies.txt"), {
             Agency & "|H3000001|Ravi Kumar|New Money Back-20|821|1|Normal|" & doc.ToString("yyyy-MM-dd") & "|" & doc.AddYears(9).ToString("yyyy-MM-dd") & "|500000|20|15|2|12000.40|1980-01-02|M|9811111111|ravi@example.in|12 Road|Kothrud|Pune|411038|B01|Pune City|Sita|Wife",
             Agency & "|H3000002|Asha Rao|New Endowment|914|1|Normal|2019-07-10|2024-07-10|200000|15|15|12|1250|1985-05-06|F|||Lane 4||Mumbai|400001|B01|Pune City||",
+            Agency & "|H3000004|Mohan Das|Jeevan Anand|014|3|In Force|" & doc.AddYears(5).ToString("yyyy-MM-01") & "|" & Today.ToString("yyyy-MM-01") & "|100000|20|20|1|5000|1975-03-04|M|||||||B01|Pune City||",
             "OTHER001|H3000003|Not Mine|Jeevan Anand|915|1|Normal|2016-01-01|2024-01-01|100000|20|20|1|5000|1970-01-01|M|||||||B02|Elsewhere||"})
         PortalStandIn.Store = store
         PortalStandIn.Start()
@@ -86,7 +87,7 @@ Public Class OnlineTests
             Assert.Equal("10/07/2024", pol.Rows(1)("FUP"))
             Assert.Equal(1250.0, CDbl(pol.Rows(1)("Premium")))
             ' The grid shows the agency's policies again from the database.
-            Assert.Equal(2, CType(Member(f, "DataGridView1"), DataGridView).Rows.Count)
+            Assert.Equal(3, CType(Member(f, "DataGridView1"), DataGridView).Rows.Count)
         End Using
         ' Money Back Revival's Search gives it its figures, as one entered in Policy Master: the premiums
         ' of a year ago, six months ago and today (3 x 12000) and the tenth year's benefit (15 % of 500000).
@@ -95,6 +96,20 @@ Public Class OnlineTests
             Assert.Equal({"SB Revivals Cases=1"}, Answering(Sub() mbr.btnCreateFile.PerformClick()))
             Dim row As DataRow = Query("select MBRMode, MBRPrmCount1, MBROSPrmAmt1, MBRSBDue1 from MoneyBackRevivalTable where MBRPolicyno='H3000001'").Rows(0)
             Assert.Equal({"H", "3", "36000", "75000"}, row.ItemArray.Select(Function(v) CStr(v)))
+        End Using
+        ' The SV/Maturity Calculator works out H3000004, fetched in force, whose DOB the portal's list leaves as
+        ' 00/00/0000: 5 of 20 yearly premiums paid on 100000 give a paid-up value of 25000, and 15 years more at
+        ' plan 14's 42 a thousand a maturity of 163000. Calculate All gives it the same row.
+        Using calc As New LSMCalculator
+            calc.Show()
+            calc.txtSelectedPlan.Text = "14"
+            calc.ComboPolMasterPresent.SelectedItem = "Show All Policies."
+            calc.ComboPolicy.SelectedItem = "H3000004"
+            calc.btnCalculateSelect.PerformClick()
+            Dim rowOf As Func(Of String) = Function() String.Join("|", calc.D1.Rows.Cast(Of DataGridViewRow)().Where(Function(g) CStr(g.Cells(1).Value) = "H3000004").Select(Function(g) String.Join("|", Enumerable.Range(6, 5).Select(Function(i) CStr(g.Cells(i).Value)))))
+            Assert.Equal("0|25000|0|0|163000", rowOf())
+            Assert.Equal({"Calculation Completed"}, Answering(Sub() calc.btnCalculateALL.PerformClick()))
+            Assert.Equal("0|25000|0|0|163000", rowOf())
         End Using
     End Sub
 
@@ -255,7 +270,7 @@ Public Class OnlineTests
 
     Private Shared Sub RemovePolicies()
         Execute("delete from AgencyMaster where AgencyCode=?", Agency)
-        For Each p As String In {"H3000001", "H3000002", "H3000003"}
+        For Each p As String In {"H3000001", "H3000002", "H3000003", "H3000004"}
             For Each r As DataRow In Query("select PolCode from NewPolicyMaster where PolicyNumber=?", p).Rows
                 Execute("delete from NewCustomarMaster where PolCode=?", r("PolCode"))
             Next
