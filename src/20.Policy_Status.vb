@@ -29,6 +29,7 @@ Public Class Policy_Status
         DR = 0
         ' RowCount stays two ahead of DR, so the row written next always exists. Three matches
         ' leave five rows, with rows 3 and 4 blank.
+        D1.Rows.Clear()
         D1.RowCount = 2
         Dim Len As Integer
         Len = txtName.Text.Length
@@ -81,6 +82,7 @@ Public Class Policy_Status
         ' search.
         txtName.Text = ""
         DR = 0
+        D1.Rows.Clear()
         D1.RowCount = 2
         Dim Len As Integer
         Len = txtPolNo.Text.Length
@@ -225,9 +227,10 @@ Public Class Policy_Status
         cmdConnectM.Parameters.AddWithValue("?", CusCode & "")
 
         Dim drConnectM As OleDbDataReader = cmdConnectM.ExecuteReader
-        ' The query is by customer, not by policy, so with several policies the fields hold the
-        ' last row the reader returns.
+        ' The query is by customer, not by policy, so rows of the customer's other policies are
+        ' skipped and the fields hold the policy picked in the grid.
         Do While (drConnectM.Read())
+            If Common.Null(drConnectM.Item("PolicyNumber")) <> txt_PolNo.Text Then Continue Do
             C_Name = Common.Null(drConnectM.Item("CusName"))
             C_PolNum = Common.Null(drConnectM.Item("PolicyNumber"))
             C_Plan = Common.Null(drConnectM.Item("PlanCode"))
@@ -372,12 +375,14 @@ Public Class Policy_Status
         ' different layout means moving every coordinate.
         gfx.DrawImage(ImageFind("PS"), 10, 50, 571, 718)
         ' Rows(0) needs one agency row for C_ACode; with none, such as when Show Status is pressed
-        ' before any policy row is picked, this throws.
-        gfx.DrawString(dt1.Rows(0).Item(0).ToString, oFontTL, XBrushes.Black, New XRect(140, 95, 0, 0), XStringFormats.TopLeft)
-        gfx.DrawString(dt1.Rows(0).Item(1).ToString, oFontTL, XBrushes.Black, New XRect(140, 105, 0, 0), XStringFormats.TopLeft)
-        gfx.DrawString(dt1.Rows(0).Item(2).ToString, oFontTi9, XBrushes.Black, New XRect(140, 115, 0, 0), XStringFormats.TopLeft)
-        gfx.DrawString(dt1.Rows(0).Item(3).ToString, oFontTi9, XBrushes.Black, New XRect(140, 125, 0, 0), XStringFormats.TopLeft)
-        gfx.DrawString(dt1.Rows(0).Item(4).ToString, oFontTi9, XBrushes.Black, New XRect(140, 135, 0, 0), XStringFormats.TopLeft)
+        ' before any policy row is picked, the agency lines are left blank.
+        If dt1.Rows.Count > 0 Then
+            gfx.DrawString(dt1.Rows(0).Item(0).ToString, oFontTL, XBrushes.Black, New XRect(140, 95, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(dt1.Rows(0).Item(1).ToString, oFontTL, XBrushes.Black, New XRect(140, 105, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(dt1.Rows(0).Item(2).ToString, oFontTi9, XBrushes.Black, New XRect(140, 115, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(dt1.Rows(0).Item(3).ToString, oFontTi9, XBrushes.Black, New XRect(140, 125, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(dt1.Rows(0).Item(4).ToString, oFontTi9, XBrushes.Black, New XRect(140, 135, 0, 0), XStringFormats.TopLeft)
+        End If
 
         ' A zero-size rectangle with TopLeft makes the point the text's top-left corner; nothing
         ' wraps or clips, so long values run on to the right.
@@ -421,6 +426,7 @@ Public Class Policy_Status
         Dim graphic As System.Drawing.Graphics
         graphic = Graphics.FromImage(bmp)
         graphic.Clear(Color.White)
+        graphic.Dispose()
         Dim image5 As XImage = ToXImage(bmp)
         If Directory.Exists(Application.StartupPath + "\Images\Cover\Perfect\") Then
             If File.Exists(Application.StartupPath + "\Images\Cover\Perfect\" + imageName + ".jpg") Then
