@@ -382,6 +382,7 @@ Partial Public Class ABC_New_Reports
         SQL = "Select NewPolicyMaster.*, NewCustomarMaster.* from  NewPolicyMaster INNER JOIN NewCustomarMaster On NewPolicyMaster.CusCode=NewCustomarMaster.CusCode where " & Wn & " NewPolicyMaster.AgencyCode=? " & order & ""
 
         conn = New OleDbConnection(strConnAgent)
+        Try
         If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
@@ -451,7 +452,12 @@ Partial Public Class ABC_New_Reports
             DataGridView1.Rows.Add(count, Policy_No, Name, SumAss, PlanCode & " " & Term & " " & PPT, DOC, FUP, Mode, Premium, PremiumTax, Mobile, agencyCode)
 
         End While
-        conn.Close()
+        Finally
+            If reader IsNot Nothing Then
+                reader.Close()
+            End If
+            conn.Close()
+        End Try
         ' With no matching rows, the labels show "Total : 0" and zero amounts.
         Totallbl.Text = "Total : " & count
         txtPremium.Text = totalPrem
