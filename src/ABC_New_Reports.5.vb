@@ -63,6 +63,7 @@ Partial Public Class ABC_New_Reports
         Dim CusName, CusAdd1, CusAdd2, CusAdd3, CusPIN, CusMob, CusDOB, CusDOMarr, PolicyNo As String
         Dim A2, A3, A4, A6, A7, A8, A9, A10, A11, A12, A13 As String
         Dim cur As Date
+        Try
         While dr.Read = True
             SerialNo = SerialNo + 1
             PolicyNo = NV(dr!PolicyNumber)
@@ -127,7 +128,10 @@ Partial Public Class ABC_New_Reports
             PDFArray.Add({SerialNo, PolicyNo, CusName, A7, A6 + " " + A13 + " " + A12, A2, A4, A9, A10, mony, lateff, TotalDue, pp, CusMob, A8, AddressFull})
             Me.DataGridView1.Rows.Add(SerialNo, PolicyNo, CusName, A7, A6 + " " + A13 + " " + A12, A2, A4, A9, A10, mony, lateff, TotalDue, pp, CusMob, A8)
         End While
-        cn.Close()
+        Finally
+            dr.Close()
+            cn.Close()
+        End Try
 
         ' Counts the rows listed.
         Me.Totallbl.Text = "Total : " + CStr(SerialNo)
