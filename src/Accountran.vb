@@ -98,12 +98,15 @@ Public Class Accountran
         PiCmdI.Parameters.AddWithValue("@Cheqparty", Cheqparty.Text)
         PiCmdI.Parameters.AddWithValue("@Cheqdetail", Cheqdetail.Text)
         PiCmdI.Parameters.AddWithValue("@Tremark", remark.Text)
-        PiCmdI.ExecuteNonQuery()
-        PiCmdI.Dispose()
-        PiCmdI = Nothing
-        cnSql.Close()
-        cnSql.Dispose()
-        cnSql = Nothing
+        Try
+            PiCmdI.ExecuteNonQuery()
+        Finally
+            PiCmdI.Dispose()
+            PiCmdI = Nothing
+            cnSql.Close()
+            cnSql.Dispose()
+            cnSql = Nothing
+        End Try
         MsgBox("Record Saved Successfully")
     End Sub
     Private Sub datagridv2()
@@ -147,6 +150,16 @@ Public Class Accountran
         ' Column 0 is Acno because datagridv2 selects Acno first.
         Dim Aname As String = DataGridView1.Item(0, RowClicked).Value
         AllDetails2(Aname)
+        ' The fields are then set from the clicked row itself, in the column order of datagridv2.
+        Acno.Text = "" & DataGridView1.Item(0, RowClicked).Value
+        Cname.Text = "" & DataGridView1.Item(1, RowClicked).Value
+        Bname.Text = "" & DataGridView1.Item(2, RowClicked).Value
+        Type2.Text = "" & DataGridView1.Item(3, RowClicked).Value
+        Datetww.Text = "" & DataGridView1.Item(4, RowClicked).Value
+        cheqno.Text = "" & DataGridView1.Item(5, RowClicked).Value
+        Cheqparty.Text = "" & DataGridView1.Item(6, RowClicked).Value
+        Cheqdetail.Text = "" & DataGridView1.Item(7, RowClicked).Value
+        remark.Text = "" & DataGridView1.Item(8, RowClicked).Value
     End Sub
     Private Sub AllDetails2(ByVal Aname As String)
         Dim strSql As String = ""
@@ -158,7 +171,7 @@ Public Class Accountran
         PiCmd2.Parameters.AddWithValue("@Acno", Aname)
         dr = PiCmd2.ExecuteReader
         ' Several rows can share one Acno. The fields end up holding the last row read, which may
-        ' not be the row that was clicked.
+        ' not be the row that was clicked, so DataGridView1_CellClick sets them again afterwards.
         While dr.Read
             Acno.Text = dr.Item("Acno")
             Cname.Text = dr.Item("Cname")
