@@ -1033,7 +1033,7 @@ Partial Public Class AgeExtra
         If A = 37 And T = 24 Then V = 5
         If A = 38 And T = 24 Then V = 5.4
         If A = 39 And T = 24 Then V = 5.85
-        If A = 40 And T = 24 Then V = 8.35
+        If A = 40 And T = 24 Then V = 6.35
         If A = 41 And T = 24 Then V = 6.9
         If A = 42 And T = 24 Then V = 7.5
         If A = 43 And T = 24 Then V = 8.1
