@@ -481,7 +481,7 @@ Partial Class AgentMaster
         'txtDOB
         '
         Me.txtDOB.Location = New System.Drawing.Point(504, 153)
-        Me.txtDOB.Mask = "AA/AA/AAAA"
+        Me.txtDOB.Mask = "00/00/0000"
         Me.txtDOB.Name = "txtDOB"
         Me.txtDOB.Size = New System.Drawing.Size(121, 22)
         Me.txtDOB.TabIndex = 28
