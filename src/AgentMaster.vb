@@ -19,26 +19,24 @@ Public Class AgentMaster
         Try
             If DataGridView1.RowCount > 0 Then
                 ' The current row is read by fixed column index in the select order, not by
-                ' e.RowIndex. A DBNull cell cannot convert to String and throws, and the Catch
-                ' then stops the copy. Fields before that cell show the new row and later ones
-                ' keep their old values.
-                txtAgencyCode.Text = DataGridView1(0, DataGridView1.CurrentRow.Index).Value
-                txtName.Text = DataGridView1(1, DataGridView1.CurrentRow.Index).Value
-                txtColonyName.Text = DataGridView1(2, DataGridView1.CurrentRow.Index).Value
-                txtAdd01.Text = DataGridView1(3, DataGridView1.CurrentRow.Index).Value
-                txtCity.Text = DataGridView1(4, DataGridView1.CurrentRow.Index).Value
-                txtPinCode.Text = DataGridView1(5, DataGridView1.CurrentRow.Index).Value
-                ComboReligion.Text = DataGridView1(6, DataGridView1.CurrentRow.Index).Value
-                ComboMUM.Text = DataGridView1(7, DataGridView1.CurrentRow.Index).Value
-                txtMobileNo.Text = DataGridView1(8, DataGridView1.CurrentRow.Index).Value
-                txtTelNo.Text = DataGridView1(9, DataGridView1.CurrentRow.Index).Value
-                txtEmailId.Text = DataGridView1(10, DataGridView1.CurrentRow.Index).Value
-                txtFaxNo.Text = DataGridView1(11, DataGridView1.CurrentRow.Index).Value
-                txtLicPortalID.Text = DataGridView1(12, DataGridView1.CurrentRow.Index).Value
-                txtLicPortalPwd.Text = DataGridView1(13, DataGridView1.CurrentRow.Index).Value
-                ' The value is fitted into the mask AA/AA/AAAA: eight letter-or-digit slots with
-                ' the slashes as literals.
-                txtDOB.Text = DataGridView1(14, DataGridView1.CurrentRow.Index).Value
+                ' e.RowIndex. A DBNull cell is copied as an empty string.
+                txtAgencyCode.Text = Convert.ToString(DataGridView1(0, DataGridView1.CurrentRow.Index).Value)
+                txtName.Text = Convert.ToString(DataGridView1(1, DataGridView1.CurrentRow.Index).Value)
+                txtColonyName.Text = Convert.ToString(DataGridView1(2, DataGridView1.CurrentRow.Index).Value)
+                txtAdd01.Text = Convert.ToString(DataGridView1(3, DataGridView1.CurrentRow.Index).Value)
+                txtCity.Text = Convert.ToString(DataGridView1(4, DataGridView1.CurrentRow.Index).Value)
+                txtPinCode.Text = Convert.ToString(DataGridView1(5, DataGridView1.CurrentRow.Index).Value)
+                ComboReligion.Text = Convert.ToString(DataGridView1(6, DataGridView1.CurrentRow.Index).Value)
+                ComboMUM.Text = Convert.ToString(DataGridView1(7, DataGridView1.CurrentRow.Index).Value)
+                txtMobileNo.Text = Convert.ToString(DataGridView1(8, DataGridView1.CurrentRow.Index).Value)
+                txtTelNo.Text = Convert.ToString(DataGridView1(9, DataGridView1.CurrentRow.Index).Value)
+                txtEmailId.Text = Convert.ToString(DataGridView1(10, DataGridView1.CurrentRow.Index).Value)
+                txtFaxNo.Text = Convert.ToString(DataGridView1(11, DataGridView1.CurrentRow.Index).Value)
+                txtLicPortalID.Text = Convert.ToString(DataGridView1(12, DataGridView1.CurrentRow.Index).Value)
+                txtLicPortalPwd.Text = Convert.ToString(DataGridView1(13, DataGridView1.CurrentRow.Index).Value)
+                ' The value is fitted into the mask 00/00/0000: eight digit slots with the
+                ' slashes as literals.
+                txtDOB.Text = Convert.ToString(DataGridView1(14, DataGridView1.CurrentRow.Index).Value)
             End If
         Catch ex As Exception
             airtel = True
@@ -338,7 +336,7 @@ Public Class AgentMaster
             ' Only a new code is counted against the limit. With 19 rows the insert makes 20, and
             ' with 20 it is refused. Updating an existing code works at any count.
             If reader4("NoOfAgency") >= 20 Then
-
+                reader4.Close()
                 failed = True
             End If
             If Not failed Then
@@ -427,13 +425,16 @@ Public Class AgentMaster
         Else
             ' The fields keep what was entered, including any "0" placeholders, and the grid is
             ' not reloaded.
+            reader.Close()
+            OleDbConn.Close()
+            OleDbConn.Dispose()
             MsgBox("You Can only Manage 20 Agencies", MsgBoxStyle.Information, u.strCompany)
         End If
     End Sub
 
     ''' <summary>
     ''' Empties the text fields and refills both combos, which puts each back on its first item.
-    ''' txtDOB and TextBox1 are not cleared here.
+    ''' TextBox1 is not cleared here.
     ''' </summary>
     Private Sub clear()
         txtAdd01.Text = ""
@@ -448,6 +449,7 @@ Public Class AgentMaster
         txtTelNo.Text = ""
         txtLicPortalID.Text = ""
         txtLicPortalPwd.Text = ""
+        txtDOB.Text = ""
 
         ComboMUM.Items.Clear()
         ComboReligion.Items.Clear()
