@@ -1022,7 +1022,7 @@ Partial Public Class AllCal
         If A = 37 And T = 24 Then C = 5.0
         If A = 38 And T = 24 Then C = 5.4
         If A = 39 And T = 24 Then C = 5.85
-        If A = 40 And T = 24 Then C = 8.35
+        If A = 40 And T = 24 Then C = 6.35
         If A = 41 And T = 24 Then C = 6.9
         If A = 42 And T = 24 Then C = 7.5
         If A = 43 And T = 24 Then C = 8.1
