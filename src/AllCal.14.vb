@@ -6,22 +6,27 @@ Partial Public Class AllCal
         X.GSVFact.Clear()
         Dim myReader As SQLite.SQLiteDataReader
         Try
-            Dim myConn = New SQLite.SQLiteConnection(X.DBConnection)
+            Using myConn = New SQLite.SQLiteConnection(X.DBConnection)
             myConn.Open()
-            Dim ComD = myConn.CreateCommand
+            Using ComD = myConn.CreateCommand
             ComD.CommandText = "Select PoliYear,Modes,GSVFact,GSVBonuFact,PlanNumb,PoliTerm FROM PS_GSVFact where PlanNumb = @Plan And PoliTerm = @Term;"
             ComD.Parameters.AddWithValue("@Plan", If(Plan, ""))
             ComD.Parameters.AddWithValue("@Term", If(Term, ""))
             myReader = ComD.ExecuteReader
+            Using myReader
             While myReader.Read
                 ' Only the first four columns are kept, in the order year, mode, factor, bonus
                 ' factor; plan and term are not stored.
                 Dim ts As String() = New String() {GetVal(myReader, 0), GetVal(myReader, 1), GetVal(myReader, 2), GetVal(myReader, 3)}
                 X.GSVFact.Add(ts)
             End While
+            End Using
+            End Using
             myConn.Close()
+            End Using
         Catch ex As Exception
-
+            X.GSVFact.Clear()
+            Throw
         End Try
     End Sub
     Public Shared Function GetVal(C As SQLite.SQLiteDataReader, i As Integer) As String
