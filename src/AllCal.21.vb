@@ -59,7 +59,7 @@ Partial Public Class AllCal
         PlanByLaon = GetLaonRate(Plan, Term)
         YrBonus = GetBonusRate(Plan, Term, PPT)
         ' YrBonus is text because GetRate takes it as a string, so Bonus is converted here.
-        If BonusChange.Equals("YES") Then
+        If BonusChange.Equals("Yes") Then
             YrBonus = Bonus
         End If
         Total_Acum = 0
