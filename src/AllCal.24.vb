@@ -633,7 +633,7 @@ Partial Public Class AllCal
                 FAB0 = 0
             End If
 
-            TotalPrem1 = TotalPrem1 + FAB0 + FOR2014
+            TotalPrem1 = TotalPrem1 + If(BModeNo > 0, (FAB0 + FOR2014) / BModeNo, 0)
             PremQ = TotalPrem1 + FAB0 + FOR2014
             If (Year > 1) Then
                 If (PremQ > 0) Then
