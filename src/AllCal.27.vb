@@ -44,7 +44,7 @@ Partial Public Class AllCal
             ' keeps its previous value, starting at 0.
             If Mid(PenMode, 1, 1) = "Y" Then YearMode = Yly * 1
             If Mid(PenMode, 1, 1) = "H" Then YearMode = Hly * 2
-            If Mid(PenMode, 1, 1) = "Q" Then YearMode = Qly * 3
+            If Mid(PenMode, 1, 1) = "Q" Then YearMode = Qly * 4
             If Mid(PenMode, 1, 1) = "M" Then YearMode = Mly * 12
 
 
