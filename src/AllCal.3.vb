@@ -469,12 +469,12 @@ Partial Public Class AllCal
         TPRATEB = CTPrate.l.TPratesNew(PN, T, P, A)
         ' MPREMIUMB is raised before each evaluation, so the first sum tried is one step above the
         ' start, e.g. 95000 + 5000 = 100000 for plan 914. The loop ends only once ACB reaches PMT,
-        ' or at once for 922 and 923. If PMT is 0 or less the loop never runs and the start value
+        ' or at once for 822, 823, 922 and 923. If PMT is 0 or less the loop never runs and the start value
         ' is kept.
         While CDbl(ACB) < PMT
-            ' Plans 922 and 923 are not searched. The sum is fixed at 100000 and every payout
-            ' component stays 0.
-            If PN = 922 OrElse PN = 923 Then
+            ' Plans 822, 823, 922 and 923 are not searched. The sum is fixed at 100000 (822 and 823 are
+            ' cleared to 0 after the loop) and every payout component stays 0.
+            If PN = 922 OrElse PN = 923 OrElse PN = 822 OrElse PN = 823 Then
                 MPREMIUMB = 100000
                 Exit While
             End If
@@ -531,7 +531,7 @@ Partial Public Class AllCal
             End If
 
             If PN = 914 OrElse PN = 915 OrElse PN = 917 OrElse PN = 818 OrElse PN = 920 OrElse PN = 921 OrElse PN = 830 OrElse PN = 932 OrElse
-               PN = 933 OrElse PN = 934 OrElse PN = 936 OrElse PN = 938 OrElse PN = 945 Then
+               PN = 918 OrElse PN = 930 OrElse PN = 933 OrElse PN = 934 OrElse PN = 936 OrElse PN = 938 OrElse PN = 945 Then
                 Dim TMP As Integer = T
                 BB = Bonus2013(TMP, PN)
                 If Btype.Equals("Yes") Then
@@ -722,7 +722,7 @@ Partial Public Class AllCal
                 PFTB = MPREMIUMB
             End If
 
-            If PN = 841 Then
+            If PN = 841 OrElse PN = 941 Then
                 If T = 16 Then
                     LB = 150
                 End If
@@ -839,8 +839,8 @@ Partial Public Class AllCal
             PFTB = tempArr(6)
         End If
 
-        ' Plan 932 is also in the block above. This block runs second, so its PFTB of 40% of
-        ' tempArr(6) is the value kept.
+        ' Plan 932 is also in the block above. This block runs second, so its PFTB of the full
+        ' tempArr(6) is the value kept, and the 60% is taken off the total below.
         If PN = 920 OrElse PN = 921 OrElse PN = 932 Then
             If PN = 932 Then
                 FB = Fab2007(Fix(tempArr(6)), T)
@@ -852,7 +852,7 @@ Partial Public Class AllCal
             End If
 
             GB = FB * tempArr(6) / 1000
-            PFTB = tempArr(6) - (0.6 * tempArr(6))
+            PFTB = tempArr(6)
         End If
 
         ' After this rebuild the total is not checked against PMT again.
