@@ -1603,7 +1603,7 @@ Partial Public Class AllCal
             sv2a = 12.78
         End If
         If A = 49 And T = 2 Then
-            sv2a = 18.47
+            sv2a = 13.47
         End If
         If A = 50 And T = 2 Then
             sv2a = 14.19
