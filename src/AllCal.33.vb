@@ -17,7 +17,7 @@ Partial Public Class AllCal
         If Y = 8 Then Return 16.22
         If Y = 9 Then Return 16.58
         If Y = 10 Then Return 17.03
-        If Y = 11 Then Return 18.58
+        If Y = 11 Then Return 17.58
         If Y = 12 Then Return 17.58
         If Y = 13 Then Return 17.66
         If Y = 14 Then Return 17.85
