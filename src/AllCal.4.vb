@@ -40,8 +40,8 @@ Partial Public Class AllCal
             If M.Equals("Q") Then
                 PR = PR - PR Mod 1000
                 If PR < 8000 Then PR = 8000
-                Y00 = PR
-                PCTemp = Y00 * 4 * 10
+                Y100 = PR
+                PCTemp = Y100 * 4 * 10
             End If
 
             If M.Equals("E") Or M.Equals("M") Then
@@ -70,7 +70,7 @@ Partial Public Class AllCal
             Select Case True
                 Case PN = 822, PN = 823, PN = 922, PN = 923
                     PCTemp = (tempPC) - (tempPC Mod 100000)
-                Case PN = 830 Or PN = 831 Or PN = 932 Or PN = 933, PN = 934 And PCTemp >= 100000, PN = 936, PN = 938
+                Case PN = 830 Or PN = 831 Or PN = 932 Or PN = 933, PN = 934 And tempPC >= 100000, PN = 936, PN = 938
                     PCTemp = (tempPC) - (tempPC Mod 10000)
                 Case PN = 937, PN = 941
                     PCTemp = (tempPC) - (tempPC Mod 20000)
@@ -80,13 +80,13 @@ Partial Public Class AllCal
                     PCTemp = tempPC - tempPC Mod 25000
                 Case PN = 947
                     PCTemp = tempPC - tempPC Mod 500000
-                Case PN = 853 AndAlso P = 1 AndAlso PCTemp <= 900000
+                Case PN = 853 AndAlso P = 1 AndAlso tempPC <= 900000
                     PCTemp = tempPC - tempPC Mod 20000
-                Case PN = 853 AndAlso P = 1 AndAlso PCTemp > 900000
+                Case PN = 853 AndAlso P = 1 AndAlso tempPC > 900000
                     PCTemp = tempPC - tempPC Mod 50000
-                Case PN = 853 AndAlso P = 5 AndAlso PCTemp <= 900000
+                Case PN = 853 AndAlso P = 5 AndAlso tempPC <= 900000
                     PCTemp = tempPC - tempPC Mod 20000
-                Case PN = 853 AndAlso P = 5 AndAlso PCTemp > 900000
+                Case PN = 853 AndAlso P = 5 AndAlso tempPC > 900000
                     PCTemp = tempPC - tempPC Mod 25000
                 Case PN = 861 AndAlso P = 1 AndAlso PCTemp <= 900000, PN = 953 AndAlso P = 1 AndAlso PCTemp <= 900000
                     PCTemp -= PCTemp Mod 25000
@@ -142,6 +142,14 @@ Partial Public Class AllCal
                         PCTemp = (PCTemp) + 25000
                     Case PN = 861 AndAlso P = 5 AndAlso PCTemp > 900000
                         PCTemp = (PCTemp) + 50000
+                    Case PN = 853 AndAlso P = 1 AndAlso PCTemp <= 900000
+                        PCTemp = (PCTemp) + 20000
+                    Case PN = 853 AndAlso P = 1 AndAlso PCTemp > 900000
+                        PCTemp = (PCTemp) + 50000
+                    Case PN = 853 AndAlso P = 5 AndAlso PCTemp <= 900000
+                        PCTemp = (PCTemp) + 20000
+                    Case PN = 853 AndAlso P = 5 AndAlso PCTemp > 900000
+                        PCTemp = (PCTemp) + 25000
                     Case Else
                         PCTemp = (PCTemp) + 5000
                 End Select
