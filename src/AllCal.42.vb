@@ -1046,7 +1046,7 @@ Partial Public Class AllCal
         If Y = 15.5 And T = 31.0 Then Return 33.1
         If Y = 16.0 And T = 31.0 Then Return 34.25
         If Y = 16.5 And T = 31.0 Then Return 35.48
-        If Y = 17.0 And T = 31.0 Then Return 35.71
+        If Y = 17.0 And T = 31.0 Then Return 36.71
         If Y = 17.5 And T = 31.0 Then Return 38.03
         If Y = 18.0 And T = 31.0 Then Return 39.35
         If Y = 18.5 And T = 31.0 Then Return 40.76
