@@ -165,7 +165,7 @@ Partial Public Class AllCal
 
             If S >= 75000 And S <= 145000 Then N5 = 0
             If S >= 150000 And S <= 295000 Then N5 = 15
-            If S >= 300000 And S <= 480000 Then N5 = 20
+            If S >= 300000 And S < 500000 Then N5 = 20
             If S >= 500000 Then N5 = 25
 
         End If
@@ -360,7 +360,7 @@ Partial Public Class AllCal
                 AEF = Math.Round((BSA * AE / 1000), 0)
                 AE_F = New Double(5) {0, 0, 0, 0, AEF, AE}
 
-            Case 818
+            Case 818, 918
                 If PPT > 1 Then
                     H = Math.Round((BSA * AE / 1000), 0)
                     Q1 = Math.Round((BSA * AE / 2000), 0)
