@@ -181,14 +181,14 @@ Partial Public Class AllCal
             For i As Integer = 0 To DGV1.Rows.Count - 1
                 ' Cell values go into the markup as they are, without HTML encoding. The header
                 ' above has ten titles in the same order as cells 0 to 9.
-                hh = hh + "<tr><td>" & DGV1.Rows(i).Cells(0).Value & "</td><td>" & DGV1.Rows(i).Cells(1).Value & "</td><td>" & DGV1.Rows(i).Cells(2).Value & "</td><td>" & DGV1.Rows(i).Cells(3).Value & "</td><td>" & DGV1.Rows(i).Cells(4).Value & "</td><td>" & DGV1.Rows(i).Cells(5).Value & "</td><td>" & DGV1.Rows(i).Cells(6).Value & "</td><td>" & DGV1.Rows(i).Cells(7).Value & "</td><td>" & DGV1.Rows(i).Cells(8).Value & "</td><td>" & DGV1.Rows(i).Cells(9).Value & "</td></tr>"
+                If Not DGV1.Rows(i).IsNewRow Then hh = hh + "<tr><td>" & DGV1.Rows(i).Cells(0).Value & "</td><td>" & DGV1.Rows(i).Cells(1).Value & "</td><td>" & DGV1.Rows(i).Cells(2).Value & "</td><td>" & DGV1.Rows(i).Cells(3).Value & "</td><td>" & DGV1.Rows(i).Cells(4).Value & "</td><td>" & DGV1.Rows(i).Cells(5).Value & "</td><td>" & DGV1.Rows(i).Cells(6).Value & "</td><td>" & DGV1.Rows(i).Cells(7).Value & "</td><td>" & DGV1.Rows(i).Cells(8).Value & "</td><td>" & DGV1.Rows(i).Cells(9).Value & "</td></tr>"
             Next
             hh = hh + "</table></div>"
         Else
             hh = hh + "<table><tr><td>Year</td><td>Age</td><td>Risk Covered Normal</td><td>Risk Covered Accidental</td><td>Premium</td><td>Tax Saved</td><td>Net Premium</td><td>Loan Value</td><td>Maturity Value</td></tr>"
             For i As Integer = 0 To DGV1.Rows.Count - 1
                 ' Cell 7 (Surrender) is skipped here, so header and row both have nine cells.
-                hh = hh + "<tr><td>" & DGV1.Rows(i).Cells(0).Value & "</td><td>" & DGV1.Rows(i).Cells(1).Value & "</td><td>" & DGV1.Rows(i).Cells(2).Value & "</td><td>" & DGV1.Rows(i).Cells(3).Value & "</td><td>" & DGV1.Rows(i).Cells(4).Value & "</td><td>" & DGV1.Rows(i).Cells(5).Value & "</td><td>" & DGV1.Rows(i).Cells(6).Value & "</td><td>" & DGV1.Rows(i).Cells(8).Value & "</td><td>" & DGV1.Rows(i).Cells(9).Value & "</td></tr>"
+                If Not DGV1.Rows(i).IsNewRow Then hh = hh + "<tr><td>" & DGV1.Rows(i).Cells(0).Value & "</td><td>" & DGV1.Rows(i).Cells(1).Value & "</td><td>" & DGV1.Rows(i).Cells(2).Value & "</td><td>" & DGV1.Rows(i).Cells(3).Value & "</td><td>" & DGV1.Rows(i).Cells(4).Value & "</td><td>" & DGV1.Rows(i).Cells(5).Value & "</td><td>" & DGV1.Rows(i).Cells(6).Value & "</td><td>" & DGV1.Rows(i).Cells(8).Value & "</td><td>" & DGV1.Rows(i).Cells(9).Value & "</td></tr>"
             Next
             hh = hh + "</table></div>"
         End If
