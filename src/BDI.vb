@@ -23,12 +23,14 @@ Public Class BDI
     Private Sub btnFill_Click(sender As Object, e As EventArgs) Handles btnFill.Click
         ' The total is reset here so that a second click does not add onto the first.
         txtBDIamount.Text = "0"
+        diffYYYY = 0
         ' Single-premium mode has one due date, as yearly does. DBMode below selects the "S" or
         ' "R" rule row.
         If ComboMode.Text = "Yly" Or Mid(ComboMode.Text, 1, 1) = "S" Then FillYly()
         If ComboMode.Text = "Hly" Then FillHly()
         If ComboMode.Text = "Qly" Then FillQly()
         If ComboMode.Text = "Mly" Then FillMly()
+        If diffYYYY > 0 Then Exit Sub
 
         Dim ExtraAndFixed As Boolean = False
         Dim DBMode As String = ""
@@ -61,6 +63,7 @@ Public Class BDI
 
             Dim rsD As OleDb.OleDbDataReader
             rsD = cdDB.ExecuteReader
+            Try
             rsD.Read()
 
             ' When the plan code and mode have no rule, the rate and both waivers are zero, so
@@ -75,12 +78,15 @@ Public Class BDI
                 lean_DB_months = rsD("LeanMonthsWaiver")
             End If
 
+            Finally
+            rsD.Close()
             cdDB.Dispose()
             cdDB = Nothing
 
             cnDatingBackRules.Close()
             cnDatingBackRules.Dispose()
             cnDatingBackRules = Nothing
+            End Try
 
             Dim DBmonths As Integer = 0
 
@@ -166,7 +172,7 @@ Public Class BDI
                 D1.RowCount = D1.RowCount + 1
 
             Else
-                ' Rows already added stay in the grid and are still priced by btnFill_Click.
+                ' Rows already added stay in the grid but are not priced by btnFill_Click.
                 MsgBox("Dating Back not allowed. It is more than a Year.", MsgBoxStyle.Information, m.strCompany)
                 Exit Sub
 
