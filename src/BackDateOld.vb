@@ -10,6 +10,7 @@ Public Class BackDateOld
     End Sub
 
     Private Sub BackDateOld_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.KeyPreview = True
         Call FinYear()
     End Sub
 
@@ -170,11 +171,15 @@ Public Class BackDateOld
                     DBIMont = Val(dr("dbirate"))
                 Else
                     Dim yy1 As Integer = MsgBox("Dating Back Not availalbe", MsgBoxStyle.Information, u.strCompany)
+                    dr.Close()
+                    con.Close()
                     Exit Sub
                 End If
             Else
                 DBIMont = 0.0
             End If
+            dr.Close()
+            con.Close()
             gLoanint = 9.5
             Dim osint As Double = 0
             ' Months per instalment: Yearly and Single 12, Half-Yearly 6, Quarterly 3, any other
