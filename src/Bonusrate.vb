@@ -32,7 +32,7 @@ Public Class Bonusrate
 
 
         D1.Rows.Add("BIMA ACCOUNT - I (Plan No. 805)", "Bima Account - I")
-        D1.Rows.Add("BIMA ACCOUNT - I (Plan No. 805)", "Bima Account - II")
+        D1.Rows.Add("BIMA ACCOUNT - II", "Bima Account - II")
         D1.Rows.Add("Bima Bachat ( Plan No.175 )", "Bima Bachat")
         D1.Rows.Add("CAREER PLAN – WITH PROFITS  (PLAN No. 184)  ", "Child Career Plan")
         D1.Rows.Add("ENDOWMENT PLUS (Plan No. 802)", "Endowment Plus")
@@ -103,6 +103,7 @@ Public Class Bonusrate
                 End If
             End If
         Else
+            fileName = "Not Found"
         End If
         Return fileName
     End Function
