@@ -78,14 +78,12 @@ Public Class BranchMaster
                 Exit Sub
             End If
             If MsgBox("Do you want to Delete this Record ?", MsgBoxStyle.YesNo, strCompany) = MsgBoxResult.Yes Then
-                ' Column 2 holds the branch code, matching the cell-click mapping. A value that
-                ' does not convert to Integer throws, and the empty Catch discards it, so nothing
-                ' is deleted and no message shows. If the code is stored as text, leading zeros
-                ' are lost: "007" becomes '7' in the statement.
-                Dim intBranchCode As Integer = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value
+                ' Column 2 holds the branch code, matching the cell-click mapping. The code is
+                ' read as text, so letters and leading zeros are kept.
+                Dim intBranchCode As String = Convert.ToString(DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value)
                 Dim rs1 As String = ""
 
-                rs1 = "Delete from BranchMaster where Branchcode = '" & Trim(intBranchCode.ToString) & "'"
+                rs1 = "Delete from BranchMaster where Branchcode = ?"
 
 
                 Dim cn As OleDb.OleDbConnection
@@ -97,6 +95,7 @@ Public Class BranchMaster
                 cn.Open()
 
                 cm = New OleDbCommand(rs1, cn)
+                cm.Parameters.AddWithValue("@BranchCode", Trim(intBranchCode))
 
                 ' ExecuteReader runs the delete. The count of deleted rows is not read, so the
                 ' success message shows even when no row matched.
@@ -127,7 +126,7 @@ Public Class BranchMaster
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strCompany)
         End Try
     End Sub
 
@@ -149,6 +148,7 @@ Public Class BranchMaster
 
             If txtPinCode.Text <> "" Then
                 Reps = Not IsNumeric(txtPinCode.Text)
+                If Reps Then MsgBox("Pin Code must be numeric", MsgBoxStyle.Information, strCompany)
 
             Else
                 ' A blank pin, mobile, tel, e-mail or fax is stored as "0". The boxes show "0"
@@ -156,12 +156,13 @@ Public Class BranchMaster
                 txtPinCode.Text = "0"
             End If
             ' A non-numeric pin code or mobile number leaves Reps or rep True, and the sub ends
-            ' with no message and nothing saved. IsNumeric accepts signs and decimals, so "-5" or
+            ' with a message and nothing saved. IsNumeric accepts signs and decimals, so "-5" or
             ' "1.5" still pass.
             If Reps = False Then
                 If txtMobileNo.Text <> "" Then
                     If txtMobileNo.Text <> "" Then
                         rep = Not IsNumeric(txtMobileNo.Text)
+                        If rep Then MsgBox("Mobile Number must be numeric", MsgBoxStyle.Information, strCompany)
                     End If
 
                 End If
@@ -239,7 +240,16 @@ Public Class BranchMaster
                         ' Added last because the where clause's ? comes after the thirteen set
                         ' columns. Moving it would shift every value into the wrong column.
                         cm.Parameters.AddWithValue("@BranchCode", txtBranchCode.Text)
-                        cm.ExecuteNonQuery()
+                        Try
+                            cm.ExecuteNonQuery()
+                        Catch ex As Exception
+                            cm.Dispose()
+                            cn1.Close()
+                            rdr.Close()
+                            cn.Close()
+                            MsgBox(ex.Message, MsgBoxStyle.Critical, strCompany)
+                            Exit Sub
+                        End Try
                         cm.Dispose()
                         cm = Nothing
                         cn1.Close()
@@ -304,7 +314,16 @@ Public Class BranchMaster
                         cm.Parameters.AddWithValue("@BranchLandlineNumber", txtTelNo.Text)
                         cm.Parameters.AddWithValue("@BranchEmailid", Mid(txtEmailId.Text, 1, 40))
                         cm.Parameters.AddWithValue("@BranchFaxNumber", txtFaxNo.Text)
-                        cm.ExecuteNonQuery()
+                        Try
+                            cm.ExecuteNonQuery()
+                        Catch ex As Exception
+                            cm.Dispose()
+                            cn1.Close()
+                            rdr.Close()
+                            cn.Close()
+                            MsgBox(ex.Message, MsgBoxStyle.Critical, strCompany)
+                            Exit Sub
+                        End Try
                         cm.Dispose()
                         cm = Nothing
                         cn1.Close()
@@ -408,22 +427,22 @@ Public Class BranchMaster
             If DataGridView1.RowCount > 0 Then
                 ' The column indexes follow the BranchMaster column order returned by SELECT *,
                 ' and column 0 is never read. CurrentRow is used rather than e.RowIndex, so a
-                ' header click refills from the current row. A DBNull cell throws on assignment,
-                ' and since clear() ran first, the boxes after it stay empty.
-                txtBranchCode.Text = DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value
-                ComboBranchCompany.Text = DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value
-                txtBranchName.Text = DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value
-                ComboNameTitle.Text = DataGridView1.Item(4, DataGridView1.CurrentRow.Index).Value
-                txtName.Text = DataGridView1.Item(5, DataGridView1.CurrentRow.Index).Value
-                txtDesignation.Text = DataGridView1.Item(6, DataGridView1.CurrentRow.Index).Value
-                txtAdd01.Text = DataGridView1.Item(7, DataGridView1.CurrentRow.Index).Value
-                txtColonyName.Text = DataGridView1.Item(8, DataGridView1.CurrentRow.Index).Value
-                txtCity.Text = DataGridView1.Item(9, DataGridView1.CurrentRow.Index).Value
-                txtPinCode.Text = DataGridView1.Item(10, DataGridView1.CurrentRow.Index).Value
-                txtMobileNo.Text = DataGridView1.Item(11, DataGridView1.CurrentRow.Index).Value
-                txtTelNo.Text = DataGridView1.Item(12, DataGridView1.CurrentRow.Index).Value
-                txtEmailId.Text = DataGridView1.Item(13, DataGridView1.CurrentRow.Index).Value
-                txtFaxNo.Text = DataGridView1.Item(14, DataGridView1.CurrentRow.Index).Value
+                ' header click refills from the current row. A DBNull cell fills its box with an
+                ' empty string, and the other boxes are still filled.
+                txtBranchCode.Text = Convert.ToString(DataGridView1.Item(2, DataGridView1.CurrentRow.Index).Value)
+                ComboBranchCompany.Text = Convert.ToString(DataGridView1.Item(1, DataGridView1.CurrentRow.Index).Value)
+                txtBranchName.Text = Convert.ToString(DataGridView1.Item(3, DataGridView1.CurrentRow.Index).Value)
+                ComboNameTitle.Text = Convert.ToString(DataGridView1.Item(4, DataGridView1.CurrentRow.Index).Value)
+                txtName.Text = Convert.ToString(DataGridView1.Item(5, DataGridView1.CurrentRow.Index).Value)
+                txtDesignation.Text = Convert.ToString(DataGridView1.Item(6, DataGridView1.CurrentRow.Index).Value)
+                txtAdd01.Text = Convert.ToString(DataGridView1.Item(7, DataGridView1.CurrentRow.Index).Value)
+                txtColonyName.Text = Convert.ToString(DataGridView1.Item(8, DataGridView1.CurrentRow.Index).Value)
+                txtCity.Text = Convert.ToString(DataGridView1.Item(9, DataGridView1.CurrentRow.Index).Value)
+                txtPinCode.Text = Convert.ToString(DataGridView1.Item(10, DataGridView1.CurrentRow.Index).Value)
+                txtMobileNo.Text = Convert.ToString(DataGridView1.Item(11, DataGridView1.CurrentRow.Index).Value)
+                txtTelNo.Text = Convert.ToString(DataGridView1.Item(12, DataGridView1.CurrentRow.Index).Value)
+                txtEmailId.Text = Convert.ToString(DataGridView1.Item(13, DataGridView1.CurrentRow.Index).Value)
+                txtFaxNo.Text = Convert.ToString(DataGridView1.Item(14, DataGridView1.CurrentRow.Index).Value)
             End If
         Catch ex As Exception
             folderFound = True
