@@ -1,9 +1,9 @@
 Partial Module CTPrate
     Partial Class l
         Public Shared Function Plan830(ByVal A As String) As Double
-            ' B is not a local, so a code with no entry leaves B as it was. The result is then
-            ' whatever rate an earlier call or other code last stored. Nothing or an empty string
-            ' matches no entry and falls through the same way.
+            ' B is a local that starts at 0, so a code with no entry returns 0. Nothing or an
+            ' empty string matches no entry and falls through the same way.
+            Dim B As Double = 0
             If A = "MIS" Then B = 111.15
             If A = "QIS" Then B = 95.3
             If A = "VIS" Then B = 78.45
@@ -270,7 +270,7 @@ Partial Module CTPrate
             If A = "QJÀ" Then B = 100.05
             If A = "VJÀ" Then B = 89.85
 
-            ' From this band on there are no V entries, so any V code here returns B unchanged.
+            ' From this band on there are no V entries, so any V code here returns 0.
             If A = "MIÁ" Then B = 122.3
             If A = "QIÁ" Then B = 110.3
             If A = "MJÁ" Then B = 112.2
