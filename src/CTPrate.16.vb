@@ -109,7 +109,7 @@ Partial Module CTPrate
             If A = "YPl" Then B = 64.4
             If A = "YPm" Then B = 64.9
             If A = "YPn" Then B = 65.45
-            If A = "YPo" Then B = 66.045
+            If A = "YPo" Then B = 66.05
             If A = "YPp" Then B = 66.7
 
             ' B is returned even when nothing matched.
