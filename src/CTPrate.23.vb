@@ -206,7 +206,7 @@ Partial Module CTPrate
             If A = "PKl" Then B = 123.25
             If A = "QLl" Then B = 113
             If A = "RMl" Then B = 104.5
-            If A = "SNl" Then B = 97.05
+            If A = "SNl" Then B = 97.35
             If A = "TOl" Then B = 91.25
             If A = "UPl" Then B = 87.1
             If A = "PKm" Then B = 123.5
@@ -283,7 +283,7 @@ Partial Module CTPrate
             If A = "UPx" Then B = 95
             If A = "PKy" Then B = 130.75
             If A = "QLy" Then B = 120.75
-            If A = "RMy" Then B = 113.5
+            If A = "RMy" Then B = 112.5
             If A = "SNy" Then B = 105.6
             If A = "TOy" Then B = 99.75
             If A = "UPy" Then B = 96.1
