@@ -4,8 +4,8 @@ Imports Perfect_Agent_Plus.X
 Partial Module CTPrate
     Partial Friend NotInheritable Class l
         ''' <summary>
-        ''' Shared fields are overwritten by each call. D and C keep the last result, so a call
-        ''' whose input matches no branch returns the previous call's value.
+        ''' Shared fields are overwritten by each call. CriRateNew keeps the last D, so a call
+        ''' whose gender matches no branch returns the previous call's value.
         ''' </summary>
         Public Shared B As Double = 0
         Public Shared D As Double = 0
@@ -40,6 +40,8 @@ Partial Module CTPrate
         ''' rounded into the Integer E.
         ''' </summary>
         Public Shared Function TPratesNew(ByVal Plan As String, ByVal Term As String, ByVal PPT As String, ByVal Age As String) As Double
+            B = 0
+            D = 0
             E = Val(Plan)
             X = NumCode(Term)
             Y = NumCode(PPT)
@@ -76,7 +78,7 @@ Partial Module CTPrate
             If E = 947 Then D = Plan847(X + Y + Z)
             If E = 948 Then D = Plan848(X + Y + Z)
 
-            ' Plan 905 uses options 1 to 4. Any other TP_Option leaves D unchanged.
+            ' Plan 905 uses options 1 to 4. Any other TP_Option leaves D at zero.
             If TP_Option = 1 Then
                 If E = 905 Then D = Plan905_1(X + Y + Z)
             End If
@@ -132,9 +134,10 @@ Partial Module CTPrate
         ''' Maps "0" to "100" to a single character, so each key part is exactly one character long.
         ''' 0 to 25 give "A" to "Z", 26 to 51 give "a" to "z", and 52 to 100 give the characters
         ''' listed below. Matching is by exact string, so "05", " 5" or "101" set nothing and return
-        ''' the previous C.
+        ''' an empty string.
         ''' </summary>
         Public Shared Function NumCode(ByVal A As String) As String
+            C = ""
             If A = "0" Then C = "A"
             If A = "1" Then C = "B"
             If A = "2" Then C = "C"
