@@ -271,6 +271,7 @@ Public Class ChildPlan815
     ' Sub routine that's called when a cell of the DataGridView shows its editing control.
     Private Sub dataGridView1_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
         ' Add the event handler.
+        RemoveHandler e.Control.KeyPress, AddressOf Control_KeyPress
         AddHandler e.Control.KeyPress, AddressOf Control_KeyPress
     End Sub
 
