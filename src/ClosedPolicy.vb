@@ -34,9 +34,8 @@ Public Class ClosedPolicy
             GDComboAgencyCode.Items.Add(Dr.Item("AgencyCode"))
         End While
         ' Setting SelectedIndex raises SelectedIndexChanged, which opens its own connection while
-        ' this reader is still open. With no agencies in the table this line throws
-        ' ArgumentOutOfRangeException.
-        GDComboAgencyCode.SelectedIndex = 0
+        ' this reader is still open. With no agencies in the table no item is selected.
+        If GDComboAgencyCode.Items.Count > 0 Then GDComboAgencyCode.SelectedIndex = 0
         Dr.Close()
         Dr = Nothing
         Cmd.Dispose()
@@ -58,9 +57,9 @@ Public Class ClosedPolicy
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim tblAllcus As System.Data.DataTable
         Dim mCount As Integer = 0
-        ' Only StatusCode '1' rows are counted here. When that count is zero the method returns
-        ' before the grid is cleared, so rows from the previous search stay on screen.
-        Dim mSqlcount As String = "Select count(*) from  NewPolicyMaster where AgencyCode=? And StatusCode='1'"
+        ' Every policy of the agency is counted here, since closedPol may list any of them. When
+        ' that count is zero the grid is cleared and the method returns.
+        Dim mSqlcount As String = "Select count(*) from  NewPolicyMaster where AgencyCode=?"
         Dim CnCount As New OleDbConnection(strConnAgent)
         Dim cmdCount As OleDbDataReader
         If CnCount.State = ConnectionState.Closed Then CnCount.Open()
@@ -75,6 +74,8 @@ Public Class ClosedPolicy
         CnCount = Nothing
         If mCount = 0 Then
             MsgBox("Record Not Found..", MsgBoxStyle.Critical, strCompany)
+            DataGridView1.Rows.Clear()
+            txtNoOfPolicies.Text = "0"
             Return
         Else
         End If
@@ -100,6 +101,7 @@ Public Class ClosedPolicy
         Dim CmdQuery As New OleDbCommand(mSql, Cn)
         CmdQuery.Parameters.AddWithValue("@AgencyCode", GDComboAgencyCode.Text)
         Dim cmd As OleDbDataReader = CmdQuery.ExecuteReader
+        Try
         Dim mGrDate As String
         Dim mGrDateStatus As String
         While cmd.Read = True
@@ -158,7 +160,10 @@ Public Class ClosedPolicy
         ' Button2 reads this text. It refuses the report when the text is "0" and otherwise passes
         ' it to TestNew as the row count.
         txtNoOfPolicies.Text = SrNo
-        Cn.Close()
+        Finally
+            cmd.Close()
+            Cn.Close()
+        End Try
         Return
 
 
@@ -167,13 +172,13 @@ Public Class ClosedPolicy
     Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked = True Then
 
-            Label1.Text = DataGridView1.RowCount - 1
+            Label1.Text = DataGridView1.RowCount
             For i As Integer = 0 To DataGridView1.RowCount - 1
                 DataGridView1.Item(0, i).Value = True
             Next
         Else
 
-            Label1.Text = DataGridView1.RowCount - 1
+            Label1.Text = DataGridView1.RowCount
             For i As Integer = 0 To DataGridView1.RowCount - 1
                 DataGridView1.Item(0, i).Value = False
             Next
