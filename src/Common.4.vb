@@ -3,8 +3,8 @@ Partial Public Class Common
     Public Shared Function CorrectTime(ByRef CB As String) As String
         Dim Hr, Min As Integer
         Dim result As String = "10:10"
-        Hr = Mid(CB, 1, 2)
-        Min = Mid(CB, 4, 2)
+        Hr = Val(Mid(CB, 1, 2))
+        Min = Val(Mid(CB, 4, 2))
         If Not (Mid(CB, 1, 1) = "_" Or Mid(CB, 2, 1) = "_" Or Mid(CB, 4, 1) = "_" Or Mid(CB, 5, 1) = "_" Or Mid(CB, 4, 1) = "6" Or Mid(CB, 4, 1) = "7" Or Mid(CB, 4, 1) = "8" Or Mid(CB, 4, 1) = "9") Then
             If Hr >= 0 And Hr <= 12 Then
                 If Min >= 0 And Min <= 59 Then
