@@ -187,13 +187,17 @@ Partial Public Class Common
             Dim RecJournal As OleDbDataReader
             strJournal = "Select * from  SLMaster"
             journalConn = (New OleDbConnection(strConnAgent))
-            If journalConn.State = ConnectionState.Closed Then journalConn.Open()
-            RecJournal = New OleDbCommand(strJournal, journalConn).ExecuteReader()
-            While RecJournal.Read()
-                DUser = Replace(Null(RecJournal("SL10")), "-", "")
+            Try
+                If journalConn.State = ConnectionState.Closed Then journalConn.Open()
+                RecJournal = New OleDbCommand(strJournal, journalConn).ExecuteReader()
+                While RecJournal.Read()
+                    DUser = Replace(Null(RecJournal("SL10")), "-", "")
 
-            End While
-            journalConn.Close()
+                End While
+            Finally
+                If RecJournal IsNot Nothing Then RecJournal.Close()
+                journalConn.Close()
+            End Try
         End If
         Return (DUser)
     End Function
@@ -406,7 +410,7 @@ Partial Public Class Common
         ' "15/08/2024" becomes 20240815.
         A = Mid(DOM, 7, 4) & Mid(DOM, 4, 2) & Mid(DOM, 1, 2)
         B = Mid(FUP, 7, 4) & Mid(FUP, 4, 2) & Mid(FUP, 1, 2)
-        If Not Mid(Mode, 1, 1) = "S" Then
+        If Not Mid(Mode, 1, 1) = "S" And M > 0 Then
             ' The test runs after each step, so FUP itself is never tested, while the first date
             ' on or after DOM still is.
             While B < A
@@ -450,12 +454,12 @@ Partial Public Class Common
         t = date2
         Dim start As DateTime
         Dim last As DateTime
+        If dtt = "00/00/0000" Or dtt = "NO" Then Return False
         start = CDate(dm)
         last = CDate(dtt)
         SC = DateTime.Compare(start, last)
         ' If DOM is not after FUP, the policy is never counted as lapsed.
         If SC <= 0 Then Return False
-        If dtt = "00/00/0000" Or dtt = "NO" Then Return False
         If FromToDate(f, t, dtt) Then
             Return True
         Else
