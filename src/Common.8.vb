@@ -28,11 +28,14 @@ Partial Public Class Common
         If tblName = "NewQuotations" Then Field = "QTCode" : CusCode = "QT"
         Dim NextCount As Integer = 0
         Dim OleDbConn As New OleDbConnection(Common.strConnAgent)
+        Dim cmdAgen As OleDbCommand = Nothing
+        Dim drAgen As OleDbDataReader = Nothing
+        Try
         If OleDbConn.State = ConnectionState.Closed Then OleDbConn.Open()
         ' Mid(Field,3,8) drops the two-letter prefix before Val. With stored codes up to "CL45",
         ' Max returns 45 and the result is "CL46".
-        Dim cmdAgen As New OleDbCommand("select count(*), Max(val(Mid(" & Field & ",3,8))) from  " & tblName, OleDbConn)
-        Dim drAgen As OleDbDataReader = cmdAgen.ExecuteReader
+        cmdAgen = New OleDbCommand("select count(*), Max(val(Mid(" & Field & ",3,8))) from  " & tblName, OleDbConn)
+        drAgen = cmdAgen.ExecuteReader
         If drAgen.Read Then
             If drAgen.HasRows Then
                 Dim CountExist As Integer = CInt("" & drAgen(0))
@@ -45,13 +48,15 @@ Partial Public Class Common
                 End If
             End If
         End If
-        drAgen.Close()
-        drAgen = Nothing
-        cmdAgen.Dispose()
-        cmdAgen = Nothing
-        OleDbConn.Close()
-        OleDbConn.Dispose()
-        OleDbConn = Nothing
+        Finally
+            If drAgen IsNot Nothing Then drAgen.Close()
+            drAgen = Nothing
+            If cmdAgen IsNot Nothing Then cmdAgen.Dispose()
+            cmdAgen = Nothing
+            OleDbConn.Close()
+            OleDbConn.Dispose()
+            OleDbConn = Nothing
+        End Try
         ' The number is not zero-padded, so codes grow from "CL9" to "CL10".
         Dim NextCode As String = CusCode & NextCount
         Return NextCode
@@ -64,9 +69,9 @@ Partial Public Class Common
     Public Shared Function ConvertToWords(ByVal amt As Double, Optional ByVal AppendOnly As Boolean = True) As String
         Dim FoundCheck As Boolean = False
         Try
-            ' Places are counted back from the last character of this text. That character is the
-            ' units digit only when amt has no fractional part.
-            Dim x As String = Trim(amt)
+            ' Places are counted back from the last character of this text. Fix drops any
+            ' fractional part, so that character is the units digit.
+            Dim x As String = Trim(Fix(amt))
             Dim y As Long
             Dim strAmount As String
             Dim intAmountLen As Long = Len(x)
