@@ -64,9 +64,9 @@ Public Class Comparision
                     ' exactly. The text is converted to a number for the comparison.
                     If sa1 = txtPre.Text Then
                         ' Expects D.O.C. text as dd/MM/yyyy. It keeps "dd/MM/" and adds the term
-                        ' to the year. Str adds a leading space, so 15/06/2020 with term 20 yields
-                        ' "15/06/ 2040".
-                        Dim MatDate As String = Mid(txtDOC.Text, 1, 6) & Str(Val(Mid(txtDOC.Text, 7, 4)) + Val(txtTerm.Text))
+                        ' to the year, so 15/06/2020 with term 20 yields
+                        ' "15/06/2040".
+                        Dim MatDate As String = Mid(txtDOC.Text, 1, 6) & Trim(Str(Val(Mid(txtDOC.Text, 7, 4)) + Val(txtTerm.Text)))
                         DataGridView2.Rows.Add(DataGridView1.Rows(i).Cells(0).Value, DataGridView1.Rows(i).Cells(1).Value, DataGridView1.Rows(i).Cells(2).Value, DataGridView1.Rows(i).Cells(3).Value, DataGridView1.Rows(i).Cells(4).Value, "", "", MatDate)
                     End If
                 Next
@@ -103,7 +103,7 @@ Public Class Comparision
                     ' Keeps plans whose taxed premium lies from the entered amount up to 1000
                     ' above it. An entry of 10000 accepts 10000 through 11000.
                     If PRE >= sa1 And PRE <= sa2 Then
-                        Dim MatDate As String = Mid(txtDOC.Text, 1, 6) & Str(Val(Mid(txtDOC.Text, 7, 4)) + Val(txtTerm.Text))
+                        Dim MatDate As String = Mid(txtDOC.Text, 1, 6) & Trim(Str(Val(Mid(txtDOC.Text, 7, 4)) + Val(txtTerm.Text)))
                         DataGridView2.Rows.Add(DataGridView1.Rows(i).Cells(0).Value, DataGridView1.Rows(i).Cells(1).Value, DataGridView1.Rows(i).Cells(2).Value, DataGridView1.Rows(i).Cells(3).Value, DataGridView1.Rows(i).Cells(4).Value, "", "", MatDate)
                     End If
                 Next
