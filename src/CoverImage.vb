@@ -241,6 +241,9 @@ Public Class CoverImage
         ' Places the plan strip at (70,155). It ends at 687 across and 373 down, inside the
         ' 735x917 page.
         g.DrawImage(imgJPEG1, 70, 155, 617, 218)
+        g.Dispose()
+        borderPen.Dispose()
+        insidePen.Dispose()
 
         PictureBox1.Image = bm
     End Sub
@@ -565,6 +568,9 @@ Public Class CoverImage
 
         g.DrawImage(imgJPEG1, 70, 155, 617, 218)
 
+        g.Dispose()
+        borderPen.Dispose()
+        insidePen.Dispose()
         PictureBox1.Image = bm
     End Sub
     ''' <summary>
