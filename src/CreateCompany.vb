@@ -544,7 +544,12 @@ Public Class CreateCompany
                 c = D3.CurrentCell.ColumnIndex
                 Dim currentRow As DataGridViewRow = D3.CurrentRow
                 D3.Rows.Remove(currentRow)
-                D3.Rows.Insert(r + i, currentRow)
+                Try
+                    D3.Rows.Insert(r + i, currentRow)
+                Catch
+                    D3.Rows.Insert(r, currentRow)
+                    Throw
+                End Try
                 D3.CurrentCell = D3(c, r + i)
             End If
         Catch ex As Exception
