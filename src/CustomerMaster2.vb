@@ -7,7 +7,7 @@ Imports Perfect_Agent_Plus.Module8
 
 Public Class CustomerMaster2
     ''' <summary>
-    ''' Fills the fixed lists, binds the titles and loads the customer grid in its eight-column
+    ''' Fills the fixed lists, binds the titles and loads the customer grid in its seventeen-column
     ''' layout.
     ''' </summary>
     Private Sub CustomerMaster2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -51,7 +51,8 @@ Public Class CustomerMaster2
 
         'Fill the customer names
         Dim strCnCustomer As String = "SELECT CustomerFamilyCode as FamCode,CustomerCode as CusCode,CustomerNameTitle as Titlename, CustomerName as CusName,CustomerAdd01 as Add01,CustomerStreetCol as Add02,"
-        strCnCustomer = strCnCustomer & "CustomerCity as City,CustomerPinCode as Pincode "
+        strCnCustomer = strCnCustomer & "CustomerCity as City,CustomerPinCode as Pincode,CustomerMU,CustomerMF,CustomerReligion,CustomerMarriageDate,"
+        strCnCustomer = strCnCustomer & "CustomerDOB,CustomerLandLineNumber,CustomerMobileNumber,CustomerEmailId,CustomerFaxNumber "
         Dim CmCustomer As OleDbDataAdapter
         Dim DsCustomer As DataSet
 
@@ -160,6 +161,9 @@ Public Class CustomerMaster2
             If readercode.Read = False Then
 
                 readercode.Close()
+                custcodechk.Dispose()
+                conn.Close()
+                conn.Dispose()
 
                 Dim conn1 As OleDbConnection
                 conn1 = New OleDbConnection(strConnAgent)
@@ -384,7 +388,7 @@ Public Class CustomerMaster2
                         cmd.Parameters.AddWithValue("?", Me.txtEmailId.Text)
                         cmd.Parameters.AddWithValue("?", Me.txtFaxNo.Text)
                         cmd.Parameters.AddWithValue("?", Me.ComboMUM.Text)
-                        cmd.Parameters.AddWithValue("?", Me.dtp.Text)
+                        cmd.Parameters.AddWithValue("?", marr)
                         cmd.Parameters.AddWithValue("?", Me.DTPDOB.Text)
                         ' Val turns the code text into a number for the key match, e.g. "42"
                         ' becomes 42 and an empty string becomes 0.
@@ -469,11 +473,11 @@ Public Class CustomerMaster2
                                 ' mobile, tel, email, fax, marital status, marriage date, DOB,
                                 ' then the customer code.
                                 cmd = New OleDbCommand(sqlcust, conn)
-                                ' The ticked rows must come from the 17-column result loaded after
-                                ' a save. In that layout index 0 is the tick box, 1 the family
-                                ' code, 2 the customer code and 17 the fax number. The load and
-                                ' name-search queries return only eight data columns, so indexes 9
-                                ' to 17 do not exist in those layouts.
+                                ' The ticked rows must come from a 17-column result, as loaded at
+                                ' start, by the name box or after a save. In that layout index 0 is
+                                ' the tick box, 1 the family code, 2 the customer code and 17 the
+                                ' fax number. The load and name-search queries return the same
+                                ' columns in the same order.
                                 cmd.Parameters.AddWithValue("?", DataGridView1.Item(10, intCounter).Value.ToString)
                                 cmd.Parameters.AddWithValue("?", Me.txtFamilyCode.Text)
                                 cmd.Parameters.AddWithValue("?", DataGridView1.Item(3, intCounter).Value.ToString)
@@ -788,7 +792,7 @@ Public Class CustomerMaster2
             Me.txt_fsearch.Focus()
             Exit Sub
         End If
-        ' Any exception in the search is caught and dropped with no message.
+        ' Any exception in the search is caught and shown in a message.
         Try
             Me.DataGridView2.Refresh()
             Dim CnFam1 As OleDbConnection
@@ -826,6 +830,7 @@ Public Class CustomerMaster2
             CnFam1.Dispose()
             CnFam1 = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, strCompany)
         End Try
 
     End Sub
@@ -1005,8 +1010,8 @@ Public Class CustomerMaster2
     End Sub
 
     ''' <summary>
-    ''' Runs a query on every key release in the name box and replaces the grid with the short
-    ''' eight-column layout.
+    ''' Runs a query on every key release in the name box and replaces the grid with the
+    ''' seventeen-column layout.
     ''' </summary>
     Private Sub txtName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtName.KeyUp
 
@@ -1017,7 +1022,8 @@ Public Class CustomerMaster2
         Dim dastrsrch As OleDbDataAdapter
         Dim dssrch As DataSet
         strsrch = "SELECT CustomerFamilyCode as FamCode,CustomerCode as CusCode,CustomerNameTitle as Titlename, CustomerName as CusName,CustomerAdd01 as Add01,CustomerStreetCol as Add02,"
-        strsrch = strsrch & " CustomerCity as City,CustomerPinCode as Pincode "
+        strsrch = strsrch & " CustomerCity as City,CustomerPinCode as Pincode,CustomerMU,CustomerMF,CustomerReligion,CustomerMarriageDate,"
+        strsrch = strsrch & "CustomerDOB,CustomerLandLineNumber,CustomerMobileNumber,CustomerEmailId,CustomerFaxNumber "
 
         ' Case-insensitive prefix match: typing "ra" compares UCASE(MID(customername,1,2)) with
         ' 'RA'. An empty box gives length 0 and lists everyone.
