@@ -699,7 +699,7 @@ Partial Class CustomerMasterExtended
         '
         'btnShowFamilyHistory
         '
-        Me.btnShowFamilyHistory.Location = New System.Drawing.Point(461, 481)
+        Me.btnShowFamilyHistory.Location = New System.Drawing.Point(461, 416)
         Me.btnShowFamilyHistory.Name = "btnShowFamilyHistory"
         Me.btnShowFamilyHistory.Size = New System.Drawing.Size(172, 32)
         Me.btnShowFamilyHistory.TabIndex = 68
