@@ -99,18 +99,22 @@ Public Class CustomerMasterExtended
         Ocmd.Parameters.AddWithValue("?", txtVisionReye.Text)
         Ocmd.Parameters.AddWithValue("?", txtMedExamDate.Text)
         Ocmd.Parameters.AddWithValue("?", txtremarks.Text)
-        Ocmd.ExecuteNonQuery()
-        Ocmd.Dispose()
-        Ocmd = Nothing
-        OCon.Close()
-        OCon.Dispose()
-        OCon = Nothing
+        Try
+            Ocmd.ExecuteNonQuery()
+        Finally
+            Ocmd.Dispose()
+            Ocmd = Nothing
+            OCon.Close()
+            OCon.Dispose()
+            OCon = Nothing
+        End Try
         FillGrid()
 
     End Sub
     Private Sub FillGrid()
         ' This truncates the grid. Row 0 exists before the first read, and each record then adds
-        ' one row so the next index is always there. With n records, rows 0 to n-1 hold data.
+        ' one row so the next index is always there. The row left over after the last record is
+        ' removed below, so with n records, rows 0 to n-1 hold data, followed by the new row.
         D1.RowCount = 2
         Dim r1 As Integer = 0
         Dim str As String = "select * from customermasterextended order by name"
@@ -137,6 +141,7 @@ Public Class CustomerMasterExtended
             r1 = r1 + 1
             D1.RowCount = D1.RowCount + 1
         Loop
+        D1.RowCount = D1.RowCount - 1
         ORs.Close()
         ORs = Nothing
         OCmd.Dispose()
@@ -277,6 +282,13 @@ Public Class CustomerMasterExtended
 
 
         Else 'For Updation
+            ORs.Close()
+            ORs = Nothing
+            OCmd.Dispose()
+            OCmd = Nothing
+            OCon.Close()
+            OCon.Dispose()
+            OCon = Nothing
             doUpdation()
         End If
 
