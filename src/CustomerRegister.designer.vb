@@ -251,6 +251,7 @@ Partial Class CustomerRegister
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.PowderBlue
         Me.ClientSize = New System.Drawing.Size(887, 464)
+        Me.Controls.Add(Me.btnRemove)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.btnDoTransfer)
         Me.Controls.Add(Me.D2)
@@ -261,7 +262,6 @@ Partial Class CustomerRegister
         Me.Controls.Add(Me.txtCusCode)
         Me.Controls.Add(Me.D1)
         Me.Controls.Add(Me.txtCusName)
-        Me.Controls.Add(Me.btnRemove)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
