@@ -21,6 +21,8 @@ Public Class CustomerRegister
 
         Dim j As Integer = 0
 
+        If txtCusCode.Text = "" Then Exit Sub
+
         ' The grids always keep two blank rows after the filled ones (RowCount starts at 2 and
         ' grows by one per record), so stopping at RowCount - 3 visits only filled rows.
         For j = 0 To D2.RowCount - 3
@@ -48,10 +50,10 @@ Public Class CustomerRegister
         ' The policy numbers are taken before the grid is cleared, because FillGrid rebuilds the
         ' rows from them.
         For i As Integer = 0 To D2.RowCount - 3
-            If Actr <= ds Then
-                PolArray(Actr) = D2(1, Actr).Value
+            If i <> ds Then
+                PolArray(Actr) = D2(1, i).Value
+                Actr += 1
             End If
-            Actr += 1
         Next
 
         Dim k As Integer = 0
@@ -64,6 +66,7 @@ Public Class CustomerRegister
             Next
         Next
 
+        D2.Rows.Clear()
         D2.RowCount = 2
         DR2 = 0
 
@@ -122,6 +125,7 @@ Public Class CustomerRegister
         sqlstr = "select * from policymaster where PMpolicynumber=?"
 
         Con2 = New OleDbConnection(strConnAgent)
+        Try
 
         If Con2.State = ConnectionState.Closed Then
             Con2.Open()
@@ -147,13 +151,15 @@ Public Class CustomerRegister
             D2.RowCount = D2.RowCount + 1
 
         Loop
-        drxx.Close()
-        drxx = Nothing
-        Cmd2.Dispose()
-        Cmd2 = Nothing
-        Con2.Close()
-        Con2.Dispose()
-        Con2 = Nothing
+        Finally
+            If drxx IsNot Nothing Then drxx.Close()
+            drxx = Nothing
+            If Cmd2 IsNot Nothing Then Cmd2.Dispose()
+            Cmd2 = Nothing
+            Con2.Close()
+            Con2.Dispose()
+            Con2 = Nothing
+        End Try
     End Sub
 
     Private Sub txtCusName_KeyUp(sender As Object, e As KeyEventArgs) Handles txtCusName.KeyUp
@@ -163,6 +169,7 @@ Public Class CustomerRegister
         txtCusCode.Text = ""
 
         DR = 0
+        D1.Rows.Clear()
         D1.RowCount = 2
         Dim x As Integer = 0
         x = txtCusName.Text.Length
@@ -210,6 +217,7 @@ Public Class CustomerRegister
 
     Private Sub txtPolName_KeyUp(sender As Object, e As KeyEventArgs) Handles txtPolName.KeyUp
 
+        D2.Rows.Clear()
         D2.RowCount = 2
         DR2 = 0
         Dim j As Integer = 0
@@ -245,6 +253,7 @@ Public Class CustomerRegister
         Dim drxx As OleDbDataReader
 
         Con2 = New OleDbConnection(strConnAgent)
+        Try
 
         If Con2.State = ConnectionState.Closed Then
             Con2.Open()
@@ -269,13 +278,15 @@ Public Class CustomerRegister
             D2.RowCount = D2.RowCount + 1
 
         Loop
-        drxx.Close()
-        drxx = Nothing
-        Cmd2.Dispose()
-        Cmd2 = Nothing
-        Con2.Close()
-        Con2.Dispose()
-        Con2 = Nothing
+        Finally
+            If drxx IsNot Nothing Then drxx.Close()
+            drxx = Nothing
+            If Cmd2 IsNot Nothing Then Cmd2.Dispose()
+            Cmd2 = Nothing
+            Con2.Close()
+            Con2.Dispose()
+            Con2 = Nothing
+        End Try
 
 
     End Sub
