@@ -253,6 +253,8 @@ Public Class EP
                 End If
             End If
         End While
+        dr1.Close()
+        dbconn1.Close()
         'write out last year'
         totalreceipts = SumFYC + SumSYC + SumSubYC
         ' With no detail rows this still writes one summary row with calyear 0 and all sums zero.
