@@ -124,6 +124,8 @@ Public Class EarlierPolicies
         Dim cn As New OleDbConnection(m.strConnAgent)
         If cn.State = ConnectionState.Open Then cn.Close()
         cn.Open()
+        Dim cm1 As OleDbCommand = New OleDbCommand(s1, cn)
+        cm1.ExecuteNonQuery()
         cn.Close()
         ShowInGrid()
     End Sub
@@ -149,10 +151,12 @@ Public Class EarlierPolicies
         If Not rs.HasRows Then
             DoInsertion()
             cn.Close()
+            ShowInGrid()
             Exit Sub
         Else
             Doupdation()
             cn.Close()
+            ShowInGrid()
             Exit Sub
         End If
 
@@ -226,6 +230,8 @@ Public Class EarlierPolicies
         Dim cn As New OleDbConnection(m.strConnAgent)
         If cn.State = ConnectionState.Open Then cn.Close()
         cn.Open()
+        Dim cm1 As OleDbCommand = New OleDbCommand(s1, cn)
+        cm1.ExecuteNonQuery()
         cn.Close()
         ShowInGrid()
     End Sub
@@ -289,7 +295,7 @@ Public Class EarlierPolicies
         cm1.Parameters.AddWithValue("?", CDbl(txtAccSA.Text))
         cm1.Parameters.AddWithValue("?", CDbl(txtTRSA.Text))
         cm1.Parameters.AddWithValue("?", CDbl(txtCIRSA.Text))
-        MsgBox(s1)
+        'MsgBox(s1)
         cm1.ExecuteNonQuery()
         cn.Close()
         ShowInGrid()
@@ -324,7 +330,8 @@ Public Class EarlierPolicies
             D1.Item(7, DR).Value = dr1("xAccSA")
             D1.Item(8, DR).Value = dr1("xTRSA")
             D1.Item(9, DR).Value = dr1("xCIRSA")
-            D1.Item(10, DR).Value = dr1("xnumber")
+            D1.Item(10, DR).Value = dr1("xcsrno")
+            D1.Item(11, DR).Value = dr1("xnumber")
 
             txttotalBaseSA.Text = Val(txttotalBaseSA.Text) + dr1("xbasesa")
             txtTotalAccSA.Text = Val(txtTotalAccSA.Text) + dr1("xaccsa")
