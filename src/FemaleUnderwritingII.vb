@@ -634,7 +634,7 @@ Public Class FemaleUnderwritingII
                     txtMedNonMedAvailable.Text = "Medical"
                     txtClassAvailable.Text = "Medical"
                     labelreason.Text = "Age not betweeen 18-25"
-                ElseIf CDbl(Mid(ComboQual.Text, 1, 1)) < 1 Then
+                ElseIf CDbl(Mid(ComboQual.Text, 1, 1)) <= 1 Then
                     txtMedNonMedAvailable.Text = "Medical"
                     txtClassAvailable.Text = "Medical"
                     labelreason.Text = "Education Qualification to be higher."
@@ -1071,10 +1071,11 @@ Public Class FemaleUnderwritingII
         ElseIf tcMedical.SelectedIndex = 2 Then
             txtMedNonMed.Text = "Non Medical"
             txtClass.Text = "Major Students"
-            Panel4.Show()
+            Panel4.Show() : Panel6.Hide()
             w.SelectedReportType = "Non Medical Major Students"
         ElseIf tcMedical.SelectedIndex = 3 Then
-            Panel4.Hide() : Panel6.Show()
+            ' Panel6 lies behind RichTextBox8 inside Panel4, so it is brought to the front.
+            Panel4.Show() : Panel6.Show() : Panel6.BringToFront()
             txtMedNonMed.Text = "Non Medical"
             txtClass.Text = "Others"
             w.SelectedReportType = "Non Medical Others"
