@@ -204,10 +204,9 @@ Public Class FindEndTermIn149
                             Me.DR = Me.DR + 1
                         End If
                     Loop
-                    ' Only a search that ran past term 57 writes a "prob" row. A search that ends
-                    ' lower without a match writes no row, so that policy is neither updated nor
-                    ' deleted.
-                    If Loanterm > 57 Then
+                    ' Only a search that ends without a match writes a "prob" row, so that policy
+                    ' is deleted by the update step.
+                    If Not ProperTerm Then
                         D1.Item(0, Me.DR).Value = dr!PolicyNo
                         D1.Item(1, Me.DR).Value = dr!PlanNo
                         D1.Item(2, Me.DR).Value = dr!DOCdd
@@ -225,13 +224,16 @@ Public Class FindEndTermIn149
                     End If
 
                 Else
-                    ' GoTo leaves the whole policy loop, so policies after one with a null Mode
-                    ' are not searched.
-                    GoTo NoMode
+                    ' A policy with a null Mode is skipped, and the search goes on with the next
+                    ' policy.
                 End If
             Else
+                dr.Close()
+                cm.Dispose()
                 GoTo NoMode
             End If
+            dr.Close()
+            cm.Dispose()
         Loop
 NoMode:
         cn.Close()
