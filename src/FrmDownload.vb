@@ -11,6 +11,9 @@ Public Class FrmDownload
     Public Sub pC2(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
         ProgressBar1.Value = 0
         ProgressBar1.Visible = False
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message)
+        End If
         xWhait = True
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -264,10 +267,16 @@ Public Class FrmDownload
     End Sub
     Sub waitplease()
         On Error GoTo L0
+        For Each rb As RadioButton In New RadioButton() {RadioButton1, RadioButton2, RadioButton3, RadioButton4, RadioButton5}
+            rb.Enabled = False
+        Next
         Do Until (xWhait = True)
             System.Windows.Forms.Application.DoEvents()
         Loop
 L0:
+        For Each rb As RadioButton In New RadioButton() {RadioButton1, RadioButton2, RadioButton3, RadioButton4, RadioButton5}
+            rb.Enabled = True
+        Next
     End Sub
 
     Private Sub xDownload(ByVal FileName As String)
@@ -296,5 +305,6 @@ L0:
             Application.StartupPath() + "\Other\" + FileName)
         End If
         waitplease()
+        wc.Dispose()
     End Sub
 End Class
