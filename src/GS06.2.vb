@@ -80,7 +80,6 @@ Partial Public Class GS06
         txttitle.Items.Clear()
         txttitle.Items.Add("Mr.")
         txttitle.Items.Add("Mr ")
-        txttitle.Items.Add("Mrs ")
         txttitle.Items.Add("Mrs.")
         txttitle.Items.Add("Mrs ")
         txttitle.Items.Add("Miss.")
