@@ -19,7 +19,7 @@ Partial Public Class GS06
             txtYlyCashReqd.Focus()
             Exit Sub
         End If
-        If txtYlyCashReqd.Text < 100000 Then
+        If Not IsNumeric(txtYlyCashReqd.Text) OrElse CDbl(txtYlyCashReqd.Text) < 100000 Then
             MsgBox("Amount required too small for a workout", 64, Module3.q.strCompany)
             txtYlyCashReqd.Focus()
             Exit Sub
