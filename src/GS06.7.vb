@@ -67,10 +67,17 @@ Partial Public Class GS06
             gs1cashoptionamount = gs1cashoptionamount + Val(rread("GS1CashOptionAmount"))
          End If
       End While
-      ' The last group is written here, after the loop. On an empty table this still writes one
-      ' row of zeros.
-      WriteGSCashFlowSummary(gs1age, _
+      ' The last group is written here, after the loop. On an empty table nothing is
+      ' written.
+      If ts = "N" Then
+         ylyprm = gs1ylyprm
+         If ylyprm > 100000 Then ylyprm = 100000
+         tax = Math.Round(ylyprm * Val(gbl.TaxOption) / 100)
+         gs1taxsaved = tax : gs1netoutgo = gs1ylyprm - tax
+         gs1netreceipt = gs1matamt - gs1netoutgo
+         WriteGSCashFlowSummary(gs1age, _
                     gs1Planyears, gs1nrc, gs1ARC, gs1ylyprm, gs1taxsaved, gs1netoutgo, gs1matamt, gs1cashoptionamount, gs1netreceipt)
+      End If
       rn.Close() : rn.Dispose() : rn = Nothing
       rcom.Dispose() : rcom = Nothing
 
