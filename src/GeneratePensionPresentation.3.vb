@@ -31,7 +31,7 @@ Partial Public Class GeneratePensionPresentation
 
     End Sub
     Private Sub StartPro()
-        ' Any failure jumps to the end without a message: an empty grid, a database error, a
+        ' Any failure jumps to the end and shows its message: an empty grid, a database error, a
         ' missing image or a failed save. No file is written, and the dialog is not disposed.
         On Error GoTo leav
         Dim mainpresentation As New PdfDocument
@@ -68,7 +68,9 @@ Partial Public Class GeneratePensionPresentation
             MsgBox("File Has Been Successfully Saved...", MsgBoxStyle.Information, u.strCompany)
         End If
         File.Dispose()
+        Exit Sub
 leav:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, u.strCompany)
     End Sub
     Private Sub NewPages1(ByVal document As PdfDocument)
         Dim FAo As New OleDbConnection(u.strConnAgent)
