@@ -38,6 +38,8 @@ Partial Public Class GeneratePensionPresentation
         ' the first is used.
         If aa11 > 0 Then
             CompanyName = MyTable.Rows(0)(0).ToString
+            ' Column 1, AgencyReligion, holds the agent's designation, which goes on the second
+            ' line as on the other pages; the joined address goes on the third.
             CompanyAdd = MyTable.Rows(0)(1).ToString
             CompanyCity = MyTable.Rows(0)(2).ToString
             CompanyPhone = MyTable.Rows(0)(3).ToString
@@ -161,10 +163,10 @@ Partial Public Class GeneratePensionPresentation
                 gfx12.DrawString(DataGridView1.Rows(ip).Cells(8).Value, namef, XBrushes.Black, New XRect(520, frem, 0, 0), XStringFormats.TopLeft)
                 frem = frem + 12
             Next
-            ' The closing rules under the last drawn row go on page 2 when there are several
+            ' The closing rules under the last drawn row go on the last page when there are several
             ' pages, or on page 1 when there is only one.
             If p1 > 1 Then
-                If p = 2 Then
+                If p = p1 Then
                     gfx12.DrawLine(pen43, New XPoint(580, frem - 12), New XPoint(15, frem - 12))
                     gfx12.DrawLine(pen43, New XPoint(580, frem - 2), New XPoint(15, frem - 2))
                 End If
