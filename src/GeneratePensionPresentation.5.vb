@@ -183,10 +183,10 @@ Partial Public Class GeneratePensionPresentation
                 ' 760.
                 z = z + 12
             Next
-            ' On a multi-page table the notes appear only on page 2. A single-page table gets them
+            ' On a multi-page table the notes appear only on the last page. A single-page table gets them
             ' on page 1. Notes end near z + 70 = 830, just inside the 842-point A4 height.
             If pagee > 1 Then
-                If DRecord = 2 Then
+                If DRecord = pagee Then
 
                     ' After the loop z is one pitch past the last row, so these two rules bracket
                     ' the final row drawn on the page.
