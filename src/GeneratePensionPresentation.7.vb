@@ -17,7 +17,9 @@ Partial Public Class GeneratePensionPresentation
         Dim Tempbmp As New Bitmap(800, 800)
         Dim TempGraph As Graphics = Graphics.FromImage(Tempbmp)
         TempGraph.Clear(Color.White)
+        TempGraph.Dispose()
         Dim TemporaryPic As XImage = PdfImage.ToXImage(Tempbmp)
+        Tempbmp.Dispose()
         If Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") = True Then
             ' Only the .jpg extension is tried.
             If File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg") = True Then
