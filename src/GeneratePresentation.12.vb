@@ -21,6 +21,7 @@ Partial Public Class GeneratePresentation
         End If
 
         Dim OleDbcommand As New OleDbCommand(sqlstring, OledbconnectionXLDB)
+        Try
         OleDbcommand.Parameters.AddWithValue("?", psrno1)
         OleDbcommand.Parameters.AddWithValue("?", psrno2)
         OleDbcommand.Parameters.AddWithValue("?", csrno)
@@ -204,11 +205,13 @@ Partial Public Class GeneratePresentation
             WriteLineInCashFlowEND()
         End While
 
+        Finally
         OledbconnectionXLDB.Close()
         OledbconnectionXLDB.Dispose()
         OledbconnectionXLDB = Nothing
         OleDbcommand.Dispose()
         OleDbcommand = Nothing
+        End Try
 
         ' The maturity value uses the bonus and FAB of the final year left by the loop.
         xSBMat = xSA + xBonusAmount + xFABamount
