@@ -29,7 +29,8 @@ Partial Public Class GeneratePresentation
         cmdxl.Parameters.AddWithValue("?", psrno1)
         cmdxl.Parameters.AddWithValue("?", psrno2)
         cmdxl.Parameters.AddWithValue("?", csrno)
-        Dim drxls As OleDbDataReader
+        Dim drxls As OleDbDataReader = Nothing
+        Try
         drxls = cmdxl.ExecuteReader
         drxls.Read()
 
@@ -212,11 +213,14 @@ Partial Public Class GeneratePresentation
             ZZAnnualisedPremiumPT = xAnnualisedPremium - ZZtaxSaved
             WriteLineInCashFlowMB()
         End While
-        conXL.Close()
-        conXL.Dispose()
-        conXL = Nothing
-        cmdxl.Dispose()
-        cmdxl = Nothing
+        Finally
+            If drxls IsNot Nothing Then drxls.Close()
+            conXL.Close()
+            conXL.Dispose()
+            conXL = Nothing
+            cmdxl.Dispose()
+            cmdxl = Nothing
+        End Try
 
 
         ' The maturity line falls one year after the last policy year and pays the final year's
