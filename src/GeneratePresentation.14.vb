@@ -22,6 +22,7 @@ Partial Public Class GeneratePresentation
         cmdxlinput.Parameters.AddWithValue("@csrno", csrno)
         Dim drxlInput As OleDb.OleDbDataReader
         drxlInput = cmdxlinput.ExecuteReader()
+        Try
         drxlInput.Read()
 
 
@@ -254,11 +255,14 @@ Partial Public Class GeneratePresentation
 
         End While
 
+        Finally
+        drxlInput.Close()
         cnxlclone.Close()
         cnxlclone.Dispose()
         cnxlclone = Nothing
         cmdxlinput.Dispose()
         cmdxlinput = Nothing
+        End Try
 
         xAge = xAge + 1
         xYear = xYear + 1
