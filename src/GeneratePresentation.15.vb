@@ -21,6 +21,7 @@ Partial Public Class GeneratePresentation
         Dim MyReader As OleDbDataReader
         SQLstr = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
         Conn = New OleDbConnection(m.strConnXLDB)
+        Try
         If Conn.State = ConnectionState.Closed Then Conn.Open()
         cmd = New OleDbCommand(SQLstr, Conn)
         cmd.Parameters.AddWithValue("@psrno1", If(psrno1, ""))
@@ -244,12 +245,14 @@ Partial Public Class GeneratePresentation
 
         Loop
 
-
+        Finally
+        If MyReader IsNot Nothing Then MyReader.Close()
         Conn.Close()
         Conn.Dispose()
         Conn = Nothing
-        cmd.Dispose()
+        If cmd IsNot Nothing Then cmd.Dispose()
         cmd = Nothing
+        End Try
 
         ' Age and year move one past the last policy year for the maturity line, which pays the
         ' final bonus plus FAB.
