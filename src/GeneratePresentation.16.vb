@@ -27,6 +27,7 @@ Partial Public Class GeneratePresentation
 
         StrSQLXL = String.Concat(where)
         cnt1XL = New OleDb.OleDbConnection(m.strConnXLDB)
+        Try
         If cnt1XL.State = ConnectionState.Closed Then cnt1XL.Open()
         cmd1XL = New OleDb.OleDbCommand(StrSQLXL, cnt1XL)
 
@@ -453,6 +454,11 @@ Partial Public Class GeneratePresentation
         cmd2XL.Dispose()
         cmd2XL = Nothing
         xSBMat = 0
+        Finally
+            If dr1XL IsNot Nothing Then dr1XL.Close()
+            If cnt1XL IsNot Nothing Then cnt1XL.Dispose()
+            If cmd1XL IsNot Nothing Then cmd1XL.Dispose()
+        End Try
 
 
     End Sub
