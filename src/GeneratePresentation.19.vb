@@ -24,6 +24,7 @@ Partial Public Class GeneratePresentation
 
         strSQLQuery = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
         strConnection1 = New OleDb.OleDbConnection(m.strConnXLDB)
+        Try
         If strConnection1.State = ConnectionState.Closed Then strConnection1.Open()
         cmd1 = New OleDb.OleDbCommand(strSQLQuery, strConnection1)
         cmd1.Parameters.AddWithValue("@psrno1", If(psrno1, ""))
@@ -35,6 +36,7 @@ Partial Public Class GeneratePresentation
         xbonusRate = 0
         xFABrate = 0
         FABrate = 0
+        xNaturalRiskCover = 0
 
         Age = dtr1("EntryAge")
         xSOcount = dtr1("SettlementOptionNumber")
@@ -97,7 +99,7 @@ Partial Public Class GeneratePresentation
             xbonusRate = dtr1("ProjectedBonusRate")
             xBonusAmount = 0
             xFABrate = dtr1("projectedFAB")
-            xFABamount = Math.Round((xSA * FABrate) / 1000)
+            xFABamount = Math.Round((xSA * xFABrate) / 1000)
             xlaRate = 0
             xlaAmount = 0
 
@@ -395,11 +397,14 @@ Partial Public Class GeneratePresentation
             WriteLineInCashFlowMB()
 
         End While
+        Finally
+        If dtr1 IsNot Nothing Then dtr1.Close()
         strConnection1.Close()
         strConnection1.Dispose()
         strConnection1 = Nothing
-        cmd1.Dispose()
+        If cmd1 IsNot Nothing Then cmd1.Dispose()
         cmd1 = Nothing
+        End Try
 
         ' The maturity row sits one year past the term. It carries the final 15% instalment plus
         ' FAB at the projected rate, and writes zero for SA, premiums, surrender, loan and cover.
