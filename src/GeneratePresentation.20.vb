@@ -14,6 +14,8 @@ Partial Public Class GeneratePresentation
         End If
 
         Dim comm01 As New OleDbCommand(strSQL1, conn1)
+        Dim t As Integer
+        Try
         ' OLE DB binds ? placeholders by position, not by name, so the order of these calls must
         ' match the SQL. Nothing is sent as an empty string.
         comm01.Parameters.AddWithValue("@psrno1", If(psrno1, ""))
@@ -33,8 +35,8 @@ Partial Public Class GeneratePresentation
         xbonusRate = 0
         xFABrate = 0
         FABrate = 0
+        xNaturalRiskCover = 0
         BaseEntryAge = r01("EntryAge")
-        Dim t As Integer
         xSOcount = r01("SettlementOptionNumber")
 
 
@@ -114,7 +116,7 @@ Partial Public Class GeneratePresentation
             xBonusAmount = 0
 
             xFABrate = r01("projectedFAB")
-            xFABamount = Math.Round(((xSA * FABrate) / 1000))
+            xFABamount = Math.Round(((xSA * xFABrate) / 1000))
             xlaRate = 0
             xlaAmount = 0
             xTRSA = r01("TermSumAssured")
@@ -463,11 +465,13 @@ Partial Public Class GeneratePresentation
         Loop
 
         '-------------------------------------------------------------------------------------------------------------
+        Finally
         conn1.Close()
         conn1.Dispose()
         conn1 = Nothing
         comm01.Dispose()
         comm01 = Nothing
+        End Try
 
 
         '-+=================================================================================================================================================
