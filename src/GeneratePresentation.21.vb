@@ -77,6 +77,7 @@ Partial Public Class GeneratePresentation
         Policyterm = rsTempxl.Item("policyterm")
         xSOcount = CInt(rsTempxl.Item("SettlementOptionNumber"))
         e = 0
+        xNaturalRiskCover = 0
         ' Entrycase is the number of opening years that take the child risk-cover branch below,
         ' and it drops by one each such year. For example, age 12 gives 0, 11 gives 1, 3 to 10
         ' give 2, and 0 gives 5. Ages over 12 keep 0.
