@@ -17,7 +17,9 @@ Partial Public Class GeneratePresentation
         cmdx.Parameters.AddWithValue("?", psrno1)
         cmdx.Parameters.AddWithValue("?", psrno2)
         cmdx.Parameters.AddWithValue("?", csrno)
-        Dim drx As OleDbDataReader
+        Dim drx As OleDbDataReader = Nothing
+        Dim AccumulateFABamount As Double
+        Try
         drx = cmdx.ExecuteReader
         ' Only the first matching row is used, and fields are read without checking the result of
         ' Read.
@@ -28,7 +30,6 @@ Partial Public Class GeneratePresentation
         xbonusRate = 0
         xFABrate = 0
         FABrate = 0
-        Dim AccumulateFABamount As Double
         AccumulateFABamount = 0
         Dim yr As Integer
         Dim PUPCSM As Double
@@ -170,11 +171,6 @@ Partial Public Class GeneratePresentation
             PUPCSM = Math.Round(xSA * PaidUpFactorMB / 1000)
             PUPCSM = PUPCSM + cfa
 
-            ' This replaces the paid-up value worked out just above, e.g. yr 5, term 20, SA 100000
-            ' gives 5/20*100000/1000 = 25, to which cfa is added.
-            PUPCSM = yr / xPolterm * xSA / 1000
-            PUPCSM = PUPCSM + cfa
-
             If xPolterm = 15 Then
                 If PoltermCtr <> 6 And PoltermCtr <> 11 Then
                     xSBMat = 0.0
@@ -259,11 +255,14 @@ Partial Public Class GeneratePresentation
             WriteLineInCashFlowMB()
         End While
 
+        Finally
+        If drx IsNot Nothing Then drx.Close()
         conx.Close()
         conx.Dispose()
         conx = Nothing
         cmdx.Dispose()
         cmdx = Nothing
+        End Try
         ' Age and year move one step past the last policy year for the maturity row.
         xAge = xAge + 1
         xYear = xYear + 1
