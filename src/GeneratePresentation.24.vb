@@ -26,12 +26,13 @@ Partial Public Class GeneratePresentation
         ' their names are ignored.
         Dim strSQL As String = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
         Dim cn As New OleDbConnection(m.strConnXLDB)
+        Dim dr As OleDbDataReader = Nothing
+        Try
         If cn.State = ConnectionState.Closed Then cn.Open()
         cmd = New OleDbCommand(strSQL, cn)
         cmd.Parameters.AddWithValue("@psrno1", If(psrno1, ""))
         cmd.Parameters.AddWithValue("@psrno2", If(psrno2, ""))
         cmd.Parameters.AddWithValue("@csrno", csrno)
-        Dim dr As OleDbDataReader
 
         dr = cmd.ExecuteReader
         dr.Read()
@@ -201,10 +202,13 @@ Partial Public Class GeneratePresentation
             WriteLineInCashFlowMB()
         Loop
 
-        cn.Close()
-        cn.Dispose()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            cn.Close()
+            cn.Dispose()
+            If cmd IsNot Nothing Then cmd.Dispose()
+        End Try
         cn = Nothing
-        cmd.Dispose()
         cmd = Nothing
 
         ' The maturity row falls one year after the last policy year.
