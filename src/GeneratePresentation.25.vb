@@ -96,7 +96,7 @@ Partial Public Class GeneratePresentation
                 ' only while accremium is non-zero.
                 xModalPremium = xModalPremium - accremium
                 xAnnualisedPremium = Math.Round(xModalPremium * modecode)
-            ElseIf Mid(XMode, 1, 1) = "Y" Then
+            ElseIf Mid(XMode, 1, 1) = "Y" Or Mid(XMode, 1, 1) = "S" Then
                 ' The ST component is charged in year 1 only.
                 If CStr(PoltermCtr) = "1" Then
                     xModalPremium = rd("BaseYlyPremium") + rd("AccYlyPremium") + rd("TRYlyPremium") + rd("CIRYlyPremium") + rd("cirPWBYlyPremium") + rd("STYlyPremium")
