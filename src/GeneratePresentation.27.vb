@@ -25,13 +25,14 @@ Partial Public Class GeneratePresentation
         oCmd.Parameters.AddWithValue("@psrno1", If(psrno1, ""))
         oCmd.Parameters.AddWithValue("@psrno2", If(psrno2, ""))
 
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
 
+        Try
         reader = oCmd.ExecuteReader()
 
         ' Only the first matching row is read, and every year reuses it. If no row matches,
-        ' reading its columns fails.
-        reader.Read()
+        ' nothing is written.
+        If Not reader.Read() Then Exit Sub
 
         PoltermCtr = 0
 
@@ -212,6 +213,8 @@ Partial Public Class GeneratePresentation
 
 
         End While
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         oCn.Close()
 
         oCn.Dispose()
@@ -219,6 +222,7 @@ Partial Public Class GeneratePresentation
         oCn = Nothing
         oCmd.Dispose()
         oCmd = Nothing
+        End Try
 
 
         ' The maturity row is dated one year after the last projected year.
