@@ -290,6 +290,15 @@ Partial Public Class GeneratePresentation
                     cmdj.ExecuteNonQuery()
                     cmdj.Dispose()
                     cmdj = Nothing
+                    conc.Close()
+                    conc.Dispose()
+                End If
+                If con IsNot Nothing Then
+                    con.Close()
+                    con.Dispose()
+                    con = Nothing
+                    cmd.Dispose()
+                    cmd = Nothing
                 End If
                 Fct2 = False
                 Exit Do
