@@ -29,6 +29,7 @@ Partial Public Class GeneratePresentation
         myCmd.Parameters.AddWithValue("?", psrno2)
         myCmd.Parameters.AddWithValue("?", csrno)
         myReader = myCmd.ExecuteReader
+        Try
         ' Only the first matching row is read; every year of the loop reuses it.
         myReader.Read()
         PoltermCtr = 0
@@ -201,11 +202,14 @@ Partial Public Class GeneratePresentation
             Call WriteLineInCashFlowMB()
 
         Loop
+        Finally
+        myReader.Close()
         myConn.Close()
         myConn.Dispose()
         myConn = Nothing
         myCmd.Dispose()
         myCmd = Nothing
+        End Try
         ' The maturity line is dated one year after the last policy year.
         xAge = xAge + 1
         xYear = xYear + 1
