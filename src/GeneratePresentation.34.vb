@@ -15,6 +15,7 @@ Partial Public Class GeneratePresentation
         Dim testStringme As String
         testStringme = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
         connme = New OleDbConnection(m.strConnXLDB)
+        Try
         If connme.State = ConnectionState.Closed Then
             connme.Open()
         End If
@@ -276,11 +277,14 @@ Partial Public Class GeneratePresentation
             WriteLineInCashFlowEND()
 
         Loop
+        Finally
+        If gme IsNot Nothing Then gme.Close()
         connme.Close()
         connme.Dispose()
         connme = Nothing
-        cmme.Dispose()
+        If cmme IsNot Nothing Then cmme.Dispose()
         cmme = Nothing
+        End Try
         CommonMatRoutine()
     End Sub
 End Class
