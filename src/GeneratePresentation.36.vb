@@ -161,7 +161,7 @@ Partial Public Class GeneratePresentation
             ElseIf Mid(XMode, 1, 1) = "Q" Then
                 xModalPremium = DrXL("BaseQlyPremium") + DrXL("AccQlyPremium") + DrXL("TRQlyPremium") + DrXL("CIRQlyPremium") + DrXL("cirPWBQlyPremium")
                 xAnnualisedPremium = xModalPremium * 4
-            ElseIf Mid(XMode, 1, 3) = "Mon" Then
+            ElseIf Mid(XMode, 1, 3) = "Mon" Or Mid(XMode, 1, 5) = "M-ORD" Then
                 xModalPremium = DrXL("BaseMlyORDPremium") + DrXL("AccMlyORDPremium") + DrXL("TRMlyORDPremium") + DrXL("CIRMlyORDPremium") + DrXL("cirPWBMlyORDPremium")
                 xAnnualisedPremium = xModalPremium * 12
 
