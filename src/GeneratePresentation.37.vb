@@ -20,6 +20,7 @@ Partial Public Class GeneratePresentation
                     " and psrno2=? and csrno=?"
 
         conXL1 = New OleDbConnection(m.strConnXLDB)
+        Try
         With conXL1
             If .State = ConnectionState.Closed Then .Open()
         End With
@@ -32,7 +33,7 @@ Partial Public Class GeneratePresentation
         '-----------------------------------------------------------------------
         'initilise variables
         '------------------------------------------------------------------------
-        drXL2.Read()
+        If Not drXL2.Read() Then Exit Sub
         PoltermCtr = 0 'initialise counter for cashflow
 
         xbonusRate = 0
@@ -214,14 +215,17 @@ Partial Public Class GeneratePresentation
             WriteLineInCashFlowEND()
 
         Loop
+        Finally
         '-----------------------------------------------------------------------
         '  release DB information
         '------------------------------------------------------------------------
+        If drXL2 IsNot Nothing Then drXL2.Close()
         conXL1.Close()
         conXL1.Dispose()
         conXL1 = Nothing
-        cmdXL2.Dispose()
+        If cmdXL2 IsNot Nothing Then cmdXL2.Dispose()
         cmdXL2 = Nothing
+        End Try
 
         CommonMatRoutine()
     End Sub
