@@ -21,6 +21,7 @@ Partial Public Class GeneratePresentation
 
         sqlString = "select * from inputtoPresentation where PSRNO1=? and psrno2=? and csrno=?"
         conn = New OleDbConnection(m.strConnXLDB)
+        Try
         If conn.State = ConnectionState.Closed Then conn.Open()
         cmd = New OleDbCommand(sqlString, conn)
         ' OLE DB binds ? placeholders by position, not by name, so these Add calls must stay in
@@ -199,11 +200,14 @@ Partial Public Class GeneratePresentation
 
             WriteLineInCashFlowEND168()
         Loop
+        Finally
+        If rdr IsNot Nothing Then rdr.Close()
         conn.Close()
         conn.Dispose()
         conn = Nothing
-        cmd.Dispose()
+        If cmd IsNot Nothing Then cmd.Dispose()
         cmd = Nothing
+        End Try
 
         ' The maturity row falls one year after the last policy year.
         xAge = xAge + 1
