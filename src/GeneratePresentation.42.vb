@@ -41,6 +41,7 @@ Partial Public Class GeneratePresentation
         Dim SBPremY1, SBPremY2, SBPremY3, SBPremY4, SBPremY5, SBbasepremium, ZZbonusbasepremium, ZZbonusoption As Double
         Dim optionF As Double
         SBbasepremium = 0 : SBPremY1 = 0 : SBPremY2 = 0 : SBPremY3 = 0 : SBPremY4 = 0 : SBPremY5 = 0 : ZZbonusbasepremium = 0
+        Try
         optionF = dr.Item("ProjectedFAB")
         ' PoltermCtr is 1-based and runs to Policyterm inclusive, one pass per policy year.
         Do While PoltermCtr < dr.Item("Policyterm")
@@ -180,6 +181,7 @@ Partial Public Class GeneratePresentation
             ' Total premiums paid so far. Slots for years not yet reached are still 0.
             SBbasepremium = SBPremY1 + SBPremY2 + SBPremY3 + SBPremY4 + SBPremY5
             xBonusAmount = 0
+            xFABamount = 0
             ' This comes after the blocks above, which read premiums from dr and not from
             ' xAnnualisedPremium. From here on xAnnualisedPremium is 0 for the tax figures.
             If PoltermCtr > dr.Item("PremiumTerm") Then
@@ -257,11 +259,14 @@ Partial Public Class GeneratePresentation
             ' Called once per year, after every field for that year has been assigned above.
             WriteLineInCashFlowEND()
         Loop
+        Finally
+        dr.Close()
         OleDbCon.Close()
         OleDbCon.Dispose()
         OleDbCon = Nothing
         cmdXL.Dispose()
         cmdXL = Nothing
+        End Try
         ' The maturity row is placed one year after the last policy year. xAge is a String, so it
         ' is converted to a number, incremented and stored back as text.
         xAge = xAge + 1.0#
