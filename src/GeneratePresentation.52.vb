@@ -310,6 +310,11 @@ Partial Public Class GeneratePresentation
         ' Placed at (70, 155), the strip ends at x = 687 and y = 373. That leaves a 48-pixel
         ' margin on the right of the 735-pixel page.
         Cover.DrawImage(pc, 70, 155, 617, 218)
+        Cover.Dispose()
+        pc.Dispose()
+        Cmain1.Dispose()
+        ar_Pen.Dispose()
+        ar_Pen2.Dispose()
         PicCover.Image = bmCover
     End Sub
 
@@ -343,6 +348,11 @@ Partial Public Class GeneratePresentation
             gh.DrawImage(img, _RectangleSizeCover, _RectangleCover, GraphicsUnit.Pixel)
         End Using
         Cover.DrawImage(pc, 70, 155, 617, 218)
+        Cover.Dispose()
+        pc.Dispose()
+        Cmain1.Dispose()
+        ar_Pen.Dispose()
+        ar_Pen2.Dispose()
         PicCover.Image = bmCover
     End Sub
 
