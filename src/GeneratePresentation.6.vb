@@ -60,12 +60,12 @@ Partial Public Class GeneratePresentation
                 ' After the first row, a zero or negative cover is never compared, so it cannot
                 ' lower the minimum.
                 If dbrecord4("xnaturalriskcover") > 0 Then
-                    If MinNRC > dbrecord4("xnaturalriskcover") Then MinNRC = dbrecord4("xnaturalriskcover")
+                    If MinNRC <= 0 OrElse MinNRC > dbrecord4("xnaturalriskcover") Then MinNRC = dbrecord4("xnaturalriskcover")
                     If MaxNRC < dbrecord4("xnaturalriskcover") Then MaxNRC = dbrecord4("xnaturalriskcover")
                 End If
 
                 If dbrecord4("xaccidentriskcover") > 0 Then
-                    If MinARC > dbrecord4("xaccidentriskcover") Then MinARC = dbrecord4("xaccidentriskcover")
+                    If MinARC <= 0 OrElse MinARC > dbrecord4("xaccidentriskcover") Then MinARC = dbrecord4("xaccidentriskcover")
                     If Maxarc < dbrecord4("xaccidentriskcover") Then Maxarc = dbrecord4("xaccidentriskcover")
                 End If
             End If
