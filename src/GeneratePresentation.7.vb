@@ -14,6 +14,7 @@ Partial Public Class GeneratePresentation
         Dim vConn As New OleDb.OleDbConnection(m.strConnXLDB)
         If vConn.State = ConnectionState.Closed Then vConn.Open()
         imgCmd = New OleDb.OleDbCommand(IMGstr, vConn)
+        Try
         ' OleDb matches "?" markers by position, so these three parameters must stay in the order
         ' of the WHERE clause.
         imgCmd.Parameters.AddWithValue("?", Convert.ToString(PSRNO1))
@@ -77,7 +78,7 @@ Partial Public Class GeneratePresentation
         CMBMlyORDAcc = CMBMlyORDAcc + dtrCovInfo.Item("AccMlyORDPremium")
         CMBMlyORDTR = CMBMlyORDTR + dtrCovInfo.Item("TRMlyORDPremium")
         CMBMlyORDCIR = CMBMlyORDCIR + dtrCovInfo.Item("CIRMlyORDPremium")
-        CMBMlyORDPWB = CMBMlyORDPWB + dtrCovInfo.Item("CIRPWBMlyORDPremium") + dtrCovInfo.Item("CHLDpwbMLYECSpremium")
+        CMBMlyORDPWB = CMBMlyORDPWB + dtrCovInfo.Item("CIRPWBMlyORDPremium") + dtrCovInfo.Item("CHLDpwbMLYORDpremium")
 
         CMBSinglePrmBase = CMBSinglePrmBase + dtrCovInfo.Item("BaseSinglePremium")
         CMBSinglePrmAcc = CMBSinglePrmAcc + dtrCovInfo.Item("AccSinglePremium")
@@ -94,12 +95,15 @@ Partial Public Class GeneratePresentation
         ' Single premium has no PWB part, so it sums four components.
         CMBTotalSinglePrm = CMBSinglePrmBase + CMBSinglePrmAcc + CMBSinglePrmTR + CMBSinglePrmCIR
 
+        Finally
+        If dtrCovInfo IsNot Nothing Then dtrCovInfo.Close()
         vConn.Close()
         vConn.Dispose()
         vConn = Nothing
 
         imgCmd.Dispose()
         imgCmd = Nothing
+        End Try
 
     End Sub
     Private Sub FillAgeents()
