@@ -118,6 +118,8 @@ Partial Public Class GeneratePresentation
             ' Runs after the connection above is closed, so it cannot rely on that connection.
             UpdatePackageCompoCombosWithZeros()
         Else
+            myconn.Close()
+            myconn.Dispose()
             Dim sqlX As String
             sqlX = "insert into packagecompocombos(xpsrno1, xpsrno2, xcsrno,xplancode,xpolterm, xppt, xmode,"
             ' The single-premium insert has no xpwbprm column, and its total leaves out PWB
@@ -158,6 +160,7 @@ Partial Public Class GeneratePresentation
         Dim mycom As New OleDbCommand(sql, myconn)
         Dim Myrea As OleDbDataReader
         Myrea = mycom.ExecuteReader
+        Try
         ' The result of Read is not tested; with no row in agentprofile, the first Item access
         ' throws.
         Myrea.Read()
@@ -235,7 +238,10 @@ Partial Public Class GeneratePresentation
         If Not IsDBNull(Myrea.Item("ZonalManager")) Then
             m_zonM = Convert.ToString(Myrea.Item("ZonalManager"))
         End If
-        myconn.Close()
+        Finally
+            Myrea.Close()
+            myconn.Close()
+        End Try
     End Sub
 
 End Class
