@@ -15,6 +15,7 @@ Partial Public Class GeneratePresentation
         Dim conn As OleDbConnection = New Data.OleDb.OleDbConnection(m.strConnXLDB)
         If conn.State = ConnectionState.Closed Then conn.Open()
         Dim foundrecordcommand As OleDbCommand = New OleDb.OleDbCommand(returnstring, conn)
+        Try
         ' OleDb matches parameters by position, not by name, so these must be added in the same
         ' order as the ? marks: psrno1, psrno2, csrno.
         foundrecordcommand.Parameters.AddWithValue("@psrno1", ypsrno1)
@@ -137,11 +138,13 @@ Partial Public Class GeneratePresentation
         End If
         GotIRR = FoundRecord.Item("IRR")
 
+        Finally
         conn.Close()
         conn.Dispose()
         conn = Nothing
         foundrecordcommand.Dispose()
         foundrecordcommand = Nothing
+        End Try
     End Sub
 
     ''' <summary>
@@ -191,6 +194,7 @@ Partial Public Class GeneratePresentation
         conn = New Data.OleDb.OleDbConnection(m.strConnXLDB)
         If conn.State = ConnectionState.Closed Then conn.Open()
         foundrecordcommand = New OleDb.OleDbCommand(ScriptsCon, conn)
+        Try
         foundrecordcommand.Parameters.AddWithValue("@csrno", xcsrno)
         foundrecordcommand.Parameters.AddWithValue("@psrno1", xpsr1)
         foundrecordcommand.Parameters.AddWithValue("@psrno2", xpsr2)
@@ -198,11 +202,13 @@ Partial Public Class GeneratePresentation
         foundRecord.Read()
         m.IRRinInputToPresentation = foundRecord.Item("IRR")
         m.PlanCodeinInputToPresentation = foundRecord.Item("PlanCode")
+        Finally
         foundrecordcommand.Dispose()
         foundrecordcommand = Nothing
         conn.Close()
         conn.Dispose()
         conn = Nothing
+        End Try
     End Sub
 
     ''' <summary>
@@ -243,16 +249,19 @@ Partial Public Class GeneratePresentation
         conn = New Data.OleDb.OleDbConnection(m.strConnXLDB)
         If conn.State = ConnectionState.Closed Then conn.Open()
         foundrecordcommand = New OleDb.OleDbCommand(ScriptsCon, conn)
+        Try
         foundrecordcommand.Parameters.AddWithValue("@psrno1", PSRNO1)
         foundrecordcommand.Parameters.AddWithValue("@psrno2", PSRNO2)
         foundrecordcommand.Parameters.AddWithValue("@csrno", CSRNO)
         foundRecord = foundrecordcommand.ExecuteReader
         foundRecord.Read()
         m.PresentationNumberforCOMBO = foundRecord.Item("comboserialnumber")
+        Finally
         conn.Close()
         conn.Dispose()
         conn = Nothing
         foundrecordcommand.Dispose()
         foundrecordcommand = Nothing
+        End Try
     End Sub
 End Class
