@@ -143,6 +143,7 @@ Public Class GeneratePresentation850
         ' startup path, or Save fails.
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/SglPlan.pdf") Then
 
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/SglPlan.pdf")
 
             PdfDoc.Save(Application.StartupPath & "/ECircular/SglPlan.pdf")
@@ -187,7 +188,7 @@ Public Class GeneratePresentation850
     End Sub
 
     Private Sub Allimage1()
-        If countImage = 1 Then
+        If countImage <= 1 Then
         Else
             countImage = countImage - 1
         End If
