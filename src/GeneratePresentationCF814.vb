@@ -77,6 +77,7 @@ Public Class GeneratePresentationCF814
         ' The ECircular folder under the startup path must already exist, because nothing here
         ' creates it. Delete throws if another process holds the file.
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/CF814.pdf") Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/CF814.pdf")
             doc.Save(System.Windows.Forms.Application.StartupPath & "/ECircular/CF814.pdf")
         Else

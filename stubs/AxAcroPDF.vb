@@ -23,6 +23,11 @@ Namespace Global.AxAcroPDFLib
             End Set
         End Property
 
+        ''' <summary>Opens the named file in the viewer, as setting src does.</summary>
+        Public Sub LoadFile(ByVal name As String)
+            src = name
+        End Sub
+
         ''' <summary>Designer state of the ActiveX control; kept but not used.</summary>
         Public Property OcxState As AxHost.State
 
