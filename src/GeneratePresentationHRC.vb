@@ -92,6 +92,7 @@ Public Class GeneratePresentationHRC
         ' The output always goes to one fixed path, so each rebuild replaces the previous PDF. The
         ' ECircular folder is not created here and must already exist.
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/HRC.pdf") = True Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/HRC.pdf")
             document.Save(Application.StartupPath & "/ECircular/HRC.pdf")
         Else
@@ -156,7 +157,7 @@ Public Class GeneratePresentationHRC
 
     Private Sub Allimage1()
         ' Stops at 1 so Previous does not step below the first picture.
-        If countImage = 1 Then
+        If countImage <= 1 Then
         Else
             countImage = countImage - 1
         End If
