@@ -92,6 +92,7 @@ Public Class GeneratePresentationMBP820
         ' The file goes to a fixed path, so every rebuild replaces the last one. Both branches
         ' save, and the ECircular folder must already exist.
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/MBP820.pdf") = True Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/MBP820.pdf")
             OutputFile.Save(Application.StartupPath & "/ECircular/MBP820.pdf")
         Else
@@ -140,11 +141,11 @@ Public Class GeneratePresentationMBP820
         addPDFDoc()
     End Sub
     ''' <summary>
-    ''' Steps back one picture. It only stops when the index is exactly 1, and a value outside 1..47
+    ''' Steps back one picture. It stops when the index is 1 or below, and a value outside 1..47
     ''' matches no branch, so setPic keeps its image.
     ''' </summary>
     Private Sub Allimage1()
-        If (countImage = 1) Then
+        If (countImage <= 1) Then
 
         Else
             Me.countImage = Me.countImage - 1
