@@ -90,6 +90,7 @@ Public Class GeneratePresentationMBP821
         ' Every rebuild writes to the same file, which the viewer then reloads. The ECircular
         ' folder must already exist, since nothing here creates it.
         If IO.File.Exists(Application.StartupPath & "/ECircular/MBP821.pdf") Then
+            AxAcroPDF1.LoadFile("none")
             IO.File.Delete(Application.StartupPath & "/ECircular/MBP821.pdf")
             doc.Save(Application.StartupPath & "/ECircular/MBP821.pdf")
         Else
@@ -146,7 +147,7 @@ Public Class GeneratePresentationMBP821
     ''' to the one in Allimage2.
     ''' </summary>
     Private Sub Allimage1()
-        If countImage <> 1 Then countImage -= 1
+        If countImage > 1 Then countImage -= 1 Else countImage = 1
         If countImage = 1 Then
             setPic.Image = images.PicChil1.Image
         ElseIf countImage = 2 Then
