@@ -128,28 +128,32 @@ Public Class GeneratePresentationNew
 
         ' The name is drawn first in light gray and then 3 px up and left in dark red, giving a
         ' shadow. Drawing them in the other order would hide the red text.
-        g.DrawString(NewPlanName.Text, New Font("Arial", 17, FontStyle.Bold), Brushes.LightGray, New PointF(230, 450))
-        g.DrawString(NewPlanName.Text, New Font("Arial", 17, FontStyle.Bold), Brushes.DarkRed, New PointF(227, 447))
+        DrawArialText(g, NewPlanName.Text, 17, FontStyle.Bold, Brushes.LightGray, New PointF(230, 450))
+        DrawArialText(g, NewPlanName.Text, 17, FontStyle.Bold, Brushes.DarkRed, New PointF(227, 447))
 
-        g.DrawString(Namelbl.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(250, 620))
+        DrawArialText(g, Namelbl.Text, 12, FontStyle.Bold, Brushes.Black, New PointF(250, 620))
 
         Common.saveFileName = Namelbl.Text
         g.DrawImage(logos.Image, 18, 820, 130, 75)
-        g.DrawString("PREPARED BY :", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(290, 805))
+        DrawArialText(g, "PREPARED BY :", 10, FontStyle.Bold, Brushes.Black, New PointF(290, 805))
 
 
 
-        g.DrawString(AName, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(150, 820))
-        g.DrawString(ARelation, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, New PointF(150, 835))
-        g.DrawString(AAdd, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, New PointF(150, 855))
-        g.DrawString(AMob, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, New PointF(150, 870))
+        DrawArialText(g, AName, 9, FontStyle.Bold, Brushes.Black, New PointF(150, 820))
+        DrawArialText(g, ARelation, 7, FontStyle.Bold, Brushes.Black, New PointF(150, 835))
+        DrawArialText(g, AAdd, 7, FontStyle.Regular, Brushes.Black, New PointF(150, 855))
+        DrawArialText(g, AMob, 7, FontStyle.Regular, Brushes.Black, New PointF(150, 870))
 
-        g.DrawString(AMail, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, New PointF(150, 885))
+        DrawArialText(g, AMail, 7, FontStyle.Regular, Brushes.Black, New PointF(150, 885))
+        g.Dispose()
+        borderPen.Dispose()
+        SOLIDPEN.Dispose()
 
         ' This JPEG is overwritten on every run.
         bmp.Save(Application.StartupPath + "\" + "ImageName.jpg", Imaging.ImageFormat.Jpeg)
         PicPDF.Image = bmp
         If IO.File.Exists(Application.StartupPath & "/ECircular/mixplans.pdf") = True Then
+            AxAcroPDF1.LoadFile("none")
             IO.File.Delete(Application.StartupPath & "/ECircular/mixplans.pdf")
             Pdfpages.NewSelfMixPlans.Save(Application.StartupPath & "/ECircular/mixplans.pdf")
         Else
@@ -259,6 +263,12 @@ Public Class GeneratePresentationNew
     Private Sub btnCompose_Click(sender As System.Object, e As System.EventArgs) Handles btnCompose.Click
         m.Name = Namelbl.Text
         Pdfpages.NewMultiPlans()
+    End Sub
+
+    Private Sub DrawArialText(ByVal g As Graphics, ByVal s As String, ByVal size As Single, ByVal style As FontStyle, ByVal brush As Brush, ByVal pt As PointF)
+        Using f As New Font("Arial", size, style)
+            g.DrawString(s, f, brush, pt)
+        End Using
     End Sub
 
     Private Sub logos_Click(sender As Object, e As EventArgs) Handles logos.Click
