@@ -279,6 +279,7 @@ Public Class GeneratePresentationSinglePlan
         ' Every rebuild replaces the same file under the startup folder. The ECircular folder must
         ' already exist for Save to succeed.
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/SglPlan.pdf") Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/SglPlan.pdf")
             pdfDoc.Save(Application.StartupPath & "/ECircular/SglPlan.pdf")
         Else
@@ -324,7 +325,7 @@ Public Class GeneratePresentationSinglePlan
     ''' back, 20-34 endowment, 35-47 mixed.
     ''' </summary>
     Private Sub Allimage1()
-        If countImage = 1 Then
+        If countImage <= 1 Then
         Else
             countImage = countImage - 1
         End If
