@@ -205,7 +205,7 @@ Public Class HigherRiskCover
 
         ' The Yly and Hly totals read rows 0 and 1, so they assume exactly one base row followed
         ' by the 822 row.
-        DVPlan.Rows.Add("Total", "", "", "", "", "", FirstSumAssurd + SecoundSumAssurd, "", DAB(5), "", "", "", "", "", DVPlan(14, 0).Value + DVPlan(14, 1).Value, DVPlan(15, 0).Value + DVPlan(15, 1).Value, "0", "0", "0", FSAT + SST, "", "", "", "", "")
+        DVPlan.Rows.Add("Total", "", "", "", "", "", FirstSumAssurd + SecoundSumAssurd, "", DAB(5), "", "", "", "", "", DVPlan(14, 0).Value + DVPlan(14, 1).Value, DVPlan(15, 0).Value + DVPlan(15, 1).Value, "0", "0", "0", Val(FSAT) + Val(SST), "", "", "", "", "")
         ' Count - 2 leaves out the Total row, which is always last because users cannot add rows.
         For i = 0 To DVPlan.Rows.Count - 2 Step 1
             DVPlan.Rows(i).DefaultCellStyle.BackColor = Color.LightSteelBlue
