@@ -68,11 +68,11 @@ Public Class ImportExel
     ''' <summary>
     ''' Keeps only the digits and returns them as a number: "Rs 12,500.50" gives 1250050,
     ''' "012345678" gives 12345678, and text with no digits gives 0. Val yields a Double, so more
-    ''' than 2,147,483,647 overflows the Integer.
+    ''' than 9,223,372,036,854,775,807 overflows the Long.
     ''' </summary>
     Private Function NumVal(ByVal a As String)
         Dim w As String
-        Dim num As Integer
+        Dim num As Long
         w = New Text.RegularExpressions.Regex("\D").Replace(a, String.Empty)
 
         If w = "" Then
@@ -215,7 +215,7 @@ Public Class ImportExel
                     pno = NumVal(CPN) 'plan number
                     tterm = NumVal(CPT)
                     tppt = NumVal(CPPT)
-                    sa = NumVal(CSA)  'sum assured
+                    sa = Val(New Text.RegularExpressions.Regex("[^\d.]").Replace(CSA, String.Empty).Trim("."c))  'sum assured
                     xmode = CMode
                     xdoc = CDOC
                     xfup = CFUP
@@ -242,9 +242,9 @@ Public Class ImportExel
                     Dim matdo As String = "00/00/0000"
                     ' Assumes dd/mm/yyyy with two-digit day and month: "15/06/2010" with term "20"
                     ' gives year 2030 and maturity "15/06/2030". The empty-cell default
-                    ' "00/00/0000" still goes through here: with term 20 it gives "00/00/20". Val
+                    ' "00/00/0000" keeps the maturity "00/00/0000". Val
                     ' reads only leading digits, so "20 yrs" counts as 20.
-                    If CDOC = "" Or CDOC = "0" Then
+                    If CDOC = "" Or CDOC = "0" Or CDOC = "00/00/0000" Then
                     Else
                         YEar = Val(Mid(CDOC, 7, 4)) + Val(CPT)
                         matdo = Mid(CDOC, 1, 2) & "/" & (Mid(CDOC, 4, 2)) & "/" & YEar
@@ -263,8 +263,8 @@ Public Class ImportExel
                         ' codes share the rest of the code.
                         PolCode = Replace(CustomersCode, "CU", "PC")
                         ' The two inserts use separate connections with no transaction. If the
-                        ' policy insert fails, the customer row stays and the error goes to the
-                        ' handler, if one is set.
+                        ' policy insert fails, the customer row is removed again and the error
+                        ' goes to the handler, if one is set.
                         BuildNewCusMaster(CustomersCode, PolCode, c, add1, add2, add3)
                         ' The raw CPre is passed, not the digit-only pre, and it fills both
                         ' Premium and PremiumTax.
@@ -277,11 +277,15 @@ Public Class ImportExel
                 End If
             End If
         Next
-' Reached both when the loop ends and on any error after a handler is set, so "Process Completed"
-' does not mean every row was imported.
+' Reached both when the loop ends and on any error after a handler is set; an error is reported
+' in place of "Process Completed".
 L0:
         PB01.Visible = False
-        MsgBox("Process Completed", MsgBoxStyle.Information, u.strCompany)
+        If Err.Number <> 0 Then
+            MsgBox("Row " & (i + 1) & ": " & Err.Description, MsgBoxStyle.Critical, u.strCompany)
+        Else
+            MsgBox("Process Completed", MsgBoxStyle.Information, u.strCompany)
+        End If
     End Sub
     Private Sub BuildNewCusMaster(ByVal CusCode As String, ByVal PolCode As String, ByVal CusName As String, ByVal Add1 As String, ByVal Add2 As String, ByVal Add3 As String)
         Dim strSQL As String
@@ -299,13 +303,15 @@ L0:
         OleDbCOMM.Parameters.AddWithValue("@CusCode", CusCode & "")
         OleDbCOMM.Parameters.AddWithValue("@PolCode", PolCode & "")
         OleDbCOMM.Parameters.AddWithValue("@CusName", CusName & "")
-        OleDbCOMM.ExecuteNonQuery()
-
-        OleDbCOMM.Dispose()
-        OleDbCOMM = Nothing
-        OleDbConn.Close()
-        OleDbConn.Dispose()
-        OleDbConn = Nothing
+        Try
+            OleDbCOMM.ExecuteNonQuery()
+        Finally
+            OleDbCOMM.Dispose()
+            OleDbCOMM = Nothing
+            OleDbConn.Close()
+            OleDbConn.Dispose()
+            OleDbConn = Nothing
+        End Try
     End Sub
     Private Sub BuildNewPolMaster(ByVal polNo As String, ByVal PolCode As String, ByVal CusCode As String, ByVal CusName As String, ByVal DOC As String, ByVal DOB As String, ByVal MatDate As String, ByVal FUP As String, ByVal PlanNo As String, ByVal SA As String, ByVal NTerm As String, ByVal NPPT As String, ByVal Mode As String, ByVal Premium As String, ByVal Agent As String, ByVal AcTerm As String, ByRef Statuss As String)
         Dim strSQL As String
@@ -356,13 +362,27 @@ L0:
         OleDbCOMM.Parameters.AddWithValue("@StatusCode", Statuss & "")
         OleDbCOMM.Parameters.AddWithValue("@AgencyCode", Agent & "")
         OleDbCOMM.Parameters.AddWithValue("@AccTerm", AcTerm & "")
-        OleDbCOMM.ExecuteNonQuery()
-
-        OleDbCOMM.Dispose()
-        OleDbCOMM = Nothing
-        OleDbConn.Close()
-        OleDbConn.Dispose()
-        OleDbConn = Nothing
+        Try
+            OleDbCOMM.ExecuteNonQuery()
+        Catch
+            RemoveNewCusMaster(CusCode)
+            Throw
+        Finally
+            OleDbCOMM.Dispose()
+            OleDbCOMM = Nothing
+            OleDbConn.Close()
+            OleDbConn.Dispose()
+            OleDbConn = Nothing
+        End Try
+    End Sub
+    Private Sub RemoveNewCusMaster(ByVal CusCode As String)
+        Using OleDbConn As New OleDb.OleDbConnection(strConnAgent)
+            OleDbConn.Open()
+            Using OleDbCOMM As New OleDb.OleDbCommand("delete from NewCustomarMaster where CusCode=?", OleDbConn)
+                OleDbCOMM.Parameters.AddWithValue("@CusCode", CusCode & "")
+                OleDbCOMM.ExecuteNonQuery()
+            End Using
+        End Using
     End Sub
 
 
