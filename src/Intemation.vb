@@ -62,11 +62,11 @@ Partial Public Class Intemation
         DataGridView7.Visible = False
         PremiumDue()
         Dim strdatefrom As String
-        ' Relies on today's date rendering as a two-digit day followed by "/MM/yyyy". For example,
-        ' "15/03/2024" becomes "01/03/2024", the first of the current month.
-        strdatefrom = "01" & Mid(Today, 3, 8)
+        ' The first and last of the current month, rendered in the machine's short date format,
+        ' which the pickers parse. For example, 15 March 2024 gives 1 March to 31 March 2024.
+        strdatefrom = CStr(New Date(Today.Year, Today.Month, 1))
         DateFrom.Text = strdatefrom
-        DateTo.Text = ChekMonthEnd(Today)
+        DateTo.Text = CStr(New Date(Today.Year, Today.Month, Date.DaysInMonth(Today.Year, Today.Month)))
 
         Label46.Text = "Premium Due"
         ' When no mode is selected, the method stops before any query is run.
@@ -105,13 +105,12 @@ Partial Public Class Intemation
             numberofrecord = CInt(reader.Item(0))
         End While
         cn1.Close() : cn1.Dispose() : cn1 = Nothing
-        ' On this early exit the grid still holds the rows from the previous run, because the
-        ' clear comes later.
+        ' The grid is cleared before this early exit so rows from the previous run are not shown.
+        DataGridView1.Rows.Clear()
         If numberofrecord = 0 Then
             MsgBox("Record Not Found..", MsgBoxStyle.Critical, u.strCompany)
             Exit Sub
         End If
-        DataGridView1.Rows.Clear()
         Dim cn2 As DataTable = New DataTable
         CusDetail(cn2)
 
@@ -134,6 +133,7 @@ Partial Public Class Intemation
         strSql = "Select * from  NewPolicyMaster where " & strMode & " AgencyCode=? order by mid(FUP,7,4)&mid(FUP,4,2)&mid(FUP,1,2) asc"
         Dim cn4 As OleDbConnection
         cn4 = New OleDbConnection(u.strConnAgent)
+        Try
         If cn4.State = ConnectionState.Closed Then cn4.Open()
         Dim cmd4 As OleDbCommand = New OleDbCommand(strSql, cn4)
         cmd4.Parameters.AddWithValue("@AgencyCode", GDComboAgencyCode.Text)
@@ -200,7 +200,9 @@ cont:
 
         total = 0
         totcommi = 0
+        Finally
         cn4.Close()
+        End Try
     End Sub
 
 
