@@ -595,6 +595,12 @@ Public Class LFC
         If Now.Year Mod 4 = 0 Then
             calDays(1) = 29
         End If
+        If CombodocMM.Text.Length < 2 Then
+            CombodocMM.Text = "0" & CombodocMM.Text
+        End If
+        If CombodocDD.Text.Length < 2 Then
+            CombodocDD.Text = "0" & CombodocDD.Text
+        End If
         Dim RateOfInterest As Double = 0
         If CombodocYYYY.Text & CombodocMM.Text & CombodocDD.Text >= "19720915" Then
             If Not (CombodocYYYY.Text & CombodocMM.Text & CombodocDD.Text > "19720914" _
@@ -1481,10 +1487,17 @@ L0:
 
             ComboMode.Text = drd("Mode")
             txtPremium.Text = drd("Premium")
-            ' The rate is fixed at 9.5 here whatever the commencement date, and Button1 passes
-            ' this text on as it is. calLateFeeWithin6Months recomputes it from the D.O.C. combos
-            ' when btnCal runs.
-            txtIntRate.Text = "9.5"
+            ' The rate follows the commencement-date band, and Button1 passes this text on as
+            ' it is. calLateFeeWithin6Months recomputes it from the D.O.C. combos when btnCal
+            ' runs.
+            If CombodocYYYY.Text & CombodocMM.Text & CombodocDD.Text < "19720915" Then
+                intrate = 6
+            ElseIf CombodocYYYY.Text & CombodocMM.Text & CombodocDD.Text <= "19861231" Then
+                intrate = 7.5
+            Else
+                intrate = 9.5
+            End If
+            txtIntRate.Text = intrate
 
         Loop
 
