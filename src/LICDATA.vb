@@ -91,8 +91,9 @@ Public Class LICDATA
         Me.TextBox1.Text = txfile
         Try
             If Me.TextBox1.Text <> "" Then
-                Dim myFile As System.IO.StreamReader = New System.IO.StreamReader(txfile)
+                Using myFile As System.IO.StreamReader = New System.IO.StreamReader(txfile)
                 If System.IO.File.Exists(txfile) Then
+                    xCount = System.IO.File.ReadAllLines(txfile).Length
                     While (myFile.Peek <> -1)
                         Dim seriline As String
                         seriline = myFile.ReadLine
@@ -103,8 +104,8 @@ Public Class LICDATA
                         linelen = seriline.Length
                         loopcnt = 0
                         flag = False
+                        Dim MyConn1 As OleDb.OleDbConnection = New OleDb.OleDbConnection(strConnAgent)
                         Try
-                            Dim MyConn1 As OleDb.OleDbConnection = New OleDb.OleDbConnection(strConnAgent)
                             Dim CSQL1 As String = "Select PMCustomerCode from policymaster where PMPolicyNumber='" & Mid(seriline, 6, 9) & "'"
                             Dim cDeleSQL As String = "delete from policymaster where PMPolicyNumber='" & Mid(seriline, 6, 9) & "'"
                             Dim cRecord As OleDb.OleDbDataReader
@@ -123,7 +124,9 @@ Public Class LICDATA
                             End While
                             MyConn1.Close()
                         Catch ex As Exception
-
+                            MyConn1.Close()
+                            MsgBox(ex.Message)
+                            Continue While
                         End Try
 
                         While loopcnt < 25
@@ -200,7 +203,11 @@ Public Class LICDATA
                         Try
                             CMDGen.ExecuteNonQuery()
                         Catch ex As Exception
-
+                            con.Close()
+                            con.Dispose()
+                            CMDGen.Dispose()
+                            MsgBox(ex.Message)
+                            Continue While
                         End Try
                         con.Close()
                         con.Dispose()
@@ -273,7 +280,7 @@ Public Class LICDATA
                         strsql2 = strsql2 & lcpremiumdue & "','" & lcpremiumdue & "','" & lcpremiumdue & "','" & lcpremiumdue & "','"
                         strsql2 = strsql2 & lcpremiumdue & "','" & lcpremiumdue & "','" & lcpremiumdue & "')"
 
-                        Dim lcmodalpremium As Double = Val(Mid(seriline, 60, 10) / 100)
+                        Dim lcmodalpremium As Double = Val(Mid(seriline, 60, 10)) / 100
                         Dim policyValues As Object() = New Object() { _
                             Trim(lccustcode.ToString), lcname, lcpcode, _
                             Mid(seriline, 6, 9), Mid(seriline, 35, 2), Mid(seriline, 37, 2), _
@@ -293,15 +300,18 @@ Public Class LICDATA
                             CMDGen1.ExecuteNonQuery()
 
                         Catch ex As Exception
-
+                            con1.Close()
+                            con1.Dispose()
+                            MsgBox(ex.Message)
+                            Continue While
                         End Try
-                        ProgressBar1.Maximum = xcnt
+                        ProgressBar1.Maximum = xCount
                         ProgressBar1.Minimum = 0
                         ProgressBar1.Value = 0
                         con1.Close()
                         con1.Dispose()
                         If ProgressBar1.Value <= xcnt Then
-                            ProgressBar1.Value = xcnt
+                            ProgressBar1.Value = xcnt + 1
                         Else
                             ProgressBar1.Value = ProgressBar1.Value + 1
                         End If
@@ -313,12 +323,13 @@ Public Class LICDATA
 
                     End While
                 End If
+                End Using
                 MsgBox("Total No Of Records in Policy Master And Customer Master is " & xcnt)
-                If MsgBox("Building Family Master", MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) > 0 Then
+                If MsgBox("Building Family Master", MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical) = MsgBoxResult.Ok Then
                     Dim ConAdd As OleDb.OleDbConnection = New OleDb.OleDbConnection(strConnAgent)
                     Dim strsql2 As String
                     strsql2 = "insert into Familymaster( FamilyMF, FamilyNameTitle, FamilyMU, FamilyName, FamilyAdd01, FamilyStreetCol, FamilyCity, FamilyPinCode, FamilyMobileNumber, FamilyLandLineNumber, FamilyEmailId, FamilyFaxNumber) "
-                    strsql2 = strsql2 & " Select  CustomerMF, CustomerNameTitle, CustomerMU, CustomerName, CustomerAdd01, CustomerStreetCol, CustomerCity, CustomerPinCode, CustomerMobileNumber, CustomerLandLineNumber, CustomerEmailId,CustomerCode from CustomerMaster"
+                    strsql2 = strsql2 & " Select  CustomerMF, CustomerNameTitle, CustomerMU, CustomerName, CustomerAdd01, CustomerStreetCol, CustomerCity, CustomerPinCode, CustomerMobileNumber, CustomerLandLineNumber, CustomerEmailId,CustomerCode from CustomerMaster where CustomerFamilyCode='0'"
                     ConAdd.Open()
                     Dim CMDAdd As New OleDb.OleDbCommand(strsql2, ConAdd)
                     CMDAdd.ExecuteNonQuery()
@@ -337,7 +348,7 @@ Public Class LICDATA
                 Me.Hide()
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -466,14 +466,15 @@ Public Class ReportsMastersTests
         System.IO.File.WriteAllText(text, line.ToString() & vbCrLf)
 
         Dim f = Shown(New LICDATA())
-        ' The file dialog is given the file, the message boxes after it are answered.
+        ' The file dialog is given the file, the message boxes after it are answered OK.
         Dim messages As New List(Of String)
         Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
         AddHandler answer.Tick,
             Sub()
                 For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
                     If box.GetType().Name = "DialogForm" Then f.OpenFileDialog1.FileName = text Else messages.Add(MessageBoxGuardAttribute.TextOf(box))
-                    box.Close()
+                    Dim ok = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
+                    If ok IsNot Nothing AndAlso box.GetType().Name <> "DialogForm" Then ok.PerformClick() Else box.Close()
                 Next
             End Sub
         answer.Start()
