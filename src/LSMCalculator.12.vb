@@ -183,7 +183,8 @@ Partial Public Class LSMCalculator
                     End If
                 End If
             Else
-
+                SV = 0
+                LV = 0
             End If
 
 
