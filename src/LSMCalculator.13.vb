@@ -314,6 +314,9 @@ NextBonusNotFoundYet:
                     End If
 
                 End If
+            Else
+                SV = 0
+                LV = 0
             End If
 
         End If
