@@ -99,15 +99,15 @@ Partial Public Class LSMCalculator
             If PolYear >= 1 Then
 
 
+                FindCurrentBonusRate(168, xPolTerm, xPolTerm)
                 If PolMonth < xPolTerm Then
 
-                    If VestedBonus = 0 Then VestedBonus = (xSA * BonuscurrentRate * (xPolTerm - PolMonth)) / 1000
+                    If VestedBonus = 0 AndAlso DurationInYrs >= 1 Then VestedBonus = (xSA * BonuscurrentRate * (xPolTerm - PolMonth)) / 1000
 
                 End If
 
                 '---add the current bonus---
 
-                FindCurrentBonusRate(168, xPolTerm, xPolTerm)
                 SAsurrend = ((xSA * BonuscurrentRate * PolMonth) / 1000)
 
                 FindFAB(xSA, xPolTerm)
