@@ -73,7 +73,7 @@ Partial Public Class LSMCalculator
 
 
             Else
-                AMR = Fix(xModalprm * Fix((FUPmm - (DOCmm / ModeFactor))))
+                AMR = Fix(xModalprm * Fix((FUPmm - DOCmm) / ModeFactor))
 
                 '============ CALCULATING POLICY DURATION =================
                 TodayMM = Fix(Val(Mid(txttoday.Text, 4, 2)) + (Val(Mid(txttoday.Text, 7, 4)) * 12))
@@ -82,7 +82,7 @@ Partial Public Class LSMCalculator
                 ' If today's day is before the DOC day, the current month is not yet complete.
                 If Val(Mid(txttoday.Text, 1, 2)) < Val(Mid(xDOC, 1, 2)) Then DURATIONmm = DURATIONmm - 1
                 DurationInMonths = DURATIONmm Mod 12
-                DurationInYrs = DURATIONmm - (DURATIONmm Mod 1.0)
+                DurationInYrs = Fix(DURATIONmm / 12)
 
                 If DurationInYrs >= 3 Then
                     BonusDue = 0
