@@ -149,6 +149,8 @@ Partial Public Class LSMCalculator
                 End If
 
             Else
+                SV = 0
+                LV = 0
             End If
         End If
 
