@@ -65,27 +65,31 @@ Partial Public Class LSMCalculator
 
     Private Sub LoadFamilyCombo()
         Dim cnn1 As New OleDbConnection(u.strConnAgent)
-        Dim cmd1 As OleDbCommand
-        Dim dataread1 As OleDbDataReader
-        If cnn1.State = ConnectionState.Closed Then
-            cnn1.Open()
-        End If
+        Dim cmd1 As OleDbCommand = Nothing
+        Dim dataread1 As OleDbDataReader = Nothing
+        Try
+            If cnn1.State = ConnectionState.Closed Then
+                cnn1.Open()
+            End If
 
-        cmd1 = New OleDbCommand("select * from FamilyMaster order by FamilyName", cnn1)
-        dataread1 = cmd1.ExecuteReader
-        Dim line1 As String
-        While dataread1.Read
-            ' FamilyCode is padded to 10 characters so the name, street and city start in the same
-            ' column for every item.
-            line1 = dataread1.Item("FamilyCode").ToString + Space(10 - Len(dataread1.Item("FamilyCode").ToString)) + dataread1.Item("FamilyName") + Space(3) + dataread1.Item("FamilyStreetCol") & Space(3) & dataread1.Item("FamilyCity")
-            ComboFamily.Items.Add(line1)
-        End While
-        cmd1.Dispose()
-        cmd1 = Nothing
+            cmd1 = New OleDbCommand("select * from FamilyMaster order by FamilyName", cnn1)
+            dataread1 = cmd1.ExecuteReader
+            Dim line1 As String
+            While dataread1.Read
+                ' FamilyCode is padded to 10 characters so the name, street and city start in the same
+                ' column for every item.
+                line1 = dataread1.Item("FamilyCode").ToString + Space(10 - Len(dataread1.Item("FamilyCode").ToString)) + dataread1.Item("FamilyName") + Space(3) + dataread1.Item("FamilyStreetCol") & Space(3) & dataread1.Item("FamilyCity")
+                ComboFamily.Items.Add(line1)
+            End While
+        Finally
+            If dataread1 IsNot Nothing Then dataread1.Close()
+            If cmd1 IsNot Nothing Then cmd1.Dispose()
+            cmd1 = Nothing
 
-        cnn1.Close()
-        cnn1.Dispose()
-        cnn1 = Nothing
+            cnn1.Close()
+            cnn1.Dispose()
+            cnn1 = Nothing
+        End Try
 
     End Sub
 
