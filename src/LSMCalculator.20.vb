@@ -158,6 +158,7 @@ Partial Public Class LSMCalculator
                     End If
 
 
+                    mduration = 0
                     If xPolTerm = 12 Then
                         mduration = 2
                     ElseIf xPolTerm = 16 Then
@@ -183,6 +184,11 @@ Partial Public Class LSMCalculator
                         x = x + (LA179_12 * xSA / 1000)
                     End If
                 End If
+            Else
+                VestedBonusE = 0
+                VestedBonus = 0
+                SV = 0
+                LV = 0
             End If
 
 
