@@ -22,7 +22,7 @@ Partial Public Class LSMCalculator
         Dim xSA, ixi, xDA As Double
         xSA = Val(txtSA.Text)
         Dim sInterestRate As Double
-        sInterestRate = InputBox("Please enter projected Additional Interest of Bima Account I in the range of 1 to 4.")
+        sInterestRate = Val(InputBox("Please enter projected Additional Interest of Bima Account I in the range of 1 to 4."))
         ' Only the whole numbers 1 to 4 pass; anything else, 2.5 included, shows the message and
         ' leaves without saving.
         If sInterestRate <> 1 And sInterestRate <> 2 And sInterestRate <> 3 And sInterestRate <> 4 Then
@@ -49,6 +49,7 @@ Partial Public Class LSMCalculator
         Dim cn As New OleDb.OleDbConnection(u.strConnXLDB)
         If cn.State = ConnectionState.Open Then cn.Close()
         cn.Open()
+        Try
         Dim mm, effmm As Integer
         ' FUP is read as "MM/YYYY" and DOC as "DD/MM/YYYY". FUP "03/2015" minus DOC "15/04/2010"
         ' gives 24183 - 24124 = 59 months.
@@ -56,7 +57,7 @@ Partial Public Class LSMCalculator
         effmm = Val(Mid((xdoc), 7, 4)) * 12 + Val(Mid((xdoc), 4, 2))
         mm = mm - effmm
         Dim effage As Integer
-        effage = Int(mm - (mm Mod 1))
+        effage = Int((mm - (mm Mod 12)) / 12)
         ' A span under one, or above xPolTerm, leaves before anything is saved.
         If effage < 1 Or effage > xPolTerm Then Exit Sub
         Do While xYear < effage
@@ -89,9 +90,10 @@ Partial Public Class LSMCalculator
             ' Rounded every year, so the rounding carries into later years.
             xGAP = Math.Round((GLPFiBAP + xPrevGAP) * xint)
             xPrevGAP = xGAP
+            rdr.Close()
             cmd.Dispose()
         Loop
-        ' xPrevGAP is not reset, so the next loop starts from the fund reached here.
+        ' xPrevGAP is reset before the next loop, so it starts from an empty fund.
         xDA = xGAP
         Dim SViBAP As Double
         ' 60% of the fund, with anything under 1000 taken as none. A fund of 5000 gives 3000.
@@ -101,6 +103,7 @@ Partial Public Class LSMCalculator
         End If
         Dim ccc As Integer
         ccc = 0
+        xPrevGAP = 0
         ' Runs the full term; the last fund becomes the maturity value.
         Do While ccc < xCurrentPolicyyear
             ccc = ccc + 1
@@ -126,6 +129,7 @@ Partial Public Class LSMCalculator
             xint = ixi + 1.06
             xGAP = Math.Round((GLPFiBAP + xPrevGAP) * xint)
             xPrevGAP = xGAP
+            rdr.Close()
             cmd.Dispose()
         Loop
         Dim xMV As Double
@@ -134,8 +138,10 @@ Partial Public Class LSMCalculator
         ' vested bonus and paid-up value are 0.
         DoUpdatePolmasWithvalues(xpol, 0, 0, xDA, SViBAP, xMV)
         ShowData(xpol)
+        Finally
         cn.Close()
         cn.Dispose()
+        End Try
     End Sub
 
     Private Sub docalculations808(ByVal xpol As String, ByVal xModalprm As Double, ByVal xPolTerm As Integer, ByVal xPPT As Integer, ByVal xmode As String, ByVal xdoc As String)
@@ -152,7 +158,7 @@ Partial Public Class LSMCalculator
         xEntryAge = EntryAge805
         Dim xSinglePrem, xAPrem, xDA, xEPrem, xTermBenefit As Double
         Dim xLoyalty As Double
-        xLoyalty = InputBox("Please enter projected Loyalty Addition of Jeevan Vridhi in the range  of 1 to 3.")
+        xLoyalty = Val(InputBox("Please enter projected Loyalty Addition of Jeevan Vridhi in the range  of 1 to 3."))
         ' Only the whole numbers 1 to 3 pass.
         If xLoyalty <> 1 And xLoyalty <> 2 And xLoyalty <> 3 Then
             MsgBox("Loyalty Addition is high:" + xpol + ".", MsgBoxStyle.Information, u.strCompany)
@@ -209,7 +215,7 @@ Partial Public Class LSMCalculator
         xEntryAge = EntryAge805
         Dim xSinglePrem, xAPrem, xDA, xEPrem, xTermBenefit As Double
         Dim xLoyalty As Double
-        xLoyalty = InputBox("Please enter projected Loyalty Addition of Jeevan Vaibhav in the range  of 1 to 3.")
+        xLoyalty = Val(InputBox("Please enter projected Loyalty Addition of Jeevan Vaibhav in the range  of 1 to 3."))
         If xLoyalty <> 1 And xLoyalty <> 2 And xLoyalty <> 3 Then
             MsgBox("Loyalty Addition is high:" + xpol + ".", MsgBoxStyle.Information, u.strCompany)
             Exit Sub
