@@ -115,9 +115,9 @@ Partial Public Class LSMCalculator
                                         FUPYYYY = Mid(txtFUP.Text, 4, 4)
                                         If FUPMM <> "" Then
                                             If FUPMM.Length < 2 Then FUPMM = "0" & FUPMM
-                                            ' Month 0 passes this range check, unlike the month of
-                                            ' commencement.
-                                            If Val(FUPMM) < 0 Or Val(FUPMM) > 12 Then
+                                            ' Month 0 passes this range check only for mode S, unlike
+                                            ' the month of commencement.
+                                            If Val(FUPMM) < 0 Or (Val(FUPMM) = 0 And ComboMode.Text <> "S") Or Val(FUPMM) > 12 Then
                                                 MsgBox("FUP- MM incorrect", MsgBoxStyle.Information, strCompany)
                                                 txtFUP.Focus()
                                             ElseIf IsNumeric(FUPMM) = False Then
@@ -426,7 +426,7 @@ Partial Public Class LSMCalculator
         WPBcommand = New OleDbCommand(WPBquery, WPBconn)
         WPBcommand.Parameters.AddWithValue("plan", CStr(xPlan))
         WPBcommand.Parameters.AddWithValue("minpolterm", Val(xpolterm))
-        WPBcommand.Parameters.AddWithValue("maxpolterm", Val(xppt))
+        WPBcommand.Parameters.AddWithValue("maxpolterm", Val(xpolterm))
         WPBreader = WPBcommand.ExecuteReader
         ' Only the first matching row is used.
         WPBreader.Read()
