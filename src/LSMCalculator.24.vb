@@ -98,7 +98,13 @@ Partial Public Class LSMCalculator
         Else
             SVrate = DTR1.Item("svvalue")
         End If
+        DTR1.Close()
+        DTR1 = Nothing
+        cmdGetProductCommand.Dispose()
+        cmdGetProductCommand = Nothing
         conCardexXLDB.Close()
+        conCardexXLDB.Dispose()
+        conCardexXLDB = Nothing
     End Sub
 #End Region
 #Region "FindSVrateWL"
@@ -205,6 +211,7 @@ Partial Public Class LSMCalculator
     Private Function getentryage113(ByVal docDD113, ByVal docMM113, ByVal docYYYY113, ByVal DOBdd113, ByVal DOBmm113, ByVal DOByyyy113)
         If docDD113 < DOBdd113 Then
             docDD113 = docDD113 + 30
+            docMM113 = docMM113 - 1
         End If
         diffDD = docDD113 - DOBdd113
         If docMM113 < DOBmm113 Then
@@ -338,7 +345,13 @@ Partial Public Class LSMCalculator
         cmdFindPolicy.Parameters.AddWithValue("@PolicyNumber", ComboPolicy.Text)
         Dim DTRPolicy As OleDbDataReader
         DTRPolicy = cmdFindPolicy.ExecuteReader
-        Call DTRPolicy.Read()
+        If Not DTRPolicy.Read() Then
+            DTRPolicy.Close()
+            cmdFindPolicy.Dispose()
+            conAgentListing.Close()
+            conAgentListing.Dispose()
+            Exit Sub
+        End If
         txtPlan.Text = DTRPolicy.Item("PlanCode")
         txtPolTerm.Text = DTRPolicy.Item("Term")
         txtPPT.Text = DTRPolicy.Item("PPT")
