@@ -69,7 +69,7 @@ Partial Public Class LSMCalculator
             mycmd.Parameters.AddWithValue("@SAto", CDbl(xsa))
             Dim myread As System.Data.OleDb.OleDbDataReader = mycmd.ExecuteReader
             myread.Read()
-            If myread.Item("BONUSaMOUNT").ToString = "" Then
+            If Not myread.HasRows OrElse myread.Item("BONUSaMOUNT").ToString = "" Then
                 Dim mymessage() = New String() {"No Vested Bonus in Table WL Year =",
                 Mid(xfup, 4, 4), "Plan:", txtPlan.Text, "-", txtPolTerm.Text, "-", txtPPT.Text,
                 "POL NO ", ComboPolicy.Text}
@@ -143,7 +143,7 @@ Partial Public Class LSMCalculator
             mycmd.Parameters.AddWithValue("@poltermto", CDbl(xpolterm))
             Dim myread As System.Data.OleDb.OleDbDataReader = mycmd.ExecuteReader
             myread.Read()
-            If myread.Item("BONUSaMOUNT").ToString = "" Then
+            If Not myread.HasRows OrElse myread.Item("BONUSaMOUNT").ToString = "" Then
                 Dim mymessage() = New String() {"No Vested Bonus in Table Endowment Year =",
                   Mid(xfup, 4, 4), "Plan:", txtPlan.Text, "-", txtPolTerm.Text, "-", txtPPT.Text,
                   "POL NO ", ComboPolicy.Text}
@@ -217,9 +217,9 @@ Partial Public Class LSMCalculator
             mycmd.Parameters.AddWithValue("@poltermto", CDbl(xpolterm))
             Dim myread As System.Data.OleDb.OleDbDataReader = mycmd.ExecuteReader
             myread.Read()
-            If myread.Item("BONUSaMOUNT").ToString = "" Then
+            If Not myread.HasRows OrElse myread.Item("BONUSaMOUNT").ToString = "" Then
                 Dim mymessage() = New String() {"No Vested Bonus in Table Endowment Year =",
-                    Mid(xfup.Text, 4, 4), "Plan:", txtPlan.Text, "-", txtPolTerm.Text, "-", txtPPT.Text,
+                    Mid(xfup, 4, 4), "Plan:", txtPlan.Text, "-", txtPolTerm.Text, "-", txtPPT.Text,
                     "POL NO ", ComboPolicy.Text}
             Else
                 VBonFUP = (myread(("bonusamount")))
