@@ -10,6 +10,7 @@ Partial Public Class LSMCalculator
     ''' </summary>
     Private Sub CalBonusFromTable04(ByVal xsa, ByVal xpolterm, ByVal xDOC, ByVal xfup, ByVal AorJ, ByVal xppt)
         Dim conntable As New OleDbConnection(u.strConnXLDB)
+        Try
         Dim RSTable As OleDbDataReader
         Dim SQLTable As String = ""
         SQLTable = "select BonusAmount from bonusrates04 where "
@@ -68,7 +69,7 @@ Partial Public Class LSMCalculator
             rsConn.Read()
             ' A null cell gives an empty string here, which raises the warning and leaves VBonFUP
             ' at 0.
-            If rsConn("BONUSaMOUNT").ToString = "" Then
+            If Not rsConn.HasRows OrElse rsConn("BONUSaMOUNT").ToString = "" Then
                 MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) &
                       "Plan:" & txtPlan.Text & "-" &
                 txtPolTerm.Text & "-" & txtPPT.Text & "POL NO " & ComboPolicy.Text,
@@ -88,6 +89,9 @@ Partial Public Class LSMCalculator
         VestedBonus = ((VBonDOC - VBonFUP) * xsa / 1000).ToString
         conntable.Dispose()
         conntable = Nothing
+        Finally
+            If conntable IsNot Nothing Then conntable.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -142,7 +146,7 @@ Partial Public Class LSMCalculator
             oConn.Parameters.AddWithValue("@poltermto", Val(xpolterm))
             Dim rsConn As OleDbDataReader = oConn.ExecuteReader
             rsConn.Read()
-            If rsConn("BONUSaMOUNT").ToString = "" Then
+            If Not rsConn.HasRows OrElse rsConn("BONUSaMOUNT").ToString = "" Then
                 MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) &
                       "Plan:" & txtPlan.Text & "-" &
                 txtPolTerm.Text & "-" & txtPPT.Text & "POL NO " & ComboPolicy.Text,
@@ -183,8 +187,8 @@ Partial Public Class LSMCalculator
         Dim cmdTable As New OleDbCommand(SQLTable, conntable)
         cmdTable.Parameters.AddWithValue("@Commyear", Val(Mid(CStr(xDOC), 7, 4)))
         cmdTable.Parameters.AddWithValue("@commmonth", CStr(AorJ))
-        cmdTable.Parameters.AddWithValue("@pptfrom", Val(xpolterm))
-        cmdTable.Parameters.AddWithValue("@pptto", Val(xpolterm))
+        cmdTable.Parameters.AddWithValue("@pptfrom", Val(xppt))
+        cmdTable.Parameters.AddWithValue("@pptto", Val(xppt))
         RSTable = cmdTable.ExecuteReader
         RSTable.Read()
         VBonDOC = 0
@@ -211,8 +215,8 @@ Partial Public Class LSMCalculator
             Dim oConn As OleDbCommand = New OleDbCommand(SQLTable, conntable)
             oConn.Parameters.AddWithValue("@Commyear", Val(Mid(xfup, 4, 4)))
             oConn.Parameters.AddWithValue("@commmonth", CStr(AorJ))
-            oConn.Parameters.AddWithValue("@pptfrom", Val(xpolterm))
-            oConn.Parameters.AddWithValue("@pptto", Val(xpolterm))
+            oConn.Parameters.AddWithValue("@pptfrom", Val(xppt))
+            oConn.Parameters.AddWithValue("@pptto", Val(xppt))
             Dim rsConn As OleDbDataReader = oConn.ExecuteReader
             rsConn.Read()
             ' Here a missing FUP row counts as a zero rate, so the bonus is the full commencement
