@@ -56,6 +56,7 @@ Partial Public Class LSMCalculator
                 policyretrieved = True
             ElseIf Not (gotandmodeidentified = False AndAlso DRPol.Item("StatusCode") = "1") Then
                 If gotandmodeidentified = False Then
+                    txtMode = UCase(Mid(DRPol.Item("Mode"), 1, 1))
                     If txtMode = "S" Or txtMode = "Y" Or txtMode = "H" Or txtMode = "Q" Or txtMode = "M" Then
                         todayMM_YYYY = Mid(DRPol.Item("DOC"), 4, 2) + Mid(DRPol.Item("DOC"), 7, 4) * 12 + DRPol.Item("Term") * 12 < Today.Year * 12 + Today.Month
                     End If
@@ -76,10 +77,10 @@ Partial Public Class LSMCalculator
                         ' calculations.
                         xModalprm = DRPol.Item("Premium")
                         If DRPol.Item("PlanCode") = "113" Then
-                            ' Mid returns a String, never DBNull, so this sets DOBblanked True for
-                            ' every plan-113 row. PlanCodeidentified stays False, and the first
-                            ' pass skips straight to the entry-age step below.
-                            DOBblanked = Not IsDBNull(Mid(DRPol.Item("DOB"), 1, 2))
+                            ' A stored DOB sets DOBblanked True. PlanCodeidentified then stays
+                            ' False, and the first pass skips straight to the entry-age step
+                            ' below.
+                            DOBblanked = Not IsDBNull(DRPol.Item("DOB"))
                             If Not DOBblanked Then PlanCodeidentified = True
                         End If
                     End If
@@ -375,8 +376,9 @@ Partial Public Class LSMCalculator
             ' every other plan, and the plan-113 second pass (DOBblanked was reset below) all
             ' leave the Sub at this point.
             If DOBblanked = False Then
-                If todayMM_YYYY = True Then
+                If Conn IsNot Nothing Then
                     todayMM_YYYY = False
+                    DRPol.Close()
                     RetrievePolInfo.Dispose()
                     RetrievePolInfo = Nothing
                     Conn.Close()
