@@ -5,8 +5,8 @@ Partial Public Class LSMCalculator
     Private Sub ShowData(ByVal xpol)
         Dim cntn As OleDbConnection
         Dim sqlstr As String
-        Dim cm As OleDbCommand
-        Dim DR As OleDbDataReader
+        Dim cm As OleDbCommand = Nothing
+        Dim DR As OleDbDataReader = Nothing
         Dim cellM As DataGridViewCell
         ' RN and RowCount both grow by one per call, so they must stay in step; a row is added
         ' even when no policy matches, and then stays blank.
@@ -14,6 +14,7 @@ Partial Public Class LSMCalculator
         D1.RowCount = D1.RowCount + 1
         sqlstr = "select * from NewPolicyMaster where PolicyNumber=?"
         cntn = New OleDbConnection(Module8.u.strConnAgent)
+        Try
         If cntn.State = ConnectionState.Closed Then cntn.Open()
         cm = New OleDbCommand(sqlstr, cntn)
         ' OleDb binds "?" by position, not name; prefixing "" turns Nothing into an empty string.
@@ -43,8 +44,11 @@ Partial Public Class LSMCalculator
             D1.Item(13, RN).Value = Mid(DR.Item("Mode"), 1, 1)
 
         End If
-        cm.Dispose() : cm = Nothing
+        Finally
+        If DR IsNot Nothing Then DR.Close()
+        If cm IsNot Nothing Then cm.Dispose() : cm = Nothing
         cntn.Close() : cntn.Dispose() : cntn = Nothing
+        End Try
 
     End Sub
 End Class
