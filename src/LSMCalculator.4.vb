@@ -111,9 +111,8 @@ Partial Public Class LSMCalculator
 
                 If (FUPmm - DOCmm) >= 36 Then
 
-                    ' Assigning the Double quotient to an Integer rounds to nearest with halves to
-                    ' even, so 66 months gives 6 years.
-                    Dim YrsOfPremPayments As Integer = (FUPmm - DOCmm) / 12
+                    ' Integer division drops leftover months, so 66 months gives 5 years.
+                    Dim YrsOfPremPayments As Integer = (FUPmm - DOCmm) \ 12
                     ' The paid-up sum is the sum assured scaled by premiums paid over premiums
                     ' due. With 60 months yearly, SA 100000 and PPT 20, this is 5 * 100000 / 20 =
                     ' 25000; the vested bonus is added next.
@@ -284,7 +283,7 @@ Partial Public Class LSMCalculator
 
                 If (FUPmm - DOCmm) >= 36 Then
 
-                    Dim YrsOfPremPayments As Integer = (FUPmm - DOCmm) / 12
+                    Dim YrsOfPremPayments As Integer = (FUPmm - DOCmm) \ 12
                     FABsa = CInt((((FUPmm - DOCmm) / PremFrequency) * xSA) / ((xPPT * 12) / PremFrequency))
                     VestedBonus = ((xSA * 80) * YrsOfPremPayments) / 1000
                     VBsavedForMaturity = VestedBonus
@@ -331,8 +330,7 @@ Partial Public Class LSMCalculator
                                 Dim Age As Integer = EntryAge113 + DurationInYrsForToday
                                 ' Bands by attained age (EntryAge113 plus whole years): under 18
                                 ' deducts 0, 18-19 deducts 20, 20 deducts 40, 21-22 deducts 70,
-                                ' and 24 or over deducts 100. Age 23 matches no band and deducts
-                                ' 0.
+                                ' and 23 or over deducts 100.
                                 If Age < 18 Then
 
                                     AgeFactor = 0
@@ -349,7 +347,7 @@ Partial Public Class LSMCalculator
 
                                     AgeFactor = 70
 
-                                ElseIf Age > 23 Then
+                                ElseIf Age > 22 Then
 
                                     AgeFactor = 100
 
