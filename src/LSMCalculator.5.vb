@@ -56,9 +56,9 @@ Partial Public Class LSMCalculator
 
             If (IsCertainDurationExceeded = False) Then
                 If (FUPmm - (DOCmm) >= 36) Then 'if no value at all has yet been paid on the policy (should be equivalent)
-                    ' Assigning the quotient to an Integer rounds rather than truncates, so 42
-                    ' months gives 4 years here, while the whole-year count further down gives 3.
-                    NoOfPaidUpYears = (FUPmm - (DOCmm)) / 12
+                    ' Integer division drops any incomplete year, so 42 months gives 3 years here,
+                    ' as the whole-year count further down does.
+                    NoOfPaidUpYears = (FUPmm - (DOCmm)) \ 12
                     ' Share of the sum assured for the instalments paid: 60 months yearly on
                     ' 100000 with 20 paying years gives 5 * 100000 / 20 = 25000. CInt rounds
                     ' halves to even.
