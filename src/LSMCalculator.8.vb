@@ -304,9 +304,9 @@ Partial Public Class LSMCalculator
             If Not (CheckMisMatch) Then
                 '#################### TO GET BONUS PAYABLE ##########################
                 If (FUPmm - DOCmm) >= 36 Then
-                    ' CInt rounds half to even, unlike ExpDOCinYrs below, which floors. 42 months
-                    ' gives 4 years, 54 months gives 4, and 66 months gives 6.
-                    YrsPaidBonuses = CInt(((FUPmm - DOCmm) / 12)) ' NOT DURATION IN YY_MM STD
+                    ' These are whole years paid, floored like ExpDOCinYrs below. 42 months
+                    ' gives 3 years, 54 months gives 4, and 66 months gives 5.
+                    YrsPaidBonuses = CInt((FUPmm - DOCmm) \ 12) ' NOT DURATION IN YY_MM STD
                     TotalBonus = CInt((((FUPmm - DOCmm) / ModeMonths) * xSA) / ((xPPT * 12) / ModeMonths))
                     ' The bonus is 70 per thousand of SA for each year paid. For example, SA
                     ' 100000 over 4 years gives 28000.
