@@ -91,6 +91,7 @@ Partial Public Class LSMCalculator
                 Else
                     TotalBonus = 0 '10072009
                     VestedBonus = 0
+                    VBsavedForMaturity = 0
                     SV = 0
                     LV = 0
                 End If
