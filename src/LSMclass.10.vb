@@ -12,7 +12,7 @@ Partial Public Class LSMclass
         Dim Paid_up_BONUSES As Double
         Dim Bonus_Rev_Int_Rate As Double
         Dim FUP As Boolean
-        Dim PremsPaid As Boolean
+        Dim PremsPaid As Integer
         Dim AllPremsPaid As Boolean
         Dim ModeMonths As Integer
 
@@ -62,9 +62,9 @@ Partial Public Class LSMclass
             ModeMonths = 1
         End If
 
-        PremsPaid = (PremsPaid - DOCmm) Mod ModeMonths
+        FUP = (PremsPaid - DOCmm) Mod ModeMonths
 
-        If Not PremsPaid Then
+        If Not FUP Then
             If PremsPaid - DOCmm >= 36 Then
                 Paid_up_BONUSES = CInt(((PremsPaid - DOCmm) / ModeMonths) * xSA / (xPPT * 12 / ModeMonths))
 
