@@ -39,6 +39,7 @@ Partial Public Class LSMclass
         ' Mode must be Y, H, Q or M; any other leaves the divisor zero and Mod raises an error.
         ' Values are worked out only when the months paid are a whole number of installments.
         CalBSV = ((FUPmm - DOCmm) Mod monthfromtoday) <> 0
+        If CalBSV = True Then SV = 0 : LV = 0 : MV = 0
         If CalBSV = False Then
             If (FUPmm - DOCmm) >= 36 Then
                 ' Installments paid over installments due, times SA, e.g. 60 months yearly, PPT
