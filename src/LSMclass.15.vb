@@ -51,7 +51,7 @@ Partial Public Class LSMclass
             CalFUPforBonusCalculation(xPolTerm, xDOC)
             xFUP = FUPforBonusCal
             CalBonusFromTable09(xSA, xPolTerm, xDOC, xFUP, AorJ, xPPT)
-            VBsavedForMaturity = vb
+            VBsavedForMaturity = VestedBonus
             FUPmm = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
             ' Dates are read as dd-mm-yyyy and turned into a month count, e.g. 15-06-2010 gives 6
             ' + 2010*12 = 24126.
@@ -113,7 +113,7 @@ Partial Public Class LSMclass
 
                 'FIND VBn
                 'first we need past number of premium from end of reserve month
-                yearsDIFF = yearsDIFF - DOCmm  'complete years
+                yearsDIFF = FUPmm - DOCmm  'complete years
                 yearsDIFF = yearsDIFF - (yearsDIFF Mod 12)
                 yearsDIFF = yearsDIFF / 12
 
