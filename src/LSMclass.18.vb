@@ -48,7 +48,7 @@ Partial Public Class LSMclass
 
             ' Calculations will Start Here - SA Increase Will Start
 
-            If (FUPmm - DOCmm) Mod dd <> 0 Then Exit Sub
+            If (FUPmm - DOCmm) Mod dd <> 0 Then SV = 0 : LV = 0 : MV = 0 : Exit Sub
             ' Fewer than 36 months paid gives no surrender or loan value.
             If FUPmm - DOCmm < 36 Then
                 VestB = 0
@@ -130,6 +130,10 @@ Partial Public Class LSMclass
                     LV = (SV * 0.9)
                     ' Rounded down to a multiple of 250, so an SV of 10100 gives 9090, then 9000.
                     LV = LV - LV Mod 250
+                Else
+                    VestedBonus = 0
+                    SV = 0
+                    LV = 0
                 End If
             End If
 
