@@ -49,7 +49,7 @@ Partial Public Class LSMclass
 
         multifactor = 0
 
-        fupbalance = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12) <> 0
+        FUPmm = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12)
 
         ' Dates become a month count so they can be subtracted. For example, 06/2010 gives 6 +
         ' 2010*12 = 24126.
@@ -66,12 +66,12 @@ Partial Public Class LSMclass
             multifactor = 1
         End If
 
-        fupbalance = ((fupbalance - DOCmm) Mod (multifactor)) <> 0
+        fupbalance = ((FUPmm - DOCmm) Mod (multifactor)) <> 0
 
         If fupbalance = False Then
 
-            If (fupbalance - DOCmm) >= 36 Then
-                Bonus_Yrs_PremPaid = CInt((((fupbalance - DOCmm) / multifactor) * xSA) / ((xPPT * 12) / multifactor))
+            If (FUPmm - DOCmm) >= 36 Then
+                Bonus_Yrs_PremPaid = CInt((((FUPmm - DOCmm) / multifactor) * xSA) / ((xPPT * 12) / multifactor))
                 Bonus_Yrs_PremPaid = Bonus_Yrs_PremPaid + VestedBonus
 
                 Dim todaymm As Integer
@@ -126,7 +126,7 @@ Partial Public Class LSMclass
 
             If ourIsBonusFound = False Then
 
-                iDOC = fupbalance - DOCmm
+                iDOC = FUPmm - DOCmm
                 iDOC = iDOC - (iDOC Mod 12)
                 iDOC = iDOC / 12
 
@@ -208,7 +208,7 @@ KeepBalanceUnavailableFUND:
 
         If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or
             CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
-            Bonus_Yrs_PremPaid = 0
+            VestedBonus = 0
             Bonus_Yrs_PremPaid = 0
             SV = 0
             LV = 0
@@ -225,7 +225,7 @@ KeepBalanceUnavailableFUND:
 
         CalBonusFromTable01(xSA, xPolTerm, xDOC, xFUP, AorJ, xPPT)
 
-        VBsavedForMaturity = Bonus_Yrs_PremPaid
+        VBsavedForMaturity = VestedBonus
 
         FUPmm = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
 
@@ -235,7 +235,7 @@ KeepBalanceUnavailableFUND:
         If (FUPmm - DOCmm) >= 12 Then
 
             Bonus_Yrs_PremPaid = xSA
-            Bonus_Yrs_PremPaid = Bonus_Yrs_PremPaid + Bonus_Yrs_PremPaid
+            Bonus_Yrs_PremPaid = Bonus_Yrs_PremPaid + VestedBonus
 
             Dim todaymm As Integer
             todaymm = 0
