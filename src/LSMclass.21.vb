@@ -99,7 +99,7 @@ Partial Public Class LSMclass
                 End If
 
                 ' remainingYrs
-                PRYears = PRYears - DOCmm
+                PRYears = FUPmm - DOCmm
                 PRYears = PRYears - (PRYears Mod 12)
                 ' Months are cut down to whole completed years.
                 PRYears = PRYears / 12
@@ -162,7 +162,7 @@ Partial Public Class LSMclass
             VBsavedForMaturity = TotalOfAllYearlyBonus   '02-02-2017
 
             NoOfMonthToAdd = 0
-            IsMonthDivisibal = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12)
+            FUPmm = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
             DOCmm = Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12
             '----------------------------
             '08-01-2012
@@ -178,10 +178,10 @@ Partial Public Class LSMclass
                 NoOfMonthToAdd = 1
             End If
 
-            IsMonthDivisibal = (IsMonthDivisibal - DOCmm) Mod NoOfMonthToAdd
+            IsMonthDivisibal = (FUPmm - DOCmm) Mod NoOfMonthToAdd
             If IsMonthDivisibal = 0 Then
-                If (IsMonthDivisibal - DOCmm) >= 36 Then  '06-01-2011
-                    PassA = IsMonthDivisibal - DOCmm '06-01-2011
+                If (FUPmm - DOCmm) >= 36 Then  '06-01-2011
+                    PassA = FUPmm - DOCmm '06-01-2011
                     PassA = (PassA - (PassA Mod 12)) / 12
                     FindPaidUpFactorMB(xPlanCode, PassA)                          '28-02-2015      
                     ' The paid-up factor is per 1000 of sum assured, looked up by completed years.
@@ -229,7 +229,7 @@ Partial Public Class LSMclass
                 End If
 
                 If Not Status Then
-                    RemainingYrs = (IsMonthDivisibal - DOCmm) 'DOC spilt in Module, and DOC month is kep in DOCmm
+                    RemainingYrs = (FUPmm - DOCmm) 'DOC spilt in Module, and DOC month is kep in DOCmm
                     RemainingYrs = RemainingYrs - (RemainingYrs Mod 12)
                     RemainingYrs = RemainingYrs / 12
 
@@ -266,6 +266,7 @@ Partial Public Class LSMclass
                     End If
 
                     IsMonthDivisibal = False
+                    Exit Do
                 Loop
             End If
             Status = False
