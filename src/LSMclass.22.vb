@@ -68,8 +68,10 @@ Partial Public Class LSMclass
             ' Month count from xdoc to xfup. xfup is read as MM/YYYY and xdoc as DD/MM/YYYY, e.g.
             ' "04/2020" and "15/01/2015" give (2020*12+4) - (2015*12+1) = 63.
             curr_yr = Fix(Val(Mid(xfup, 4, 4)) * 12 + Val(Mid(xfup, 1, 2))) - Fix(Val(Mid(xdoc, 7, 4)) * 12 + Val(Mid(xdoc, 4, 2)))
-            curr_yr1 = Fix(Int(curr_yr - (curr_yr Mod 1)))
+            curr_yr1 = Fix(Int((curr_yr - (curr_yr Mod 12)) / 12))
             If curr_yr1 < 1 Or curr_yr1 > xPolTerm Then
+                cnt1.Close()
+                cnt1.Dispose()
                 Exit Sub
             End If
 
@@ -104,6 +106,7 @@ Partial Public Class LSMclass
                 xroc = xrate + 1.06
                 sa = Round((xBA1 + BA1) * xroc, 0)
                 BA1 = sa
+                back1.Close()
                 cmd1.Dispose()
 
             End While
@@ -112,8 +115,8 @@ Partial Public Class LSMclass
             xsv = Round(xmv * 0.6, 0)
             If xsv < 1000 Then xsv = 0
 
-            ' BA1 is not reset, so this full-term pass starts from the balance the first loop
-            ' left.
+            ' BA1 is reset, so this full-term pass starts from a zero balance.
+            BA1 = 0
             n1 = 0
             While n1 < yrs
                 n1 = n1 + 1
@@ -139,6 +142,7 @@ Partial Public Class LSMclass
                 xroc1 = xrate + 1.06
                 sa = Round((xBA2 + BA1) * xroc1, 0)
                 BA1 = sa
+                back2.Close()
                 cmd2.Dispose()
 
             End While
@@ -168,8 +172,7 @@ Partial Public Class LSMclass
         Dim vbSavedForMaturity As Double
         Dim SAPayable As Double
         Dim xMrate As Double = 0
-        Dim EntryAge808 As Integer
-        Dim XX As Integer = EntryAge808
+        Dim XX As Integer = EntryAge805
 
         xjeevan_utsav = Val(InputBox("Please enter projected Loyalty Addition of Jeevan Vridhi in the range  of 1 to 3.", "", ))
         ' A value outside 1 to 3, including a blank entry, only shows a message.
@@ -322,8 +325,9 @@ Partial Public Class LSMclass
         Dim idur As Integer
         Dim xBonusToMaturity As Double
         Dim xFAB As Double
+        Dim xFUPmm As Integer
 
-        SavedForNextYr = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12)
+        xFUPmm = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12)
         DOCmm = Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12
         ' Any other mode leaves xmbr at 0, and the integer Mod below then raises
         ' DivideByZeroException.
@@ -337,14 +341,14 @@ Partial Public Class LSMclass
             Case "M"
                 xmbr = 1
         End Select
-        OddDuration = Not ((CInt(SavedForNextYr) - DOCmm) Mod xmbr = 0)
+        OddDuration = Not ((xFUPmm - DOCmm) Mod xmbr = 0)
         If OddDuration = False Then
             'calculate maturity value when there is no loan on policy 
 
-            If (CInt(SavedForNextYr) - DOCmm) >= 36 Then
+            If (xFUPmm - DOCmm) >= 36 Then
                 ' Paid-up sum is the share of installments paid times SA. Example: 60 months
                 ' yearly, PPT 20, SA 100000 gives (5 * 100000) / 20 = 25000.
-                AddBonus = CInt((((CInt(SavedForNextYr) - DOCmm) / xmbr) * xSA) / ((xPPT * 12) / xmbr))
+                AddBonus = CInt((((xFUPmm - DOCmm) / xmbr) * xSA) / ((xPPT * 12) / xmbr))
                 AddBonus = AddBonus + VestedBonus
 
                 'For Duration in Months
@@ -387,7 +391,7 @@ Partial Public Class LSMclass
             End If
 
             If terminationValue = False Then
-                idur = CInt(SavedForNextYr) - DOCmm
+                idur = xFUPmm - DOCmm
                 ' Truncates to completed years before the remaining term is taken.
                 idur = (idur - (idur Mod 12))
                 idur = idur / 12
@@ -396,9 +400,9 @@ Partial Public Class LSMclass
                 Dim xToday As Date = Today
                 Dim xTodayMths As Integer = xToday.Year * 12
                 If idur >= 3 Then
-                    SavedForMaturity = CInt(SavedForNextYr) < xTodayMths - 6
+                    SavedForMaturity = xFUPmm < xTodayMths - 6
                 Else
-                    SavedForNextYr = CInt(SavedForNextYr) < xTodayMths - 6
+                    SavedForNextYr = xFUPmm < xTodayMths - 6
                 End If
                 If SavedForNextYr = False Then
                     If SavedForMaturity = False Then
@@ -492,7 +496,7 @@ Partial Public Class LSMclass
         Dim cmd1 As New OleDbCommand(strQ, cnt1)
         cmd1.Parameters.AddWithValue("@plan", CStr(xPlan))
         cmd1.Parameters.AddWithValue("@minpolterm", Val(xpolterm))
-        cmd1.Parameters.AddWithValue("@maxpolterm", Val(xppt))
+        cmd1.Parameters.AddWithValue("@maxpolterm", Val(xpolterm))
         back1 = cmd1.ExecuteReader()
         back1.Read()
 
