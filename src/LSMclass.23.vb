@@ -200,6 +200,7 @@ Partial Public Class LSMclass
     Public Shared Function getentryage113(ByVal docDD113, ByVal docMM113, ByVal docYYYY113, ByVal DOBdd113, ByVal DOBmm113, ByVal DOByyyy113)
         If docDD113 < DOBdd113 Then
             docDD113 = docDD113 + 30
+            docMM113 = docMM113 - 1
         End If
         diffDD = (docDD113 - DOBdd113)
         If docMM113 < DOBmm113 Then
@@ -321,6 +322,7 @@ Partial Public Class LSMclass
 
         With drSQL
             If drSQL.HasRows <> True Then
+                VBonDOC = 0
             Else
                 VBonDOC = drSQL("bonusAmount")
             End If
