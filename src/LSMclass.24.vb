@@ -38,6 +38,7 @@ Partial Public Class LSMclass
         dr.Read()
         If Not dr.HasRows Then
             Dim strArr As String() = {"No Vested Bonus in Table Endowment Year =", Mid(xDOC, 7, 4), "", "", "-", xpolterm, "-", xppt, ""}
+            VBonDOC = 0.0
         Else
             VBonDOC = dr("bonusAmount")
         End If
@@ -71,7 +72,7 @@ Partial Public Class LSMclass
             Dim dr1 As OleDbDataReader = cmd.ExecuteReader
             dr1.Read()
 
-            If (dr1("BONUSaMOUNT").ToString = "") Then
+            If Not dr1.HasRows OrElse (dr1("BONUSaMOUNT").ToString = "") Then
                 Dim strArr As String() = {"No Vested Bonus in Table Endowment Year =", Mid(xfup, 4, 4), "", "", "-", xpolterm, "-", xppt, "", ""}
             Else
                 VBonFUP = dr1("bonusamount")
@@ -122,6 +123,7 @@ Partial Public Class LSMclass
         dr.Read()
         If Not dr.HasRows Then
             Dim strArr As String() = {"No Vested Bonus in Table Endowment Year =", Mid(xDOC, 7, 4), "", "", "-", xpolterm, "-", xppt, "", ""}
+            VBonDOC = 0.0
         Else
             VBonDOC = dr("bonusAmount")
         End If
@@ -154,7 +156,7 @@ Partial Public Class LSMclass
             Dim dr1 As OleDbDataReader = cmd.ExecuteReader
             dr1.Read()
 
-            If (dr1("BONUSaMOUNT").ToString = "") Then
+            If Not dr1.HasRows OrElse (dr1("BONUSaMOUNT").ToString = "") Then
                 Dim strArr As String() = {"No Vested Bonus in Table Endowment Year =", Mid(xfup, 4, 4), "", "", "-", xpolterm, "-", xppt, "", ""}
             Else
                 VBonFUP = dr1("bonusamount")
@@ -201,6 +203,7 @@ Partial Public Class LSMclass
         dr.Read()
         If Not dr.HasRows Then
             Dim strArr As String() = {"No Vested Bonus in Table Endowment Year =", Mid(xDOC, 7, 4), "", "", "-", xpolterm, "-", xppt, "", ""}
+            VBonDOC = 0.0
         Else
             VBonDOC = dr("bonusAmount")
         End If
@@ -226,7 +229,7 @@ Partial Public Class LSMclass
             Dim dr1 As OleDbDataReader = cmd.ExecuteReader
             dr1.Read()
 
-            If (dr1("BONUSaMOUNT").ToString = "") Then
+            If Not dr1.HasRows OrElse (dr1("BONUSaMOUNT").ToString = "") Then
                 Dim strArr As String() = {"No Vested Bonus in Table Endowment Year =", Mid(xfup, 4, 4), "", "", "-", xpolterm, "-", xppt, "", ""}
             Else
                 VBonFUP = dr1("bonusamount")
