@@ -40,6 +40,8 @@ Partial Public Class LSMclass
         If Not myReader.HasRows Then
             Dim compArray() As String = {"No Vested Bonus in Table Endowment Year =", Mid(xDOC, 7, 4), "", "",
                                          "-", xpolterm, "-", xppt, "", ""}
+            myReader.Close()
+            xCon.Close()
             Exit Sub
         Else
             VBonDOC = myReader("bonusAmount")
@@ -68,7 +70,8 @@ Partial Public Class LSMclass
             If Not myReader.HasRows Then
                 Dim compArray() As String = {"No Vested Bonus in Table Endowment Year =", Mid(xfup, 4, 4), "", "",
                                          "-", xpolterm, "-", xppt, "", ""}
-
+                myReader.Close()
+                xCon.Close()
                 Exit Sub
 
             Else
@@ -114,6 +117,8 @@ Partial Public Class LSMclass
         If Not myReader.HasRows Then
             Dim compArray() As String = {"No Vested Bonus in Table Endowment Year =", Mid(xDOC, 7, 4), "", "",
                                          "-", xpolterm, "-", xppt, "", ""}
+            myReader.Close()
+            xCon.Close()
             Exit Sub
         Else
             VBonDOC = myReader("bonusAmount")
@@ -139,10 +144,11 @@ Partial Public Class LSMclass
             myReader = myCmd.ExecuteReader
             myReader.Read()
             ' A DBNull value gives "" here, so an empty rate also exits.
-            If myReader("BONUSaMOUNT").ToString = "" Then
+            If Not myReader.HasRows OrElse myReader("BONUSaMOUNT").ToString = "" Then
                 Dim compArray() As String = {"No Vested Bonus in Table Endowment Year =", Mid(xfup, 4, 4), "", "",
                                          "-", xpolterm, "-", xppt, "", ""}
-
+                myReader.Close()
+                xCon.Close()
                 Exit Sub
 
             Else
