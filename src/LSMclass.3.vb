@@ -13,7 +13,7 @@ Partial Public Class LSMclass
         FirstTime = False
         DocForBonusRun = False
 
-        Dim VestedBonus As Double = 0
+        VestedBonus = 0
         Dim NoofMonthsinYear, NoofInstallpaid, NoofMonths, NoofInstallNow As Integer
         Dim TotalBonusMB, MoneyBackAmt As Double
 
@@ -75,7 +75,7 @@ Partial Public Class LSMclass
                     FindPaidUpFactorMB(xPlanCode, NoofInstallpaid)
 
                     VestedBonus = (xSA * PaidUpFactorMB / 1000)
-                    VestedBonus += VestedBonus
+                    VestedBonus += VBsavedForMaturity
 
                     NoofMonths = 0
                     NoofMonths = Val(Mid$(TodaySt, 4, 2)) + Val(Mid$(TodaySt, 7, 4)) * 12
@@ -272,7 +272,7 @@ retstep:
 
                     'bonus should at least be given for 3 yrs from the FUP
 
-                    NoofInstallpaid = CInt((FUPmm - DOCmm) / 12)
+                    NoofInstallpaid = CInt(Int((FUPmm - DOCmm) / 12))
 
                     ' Paid-up sum assured is paid instalments over total instalments times SA,
                     ' e.g. 60 months yearly, PPT 20 and SA 100000 give 5 * 100000 / 20 = 25000.
