@@ -34,6 +34,10 @@ Partial Public Class LSMclass
         ' Cleared so this policy's maturity amount never picks up a vested bonus left by an
         ' earlier call.
         VBsavedForMaturity = 0.0
+        VestedBonus = 0.0
+        SV = 0.0
+        LV = 0.0
+        MV = 0.0
 
         Dim mORhORyORq As Integer = 0
         ' Dates become month counts (month + year*12). For example, "05/2020" gives 5 + 24240 =
@@ -60,9 +64,9 @@ Partial Public Class LSMclass
         'Vested R.B.: (Sum total gab paid since policy is in-force.)
         If Not xMaturing Then
             If FUPmm - DOCmm >= 36 Then ' 3 years billed
-                ' Integer assignment rounds to even rather than truncating, so 42 months gives 4
+                ' Integer division truncates, so 42 months gives 3
                 ' bonus years.
-                Dim NoofbonusyrsPaid As Integer = (FUPmm - DOCmm) / 12
+                Dim NoofbonusyrsPaid As Integer = (FUPmm - DOCmm) \ 12
 
                 ' The share of SA paid so far, as paid months over PPT*12. For example, SA 100000,
                 ' PPT 20 and 60 months give 25000.
@@ -162,8 +166,8 @@ Partial Public Class LSMclass
 
 GPFin:
         If Not Isinforce Then
-            ' With xMaturing set and MISGenerated False this is skipped, so MV keeps its value
-            ' from the previous call.
+            ' With xMaturing set and MISGenerated False this is skipped, so MV keeps the zero
+            ' set at the start.
             If Not (Not MISGenerated And xMaturing) Then ' report gens once
                 MISGenerated = False
                 MV = MB
@@ -203,6 +207,10 @@ GPFINALL:
             Exit Sub
         End If
         VBsavedForMaturity = 0.0
+        VestedBonus = 0.0
+        SV = 0.0
+        LV = 0.0
+        MV = 0.0
 
         Dim mORhORyORq As Integer = 0
         Dim FUPmm As Integer = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
@@ -223,7 +231,7 @@ GPFINALL:
         'Vested R.B.: (Sum total gab paid since policy is in-force.)
         If Not xMaturing Then
             If FUPmm - DOCmm >= 36 Then ' 3 years billed
-                Dim NoofbonusyrsPaid As Integer = (FUPmm - DOCmm) / 12
+                Dim NoofbonusyrsPaid As Integer = (FUPmm - DOCmm) \ 12
 
                 AVnum = CInt((FUPmm - DOCmm) / mORhORyORq * xSA / (xPPT * 12 / mORhORyORq))
                 ' 100 per thousand of SA for each bonus year.
