@@ -1,8 +1,8 @@
 Option Explicit On
 Partial Public Class LSMclass
     ''' <summary>
-    ''' Dates xDOC, xFUP and TodaySt are read by position as dd/mm/yyyy; results are left in SV, LV,
-    ''' MV and VBsavedForMaturity.
+    ''' Dates xDOC and TodaySt are read by position as dd/mm/yyyy, and xFUP as mm/yyyy; results are
+    ''' left in SV, LV, MV and VBsavedForMaturity.
     ''' </summary>
     Public Shared Sub docalculations123To126(ByVal StatusCode, ByVal xPlanCode, ByVal xPolTerm, ByVal xPPT, ByVal xSA, ByVal xMode, ByVal xDOC, ByVal xFUP)
         ' POLSTAT-CODE--- *
@@ -22,7 +22,7 @@ Partial Public Class LSMclass
         ResetYN = False
         ForMB12XN = False
         Dim VestedBonus As Double = 0
-        Dim pat, ModeMonths, EB, datediff2F, ptnear As Integer
+        Dim pat, ModeMonths, EB, datediff2F, ptnear, FUPmm As Integer
 
         If Val(Mid(xDOC, 4, 2)) >= 4 Then
             AorJ = "A"
@@ -42,13 +42,13 @@ Partial Public Class LSMclass
             If Mid(xPlanCode, 1, 1) = "0" Then xPlanCode = Mid(xPlanCode, 2, 2) 'Removes leading 0
 
             ModeMonths = 0
-            StillPremPayingYN = CInt(Val(Mid(xFUP, 1, 2)) + (Val(Mid(xFUP, 4, 4)) * 12)) <> 0
+            FUPmm = CInt(Val(Mid(xFUP, 1, 2)) + (Val(Mid(xFUP, 4, 4)) * 12))
 
             ' Month count from year 0, e.g. 15/06/2010 gives 6 + 2010 * 12 = 24126.
             DOCmm = Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12)
 
             pat = 0
-            pat = CInt(StillPremPayingYN) - DOCmm
+            pat = FUPmm - DOCmm
             pat = pat - (pat Mod 12)
 
             EB = 0
@@ -70,11 +70,11 @@ Partial Public Class LSMclass
             ElseIf xMode = "M" Then
                 ModeMonths = 1
             End If
-            ForMB12XN = (CInt(StillPremPayingYN) - DOCmm) Mod ModeMonths <> 0
+            ForMB12XN = (FUPmm - DOCmm) Mod ModeMonths <> 0
 
             If Not (ForMB12XN) Then
-                If (CInt(StillPremPayingYN) - DOCmm >= 36) Then
-                    datediff2F = CInt(StillPremPayingYN) - DOCmm
+                If (FUPmm - DOCmm >= 36) Then
+                    datediff2F = FUPmm - DOCmm
                     ' Whole years only, e.g. 41 months gives 3.
                     datediff2F = (datediff2F - (datediff2F Mod 12)) / 12
                     FindPaidUpFactorMB((xPlanCode), datediff2F)
@@ -126,7 +126,7 @@ Partial Public Class LSMclass
                 End If
 
                 If Not (CutoffYN) Then
-                    EB = CInt(StillPremPayingYN) - DOCmm
+                    EB = FUPmm - DOCmm
                     EB = EB - (EB Mod 12)
                     EB = EB / 12
 
@@ -139,9 +139,9 @@ Partial Public Class LSMclass
 
                     currentyear = MyTodayDate.Year * 12
                     If (EB) >= 3 Then
-                        BPifYN = CInt(StillPremPayingYN) < (currentyear - 6)
+                        BPifYN = FUPmm < (currentyear - 6)
                     Else
-                        StillPremPayingYN = CInt(StillPremPayingYN) < (currentyear - 6)
+                        StillPremPayingYN = FUPmm < (currentyear - 6)
                     End If
                     If Not (StillPremPayingYN) Then
                         If Not (BPifYN) Then
