@@ -2,7 +2,8 @@ Partial Public Class LSMclass
 
     Public Shared Sub docalculations133(StatusCode, xPlanCode, xPolTerm, xPPT, xSA, xMode, xDOC, xFUP)
         Dim FABmaturityValue As Double = 0
-        Dim FUPmm As Boolean = False
+        Dim FUPmm As Integer = 0
+        Dim FUPlapsed As Boolean = False
         Dim MVcalcseen As Boolean = False
         Dim SurrenderTime As Boolean = False
         Dim doFUPcheck As Boolean = False
@@ -142,10 +143,10 @@ Partial Public Class LSMclass
                     If NumbOfLMPyrs >= 3 Then
                         MVcalcseen = FUPmm < TodayMonthmm - 6
                     Else
-                        FUPmm = FUPmm < TodayMonthmm - 6
+                        FUPlapsed = FUPmm < TodayMonthmm - 6
                     End If
 
-                    If FUPmm = False Then
+                    If FUPlapsed = False Then
                         If MVcalcseen = False Then
                             FindCurrentBonusRate(133, xPolTerm, xPPT)
 
@@ -162,7 +163,7 @@ Partial Public Class LSMclass
             End If 'LMPseen=0
         End If
 
-        If FUPmm = True Then
+        If FUPlapsed = True Then
             FABmaturityValue = 0
             doFUPcheck = True
         End If
