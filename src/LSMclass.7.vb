@@ -8,6 +8,7 @@ Partial Public Class LSMclass
 
         Dim z As Integer
         Dim myYear As Boolean = False
+        Dim FUPmm As Integer
         Dim CalculateFromFirstYr As Boolean = False
         Dim TimeLimit As Boolean = False
         Dim DoneForFirstTime As Boolean = False
@@ -57,7 +58,7 @@ FirstLine:
                             VBsavedForMaturity = VestedBonus
                             t1mymode = 0
                             ' xFUP is read as mm/yyyy.
-                            myYear = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12)
+                            FUPmm = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12)
                             ' Count in absolute months, e.g. 15/06/2010 gives 6 + 2010*12 = 24126.
                             DOCmm = (Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12))
                             If xMode = "Y" Then
@@ -72,13 +73,13 @@ FirstLine:
 
                             ' An addition applies only when the paid-up span is a whole number of
                             ' installments.
-                            NoAdditionForThisYear = Not (((myYear) - DOCmm) Mod t1mymode = 0)
+                            NoAdditionForThisYear = Not (((FUPmm) - DOCmm) Mod t1mymode = 0)
                             If Not NoAdditionForThisYear Then
-                                If ((myYear) - DOCmm) >= 36 Then
+                                If ((FUPmm) - DOCmm) >= 36 Then
                                     ' SA scaled by installments paid over installments due, e.g.
                                     ' 48 months quarterly is 16 of 80 over a 20-year PPT, so
                                     ' 100000 gives 20000.
-                                    BonusAtThisDuration = CInt(((((myYear) - DOCmm) / t1mymode) * xSA) / ((xPPT * 12) / t1mymode))
+                                    BonusAtThisDuration = CInt(((((FUPmm) - DOCmm) / t1mymode) * xSA) / ((xPPT * 12) / t1mymode))
                                     'now add the earlier BonusForEachPrem in this
                                     'year did not version file so we get problem , v. isue
                                     BonusAtThisDuration += VestedBonus
@@ -130,7 +131,7 @@ FirstLine:
                                 End If
 
                                 If Not (TimeLimit) Then
-                                    Temp2 = ((myYear) - DOCmm)
+                                    Temp2 = ((FUPmm) - DOCmm)
                                     ' Whole years paid up, with Temp1 left as the years still to
                                     ' run.
                                     Temp2 = (Temp2 - Temp2 Mod 12) / 12
@@ -142,9 +143,9 @@ FirstLine:
                                     ' current month.
                                     TotMonthFromIssToday = TempDate.Year * 12
                                     If Temp2 >= 3 Then
-                                        CalculateFromFirstYr = ((myYear) < (TotMonthFromIssToday - 6))
+                                        CalculateFromFirstYr = ((FUPmm) < (TotMonthFromIssToday - 6))
                                     Else
-                                        myYear = ((myYear) < (TotMonthFromIssToday - 6))
+                                        myYear = ((FUPmm) < (TotMonthFromIssToday - 6))
                                     End If
                                     If Not (myYear) Then
                                         If Not (CalculateFromFirstYr) Then
