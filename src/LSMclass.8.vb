@@ -2,6 +2,7 @@ Partial Public Class LSMclass
 
     Public Shared Sub docalculations149(ByVal StatusCode, ByVal xPlanCode, ByVal xPolTerm, ByVal xPPT, ByVal xSA, ByVal xMode, ByVal xDOC, ByVal xFUP)
         Dim ModeFollowsFUP As Boolean = False
+        Dim FUPmm As Integer
         Dim afterMaturity As Boolean = False
         Dim PPTcompleted As Boolean = False
         Dim NotPaidUpToDate As Boolean = False
@@ -50,7 +51,7 @@ Partial Public Class LSMclass
         ' it.
         VBsavedForMaturity = VestedBonus
         FreqCH = 0
-        ModeFollowsFUP = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
+        FUPmm = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
         ' Month index is month + year * 12, e.g. 15/06/2010 gives 6 + 24120 = 24126.
         DOCmm = Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12
 
@@ -65,15 +66,15 @@ Partial Public Class LSMclass
             FreqCH = 1
         End If
 
-        NotPaidUpToDatemm = CBool((ModeFollowsFUP - DOCmm) Mod FreqCH <> 0)
+        NotPaidUpToDatemm = CBool((FUPmm - DOCmm) Mod FreqCH <> 0)
 
         If NotPaidUpToDatemm = False Then
             ' At least 36 months (three years) of premiums must be paid before any claim,
             ' surrender or loan value exists.
-            If ModeFollowsFUP - DOCmm >= 36 Then
+            If FUPmm - DOCmm >= 36 Then
                 ' Sum assured scaled by premiums paid over premiums due, e.g. 60 months yearly on
                 ' a 20-year term: 5 / 20 * 100000 = 25000.
-                DeathClaim = CInt((ModeFollowsFUP - DOCmm) / FreqCH * xSA / (xPPT * 12 / FreqCH))
+                DeathClaim = CInt((FUPmm - DOCmm) / FreqCH * xSA / (xPPT * 12 / FreqCH))
                 DeathClaim = DeathClaim + VestedBonus
                 todaysdatemm = 0
                 todaysdatemm = Val(Mid(TodaySt, 4, 2)) + Val(Mid(TodaySt, 7, 4)) * 12
@@ -122,7 +123,7 @@ Partial Public Class LSMclass
 
             If PPTcompleted = False Then
                 ' Whole years of premiums paid, e.g. 65 months gives 5.
-                PPTnYrs = CInt((ModeFollowsFUP - DOCmm - (ModeFollowsFUP - DOCmm) Mod 12) / 12)
+                PPTnYrs = CInt((FUPmm - DOCmm - (FUPmm - DOCmm) Mod 12) / 12)
 
                 ' Years of premiums still to run; the bonus for these years is added at maturity.
                 PPTdiff = xPPT - PPTnYrs
@@ -130,9 +131,9 @@ Partial Public Class LSMclass
                 todaysdate = Today
                 y3 = todaysdate.Year * 12
                 If PPTnYrs >= 3 Then
-                    afterMaturity = CBool(ModeFollowsFUP < (y3 - 6))
+                    afterMaturity = CBool(FUPmm < (y3 - 6))
                 Else
-                    ModeFollowsFUP = CBool(ModeFollowsFUP < (y3 - 6))
+                    ModeFollowsFUP = CBool(FUPmm < (y3 - 6))
 
                 End If
                 If ModeFollowsFUP = False Then
@@ -176,6 +177,7 @@ Partial Public Class LSMclass
 
     Public Shared Sub docalculations151(ByVal StatusCode, ByVal xPlanCode, ByVal xPolTerm, ByVal xPPT, ByVal xSA, ByVal xMode, ByVal xDOC, ByVal xFUP)
         Dim ModeFollowsFUP As Boolean = False
+        Dim FUPmm As Integer
         Dim PPTcompleted As Boolean = False
         Dim NotPaidUpToDate As Boolean = False
         Dim DeathClaim As Double = 0
@@ -208,7 +210,7 @@ Partial Public Class LSMclass
         ' bonus.
         VBsavedForMaturity = 0
         Dim NoCycles As Integer = 0
-        ModeFollowsFUP = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
+        FUPmm = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
         DOCmm = Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12
 
         If xMode = "Y" Then
@@ -221,15 +223,15 @@ Partial Public Class LSMclass
             NoCycles = 1
         End If
 
-        ModeFollowsFUP = CBool((ModeFollowsFUP - DOCmm) Mod NoCycles <> 0)
+        ModeFollowsFUP = CBool((FUPmm - DOCmm) Mod NoCycles <> 0)
 
         If ModeFollowsFUP = False Then
-            If ModeFollowsFUP - DOCmm >= 36 Then
+            If FUPmm - DOCmm >= 36 Then
 
                 Dim NoAnniversaries As Integer
-                NoAnniversaries = (ModeFollowsFUP - DOCmm) / 12
+                NoAnniversaries = (FUPmm - DOCmm) \ 12
 
-                DeathClaim = CInt((ModeFollowsFUP - DOCmm) / NoCycles * xSA / (xPPT * 12 / NoCycles))
+                DeathClaim = CInt((FUPmm - DOCmm) / NoCycles * xSA / (xPPT * 12 / NoCycles))
                 ' Flat bonus of 70 per thousand sum assured for each anniversary, e.g. 100000 * 70
                 ' * 5 / 1000 = 35000.
                 VestedBonus = (xSA * 70 * NoAnniversaries) / 1000
@@ -276,7 +278,7 @@ Partial Public Class LSMclass
 
 
             If PPTcompleted = False Then
-                PPTnYrs = ModeFollowsFUP - DOCmm - (ModeFollowsFUP - DOCmm) Mod 12
+                PPTnYrs = FUPmm - DOCmm - (FUPmm - DOCmm) Mod 12
 
                 ' Converts the month count to whole years.
                 PPTnYrs = (PPTnYrs - (PPTnYrs Mod 12)) / 12
