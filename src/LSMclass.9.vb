@@ -21,6 +21,7 @@ Partial Public Class LSMclass
         Dim nextdue As Boolean = False
         Dim SAOfEG As Double
         SAOfEG = 0.0
+        VBsavedForMaturity = 0.0
 
         ' Dates are read by position as dd/MM/yyyy. Start months April to December give "A",
         ' January to March give "J".
@@ -41,7 +42,7 @@ Partial Public Class LSMclass
             Dim Mthz0 As Integer = 0
 
 
-            NoHead = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12) <> 0
+            Dim FUPmm As Integer = CInt(Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12)
             ' Dates become a month count, month plus year times 12. For example, 15/06/2010 gives
             ' 6 + 24120 = 24126.
             DOCmm = Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12
@@ -61,14 +62,14 @@ Partial Public Class LSMclass
             End If
 
 
-            nextdue = Not ((CInt(NoHead) - DOCmm) Mod Mthz0 = 0)
+            nextdue = Not ((FUPmm - DOCmm) Mod Mthz0 = 0)
 
             If nextdue = False Then
 
 
-                If (CInt(NoHead) - DOCmm >= 3 * 12) Then
+                If (FUPmm - DOCmm >= 3 * 12) Then
 
-                    Dim ddd As Integer = CInt(NoHead) - DOCmm
+                    Dim ddd As Integer = FUPmm - DOCmm
                     ' Keeps whole years only, so 40 months gives 3.
                     ddd = (ddd - ddd Mod 12) / 12
                     FindPaidUpFactorMB(xPlanCode, ddd)
@@ -76,10 +77,10 @@ Partial Public Class LSMclass
 
                     SAOfEG = xSA * PaidUpFactorMB / 1000
                     ' Vested bonus is 65 per 1000 sum assured per year. For example, 100000 over 5
-                    ' years gives 32500. This replaces the value from the line above.
-                    SAOfEG = ((xSA * 65) / 1000) * ddd
-                    VBsavedForMaturity = SAOfEG
-                    SAOfEG = SAOfEG + SAOfEG
+                    ' years gives 32500. This is added to the value from the line above.
+                    Dim VestedBonus As Double = ((xSA * 65) / 1000) * ddd
+                    VBsavedForMaturity = VestedBonus
+                    SAOfEG = SAOfEG + VestedBonus
 
                     Dim Mth0 As Integer = 0
 
@@ -130,12 +131,12 @@ Partial Public Class LSMclass
 
 
                     Dim YrAloneD, YrAlone, RiskTerm As Integer : Dim PrRate1 As Double
-                    YrAloneD = CInt(NoHead) - DOCmm : YrAloneD = YrAloneD - (YrAloneD Mod 12) : YrAlone = YrAloneD / 12
+                    YrAloneD = FUPmm - DOCmm : YrAloneD = YrAloneD - (YrAloneD Mod 12) : YrAlone = YrAloneD / 12
 
                     RiskTerm = xPolTerm - YrAlone
                     PrError = 0.0
                     If YrAlone < 3 Then
-                        NoHead = CInt(NoHead) < Today.Year * 12 - 6
+                        NoHead = FUPmm < Today.Year * 12 - 6
                     End If
 
                     If NoHead = False Then
@@ -163,8 +164,8 @@ Partial Public Class LSMclass
                         Dim AppRate As Double
 
                         AppRate = (xSA * FABrate) / 1000
-                        ' VBsavedForMaturity is shared and set only above, so a call that skips
-                        ' that step adds the previous call's value.
+                        ' VBsavedForMaturity is shared; it is cleared at the start of each call
+                        ' and set only above.
                         PrError = xSA * 0.4 + AppRate + VBsavedForMaturity + PrRate1
 
 
@@ -185,6 +186,7 @@ Partial Public Class LSMclass
                         Do
                             If nextdue = False Then Exit Sub
                             nextdue = False
+                            Exit Do
                         Loop
                     End If
                     BreakingTheLoop = False
