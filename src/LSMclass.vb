@@ -118,7 +118,7 @@ Partial Public Class LSMclass
         polterm = 0
         xppt = 0
         sum = 0
-        mod1 = ""
+        mod1 = UCase(Mid(Mode, 1, 1))
         xdoc = ""
         xfup = ""
         pol = ""
