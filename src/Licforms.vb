@@ -1,16 +1,21 @@
 Public Class Licforms
     Dim DR As Integer
     Private Sub D1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles D1.CellDoubleClick
-        ' This uses the selected row rather than e.RowIndex. A double-click on a column header
-        ' (RowIndex -1) still opens the form of the selected row.
-        Dim r As Integer = D1.CurrentRow.Index
+        ' This uses the clicked row (e.RowIndex). A double-click on a column header
+        ' (RowIndex -1) or on the new-entry row opens nothing.
+        If e.RowIndex < 0 OrElse D1.Rows(e.RowIndex).IsNewRow Then Exit Sub
+        Dim r As Integer = e.RowIndex
         Dim v As String = D1.Item(0, r).Value
         ' Mid is 1-based, so position 11 skips the 10-character prefix " Form  :  ", and 100 is
         ' the most it keeps. For example, " Form  :  460_Rev" gives "460_Rev.pdf".
         v = Mid(v, 11, 100) + ".pdf"
         ' The .NET Framework's Process.Start shell-executes the path, so the PDF opens in the
-        ' default viewer. If the file is missing, it throws instead of showing a message.
-        Process.Start(Application.StartupPath + "/Forms/" + v)
+        ' default viewer. If the file is missing, it throws and a message is shown.
+        Try
+            Process.Start(Application.StartupPath + "/Forms/" + v)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     Private Sub Licforms_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
