@@ -89,32 +89,32 @@ Partial Public Class Mainpr
                                         If Not goToCompute Then
                                             If Mid(ComboMode.Text, 1, 1) = "Y" Then
                                                 ' Limits are inclusive. IsNumeric has already
-                                                ' passed, so Val reads the whole entry.
-                                                If Val(txtPrm.Text) < 15000 Or Val(txtPrm.Text) > 100000 Then
+                                                ' passed, so CDbl reads the whole entry.
+                                                If CDbl(txtPrm.Text) < 15000 Or CDbl(txtPrm.Text) > 100000 Then
                                                     MsgBox("Yly Premium not in the range of 15000-100000", MsgBoxStyle.OkOnly) : errBlock = True
                                                 Else
-                                                    yly = ((Val(txtPrm.Text) Mod 1000) > 0)
+                                                    yly = ((CDbl(txtPrm.Text) Mod 1000) > 0)
                                                 End If
                                             ElseIf Mid(ComboMode.Text, 1, 1) = "H" Then
-                                                If Val(txtPrm.Text) < 10000 Or Val(txtPrm.Text) > 50000 Then
+                                                If CDbl(txtPrm.Text) < 10000 Or CDbl(txtPrm.Text) > 50000 Then
                                                     MsgBox("Hly Premium not in the range of 10000-50000", MsgBoxStyle.OkOnly) : errBlock = True
                                                 Else
-                                                    hly = ((Val(txtPrm.Text) Mod 1000) > 0)
+                                                    hly = ((CDbl(txtPrm.Text) Mod 1000) > 0)
                                                 End If
                                             ElseIf Mid(ComboMode.Text, 1, 1) = "Q" Then
-                                                If Val(txtPrm.Text) < 5000 Or Val(txtPrm.Text) > 25000 Then
+                                                If CDbl(txtPrm.Text) < 5000 Or CDbl(txtPrm.Text) > 25000 Then
                                                     MsgBox("Qly Premium not in the range of 5000-25000", MsgBoxStyle.OkOnly) : errBlock = True
                                                 Else
-                                                    qly = ((Val(txtPrm.Text) Mod 1000) > 0)
+                                                    qly = ((CDbl(txtPrm.Text) Mod 1000) > 0)
                                                 End If
                                             ElseIf Mid(ComboMode.Text, 1, 1) = "M" Then
-                                                If Val(txtPrm.Text) < 2000 Or Val(txtPrm.Text) > 8000 Then
+                                                If CDbl(txtPrm.Text) < 2000 Or CDbl(txtPrm.Text) > 8000 Then
                                                     MsgBox("Mly Premium not in the range of 2000-8000", MsgBoxStyle.OkOnly) : errBlock = True
                                                 Else
                                                     ' Monthly premiums step in 250s; the other modes
                                                     ' step in 1000s. For example, 2,750 passes but 2,600
                                                     ' sets mly.
-                                                    mly = ((Val(txtPrm.Text) Mod 250) > 0)
+                                                    mly = ((CDbl(txtPrm.Text) Mod 250) > 0)
                                                 End If
                                             End If
                                         End If
@@ -147,7 +147,7 @@ Partial Public Class Mainpr
                                                                     gotoRetPrm = False
                                                                     ' Annualised premium. For example, a monthly 2,000
                                                                     ' gives PayPrem 24,000.
-                                                                    PayPrem = Val(txtPrm.Text) * InstPerYear
+                                                                    PayPrem = CDbl(txtPrm.Text) * InstPerYear
 
                                                                     ' Sum assured is ten times the annual premium. For
                                                                     ' example, 24,000 gives 240,000.
