@@ -642,9 +642,9 @@ wFYK1:
             vals(x) = AP
         Next
 
-        vals(5) = vals(6) - sa * 0.2
-        vals(10) = vals(11) - sa * 0.2
-        vals(15) = vals(16) - sa * 0.2
+        vals(5) = vals(5) - sa * 0.2
+        vals(10) = vals(10) - sa * 0.2
+        vals(15) = vals(15) - sa * 0.2
         ' matamt is subtracted, so it is netted with any premium still due in year 20.
         vals(20) = vals(20) - matamt
 
