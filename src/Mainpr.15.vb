@@ -92,10 +92,12 @@ Calculationroutine:
                     Exit Do
                 End If
             Else
-                ' An exact zero end balance means the guess is the rate. This branch only sets IRR
-                ' and leaves txtIRR and CBirr as they were.
+                ' An exact zero end balance means the guess is the rate. This branch sets IRR and
+                ' updates txtIRR and CBirr.
                 IrrText = Str(oldrate)
                 IRR = Mid(IrrText, 1, 6) & "%"
+                txtIRR.Text = IRR
+                CBirr.CheckState = CheckState.Checked
                 Exit Do
             End If
         Loop
@@ -320,8 +322,8 @@ Calculationroutine:
         Dim Gussirr As Double, i As Integer, currentrate As Short, counter1 As Short, counter2 As Short ' 'counters
         Dim GuessLP As Integer, PensionYear As Integer
 
-        ' Layout: premiums for PolTerm years, a pension each year from PolTerm + 1 through 97,
-        ' nothing at 98, and FinalMat at 99.
+        ' Layout: premiums for PolTerm years, MatAmt at PolTerm, a pension each year from
+        ' PolTerm + 1 through 97, nothing at 98, and FinalMat at 99.
         For i = 0 To 100 : vals(i) = 0 : Next
         GuessLP = PolTerm - 1
         i = 0
@@ -329,6 +331,8 @@ Calculationroutine:
             vals(i) = AP
             i = i + 1
         Loop While i <= GuessLP
+
+        vals(PolTerm) = -MatAmt
 
         ' When PolTerm is 97 or more this range is empty and no pension is set.
         For PensionYear = (PolTerm + 1) To 97 : vals(PensionYear) = -Pension : Next
