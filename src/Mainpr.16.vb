@@ -258,9 +258,9 @@ Partial Public Class Mainpr
                 If CBIncludeFAB.CheckState <> CheckState.Checked Then
                     txtFABrate.Text = 0
                 Else
-                    ' Only "75" is listed here, so "075" gets the ordinary final-bonus rate but
-                    ' still takes the 0.6 deduction below.
-                    If txtPlanCode.Text = "75" Or txtPlanCode.Text = "820" Or txtPlanCode.Text = "821" Or txtPlanCode.Text = "93" Then
+                    ' The money-back codes, with or without a leading zero, get the money-back
+                    ' final-bonus rate to match the 0.6 deduction below.
+                    If txtPlanCode.Text = "75" Or txtPlanCode.Text = "075" Or txtPlanCode.Text = "820" Or txtPlanCode.Text = "821" Or txtPlanCode.Text = "93" Or txtPlanCode.Text = "093" Then
                         calculateFABrateMoneyBack()
                     Else
                         CalculateFABrate()
