@@ -382,7 +382,8 @@ Done:   If bn = True Then
         Dim PresGMAValue As Double, dblLARate As Double
         If Val(txtBonusRate.Text) < dblHighestSA Then
             MsgBox("Monthly premium less than the minimum", MsgBoxStyle.Information, m.strCompany)
-            txtPrm.Text = dblHighestSA
+            txtBonusRate.Text = dblHighestSA
+            lngGMALess = Val(txtBonusRate.Text) * 250
         End If
         If txtLArate.Text <> "" Then
             ' In this plan txtBonusRate holds the monthly premium. Yearly mode takes a 2% rebate:
