@@ -9,8 +9,8 @@ Partial Module TPrates
         Public Shared B As Double = 0
         Public Shared D As Double = 0
         ''' <summary>
-        ''' C is shared the same way. NumCode returns the previous call's code when its input is not
-        ''' exactly one of "0" to "100".
+        ''' C is shared the same way. NumCode returns an empty string when its input is not exactly
+        ''' one of "0" to "100".
         ''' </summary>
         Public Shared C As String = ""
         Public Shared E As Integer = 0
@@ -39,6 +39,7 @@ Partial Module TPrates
             Y = NumCode(PPT)
             Z = NumCode(Age)
             B = 0
+            CTPrate.l.B = 0
             D = 0
             ' Each check is a separate If, so every line is tested. A plan number not listed here
             ' leaves D at 0.
@@ -139,6 +140,7 @@ Partial Module TPrates
         ''' text, so "05", " 5" or "5.0" find no code.
         ''' </summary>
         Public Shared Function NumCode(ByVal A As String) As String
+            C = ""
             ' The codes from 26 onward differ from those for 0 to 25 only by case, so lookups
             ' depend on case-sensitive string comparison. "AAa" (age 26) and "AAA" (age 0) must
             ' stay different keys.
