@@ -11,6 +11,7 @@ Public Class frmCalEMI
         End If
     End Sub
     Private Sub frmCalEMI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.KeyPreview = True
         comboMode.Items.Add("Yearly")
         comboMode.Items.Add("Half Yearly")
         comboMode.Items.Add("Quarterly")
