@@ -17,6 +17,7 @@ Public Class frmCalIntInEMI
     End Sub
 
     Private Sub frmCalIntInEMI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.KeyPreview = True
         Call ModeFill()
         Call u.FrmControlClear(Me)
     End Sub
