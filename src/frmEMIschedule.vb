@@ -269,7 +269,7 @@ d4:
 
 
     Private Sub frmEMIschedule_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-
+        Me.KeyPreview = True
     End Sub
 
     Private Sub cmdExit_Click(sender As System.Object, e As System.EventArgs) Handles cmdExit.Click
