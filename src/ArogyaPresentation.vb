@@ -787,10 +787,12 @@ Public Class ArogyaPresentation
         p2 = New Bitmap(800, 800)
         Dim GP As Graphics = Graphics.FromImage(p2)
         GP.Clear(Color.White)
+        GP.Dispose()
         Dim ImgAlter As PdfSharp.Drawing.XImage
         ' The blank white bitmap is converted to an XImage so that a missing cover file gives an
         ' empty white area instead of a failure.
         ImgAlter = ToXImage(p2)
+        p2.Dispose()
         If System.IO.Directory.Exists(Application.StartupPath + "\Images\Cover\" + Language + "\") Then
 
             ' The file is expected at Images\Cover\<language>\<a>.jpg under the startup folder.
