@@ -18,7 +18,9 @@ Partial Module NewPDFReport
             Dim bmp As New Bitmap(800, 800)
             Dim g As Graphics = Graphics.FromImage(bmp)
             g.Clear(Color.White)
+            g.Dispose()
             Dim objXImage As PdfSharp.Drawing.XImage = ToXImage(bmp)
+            bmp.Dispose()
             If IO.Directory.Exists(Application.StartupPath & "\Images\Cover\" & lang & "\") Then
                 If IO.File.Exists(Application.StartupPath & "\Images\Cover\" & lang & "\" & a & ".jpg") Then
                     Dim object2 As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromFile(Application.StartupPath & "\Images\Cover\" & lang & "\" & a & ".jpg")
