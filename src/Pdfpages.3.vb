@@ -49,9 +49,11 @@ Partial Module Pdfpages
         Dim bitm As New Bitmap(800, 800)
         Dim g As Graphics = Graphics.FromImage(bitm)
         g.Clear(Color.White)
+        g.Dispose()
         ' The blank 800x800 white bitmap is the fallback whenever the folder or the picture is
         ' missing.
         Dim photo As XImage = ToXImage(bitm)
+        bitm.Dispose()
         If Directory.Exists(Application.StartupPath & "\Images\Cover\" & num & "\") Then
 
             ' Only a .jpg file is looked for, named exactly imageName.
@@ -77,7 +79,9 @@ Partial Module Pdfpages
         Dim bitm As New Bitmap(800, 800)
         Dim g As Graphics = Graphics.FromImage(bitm)
         g.Clear(Color.White)
+        g.Dispose()
         Dim photo As XImage = ToXImage(bitm)
+        bitm.Dispose()
         ' With num empty, the folder checked is Images\Cover itself, not a language subfolder.
         If Directory.Exists(Application.StartupPath & "\Images\Cover\" & num & "\") Then
 
@@ -103,7 +107,9 @@ Partial Module Pdfpages
         Dim bitm As New Bitmap(800, 800)
         Dim g As Graphics = Graphics.FromImage(bitm)
         g.Clear(Color.White)
+        g.Dispose()
         Dim photo As XImage = ToXImage(bitm)
+        bitm.Dispose()
         ' As in ImageFind2, num is empty, so no language subfolder is used.
         If Directory.Exists(Application.StartupPath & "\Images\Cover\" & num & "\") Then
 
