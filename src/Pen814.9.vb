@@ -13,7 +13,9 @@ Partial Public Class Pen814
         Dim bmp As New Bitmap(800, 800)
         Dim imgs As Graphics = Graphics.FromImage(bmp)
         imgs.Clear(Color.White)
+        imgs.Dispose()
         Dim aa As XImage = ToXImage(bmp)
+        bmp.Dispose()
         If (System.IO.Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\")) Then
             If (System.IO.File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg")) Then
                 Dim img As XImage = XImage.FromFile(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg")
