@@ -11,7 +11,9 @@ Partial Public Class Pen815
         Dim bm As New Bitmap(800, 800)
         Dim g As Graphics = Graphics.FromImage(bm)
         g.Clear(Color.White)
+        g.Dispose()
         Dim x1 As XImage = ToXImage(bm)
+        bm.Dispose()
         If System.IO.Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") Then
             If System.IO.File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg") Then
                 Dim x As XImage
