@@ -14,7 +14,9 @@ Partial Public Class PolicyCalender
         Dim mybitmap As New Bitmap(800, 800)
         Dim mybitmapg As Graphics = Graphics.FromImage(mybitmap)
         mybitmapg.Clear(Color.White)
+        mybitmapg.Dispose()
         Dim NoImage As XImage = ToXImage(mybitmap)
+        mybitmap.Dispose()
 
         If Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") = True Then
             ' Only the .jpg extension is tried; a cover saved under any other extension gets the
