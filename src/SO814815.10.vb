@@ -16,8 +16,10 @@ Partial Public Class SO814815
         Dim bm As New Bitmap(800, 800)
         Dim g As Graphics = Graphics.FromImage(bm)
         g.Clear(Color.White)
+        g.Dispose()
         Dim image As PdfSharp.Drawing.XImage
         image = ToXImage(bm)
+        bm.Dispose()
         If Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") Then
             If File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg") Then
                 Dim images As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromFile(Application.StartupPath & "\Images\Cover\Perfect\" & a & ".jpg")
