@@ -336,9 +336,11 @@ L0:
         Dim gCompany1 As Graphics = Graphics.FromImage(imageCompany1)
 
         gCompany1.Clear(Color.White)
+        gCompany1.Dispose()
 
 
         Dim imgCompany As XImage = ToXImage(imageCompany1)
+        imageCompany1.Dispose()
         If Directory.Exists(Application.StartupPath & "\Images\Cover\Perfect\") Then
             If File.Exists(Application.StartupPath & "\Images\Cover\Perfect\" & logoname & ".jpg") Then
                 Dim ximgCompany As XImage = XImage.FromFile(Application.StartupPath & "\Images\Cover\Perfect\" & logoname & ".jpg")
