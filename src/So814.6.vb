@@ -23,7 +23,9 @@ Partial Public Class So814
         Dim newb As Bitmap = New Bitmap(800, 800)
         Dim m As Graphics = Graphics.FromImage(newb)
         m.Clear(Color.White)
+        m.Dispose()
         Dim xim As PdfSharp.Drawing.XImage = ToXImage(newb)
+        newb.Dispose()
 
         If Directory.Exists(Application.StartupPath & "\Images\Cover\" & lang & "\") Then
             If File.Exists(Application.StartupPath & "\Images\Cover\" & lang & "\" & a & ".jpg") Then
