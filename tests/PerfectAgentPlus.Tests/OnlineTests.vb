@@ -232,6 +232,23 @@ Public Class OnlineTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Download_TellsTheUserWhenTheServerHasNoSuchFile()
+        Dim f As New FrmDownload
+        f.Show()
+        Dim name As String = CStr(CType(Member(f, "LB_ECircular"), ListBox).Items(0))
+        Dim target As String = Application.StartupPath() + "\ECircular\" + name
+        Try
+            ' The test's store holds no circulars, so the server answers 404; the user is told.
+            Dim shown As List(Of String) = Answering(Sub() GetType(FrmDownload).GetMethod("xDownload", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, New Object() {name}))
+            Assert.Single(shown)
+            Assert.Contains("404", shown(0))
+        Finally
+            f.Close()
+            If File.Exists(target) Then File.Delete(target)
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- helpers
 
     ''' <summary>Opens NOPU as Main does; it picks the first agency, the test's one.</summary>
