@@ -194,8 +194,8 @@ Partial Public Class Pen814
     End Sub
     Private Sub StartPro()
 
-        ' Any error, including one raised inside the NewPages routines, jumps to the end, so no
-        ' file is saved and the viewer keeps its previous document.
+        ' Any error, including one raised inside the NewPages routines, jumps to the end and shows
+        ' its message, so no file is saved and the viewer keeps its previous document.
         On Error GoTo err
         Dim document As PdfDocument = New PdfDocument()
 
@@ -230,7 +230,9 @@ Partial Public Class Pen814
 
         ' The viewer is pointed at the file only after it has been saved.
         AxAcroPDF1.src = Application.StartupPath & "/ECircular/PN814.pdf"
+        Exit Sub
 err:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, Module3.q.strCompany)
     End Sub
     Private Sub NewPages1(ByVal document As PdfDocument)
 
