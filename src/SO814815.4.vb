@@ -189,8 +189,8 @@ Partial Public Class SO814815
 
     Private Sub StartPro()
 
-        ' Any error jumps to the end without a message, so the viewer keeps whatever document it
-        ' showed before.
+        ' Any error jumps to the end and shows its message, so the viewer keeps whatever document
+        ' it showed before.
         On Error GoTo Err_Print
         Dim document As PdfDocument
 
@@ -230,7 +230,9 @@ Partial Public Class SO814815
         End If
         ' Set only after saving so the viewer loads the new file.
         AxAcroPDF1.src = Application.StartupPath + "/ECircular/" + "PN814815.pdf"
+        Exit Sub
 Err_Print:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, Module3.q.strCompany)
     End Sub
 
     Private Sub NewPages1(ByVal document As PdfDocument)
