@@ -139,8 +139,8 @@ Public Class ShowSummaryBenefitsArogya
     End Sub
 
     Private Sub StartPro()
-        ' Any runtime error while building or saving jumps to L0. The method then ends with no
-        ' message and no file opened, and this includes an agency code with no matching row.
+        ' Any runtime error while building or saving jumps to L0. The method then shows its
+        ' message and opens no file, and this includes an agency code with no matching row.
         On Error GoTo L0
         Dim document As PdfDocument = New PdfDocument()
 
@@ -162,7 +162,9 @@ Public Class ShowSummaryBenefitsArogya
             document.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "\Perfect Plan Presentation\" + fileName)
         End If
         System.Diagnostics.Process.Start(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "\Perfect Plan Presentation\" + fileName)
+        Exit Sub
 L0:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, Module3.q.strCompany)
     End Sub
     Private Sub NewPages1(ByVal document As PdfDocument)
         Dim page As PdfPage = document.AddPage()
