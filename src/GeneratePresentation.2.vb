@@ -18,6 +18,7 @@ Partial Public Class GeneratePresentation
             ' Any earlier file is deleted before the save, so the viewer never shows a stale
             ' presentation. Both branches save to the same path.
             If IO.File.Exists(Application.StartupPath & "/ECircular/pps.pdf") Then
+                AxAcroPDF1.LoadFile("none")
                 System.IO.File.Delete(Application.StartupPath & "/ECircular/pps.pdf")
                 Pdfpages.SingleFile.Save(Application.StartupPath & "/ECircular/pps.pdf")
             Else
