@@ -97,6 +97,7 @@ Partial Public Class GeneratePresentation
 
         ' Any existing PDF is deleted first so the save writes a fresh file at the same path.
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/sglplans.pdf") Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/sglplans.pdf")
             SingleFile.Save(Application.StartupPath & "/ECircular/sglplans.pdf")
         Else
@@ -222,6 +223,7 @@ Partial Public Class GeneratePresentation
         PicPDF.Image = img
 
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/sglplans.pdf") Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/sglplans.pdf")
             SingleFile.Save(Application.StartupPath & "/ECircular/sglplans.pdf")
         Else
