@@ -105,6 +105,7 @@ Public Class GeneratePresentationCF815
         ' Every rebuild writes the same fixed path, replacing the last file. Both branches end in
         ' the same save. The ECircular folder must already exist for the save to succeed.
         If System.IO.File.Exists(Application.StartupPath + "/ECircular/CF815.pdf") Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath + "/ECircular/CF815.pdf")
             d.Save(Application.StartupPath + "/ECircular/CF815.pdf")
         Else
