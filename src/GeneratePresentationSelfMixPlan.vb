@@ -193,6 +193,7 @@ Public Class GeneratePresentationSelfMixPlan
         ' ECircular folder under the startup path must already exist, or Save throws.
         If System.IO.File.Exists(Application.StartupPath + "/ECircular/MixPlan.pdf") = True Then
 
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath + "/ECircular/MixPlan.pdf")
 
             Doc.Save(Application.StartupPath + "/ECircular/MixPlan.pdf")
