@@ -221,6 +221,7 @@ Partial Public Class Pen814
 
         ' Any earlier proposal at this path is deleted before saving.
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/PN814.pdf") = True Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/PN814.pdf")
             document.Save(Application.StartupPath & "/ECircular/PN814.pdf")
         Else
