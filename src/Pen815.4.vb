@@ -246,6 +246,7 @@ Partial Public Class Pen815
         End If
 
         If System.IO.File.Exists(Application.StartupPath & "/ECircular/PN815.pdf") = True Then
+            AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath & "/ECircular/PN815.pdf")
             document.Save(Application.StartupPath & "/ECircular/PN815.pdf")
         Else
