@@ -223,6 +223,7 @@ Partial Public Class SO814815
 
         ' Every run writes to the same file, replacing the previous proposal.
         If (File.Exists(Application.StartupPath + "/ECircular/" + "PN814815.pdf") = True) Then
+            AxAcroPDF1.LoadFile("none")
             File.Delete(Application.StartupPath + "/ECircular/" + "PN814815.pdf")
             document.Save(Application.StartupPath + "/ECircular/" + "PN814815.pdf")
         Else
