@@ -55,6 +55,7 @@ Public Class TryPages
         ' startup path.
         If (File.Exists(Application.StartupPath + "/ECircular/Premium.pdf")) Then
 
+            Me.AxAcroPDF1.LoadFile("none")
             System.IO.File.Delete(Application.StartupPath + "/ECircular/Premium.pdf")
             doc.Save(Application.StartupPath + "/ECircular/Premium.pdf")
         Else
