@@ -13,12 +13,11 @@ Partial Public Class Intemation
         DataGridView5.Visible = False
         DataGridView6.Visible = False
         DataGridView7.Visible = False
-        ' Today is turned into text in the short date format. Mid(…, 3, 8) keeps "/MM/yyyy" only
-        ' when that text is "dd/MM/yyyy" with a two-digit day, so putting "01" in front gives the
-        ' first day of the current month.
-        Dim fdates As String = "01" + Mid(Today, 3, 8)
+        ' The first and last day of the current month, in the machine's short date format, which
+        ' the pickers parse.
+        Dim fdates As String = CStr(New Date(Today.Year, Today.Month, 1))
         DateFrom.Text = fdates
-        DateTo.Text = ChekMonthEnd(Today)
+        DateTo.Text = CStr(New Date(Today.Year, Today.Month, Date.DaysInMonth(Today.Year, Today.Month)))
         Label46.Text = "Maturity Due"
 
         MaturdyDue()
