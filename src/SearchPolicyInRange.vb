@@ -35,11 +35,11 @@ Public Class SearchPolicyInRange
         End If
 
         Dim dFrom As String
-        ' With a dd/MM/yyyy short date, characters 3 to 10 of Today() are "/MM/yyyy", so this
-        ' gives the first day of the current month. Other date formats give a different string.
-        dFrom = "01" & Mid(Today(), 3, 8)
+        ' The first and last day of the current month, in the machine's short date format, which
+        ' the pickers parse.
+        dFrom = CStr(New Date(Today.Year, Today.Month, 1))
         DateFrom.Text = dFrom
-        DateTo.Text = ChekMonthEnd(Today())
+        DateTo.Text = CStr(New Date(Today.Year, Today.Month, Date.DaysInMonth(Today.Year, Today.Month)))
 
         ' All five modes start ticked, so the first search includes every mode.
         CheckBox1.Checked = True
