@@ -26,11 +26,11 @@ Public Class SBDue
             FillAgeents(GDComboAgencyCode)
         End If
 
-        ' Takes "/MM/yyyy" from today's date text and puts "01" in front, which gives the first
-        ' day of the current month. This assumes dates convert to dd/MM/yyyy.
-        Dim FRDT As String = "01" & Mid(Today(), 3, 8)
+        ' The first and last day of the current month, in the machine's short date format, which
+        ' the pickers parse.
+        Dim FRDT As String = CStr(New Date(Today.Year, Today.Month, 1))
         DateFrom.Text = FRDT
-        DateTo.Text = ChekMonthEnd(Today())
+        DateTo.Text = CStr(New Date(Today.Year, Today.Month, Date.DaysInMonth(Today.Year, Today.Month)))
     End Sub
 
     Private Sub txt_todd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
