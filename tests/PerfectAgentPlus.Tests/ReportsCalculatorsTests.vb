@@ -231,6 +231,14 @@ Public Class ReportsCalculatorsTests
         f.ComboPolicy.SelectedItem = "I29A02"
         f.btnCalculateSelect.PerformClick()
         Assert.Equal({0.0, 25000, 0, 0, 25000}, Values(f, "I29A02"))
+
+        ' Plan 174, lapsed after 5 of 20 yearly premiums of 5000, 10 years from its DOC: its value is the
+        ' premiums paid (25000) less the 20 % of the cover paid back by its tenth year (20000).
+        Execute("insert into NewPolicyMaster (PolicyNumber, StatusCode, PlanCode, Mode, SumAssured, Term, PPT, DOC, FUP, DOB, Premium, PolCode, AccTerm) values ('I29A05','2','174','Yearly',100000,20,20,?,?,'10/05/1980',5000,'PCI29A05',20)",
+                Today.AddYears(-10).ToString("01/MM/yyyy"), Today.AddYears(-5).ToString("01/MM/yyyy"))
+        f.ComboPolicy.Text = "I29A05"
+        f.btnCalculateSelect.PerformClick()
+        Assert.Equal(5000.0, Values(f, "I29A05")(4))
     End Sub
 
     <Fact>
