@@ -550,6 +550,8 @@ Public Class CalculatorTests
         Assert.Equal(AllCal.Pre_Cal(922, 30, 12, 12, 600000)(0), CDbl(f.DVPlan.Rows(1).Cells(7).Value))
         Assert.True(CDbl(f.DVPlan.Rows(0).Cells(7).Value) > 0 AndAlso CDbl(f.DVPlan.Rows(1).Cells(7).Value) > 0)
         Assert.True(Val(f.txtMat.Text) > 100000)
+        ' The Total row's daily premium is the sum of the two plans' daily premiums.
+        Assert.Equal(Val(f.DVPlan.Rows(0).Cells(19).Value) + Val(f.DVPlan.Rows(1).Cells(19).Value), CDbl(f.DVPlan.Rows(2).Cells(19).Value))
 
         f.Button2.PerformClick()
 
