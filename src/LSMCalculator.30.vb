@@ -66,6 +66,8 @@ Partial Public Class LSMCalculator
             ' The result of Read is not checked here. The HasRows test below covers a missing row,
             ' and AndAlso stops any field from being read when there is no row.
             drdr.Read()
+            ' The term test below reads this policy's own mode, not the one left by the policy before.
+            If drdr.HasRows AndAlso Not IsDBNull(drdr("Mode")) Then Premiummode = UCase(Mid(drdr("Mode"), 1, 1))
             ' Only status codes 21, 31, 41, 42 and 33 pass. The term test compares month indexes
             ' (month + year * 12). The policy's end month is its DOC month plus its term in years
             ' times 12. For example, DOC month 3 with a 15 year term gives 3 + 180 added to the
