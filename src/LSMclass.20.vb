@@ -148,7 +148,8 @@ Partial Public Class LSMclass
                         MatVal = ((xmodalprm * xPolTerm) * 12)
                     End If
 
-                    ' Other terms keep the slab left from the surrender step.
+                    ' Other terms take no slab, whatever the surrender step left.
+                    slab = 0
                     If (xPolTerm = 12) Then
                         slab = 2
                     ElseIf (xPolTerm = 16) Then
