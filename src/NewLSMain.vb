@@ -110,7 +110,8 @@ Partial Public Class NewLSM
                     xSV = xmodalprm * xPolTerm * 12
                 End If
 
-                ' For terms other than 12, 16 or 20, durint keeps the band worked out above.
+                ' For terms other than 12, 16 or 20, durint is 0, whatever band was worked out above.
+                durint = 0
                 If xPolTerm = 12 Then
                     durint = 2
                 ElseIf xPolTerm = 16 Then
