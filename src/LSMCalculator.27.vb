@@ -176,7 +176,7 @@ Partial Public Class LSMCalculator
             drS.Read()
             ' Reader field names are matched without regard to case, so every spelling of
             ' BonusAmount reads the same column.
-            If drS("BONUSaMOUNT").ToString = "" Then
+            If Not drS.HasRows OrElse drS("BONUSaMOUNT").ToString = "" Then
                 MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & "Plan:" & txtPlan.Text & "-" & txtPolTerm.Text & "-" & txtPPT.Text & "POL NO " & ComboPolicy.Text)
             Else
                 VBonFUP = drS("bonusamount")
