@@ -58,8 +58,8 @@ Partial Public Class LSMclass
             Dim drder As OleDbDataReader
             drder = dbcmd.ExecuteReader
             drder.Read()
-            If drder.Item("BONUSaMOUNT").ToString = "" Then
-                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup.Text, 4, 4) & "" & "" & "-" & xpolterm & "-" & xppt & "" & "")
+            If Not drder.HasRows OrElse drder.Item("BONUSaMOUNT").ToString = "" Then
+                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & "" & "" & "-" & xpolterm & "-" & xppt & "" & "")
             Else
                 VBonFUP = drder.Item("bonusamount")
             End If
@@ -132,7 +132,7 @@ Partial Public Class LSMclass
                 VBonFUP = 0
             Else
                 If drder.Item("BONUSamount").ToString = "" Then
-                    MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup.Text, 4, 4) & "" & "" & "-" & xpolterm & "-" & xppt & "" & "")
+                    MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & "" & "" & "-" & xpolterm & "-" & xppt & "" & "")
                 Else
                     VBonFUP = drder.Item("bonusamount")
                 End If
