@@ -239,6 +239,12 @@ Public Class ReportsCalculatorsTests
         f.ComboPolicy.Text = "I29A05"
         f.btnCalculateSelect.PerformClick()
         Assert.Equal(5000.0, Values(f, "I29A05")(4))
+        ' Lapsed with its FUP in 2011, before the 2012 bonus change, and no bonus row for that year: no
+        ' crash, 3 of 25 paid on 100000 stand paid up (12000).
+        Execute("insert into NewPolicyMaster (PolicyNumber, StatusCode, PlanCode, Mode, SumAssured, Term, PPT, DOC, FUP, DOB, Premium, PolCode, AccTerm) values ('I29A06','2','014','Yearly',100000,25,25,'01/06/2008','01/06/2011','10/05/1980',5000,'PCI29A06',25)")
+        f.ComboPolicy.Text = "I29A06"
+        f.btnCalculateSelect.PerformClick()
+        Assert.Equal({0.0, 12000, 0, 0, 12000}, Values(f, "I29A06"))
     End Sub
 
     <Fact>
