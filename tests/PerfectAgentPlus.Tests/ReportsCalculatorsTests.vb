@@ -239,12 +239,23 @@ Public Class ReportsCalculatorsTests
         f.ComboPolicy.Text = "I29A05"
         f.btnCalculateSelect.PerformClick()
         Assert.Equal(5000.0, Values(f, "I29A05")(4))
+
         ' Lapsed with its FUP in 2011, before the 2012 bonus change, and no bonus row for that year: no
         ' crash, 3 of 25 paid on 100000 stand paid up (12000).
         Execute("insert into NewPolicyMaster (PolicyNumber, StatusCode, PlanCode, Mode, SumAssured, Term, PPT, DOC, FUP, DOB, Premium, PolCode, AccTerm) values ('I29A06','2','014','Yearly',100000,25,25,'01/06/2008','01/06/2011','10/05/1980',5000,'PCI29A06',25)")
         f.ComboPolicy.Text = "I29A06"
         f.btnCalculateSelect.PerformClick()
         Assert.Equal({0.0, 12000, 0, 0, 12000}, Values(f, "I29A06"))
+
+        ' Plan 154, 2 of 20 yearly premiums paid, worked out after I29A01's vested bonus of 40000: none of
+        ' that in its maturity, only 40 % of 100000, 120 a thousand and 18 years at 65 a thousand (169000).
+        Execute("insert into NewPolicyMaster (PolicyNumber, StatusCode, PlanCode, Mode, SumAssured, Term, PPT, DOC, FUP, DOB, Premium, PolCode, AccTerm) values (?,'3','154','Yearly',100000,20,20,?,?,'10/05/1980',5000,'PCI29A07',20)",
+                "I29A07", Today.AddYears(-2).ToString("01/MM/yyyy"), Today.ToString("01/MM/yyyy"))
+        f.ComboPolicy.SelectedItem = "I29A01"
+        f.btnCalculateSelect.PerformClick()
+        f.ComboPolicy.Text = "I29A07"
+        f.btnCalculateSelect.PerformClick()
+        Assert.Equal({0.0, 0, 0, 0, 169000}, Values(f, "I29A07"))
     End Sub
 
     <Fact>
