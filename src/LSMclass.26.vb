@@ -171,9 +171,9 @@ Partial Public Class LSMclass
     End Sub
     Public Shared Sub CalEntryAge805()
         Dim iAge_year, iAge_month, iAge_day As Integer
-        iAge_year = 0
-        iAge_month = 0
-        iAge_day = 0
+        iAge_year = DOCyyyy805
+        iAge_month = DOCmm805
+        iAge_day = DOCdd805
 
         ''find day
         If iAge_day < DOBdd805 Then
