@@ -57,7 +57,7 @@ Partial Public Class LSMclass
             ' + 2010*12 = 24126.
             DOCmm = Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12
             vb = xSA
-            vb += vb
+            vb += VestedBonus
             recoveredMonths = 0
             recoveredMonths = Val(Mid(TodaySt, 4, 2)) + Val(Mid(TodaySt, 7, 4)) * 12
             DOCmm = Val(Mid(xDOC, 4, 2)) + Val(Mid(xDOC, 7, 4)) * 12
