@@ -33,7 +33,7 @@ Partial Public Class LSMclass
             xFUP = FUPforBonusCal                                                '10-06-2013
             CalBonusFromTable03(xSA, xPolTerm, xDOC, xFUP, AorJ, xPPT)
 
-            VBsavedForMaturity = TotalOfAllYearlyBonus    '--16-02-2015
+            VBsavedForMaturity = VestedBonus    '--16-02-2015
 
             ' Both dates become a single month count, month + year * 12, so subtracting them gives
             ' months between. FUP is read as mm-yyyy and DOC as dd-mm-yyyy. For example, 03-2014
@@ -43,9 +43,8 @@ Partial Public Class LSMclass
             '----------------------------
 
             TotalOfAllYearlyBonus = xSA
-            ' The surrender value base is twice the sum assured. For example, an SA of 100000
-            ' gives 200000.
-            TotalOfAllYearlyBonus = TotalOfAllYearlyBonus + TotalOfAllYearlyBonus '25-09-2012
+            ' The surrender value base is the sum assured plus the vested bonus.
+            TotalOfAllYearlyBonus = TotalOfAllYearlyBonus + VestedBonus '25-09-2012
 
             noBms = 0
 
@@ -159,7 +158,7 @@ Partial Public Class LSMclass
 
             CalBonusFromTable04(xSA, xPolTerm, xDOC, xFUP, AorJ, xPPT)
 
-            VBsavedForMaturity = TotalOfAllYearlyBonus   '02-02-2017
+            VBsavedForMaturity = VestedBonus   '02-02-2017
 
             NoOfMonthToAdd = 0
             FUPmm = Val(Mid(xFUP, 1, 2)) + Val(Mid(xFUP, 4, 4)) * 12
@@ -186,7 +185,7 @@ Partial Public Class LSMclass
                     FindPaidUpFactorMB(xPlanCode, PassA)                          '28-02-2015      
                     ' The paid-up factor is per 1000 of sum assured, looked up by completed years.
                     TotalOfAllYearlyBonus = (xSA * PaidUpFactorMB) / 1000
-                    TotalOfAllYearlyBonus = TotalOfAllYearlyBonus + TotalOfAllYearlyBonus          '19-05-2010
+                    TotalOfAllYearlyBonus = TotalOfAllYearlyBonus + VestedBonus          '19-05-2010
                     '---
                     noBms = 0
                     noBms = Val(Mid(TodaySt, 4, 2)) + Val(Mid(TodaySt, 7, 4)) * 12   '19-05-2010 
