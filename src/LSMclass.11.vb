@@ -88,7 +88,7 @@ Partial Public Class LSMclass
                 FUPvalue = (xSA * 50 * 5 / 1000) + (xSA * 48 * (DurationInMonthsAndYears - 5) / 1000)
             End If
         End If
-        ' This keeps the accrued bonus before FUPvalue is reused as twice the sum assured.
+        ' This keeps the accrued bonus before FUPvalue is reused as the sum assured plus that bonus.
         VBsavedForMaturity = FUPvalue
 
         PremiumModeMM = 0
@@ -113,7 +113,7 @@ Partial Public Class LSMclass
         If ModulusFUPmmFromDocmm = 0 Then
             If (FUPmm - DOCmm) >= 12 Then
                 FUPvalue = xSA
-                FUPvalue = FUPvalue + FUPvalue
+                FUPvalue = FUPvalue + VBsavedForMaturity
                 '-----------------------------
                 '01 page 102 changes followed from page 99.
                 CurrentYear = 0
