@@ -66,7 +66,7 @@ Partial Public Class LSMclass
         VBsavedForMaturity = LeadingTo4PercentSV
 
         Tvb = xSA
-        Tvb = Tvb + Tvb
+        Tvb = Tvb + LeadingTo4PercentSV
 
 
         Dim PaidYears As Integer
