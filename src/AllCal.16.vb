@@ -162,7 +162,7 @@ Partial Public Class AllCal
         GetGSVF(System.Convert.ToString(Plan), System.Convert.ToString(Term))
         Dim LoanRate As String = GetLaonRate(System.Convert.ToString(Plan), System.Convert.ToString(Term))
         Dim BonusRate As String = GetBonusRate(System.Convert.ToString(Plan), System.Convert.ToString(Term), System.Convert.ToString(PPT))
-        If BonusChange.Equals("YES") Then
+        If BonusChange.Equals("Yes") Then
             BonusRate = System.Convert.ToString(Bonus)
         End If
         Dim YearlyPremiumExcludingETP As Double = 0
