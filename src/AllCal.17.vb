@@ -20,7 +20,7 @@ Partial Public Class AllCal
         GetGSVF(Convert.ToString(Plan), Convert.ToString(Term))
         LoanRate = GetLaonRate(Convert.ToString(Plan), Convert.ToString(Term))
         BonusRate = GetBonusRate(Convert.ToString(Plan), Convert.ToString(Term), Convert.ToString(PPT))
-        If BonusChange.Equals("YES") Then
+        If BonusChange.Equals("Yes") Then
             BonusRate = Convert.ToString(Bonus)
         End If
 
