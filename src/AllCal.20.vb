@@ -25,7 +25,7 @@ Partial Public Class AllCal
 
         'YEAR WISE STARTS----
 
-        If BonusChange.Equals("YES") Then
+        If BonusChange.Equals("Yes") Then
             BonusRate = Convert.ToString(Bonus)
         End If
         Dim IncBonusOption As Double = 0
