@@ -446,9 +446,9 @@ Partial Public Class AllCal
         Dim TotalSurrValue, TotalDeathBenefit, TaxRate, TaxableAmount, Taxamount, Taxrebate As Double
         Dim RateValues() As Integer
 
-        ' Equals is case-sensitive. Only "YES" replaces the string rate passed to GetRate, while
-        ' only "Yes" at 454 replaces CurrentBonus.
-        If BonusChange.Equals("YES") Then
+        ' Equals is case-sensitive. The same "Yes" replaces the string rate passed to GetRate here
+        ' and CurrentBonus in the loop below.
+        If BonusChange.Equals("Yes") Then
             BonusRate = System.Convert.ToString(Bonus)
         End If
 
