@@ -49,7 +49,7 @@ Partial Public Class AllCal
         Dim val2P1 As Double
 
 
-        If BonusChange.Equals("YES") Then
+        If BonusChange.Equals("Yes") Then
             BonusRate = Bonus
         End If
 
@@ -112,8 +112,8 @@ Partial Public Class AllCal
 
 
             PrmFactor = 0
-            ' String.Equals is case-sensitive: only "Yes" overrides BonusO here, while the
-            ' BonusRate override above needs "YES".
+            ' String.Equals is case-sensitive: only "Yes" overrides BonusO here, as it does the
+            ' BonusRate above.
             If BonusChange.Equals("Yes") Then
                 BonusO = Bonus
             End If
