@@ -43,7 +43,7 @@ Partial Public Class AllCal
         Dim D8 As Double, D9 As Double, BA10 As Double, TaxonPremium As Double
         Dim DD10 As Double
 
-        If BonusChange.Equals("YES") Then
+        If BonusChange.Equals("Yes") Then
             BonusRate = Bonus
         End If
 
