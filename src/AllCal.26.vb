@@ -19,7 +19,7 @@ Partial Public Class AllCal
 
 
         OBonusRate = GetBonusRate(Plan, Term, PPT)
-        If BonusChange.Equals("YES") Then OBonusRate = Bonus
+        If BonusChange.Equals("Yes") Then OBonusRate = Bonus
 
         Dim C_Premium As Double = 0.0
         Dim TR_ForAllBen_AfterTR As Double = 0.0
@@ -457,7 +457,7 @@ Partial Public Class AllCal
         Dim OLaonRate, OBonusRate As String
         OLaonRate = GetLaonRate(Plan, Term)
         OBonusRate = GetBonusRate(Plan, Term, PPT)
-        If BonusChange.Equals("YES") Then OBonusRate = Bonus
+        If BonusChange.Equals("Yes") Then OBonusRate = Bonus
 
 
         Dim C_Premium As Double = 0.0
