@@ -46,7 +46,7 @@ Partial Public Class AllCal
         If PolYear = 1 Then GetGSVF(Plan, Term)
         Dim LoanRate As String = GetLaonRate(Plan, Term)
         Dim BonusRate As String = GetBonusRate(Plan, Term, PPT)
-        If BonusChange.Equals("YES") Then BonusRate = Convert.ToString(Bonus)
+        If BonusChange.Equals("Yes") Then BonusRate = Convert.ToString(Bonus)
         Dim CalYear As Integer = Convert.ToInt32(DOC.Substring(6, 4)) + PolYear - 1
         Dim AttAge As Integer = Age + PolYear - 1
 
