@@ -943,7 +943,7 @@ Partial Module perfectDBnew
             If tim = 31 And dur = 15.5 Then FCTR = 33.1
             If tim = 31 And dur = 16 Then FCTR = 34.25
             If tim = 31 And dur = 16.5 Then FCTR = 35.48
-            If tim = 31 And dur = 17 Then FCTR = 35.71
+            If tim = 31 And dur = 17 Then FCTR = 36.71
             If tim = 31 And dur = 17.5 Then FCTR = 38.03
             If tim = 31 And dur = 18 Then FCTR = 39.35
             If tim = 31 And dur = 18.5 Then FCTR = 40.76
