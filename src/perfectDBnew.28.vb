@@ -2648,7 +2648,7 @@ Partial Module perfectDBnew
                 x = 35.48
             End If
             If Y = 17 And T = 31 Then
-                x = 35.71
+                x = 36.71
             End If
             If Y = 17.5 And T = 31 Then
                 x = 38.03
