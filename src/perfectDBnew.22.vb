@@ -569,7 +569,7 @@ Partial Module perfectDBnew
                 GSVofBonuses = 17.03
             End If
             If Y = 11 Then
-                GSVofBonuses = 18.58
+                GSVofBonuses = 17.58
             End If
             If Y = 12 Then
                 GSVofBonuses = 17.58
