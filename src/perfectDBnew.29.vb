@@ -942,10 +942,10 @@ Partial Module perfectDBnew
                 sv2atable = 23.31
             End If
             If A = 60 And T = 2.5 Then
-                sv2atable = 24.82
+                sv2atable = 24.28
             End If
             If A = 61 And T = 2.5 Then
-                sv2atable = 5.27
+                sv2atable = 25.27
             End If
             If A = 62 And T = 2.5 Then
                 sv2atable = 26.26
@@ -1141,10 +1141,10 @@ Partial Module perfectDBnew
                 sv2atable = 10.09
             End If
             If A = 41 And T = 3.5 Then
-                sv2atable = 107.21
+                sv2atable = 10.72
             End If
             If A = 42 And T = 3.5 Then
-                sv2atable = 1.38
+                sv2atable = 11.38
             End If
             If A = 43 And T = 3.5 Then
                 sv2atable = 12.07
@@ -1591,7 +1591,7 @@ Partial Module perfectDBnew
                 sv2atable = 12.78
             End If
             If A = 49 And T = 2 Then
-                sv2atable = 18.47
+                sv2atable = 13.47
             End If
             If A = 50 And T = 2 Then
                 sv2atable = 14.19
@@ -2190,7 +2190,7 @@ Partial Module perfectDBnew
                 sv2atable = 29.95
             End If
             If A = 57 And T = 5.5 Then
-                sv2atable = 32.3
+                sv2atable = 31.3
             End If
             If A = 58 And T = 5.5 Then
                 sv2atable = 32.68
