@@ -79,7 +79,7 @@ Partial Public Class LSMclass
                     datediff2F = (datediff2F - (datediff2F Mod 12)) / 12
                     FindPaidUpFactorMB((xPlanCode), datediff2F)
                     VestedBonus = ((((xSA) * (PaidUpFactorMB)) / 1000))
-                    VestedBonus = VestedBonus + VestedBonus
+                    VestedBonus = VestedBonus + VBsavedForMaturity
                     ptnear = 0
                     ptnear = Val(Mid(TodaySt, 4, 2)) + (Val(Mid(TodaySt, 7, 4)) * 12)
                     DOCmm = Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12)
