@@ -250,9 +250,9 @@ Partial Public Class NewSinglePlan
 
         ' With sa 100,000, 20,000 is taken off at years 5, 10 and 15, and maturity at year 20;
         ' these years are fixed and do not follow polterm.
-        vals(5) = vals(6) - (sa * 0.2)
-        vals(10) = vals(11) - (sa * 0.2)
-        vals(15) = vals(16) - (sa * 0.2)
+        vals(5) = vals(5) - (sa * 0.2)
+        vals(10) = vals(10) - (sa * 0.2)
+        vals(15) = vals(15) - (sa * 0.2)
         vals(20) = vals(20) - matamt
 
         Zcol1 = 0
