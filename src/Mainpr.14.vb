@@ -123,9 +123,10 @@ wFYK1:
                 End If
             Else
                 ' A balance of exactly 0 ends the search at once, with "%" and no space, and
-                ' neither ticks CBirr nor fills txtIRR.
+                ' ticks CBirr as above.
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
                 Exit Sub
             End If
         End If
@@ -224,6 +225,8 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
+                Me.txtIRR.Text = IRR
                 Exit Sub
             End If
         End If
@@ -319,6 +322,8 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
+                Me.txtIRR.Text = IRR
                 Exit Sub
             End If
         End If
@@ -414,6 +419,8 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
+                Me.txtIRR.Text = IRR
                 Exit Sub
             End If
         End If
@@ -504,6 +511,7 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
                 Exit Sub
             End If
         End If
@@ -605,6 +613,9 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.txtIRR.Text = IRR
+                m.txtIRRforReport = IRR
+                Me.CBirr.CheckState = CheckState.Checked
                 Exit Sub
             End If
         End If
@@ -696,6 +707,8 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
+                Me.txtIRR.Text = IRR
                 Exit Sub
             End If
         End If
@@ -788,6 +801,8 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
+                Me.txtIRR.Text = IRR
                 Exit Sub
             End If
         End If
@@ -874,6 +889,7 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
                 Exit Sub
             End If
         End If
@@ -955,6 +971,7 @@ wFYK1:
             Else
                 CIRR = Str(value)
                 IRR = Mid(CIRR, 1, 6) & "%"
+                Me.CBirr.CheckState = CheckState.Checked
                 Exit Sub
             End If
         End If
