@@ -105,6 +105,7 @@ Partial Public Class Mainpr
             Else
                 DUMMY = Str(total)
                 IRR = Mid(DUMMY, 1, 6) & "%"
+                CBirr.CheckState = CheckState.Checked
                 Exit Do
             End If
         Loop
@@ -181,6 +182,8 @@ Partial Public Class Mainpr
             Else
                 DUMMY = Str(total)
                 IRR = Mid(DUMMY, 1, 6) & "%"
+                txtIRR.Text = IRR
+                CBirr.CheckState = CheckState.Checked
                 Exit Do
             End If
         Loop
