@@ -636,9 +636,11 @@ Partial Public Class Mainpr
                 End If
             Else
                 ' An exact zero balance leaves through here with no space before "%", and it
-                ' leaves IrrDouble and CBirr unchanged.
+                ' sets IrrDouble and CBirr as above.
                 S = Str(IRR03)
                 IRR = Mid(S, 1, 6) & "%"
+                IrrDouble = IRR03
+                CBirr.CheckState = CheckState.Checked
                 Exit Sub
             End If
 
