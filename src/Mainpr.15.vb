@@ -174,6 +174,8 @@ Calculationroutine:
             Else
                 IrrText = Str(oldrate)
                 IRR = Mid(IrrText, 1, 6) & "%"
+                txtIRR.Text = IRR
+                CBirr.CheckState = CheckState.Checked
                 Exit Do
             End If
         Loop
@@ -236,6 +238,8 @@ Calculationroutine:
             Else
                 IrrText = Str(oldrate)
                 IRR = Mid(IrrText, 1, 6) & "%"
+                txtIRR.Text = IRR
+                CBirr.CheckState = CheckState.Checked
                 Exit Do
             End If
         Loop
@@ -308,6 +312,8 @@ Calculationroutine:
                 Else
                     IrrText = Str(oldrate)
                     IRR = Mid(IrrText, 1, 6) & "%"
+                    txtIRR.Text = IRR
+                    CBirr.CheckState = CheckState.Checked
                     Exit Do
                 End If
             Loop
@@ -388,6 +394,9 @@ Calculationroutine:
 
                 IrrText = Str(oldrate)
                 IRR = Mid(IrrText, 1, 6) & "%"
+                IrrDouble = oldrate
+                CBirr.CheckState = CheckState.Checked
+                txtIRR.Text = IRR
                 Exit Do
             End If
         Loop
@@ -462,6 +471,9 @@ Calculationroutine:
 
                 IrrText = Str(oldrate)
                 IRR = Mid(IrrText, 1, 6) & "%"
+                IrrDouble = oldrate
+                CBirr.CheckState = CheckState.Checked
+                txtIRR.Text = IRR
                 Exit Do
             End If
         Loop
