@@ -149,6 +149,22 @@ Public Class PresentationTests
     End Sub
 
     <Fact>
+    Public Sub Mainpr_Plan811_PremiumTypedWithSeparators_GivesTheSumAssured()
+        ' The range hint shows the premium as "15,000 - 1,00,000"; typed so, a yearly 20,000 is in range and
+        ' the sum assured is ten times it.
+        Dim f As Mainpr = Plan103Proposal("Yearly")
+        f.txtPlanCode.Text = "811"
+        f.txtLArate.Text = "8"
+        Pick(f.ComboFundType, "Debt")
+        f.txtPrm.Text = "20,000"
+
+        Dim texts As List(Of String) = Answering(Sub() Invoke(f, "calAllValues811"))
+
+        Assert.DoesNotContain(texts, Function(t) t.Contains("not in the range"))
+        Assert.Equal("200000", f.txtSA.Text)
+    End Sub
+
+    <Fact>
     Public Sub ShowReport_Plan103_WritesThePresentationPdfWithTheCashFlow()
         ' What an installed copy holds for a presentation: the agency that makes it and the logo LogoSet stored.
         Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencyAdd01, AgencyStreetCol, AgencyCity, AgencyPinCode, AgencyMobileNumber, AgencyEmailId, AgencySerial) values (?,?,?,?,?,?,?,?,?)",
