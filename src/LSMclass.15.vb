@@ -123,11 +123,11 @@ Partial Public Class LSMclass
             'fab
                 If yearsDIFF >= 1 Then
 
+                    FindCurrentBonusRate(168, xPolTerm, xPolTerm)
                     If Monthsdiff < xPolTerm Then
                         If vb = 0 Then vb = xSA * BonuscurrentRate * (xPolTerm - Monthsdiff) / 1000
                     End If
 
-                    FindCurrentBonusRate(168, xPolTerm, xPolTerm)
                     ' Bonus rates are per thousand of sum assured, e.g. SA 100000 at rate 45 for
                     ' 10 years gives 45000.
                     vbn = xSA * BonuscurrentRate * Monthsdiff / 1000
