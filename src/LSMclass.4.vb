@@ -114,7 +114,7 @@ Partial Public Class LSMclass
                                 thatant = 40
                             ElseIf xDurYrs > 20 And xDurYrs < 23 Then '20,22
                                 thatant = 70
-                            ElseIf xDurYrs > 23 Then
+                            ElseIf xDurYrs > 22 Then
                                 thatant = 100
                             End If
                         End If
