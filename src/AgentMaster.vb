@@ -3,7 +3,7 @@ Public Class AgentMaster
         Main.Panel1.Visible = False
     End Sub
     ''' <summary>
-    ''' Enter acts as Tab whenever the form itself receives the key.
+    ''' Enter acts as Tab; Load sets KeyPreview, so the form receives the key first.
     ''' </summary>
     Private Sub AgentMaster_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
@@ -49,6 +49,7 @@ Public Class AgentMaster
     ''' rows exist.
     ''' </summary>
     Private Sub AgentMaster_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.KeyPreview = True
 
         ' clear runs after FrmControlClear, so the combos end up filled and set to their first
         ' items.
