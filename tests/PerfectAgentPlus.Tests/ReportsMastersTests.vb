@@ -179,6 +179,7 @@ Public Class ReportsMastersTests
         f.txtCity.Text = "PUNE"
         f.txtPinCode.Text = "411005"
         f.txtMobileNo.Text = "9800000001"
+        f.txtDOB.Text = "01/02/1980"
         Assert.Equal({"Record Inserted Successfully.."}, Answering(Sub() f.btnSave.PerformClick()))
 
         Dim row = Query("select AgencyName, AgencyMobileNumber, AgencyEmailid, AgencyReligion from AgencyMaster where AgencyCode='R2AGT'").Rows(0)
@@ -193,23 +194,16 @@ Public Class ReportsMastersTests
         report.ReportType = "1"
         Shown(report)
         Assert.Contains("R2AGT", report.GDComboAgencyCode.Items.Cast(Of Object)().Select(Function(i) CStr(i)))
-    End Sub
 
-    <Fact>
-    Public Sub AgentMaster_ANewAgentSavedAfterAnotherDoesNotTakeItsDateOfBirth()
-        ' Issue 35: the box is emptied after a save, so the second agent, whose date of birth is not typed, is stored without the first one's.
-        Dim f = Shown(New AgentMaster())
-        For Each code As String In {"R2AG1", "R2AG2"}
-            f.txtAgencyCode.Text = code
-            f.txtName.Text = "RAM AGENT"
-            f.txtAdd01.Text = "1 MAIN ROAD"
-            f.txtColonyName.Text = "SHIVAJI NAGAR"
-            f.txtCity.Text = "PUNE"
-            f.txtPinCode.Text = "411005"
-            If code = "R2AG1" Then f.txtDOB.Text = "01/02/1980"
-            Assert.Equal({"Record Inserted Successfully.."}, Answering(Sub() f.btnSave.PerformClick()))
-        Next
-        Assert.Equal("01/02/1980", Query("select agtdob from AgencyMaster where AgencyCode='R2AG1'").Rows(0)(0))
+        ' A second agent, whose date of birth is not typed, is stored without the first one's.
+        f.txtAgencyCode.Text = "R2AG2"
+        f.txtName.Text = "RAM AGENT"
+        f.txtAdd01.Text = "1 MAIN ROAD"
+        f.txtColonyName.Text = "SHIVAJI NAGAR"
+        f.txtCity.Text = "PUNE"
+        f.txtPinCode.Text = "411005"
+        Assert.Equal({"Record Inserted Successfully.."}, Answering(Sub() f.btnSave.PerformClick()))
+        Assert.Equal("01/02/1980", Query("select agtdob from AgencyMaster where AgencyCode='R2AGT'").Rows(0)(0))
         Assert.DoesNotContain("1980", CStr(Query("select agtdob from AgencyMaster where AgencyCode='R2AG2'").Rows(0)(0)))
     End Sub
 

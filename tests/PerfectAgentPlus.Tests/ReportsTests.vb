@@ -346,18 +346,11 @@ Public Class ReportsTests
 
         Assert.Equal({"H7000070", "H7000071"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
         Assert.Equal("2", f.txtNoOfPolicies.Text)
-    End Sub
 
-    <Fact>
-    Public Sub ClosedPolicies_ListsTheClosedOnesOfAnAgencyWithNoPolicyOfStatusOne()
-        AddAgency()
-        AddPolicy("H7000074", Today.AddYears(-12), 25, Today.AddYears(-11), "814", 25000)
-        Dim f As ClosedPolicy = Shown(New ClosedPolicy)
-        f.GDComboAgencyCode.SelectedItem = Agency
-
+        ' With no policy of status 1 left, the closed ones are still listed.
+        Execute("delete from NewPolicyMaster where PolicyNumber='H7000071'")
         Assert.Empty(Answering(Sub() f.Button1.PerformClick()))
-
-        Assert.Equal({"H7000074"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.Equal({"H7000070"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
         Assert.Equal("1", f.txtNoOfPolicies.Text)
     End Sub
 
