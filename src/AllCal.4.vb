@@ -126,13 +126,13 @@ Partial Public Class AllCal
                         PCTemp = PCTemp + 25000
                     Case PN = 944 And PCTemp > 150000
                         PCTemp = PCTemp + 10000
-                    Case PN = 953 AndAlso P = 1 AndAlso PCTemp <= 900000
+                    Case PN = 953 AndAlso P = 1 AndAlso PCTemp <= 900000, PN = 853 AndAlso P = 1 AndAlso PCTemp <= 900000
                         PCTemp = (PCTemp) + 20000
-                    Case PN = 953 AndAlso P = 1 AndAlso PCTemp > 900000
+                    Case PN = 953 AndAlso P = 1 AndAlso PCTemp > 900000, PN = 853 AndAlso P = 1 AndAlso PCTemp > 900000
                         PCTemp = (PCTemp) + 50000
-                    Case PN = 953 AndAlso P = 5 AndAlso PCTemp <= 900000
+                    Case PN = 953 AndAlso P = 5 AndAlso PCTemp <= 900000, PN = 853 AndAlso P = 5 AndAlso PCTemp <= 900000
                         PCTemp = (PCTemp) + 20000
-                    Case PN = 953 AndAlso P = 5 AndAlso PCTemp > 900000
+                    Case PN = 953 AndAlso P = 5 AndAlso PCTemp > 900000, PN = 853 AndAlso P = 5 AndAlso PCTemp > 900000
                         PCTemp = (PCTemp) + 25000
                     Case PN = 861 AndAlso P = 1 AndAlso PCTemp <= 900000
                         PCTemp = (PCTemp) + 25000
@@ -142,14 +142,6 @@ Partial Public Class AllCal
                         PCTemp = (PCTemp) + 25000
                     Case PN = 861 AndAlso P = 5 AndAlso PCTemp > 900000
                         PCTemp = (PCTemp) + 50000
-                    Case PN = 853 AndAlso P = 1 AndAlso PCTemp <= 900000
-                        PCTemp = (PCTemp) + 20000
-                    Case PN = 853 AndAlso P = 1 AndAlso PCTemp > 900000
-                        PCTemp = (PCTemp) + 50000
-                    Case PN = 853 AndAlso P = 5 AndAlso PCTemp <= 900000
-                        PCTemp = (PCTemp) + 20000
-                    Case PN = 853 AndAlso P = 5 AndAlso PCTemp > 900000
-                        PCTemp = (PCTemp) + 25000
                     Case Else
                         PCTemp = (PCTemp) + 5000
                 End Select
