@@ -369,7 +369,7 @@ Partial Public Class Mainpr
             If SXPLAN = "814" Then
                 If SXM = "Single" Then
                     GMA_RISK_RATE = 0
-                ElseIf SXSA >= 195000 Then
+                ElseIf SXSA >= 200000 Then
                     If SXSA >= 200000 And SXSA <= 495000 Then
                         GMA_RISK_RATE = 2
                     Else
