@@ -64,7 +64,7 @@ Partial Public Class Mainpr
         End If
 
         Dim BonusAmount As Double = 0
-        If SA <= 50000 Then
+        If SA < 55000 Then
             BonusAmount = 0
         ElseIf SA >= 55000 And SA <= 100000 Then
             BonusAmount = 1
@@ -412,15 +412,14 @@ Partial Public Class Mainpr
             ' m.Plan149ACCsa is added to the entered existing cover. A total of 500000 or more is
             ' capped at 500000. bool is set only when the total is zero, which sends the premium
             ' to the While loop below.
-            txtSubsPrm.Text = m.Plan149ACCsa + Val(txtSubsPrm.Text)
-            If Val(txtSubsPrm.Text) < 500000 Then
-                bool = (Val(txtSubsPrm.Text) = 0.0)
+            ASA = m.Plan149ACCsa + Val(txtSubsPrm.Text)
+            If ASA < 500000 Then
+                bool = (ASA = 0.0)
             Else
-                txtSubsPrm.Text = "500000"
+                ASA = 500000
             End If
 
             If Not bool Then
-                ASA = Val(txtSubsPrm.Text)
                 ' Extra rebate per thousand, by policy term: under 10 years 2.25, 10 to 14 years
                 ' 1.5, 15 to 19 years 1.25, 20 to 24 years 1.15, 25 years and over 1.
                 If Val(ComboPolTerm.Text) < 10 Then
