@@ -416,8 +416,10 @@ Partial Public Class Mainpr
 
         FYprm186 = 0
         SYprm186 = 0
-        ' With no matching row, TPrate186F and TPrate186S are not assigned and keep whatever
-        ' values they held from an earlier call on this form.
+        TPrate186F = 0
+        TPrate186S = 0
+        ' With no matching row, TPrate186F and TPrate186S stay at 0 rather than keeping values
+        ' from an earlier call on this form.
         If dr.HasRows = True Then
             TPrate186F = dr("FirstYear")
             TPrate186S = dr("subseyear")
