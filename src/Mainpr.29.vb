@@ -74,12 +74,12 @@ EnterLoop:  SA = SA + 1000000
             End If
         End If
         PrmDiscount = 0
-        If Mid(Me.ComboMode.Text, 1, 1) = "Single" Then
+        If Mid(Me.ComboMode.Text, 1, 6) = "Single" Then
             PrmDiscount = 0
         Else
             ' This rebate is taken off the rate per thousand. From 200,000 to 495,000 it is 2,
             ' and above 495,000 it is 3.
-            If SA >= 195000 Then
+            If SA >= 200000 Then
                 If SA >= 200000 And SA <= 495000 Then
                     PrmDiscount = 2
                 Else
@@ -99,7 +99,7 @@ CheckEnter: If NewPrm < RequiredPrm Then
             GoTo EnterLoop
         End If
         ' Step back below the target so the 500,000 stage can refine within the last million.
-        SA = SA - 1000000
+        If NewPrm > 0 Then SA = SA - 1000000
         NewPrm = 0
 
 EndLoop:    SA = SA + 500000
@@ -130,10 +130,10 @@ EndLoop:    SA = SA + 500000
             End If
         End If
         PrmDiscount = 0
-        If Mid(Me.ComboMode.Text, 1, 1) = "Single" Then
+        If Mid(Me.ComboMode.Text, 1, 6) = "Single" Then
             PrmDiscount = 0
         Else
-            If SA >= 195000 Then
+            If SA >= 200000 Then
                 If SA >= 200000 And SA <= 495000 Then
                     PrmDiscount = 2
                 Else
@@ -182,10 +182,10 @@ EndLoop1:   SA = SA + 100000
             End If
         End If
         PrmDiscount = 0
-        If Mid(Me.ComboMode.Text, 1, 1) = "Single" Then
+        If Mid(Me.ComboMode.Text, 1, 6) = "Single" Then
             PrmDiscount = 0
         Else
-            If SA >= 195000 Then
+            If SA >= 200000 Then
                 If SA >= 200000 And SA <= 495000 Then
                     PrmDiscount = 2
                 Else
@@ -228,6 +228,8 @@ EndLoop3:       SA = SA + 5000
                     PrmFactor = 0
                     If Mid(Me.ComboMode.Text, 1, 1) = "Y" Then
                         PrmFactor = 1
+                    ElseIf Mid(Me.ComboMode.Text, 1, 1) = "S" Then
+                        PrmFactor = 1
                     ElseIf Mid(Me.ComboMode.Text, 1, 1) = "H" Then
                         PrmFactor = 2
                     ElseIf Mid(Me.ComboMode.Text, 1, 1) = "Q" Then
@@ -251,10 +253,10 @@ EndLoop3:       SA = SA + 5000
                         End If
                     End If
                     PrmDiscount = 0
-                    If Mid(Me.ComboMode.Text, 1, 1) = "Single" Then
+                    If Mid(Me.ComboMode.Text, 1, 6) = "Single" Then
                         PrmDiscount = 0
                     Else
-                        If SA >= 195000 Then
+                        If SA >= 200000 Then
                             If SA >= 200000 And SA <= 495000 Then
                                 PrmDiscount = 2
                             Else
@@ -308,10 +310,10 @@ EndLoop3:       SA = SA + 5000
                 End If
             End If
             PrmDiscount = 0
-            If Mid(Me.ComboMode.Text, 1, 1) = "Single" Then
+            If Mid(Me.ComboMode.Text, 1, 6) = "Single" Then
                 PrmDiscount = 0
             Else
-                If SA >= 195000 Then
+                If SA >= 200000 Then
                     If SA >= 200000 And SA <= 495000 Then
                         PrmDiscount = 2
                     Else
@@ -353,6 +355,8 @@ EndLoop2:   If WarnReduceAmt = True Then
             PrmFactor = 0
             If Mid(Me.ComboMode.Text, 1, 1) = "Y" Then
                 PrmFactor = 1
+            ElseIf Mid(Me.ComboMode.Text, 1, 1) = "S" Then
+                PrmFactor = 1
             ElseIf Mid(Me.ComboMode.Text, 1, 1) = "H" Then
                 PrmFactor = 2
             ElseIf Mid(Me.ComboMode.Text, 1, 1) = "Q" Then
@@ -376,10 +380,10 @@ EndLoop2:   If WarnReduceAmt = True Then
                 End If
             End If
             PrmDiscount = 0
-            If Mid(Me.ComboMode.Text, 1, 1) = "Single" Then
+            If Mid(Me.ComboMode.Text, 1, 6) = "Single" Then
                 PrmDiscount = 0
             Else
-                If SA >= 195000 Then
+                If SA >= 200000 Then
                     If SA >= 200000 And SA <= 495000 Then
                         PrmDiscount = 2
                     Else
