@@ -98,11 +98,11 @@ Partial Public Class Mainpr
             End If
 
             Dim paymntmodeloading As Double = 0
-            If (Plancode = "75") Then
+            If (Plancode = "821") Then
                 If Mid(ComboMode.Text, 1, 1) = "Y" Then
-                    paymntmodeloading = 3
+                    paymntmodeloading = 2
                 ElseIf Mid(ComboMode.Text, 1, 1) = "H" Then
-                    paymntmodeloading = 1.5
+                    paymntmodeloading = 1
                 Else : paymntmodeloading = If(Mid(ComboMode.Text, 1, 3) = "Mon", -5, 0)
                 End If
             End If
@@ -179,6 +179,8 @@ Partial Public Class Mainpr
                         SA = 750000
                         Dim prmpaymode91 As Integer = 0
                         If Mid(ComboMode.Text, 1, 1) = "Y" Then
+                            prmpaymode91 = 1
+                        ElseIf Mid(ComboMode.Text, 1, 1) = "S" Then
                             prmpaymode91 = 1
                         ElseIf Mid(ComboMode.Text, 1, 1) = "H" Then
                             prmpaymode91 = 2
@@ -269,6 +271,8 @@ Partial Public Class Mainpr
             SA = 750000
             Dim prmpaymode As Integer = 0
             If Mid(ComboMode.Text, 1, 1) = "Y" Then
+                prmpaymode = 1
+            ElseIf Mid(ComboMode.Text, 1, 1) = "S" Then
                 prmpaymode = 1
             ElseIf Mid(ComboMode.Text, 1, 1) = "H" Then
                 prmpaymode = 2
