@@ -281,14 +281,17 @@ Partial Public Class Mainpr
         ' The statement has no WHERE clause, so every call empties the whole table.
         str1 = "delete from BenefitsheetforDependentIn114"
         Conn3 = New OleDbConnection(m.strConnXLDB)
-        If Conn3.State = ConnectionState.Closed Then Conn3.Open()
-        Cmd2 = New OleDbCommand(str1, Conn3)
-        Cmd2.ExecuteNonQuery()
-        Cmd2.Dispose()
-        Cmd2 = Nothing
-        Conn3.Close()
-        Conn3.Dispose()
-        Conn3 = Nothing
+        Try
+            If Conn3.State = ConnectionState.Closed Then Conn3.Open()
+            Cmd2 = New OleDbCommand(str1, Conn3)
+            Cmd2.ExecuteNonQuery()
+        Finally
+            If Cmd2 IsNot Nothing Then Cmd2.Dispose()
+            Cmd2 = Nothing
+            Conn3.Close()
+            Conn3.Dispose()
+            Conn3 = Nothing
+        End Try
     End Sub
 
     Private Sub DelteInput()
@@ -298,14 +301,17 @@ Partial Public Class Mainpr
         ' Every row of InputToPresentation is deleted, so all earlier input is removed.
         str1 = "delete from InputToPresentation"
         Conn3 = New OleDbConnection(m.strConnXLDB)
-        If Conn3.State = ConnectionState.Closed Then Conn3.Open()
-        Cmd2 = New OleDbCommand(str1, Conn3)
-        Cmd2.ExecuteNonQuery()
-        Cmd2.Dispose()
-        Cmd2 = Nothing
-        Conn3.Close()
-        Conn3.Dispose()
-        Conn3 = Nothing
+        Try
+            If Conn3.State = ConnectionState.Closed Then Conn3.Open()
+            Cmd2 = New OleDbCommand(str1, Conn3)
+            Cmd2.ExecuteNonQuery()
+        Finally
+            If Cmd2 IsNot Nothing Then Cmd2.Dispose()
+            Cmd2 = Nothing
+            Conn3.Close()
+            Conn3.Dispose()
+            Conn3 = Nothing
+        End Try
 
     End Sub
 
