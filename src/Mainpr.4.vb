@@ -461,6 +461,9 @@ LOOPZ:
 
 
         If PlanCode1 = "814" Or PlanCode1 = "815" Or PlanCode1 = "820" Or PlanCode1 = "821" Then
+            If Mode5 = "S" Then
+                TrgtMat = Round((TotalInv1 - (TotalInv1 * BI / 100)) * TrgtMat3 / 1000)
+            End If
             If Mode5 = "Y" Then
                 TrgtMat = Round((TotalInv1 - (TotalInv1 * 2 / 100) - BI) * TrgtMat3 / 1000 / 1)
             End If
