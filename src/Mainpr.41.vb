@@ -74,7 +74,7 @@ Partial Public Class Mainpr
             If mode = "Single" Then
                 serrate = 0
             Else
-                If sa >= 195000 Then
+                If sa >= 200000 Then
 
                     If sa >= 200000 And sa <= 495000 Then serrate = 2 Else serrate = 3
                 Else
