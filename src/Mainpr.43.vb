@@ -47,7 +47,7 @@ Partial Public Class Mainpr
             If mode = "Single" Then
                 smrate = 0
             Else
-                If iSa >= 195000 Then
+                If iSa >= 200000 Then
 
                     If iSa >= 200000 And iSa <= 495000 Then
                         smrate = 2
@@ -272,9 +272,9 @@ Partial Public Class Mainpr
             D1.Item(7, 2).Value = 0
             dototals()
 
-        ElseIf Val(txtNBD.Text) < 18 Or Val(txtNBD.Text) > 50 Or Val(txtNBD.Text) + Val(ComboPolTerm.Text) > 60 Then
-            ' The term rider needs age 18 to 50 and age plus policy term of at most 60.
-            ' Otherwise it is unticked and cleared.
+        ElseIf Val(txtNBD.Text) < 18 Or Val(txtNBD.Text) > 50 Or Val(txtNBD.Text) + Val(ComboPolTerm.Text) > 60 Or Val(ComboPolTerm.Text) < 10 Or Val(ComboPolTerm.Text) > 35 Then
+            ' The term rider needs age 18 to 50, a policy term of 10 to 35 and age plus policy
+            ' term of at most 60. Otherwise it is unticked and cleared.
             terpolsa = 0
             D1.Item(0, 2).Value = False
             D1.Item(2, 2).Value = 0
@@ -360,6 +360,7 @@ Partial Public Class Mainpr
 
         ' CIRR r1
         calcirRate()
+        smrate = 0
         Dim sa As Double
         sa = Val(D1.Item(2, 3).Value)
 
@@ -383,7 +384,7 @@ Partial Public Class Mainpr
             D1.Item(7, 4).Value = 0
             dototals()
 
-        ElseIf Val(txtNBD.Text) < 18 Or Val(txtNBD.Text) > 50 Or Val(txtNBD.Text) + Val(ComboPolTerm.Text) > 60 Then
+        ElseIf Val(txtNBD.Text) < 18 Or Val(txtNBD.Text) > 50 Or Val(txtNBD.Text) + Val(ComboPolTerm.Text) > 60 Or Val(ComboPolTerm.Text) < 10 Or Val(ComboPolTerm.Text) > 35 Then
             sa = 0
             D1.Item(0, 3).Value = False
             D1.Item(0, 4).Value = False
