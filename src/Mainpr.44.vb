@@ -159,9 +159,10 @@ Partial Public Class Mainpr
                 OleDbConnection11.Open()
                 Dim OLEDBCMND11 As New OleDbCommand(strSQL_1, OleDbConnection11)
                 Dim OleDbReader11 As OleDbDataReader = OLEDBCMND11.ExecuteReader
-                OleDbReader11.Read()
                 Dim WPBR As Double = 0
-                WPBR = OleDbReader11.Item("pwbrate")
+                If OleDbReader11.Read() = True Then
+                    WPBR = OleDbReader11.Item("pwbrate")
+                End If
 
                 OleDbConnection11.Close()
                 OleDbConnection11.Dispose()
@@ -332,8 +333,6 @@ Partial Public Class Mainpr
         x1 = 4
         d11 = 0
         d9 = (TPrate - ((TPrate * d11) / 100) - k22) * d10 / 1000
-        d9 = d9 / x1
-        d9 = System.Math.Round(d9)
 
         '''' age extra
         If CBageExtraPrm.Checked = True AndAlso txtAgeExtraRate.Text <> "" Then
@@ -341,13 +340,13 @@ Partial Public Class Mainpr
                 d9 = d9 + (d10 * Val(txtAgeExtraRate.Text)) / 1000
             End If
         End If
+        d9 = d9 / x1
+        d9 = System.Math.Round(d9)
         D1.Item(5, 0).Value = d9
 
         x1 = 12
         d11 = 0
         d9 = (TPrate - ((TPrate * d11) / 100) - k22) * d10 / 1000
-        d9 = d9 / x1
-        d9 = System.Math.Round(d9)
 
         '''' age extra
         If CBageExtraPrm.Checked = True AndAlso txtAgeExtraRate.Text <> "" Then
@@ -355,6 +354,8 @@ Partial Public Class Mainpr
                 d9 = d9 + (d10 * Val(txtAgeExtraRate.Text)) / 1000
             End If
         End If
+        d9 = d9 / x1
+        d9 = System.Math.Round(d9)
         D1.Item(6, 0).Value = d9
 
         x1 = 12
@@ -362,8 +363,6 @@ Partial Public Class Mainpr
         ' and sum 100000: (50 + 2.5 - 1) * 100 / 12 = 429.17, which rounds to 429.
         d11 = -5
         d9 = (TPrate - ((TPrate * d11) / 100) - k22) * d10 / 1000
-        d9 = d9 / x1
-        d9 = System.Math.Round(d9)
 
         '''' age extra
         If CBageExtraPrm.Checked = True AndAlso txtAgeExtraRate.Text <> "" Then
@@ -371,6 +370,8 @@ Partial Public Class Mainpr
                 d9 = d9 + (d10 * Val(txtAgeExtraRate.Text)) / 1000
             End If
         End If
+        d9 = d9 / x1
+        d9 = System.Math.Round(d9)
 
 
         D1.Item(7, 0).Value = d9
