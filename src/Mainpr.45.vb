@@ -43,29 +43,31 @@ Partial Public Class Mainpr
 
         'prepare query
         Dim strQP As String = "select rate from TPrates where planno=" & Val(PNo) & "and term =" & PT & " and premterm =" & PPT & " and age=" & age
-        Dim cmd As OleDbCommand
+        Dim cmd As OleDbCommand = Nothing
         Dim dbcon As OleDbConnection
         Dim dataR As OleDbDataReader
         dbcon = New OleDbConnection(m.strConnXLDB)
-        If dbcon.State = ConnectionState.Open Then dbcon.Close()
-        dbcon.Open()
-        cmd = New OleDbCommand(strQP, dbcon)
-        dataR = cmd.ExecuteReader()
+        Try
+            If dbcon.State = ConnectionState.Open Then dbcon.Close()
+            dbcon.Open()
+            cmd = New OleDbCommand(strQP, dbcon)
+            dataR = cmd.ExecuteReader()
 
-        dataR.Read()
+            dataR.Read()
 
-        TPrate = 0
-        ' When no rate row matches, TPrate stays 0 for all five columns.
-        If dataR.HasRows Then
-            TPrate = dataR("rate")
-        End If
+            TPrate = 0
+            ' When no rate row matches, TPrate stays 0 for all five columns.
+            If dataR.HasRows Then
+                TPrate = dataR("rate")
+            End If
+        Finally
+            dbcon.Close()
+            dbcon.Dispose()
+            dbcon = Nothing
 
-        dbcon.Close()
-        dbcon.Dispose()
-        dbcon = Nothing
-
-        cmd.Dispose()
-        cmd = Nothing
+            If cmd IsNot Nothing Then cmd.Dispose()
+            cmd = Nothing
+        End Try
 
         Dim fr As Integer = 0
         Dim mp As Double = 0
@@ -293,28 +295,30 @@ Partial Public Class Mainpr
 
         'prepare query
         Dim strQP As String = "select rate from TPrates where planno=" & Val(PNo) & "and term =" & PT & " and premterm =" & PPT & " and age=" & age
-        Dim cmd As OleDbCommand
+        Dim cmd As OleDbCommand = Nothing
         Dim dbcon As OleDbConnection
         Dim dataR As OleDbDataReader
         dbcon = New OleDbConnection(m.strConnXLDB)
-        If dbcon.State = ConnectionState.Open Then dbcon.Close()
-        dbcon.Open()
-        cmd = New OleDbCommand(strQP, dbcon)
-        dataR = cmd.ExecuteReader()
+        Try
+            If dbcon.State = ConnectionState.Open Then dbcon.Close()
+            dbcon.Open()
+            cmd = New OleDbCommand(strQP, dbcon)
+            dataR = cmd.ExecuteReader()
 
-        dataR.Read()
+            dataR.Read()
 
-        TPrate = 0
-        If dataR.HasRows Then
-            TPrate = dataR("rate")
-        End If
+            TPrate = 0
+            If dataR.HasRows Then
+                TPrate = dataR("rate")
+            End If
+        Finally
+            dbcon.Close()
+            dbcon.Dispose()
+            dbcon = Nothing
 
-        dbcon.Close()
-        dbcon.Dispose()
-        dbcon = Nothing
-
-        cmd.Dispose()
-        cmd = Nothing
+            If cmd IsNot Nothing Then cmd.Dispose()
+            cmd = Nothing
+        End Try
 
         Dim fr As Integer = 0
         Dim mp As Double = 0
