@@ -31,10 +31,9 @@ Partial Public Class Mainpr
 
 
         planno = txtPlanCode.Text
-        ' The implicit conversion throws when the term or paying term combo holds non-numeric
-        ' text.
-        polterm = ComboPolTerm.Text
-        ppt = ComboPPT.Text
+        ' Val reads the term and paying term combos, so blank or non-numeric text counts as 0.
+        polterm = CInt(Val(ComboPolTerm.Text))
+        ppt = CInt(Val(ComboPPT.Text))
         Dim mode As String
         mode = ComboMode.Text
         Dim age As Integer = 0
@@ -57,9 +56,10 @@ Partial Public Class Mainpr
         tjstr = "select rate from TPrates where planno=" & Val(planno) & "and term =" & polterm & " and premterm =" & ppt & " and age=" & age & ""
 
         Dim cnxxt As OleDbConnection
-        Dim cmdxt As OleDbCommand
-        Dim readxt As OleDbDataReader
+        Dim cmdxt As OleDbCommand = Nothing
+        Dim readxt As OleDbDataReader = Nothing
         cnxxt = New OleDbConnection(m.strConnXLDB)
+        Try
         If (cnxxt.State = ConnectionState.Open) Then
             cnxxt.Close()
         End If
@@ -73,11 +73,14 @@ Partial Public Class Mainpr
         If readxt.HasRows Then
             TPrate = readxt.Item("rate")
             End If
+        Finally
+        If readxt IsNot Nothing Then readxt.Close()
         cnxxt.Close()
         cnxxt.Dispose()
         cnxxt = Nothing
-        cmdxt.Dispose()
+        If cmdxt IsNot Nothing Then cmdxt.Dispose()
         cmdxt = Nothing
+        End Try
         Dim j As Integer
         j = 0
         PR = 0
