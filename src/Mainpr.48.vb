@@ -651,7 +651,7 @@ Partial Public Class Mainpr
 
                 calcirRate()
 
-                Dim cirRidersSA As Double = D1(2, 3).Value
+                Dim cirRidersSA As Double = If(IsDBNull(D1(2, 3).Value), 0, D1(2, 3).Value)
                 If (PlanCode = "91" Or PlanCode = "091") Then
                     cirRidersSA = 0
                     D1(0, 3).Value = False
