@@ -229,15 +229,16 @@ Partial Public Class Mainpr
             Dim sqlQT As OleDbCommand, SqlrT As OleDbDataReader
             sqlQT = New OleDbCommand(Sqlstr, con3)
 
-            SqlrT = sqlQT.ExecuteReader
-            SqlrT.Read()
+            Try
+                SqlrT = sqlQT.ExecuteReader
+                SqlrT.Read()
 
-            sa62 = 0
-            ' There is no HasRows check here, so if no rate row matches, reading the field throws
-            ' instead of yielding 0.
-            sa62 = SqlrT("trrate")
-
-            con3.Close()
+                sa62 = 0
+                ' If no rate row matches, the rider rate stays 0.
+                If SqlrT.HasRows Then sa62 = SqlrT("trrate")
+            Finally
+                con3.Close()
+            End Try
             con3.Dispose()
             con3 = Nothing
             sqlQT.Dispose()
@@ -308,7 +309,7 @@ Partial Public Class Mainpr
                 SQLR.Read()
 
                 sa61 = 0
-                sa61 = SQLR("pwbrate")
+                If SQLR.HasRows Then sa61 = SQLR("pwbrate")
 
                 con3.Close()
                 con3.Dispose()
@@ -353,7 +354,7 @@ Partial Public Class Mainpr
                 sqlQ1 = New OleDbCommand(Sqlstr, con3)
                 Sqlr1 = sqlQ1.ExecuteReader
                 Sqlr1.Read()
-                sa61 = Sqlr1("pwbrate")
+                If Sqlr1.HasRows Then sa61 = Sqlr1("pwbrate") Else sa61 = 0
 
                 con3.Close()
                 con3.Dispose()
@@ -392,7 +393,7 @@ Partial Public Class Mainpr
                 Sqlr1 = sqlQ1.ExecuteReader
                 Sqlr1.Read()
 
-                sa61 = Sqlr1("pwbrate")
+                If Sqlr1.HasRows Then sa61 = Sqlr1("pwbrate") Else sa61 = 0
 
                 con3.Close()
                 con3.Dispose()
@@ -431,7 +432,7 @@ Partial Public Class Mainpr
 
                 Sqlr1 = New OleDbCommand(Sqlstr, con3).ExecuteReader
                 Sqlr1.Read()
-                sa61 = Sqlr1("pwbrate")
+                If Sqlr1.HasRows Then sa61 = Sqlr1("pwbrate") Else sa61 = 0
 
                 con3.Close()
 
@@ -488,6 +489,10 @@ Partial Public Class Mainpr
             txtPrm.Text = Math.Round(Rate)
 
             D1(8, 0).Value = Rate
+            D1(3, 0).Value = 0
+            D1(4, 0).Value = 0
+            D1(5, 0).Value = 0
+            D1(6, 0).Value = 0
 
             Dim sa6 As Double
 
@@ -531,7 +536,7 @@ Partial Public Class Mainpr
             SqlrT.Read()
 
             sa61 = 0
-            sa61 = SqlrT("trrate")
+            If SqlrT.HasRows Then sa61 = SqlrT("trrate")
 
             con3.Close()
             con3.Dispose()
@@ -549,11 +554,15 @@ Partial Public Class Mainpr
             D1(6, 2).Value = 0
             D1(7, 2).Value = 0
             D1(8, 2).Value = 0
-            dototals()
 
             D1(0, 1).Value = False
             D1(0, 3).Value = False
             D1(0, 4).Value = False
+            D1(3, 4).Value = ""
+            D1(4, 4).Value = ""
+            D1(5, 4).Value = ""
+            D1(6, 4).Value = ""
+            dototals()
 
         End If
 
