@@ -16,10 +16,10 @@ Partial Public Class Mainpr
         Dim Term, PPT As Integer
         Dim SA As Double
         Plancode = txtPlanCode.Text
-        ' These assignments convert the combo text to Integer, so empty or non-numeric text throws
+        ' These assignments read the combo text with Val, so empty or non-numeric text gives 0
         ' here.
-        Term = ComboPolTerm.Text
-        PPT = ComboPPT.Text
+        Term = Val(ComboPolTerm.Text)
+        PPT = Val(ComboPPT.Text)
         Dim Mode As String = ComboMode.Text
         Dim Age As Integer = 0
         SA = Val(txtSA.Text)
