@@ -117,16 +117,20 @@ Partial Public Class Mainpr
         qry = "select rate from TPrates where planno=" & CStr(Val(pln)) & "and term =" & CStr(polterm) & " and premterm = 1  And age = " & CStr(age)
 
         cn = New OleDbConnection(m.strConnXLDB)
-        If cn.State = ConnectionState.Open Then cn.Close()
-        cn.Open()
+        Try
+            If cn.State = ConnectionState.Open Then cn.Close()
+            cn.Open()
 
 
-        cmd = New OleDbCommand(qry, cn)
-        rdr = cmd.ExecuteReader()
-        rdr.Read()
-        TPrate = rdr!RATE
-        cn.Close()
-        cn.Dispose()
+            cmd = New OleDbCommand(qry, cn)
+            rdr = cmd.ExecuteReader()
+            rdr.Read()
+            TPrate = 0
+            If rdr.HasRows Then TPrate = rdr!RATE
+        Finally
+            cn.Close()
+            cn.Dispose()
+        End Try
         cn = Nothing
 
         cmd.Dispose()
@@ -201,7 +205,7 @@ Partial Public Class Mainpr
         If Not D1.Item(0, 1).Value = False Then
 
             D1.Item(0, 1).Value = True
-            D1.Item(2, 1).Value = txtSA.Text
+            D1.Item(2, 1).Value = gPB
             D1.Item(3, 1).Value = gPB * 1 / 1000
             D1.Item(4, 1).Value = Math.Round(gPB * 1 / 2000)
             D1.Item(5, 1).Value = Math.Round(gPB * 1 / 4000)
@@ -380,8 +384,8 @@ Partial Public Class Mainpr
         Dim RPU As Double
 
         pln = txtPlanCode.Text
-        polterm = ComboPolTerm.Text
-        pptterm = ComboPPT.Text
+        polterm = Val(ComboPolTerm.Text)
+        pptterm = Val(ComboPPT.Text)
         PremFreq = ComboMode.Text
         age = 0
 
