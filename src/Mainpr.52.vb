@@ -422,6 +422,7 @@ RetryForThird:
                                     D1.Item(5, 2).Value = 0
                                     D1.Item(6, 2).Value = 0
                                     D1.Item(7, 2).Value = 0
+                                    D1.Item(8, 2).Value = 0
 
                                     dototals()
 
@@ -556,6 +557,7 @@ RetryForThird:
                     D1.Item(5, 3).Value = 0
                     D1.Item(6, 3).Value = 0
                     D1.Item(7, 3).Value = 0
+                    D1.Item(8, 3).Value = 0
                     dototals()
                 Else
                     ' The rate lookup runs before the SA is seeded, and the tick is checked only
@@ -577,6 +579,7 @@ RetryForThird:
                         D1.Item(5, 3).Value = 0
                         D1.Item(6, 3).Value = 0
                         D1.Item(7, 3).Value = 0
+                        D1.Item(8, 3).Value = 0
 
                         dototals()
 
