@@ -165,6 +165,9 @@ Partial Public Class Mainpr
                 TPFRofterm = Math.Round(TPFRofterm)
 
                 D1(7, 0).Value = TPFRofterm
+                D1(8, 0).Value = "0"
+                D1(8, 2).Value = "0"
+                D1(8, 3).Value = "0"
                 dototals()
 
             Else
@@ -281,6 +284,7 @@ Partial Public Class Mainpr
             ' The term rider needs a rate age of 18 to 50 and age plus term of at most 60.
             If bd < 18 Or bd > 50 Then
                 D1(0, 2).Value = False
+                D1(8, 2).Value = "0"
                 D1(2, 2).Value = "0"
                 D1(3, 2).Value = "0"
                 D1(4, 2).Value = "0"
@@ -420,6 +424,7 @@ Partial Public Class Mainpr
                     End If
                 Else
                     D1(0, 2).Value = False
+                    D1(8, 2).Value = "0"
                     D1(2, 2).Value = "0"
                     D1(3, 2).Value = "0"
                     D1(4, 2).Value = "0"
@@ -441,6 +446,7 @@ Partial Public Class Mainpr
                 ' Both checks run, so either one can untick the row.
                 If bd < 18 Or bd > 50 Then
                     D1(0, 3).Value = False
+                    D1(8, 3).Value = "0"
                     D1(2, 3).Value = "0"
                     D1(3, 3).Value = "0"
                     D1(4, 3).Value = "0"
@@ -452,6 +458,7 @@ Partial Public Class Mainpr
 
                 If bd + (Val(ComboPolTerm.Text)) > 60 Then
                     D1(0, 3).Value = False
+                    D1(8, 3).Value = "0"
                     D1(2, 3).Value = "0"
                     D1(3, 3).Value = "0"
                     D1(4, 3).Value = "0"
