@@ -232,6 +232,7 @@ Partial Public Class Mainpr
         If Val(txtSA.Text) > 10000000.0 Then
             txtSA.Text = "10000000"
         End If
+        sumassuredrate = Val(txtSA.Text)
         ' These plans look up rates by age last birthday, while plan 179 uses age next birthday.
         If plano = "184" Or plano = "185" Then age = Val(txtLBD.Text)
         Dim strSQL As String
@@ -393,14 +394,17 @@ Partial Public Class Mainpr
             cnPWB.Open()
             Dim cmdPWB As New OleDb.OleDbCommand(strSQLPWB, cnPWB)
             Dim drPWB As OleDb.OleDbDataReader
-            drPWB = cmdPWB.ExecuteReader
-            drPWB.Read()
             Dim PWBrate As Double
             PWBrate = 0.0
-            ' A row for this duration must exist, since the value is read without checking
-            ' HasRows.
-            PWBrate = drPWB.Item("pwbrate")
-            cnPWB.Close()
+            Try
+                drPWB = cmdPWB.ExecuteReader
+                drPWB.Read()
+                ' A row for this duration must exist, since the value is read without checking
+                ' HasRows.
+                PWBrate = drPWB.Item("pwbrate")
+            Finally
+                cnPWB.Close()
+            End Try
             cnPWB.Dispose()
             cnPWB = Nothing
             cmdPWB.Dispose()
