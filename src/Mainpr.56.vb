@@ -87,6 +87,8 @@ Partial Public Class Mainpr
 
         FYprm186 = 0
         SYprm186 = 0
+        TPrate186F = 0
+        TPrate186S = 0
         If rst.HasRows Then
             TPrate186F = rst("FirstYear")
             TPrate186S = rst("subseyear")
@@ -187,13 +189,13 @@ Partial Public Class Mainpr
         SAMT = (TPrate186S - ((TPrate186S * mbonus) / 100) - SYBONUS) * Val(txtSA.Text) / 1000
         SAMT = System.Math.Round(SAMT / F)
         D1.Item(4, 0).Value = SAMT
-        ' F, mbonus and the rebates are derived again by the same rules from the same inputs, so
-        ' columns 5 and 6 get the same figures as columns 3 and 4.
-        If Mid(ComboMode.Text, 1, 1) = "Y" Then F = 1 Else If Mid(ComboMode.Text, 1, 1) = "S" Then F = 1 Else If Mid(ComboMode.Text, 1, 1) = "H" Then F = 2
+        ' Columns 5 and 6 use the half-yearly rules: F is 2 and mbonus is 0. The rebates are
+        ' derived again by the same rules from the same inputs.
+        F = 2
 
         mbonus = 0
         If PCODE = "186" Then
-            If Mid(ComboMode.Text, 1, 1) = "Y" Then mbonus = 2 Else If Mid(ComboMode.Text, 1, 1) = "H" Then mbonus = 0
+            mbonus = 0
         End If
 
         fym = 0.0
@@ -403,7 +405,10 @@ Partial Public Class Mainpr
         cmd1 = New OleDbCommand(SQL, cn1)
         rst1 = cmd1.ExecuteReader
         rst1.Read()
-        TPrate = rst1("RATE")
+        TPrate = 0
+        If rst1.HasRows Then
+            TPrate = rst1("RATE")
+        End If
 
         cn1.Close()
         cn1.Dispose()
