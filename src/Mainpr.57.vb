@@ -24,9 +24,9 @@ Partial Public Class Mainpr
         Dim MODFACK As Integer
 
 
-        ' CInt throws on blank or non-numeric text. Val, used elsewhere, returns 0 instead.
-        Term = CInt(ComboPolTerm.Text)
-        ppt = CInt(ComboPPT.Text)
+        ' Val returns 0 on blank or non-numeric text.
+        Term = Val(ComboPolTerm.Text)
+        ppt = Val(ComboPPT.Text)
         W_mode = ComboMode.Text
         age = 0
         sa = Val(txtSA.Text)
@@ -432,8 +432,8 @@ Partial Public Class Mainpr
         Dim sa, prm, P, FF As Double
         Dim MODFACK As Integer
 
-        Term = CInt(ComboPolTerm.Text)
-        ppt = CInt(ComboPPT.Text)
+        Term = Val(ComboPolTerm.Text)
+        ppt = Val(ComboPPT.Text)
         W_mode = ComboMode.Text
         age = 0
         sa = Val(txtSA.Text)
