@@ -213,6 +213,9 @@ Partial Public Class Mainpr
             D1.Item(3, 0).Value = ""
             D1.Item(4, 0).Value = ""
             D1.Item(5, 0).Value = ""
+            D1.Item(3, 4).Value = ""
+            D1.Item(4, 4).Value = ""
+            D1.Item(5, 4).Value = ""
             dototals()
         End If
 
@@ -397,6 +400,10 @@ Partial Public Class Mainpr
         DABrate = 0.5
         If D1.Item(0, 1).Value = False Or Mid(ComboMode.Text, 1, 1) = "S" Then
             sa1 = 0
+            D1.Item(3, 1).Value = "0"
+            D1.Item(4, 1).Value = "0"
+            D1.Item(5, 1).Value = "0"
+            D1.Item(6, 1).Value = "0"
             D1.Item(7, 1).Value = "0"
             D1.Item(8, 1).Value = "0"
             dototals()
@@ -495,6 +502,8 @@ Partial Public Class Mainpr
             vbprebate = 0.25
         ElseIf ERCrider > 199999 Then
             vbprebate = 0.5
+        Else
+            vbprebate = 0
         End If
 
         If Mid(ComboMode.Text, 1, 1) = "S" Then
