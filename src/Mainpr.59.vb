@@ -67,6 +67,7 @@ Partial Public Class Mainpr
         End If
 
         SA = Val(txtSA.Text)
+        D1.Item(2, 0).Value = txtSA.Text
         GAP = 0
         NBD = Val(txtNBD.Text)
 
