@@ -21,10 +21,10 @@ Partial Public Class Mainpr
         Dim TotPrmA, PrmA As Double
 
         Plancode = txtPlanCode.Text
-        ' The implicit Integer conversion throws InvalidCastException when the combo text is not
+        ' Val reads the leading number of the combo text, giving 0 when it is empty or not
         ' numeric.
-        PolTerm = ComboPolTerm.Text
-        PPT = ComboPPT.Text
+        PolTerm = CInt(Val(ComboPolTerm.Text))
+        PPT = CInt(Val(ComboPPT.Text))
         Mode = ComboMode.Text
         AGE = 0
         SA = Val(txtSA.Text)
