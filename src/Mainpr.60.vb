@@ -396,8 +396,8 @@ jumpnext3:
 
             CurrentPeriodMAtAmt = Math.Round((AP - AP * LoadingClaimsExp) - RiskDeductions)
 
-            ' The factor is the txtLArate percentage plus 0.06. An entry of 8 gives 0.14.
-            Dim YearlyInterest As Double = (Val(txtLArate.Text) / 100) + 0.06
+            ' The factor is 1 plus the txtLArate percentage plus 0.06. An entry of 8 gives 1.14.
+            Dim YearlyInterest As Double = 1 + (Val(txtLArate.Text) / 100) + 0.06
             MatAmtInstant = Math.Round((CurrentPeriodMAtAmt + MatAmtInstant) * YearlyInterest)
 
             CurrentPeriodMAtAmt = MatAmtInstant
