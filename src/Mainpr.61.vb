@@ -41,8 +41,7 @@ Partial Public Class Mainpr
             str2 = "0" + str2
         End If
         If DOBEnteredBit = False Then
-            Dim dobText As String = txtDOB.Text
-            dobText = str1 & "/" & str2 & "/" & Today.Year - Val(txtNBD.Text)
+            txtDOB.Text = str1 & "/" & str2 & "/" & Today.Year - Val(txtNBD.Text)
         End If
 
         ' The age box is copied into txtLBD before the plan list is refreshed.
@@ -61,10 +60,9 @@ Partial Public Class Mainpr
     Private Sub txtNBD2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNBD2.LostFocus
         If nbd2EnteredBIT = True Then
             txtLBD2.Text = txtNBD2.Text
-            Dim dob2Text As String = txtDOB2.Text
             ' Characters 1 to 2 and 4 to 5 of the picker text are taken as day and month, which
             ' assumes a dd/mm layout.
-            dob2Text = Mid(txtDOB2.Text, 1, 2) & "/" & Mid(txtDOB2.Text, 4, 2) & "/" & Today.Year - Val(txtNBD2.Text)
+            txtDOB2.Text = Mid(txtDOB2.Text, 1, 2) & "/" & Mid(txtDOB2.Text, 4, 2) & "/" & Today.Year - Val(txtNBD2.Text)
         End If
 
     End Sub
