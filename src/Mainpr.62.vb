@@ -91,6 +91,7 @@ Partial Public Class Mainpr
                                 Do
                                     If Not (UCase(Mid(m.ParentNameWhenLAMinor, 1, 4)) = "SHRI" Or UCase(Mid(m.ParentNameWhenLAMinor, 1, 3)) = "SMT") Then
                                         m.ParentNameWhenLAMinor = ""
+                                        GoTo GoToBen
                                     Else
                                         chkParentName = True
                                     End If
@@ -585,15 +586,18 @@ repeatHBar1:
 
 
         Dim con As New OleDbConnection(m.strConnXLDB)
-        If (con.State = ConnectionState.Open) Then con.Close()
-        con.Open()
         Dim command As New OleDbCommand(Mainquery, con)
-        command.ExecuteNonQuery()
-        con.Close()
-        con.Dispose()
-        con = Nothing
-        command.Dispose()
-        command = Nothing
+        Try
+            If (con.State = ConnectionState.Open) Then con.Close()
+            con.Open()
+            command.ExecuteNonQuery()
+        Finally
+            con.Close()
+            con.Dispose()
+            con = Nothing
+            command.Dispose()
+            command = Nothing
+        End Try
         m.PSRNo1 = "0"
         m.PSRNo2 = "0"
         m.C1 = "0"
