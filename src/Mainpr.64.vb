@@ -81,6 +81,8 @@ Partial Public Class Mainpr
         e.DrawBackground()
         e.Graphics.DrawString(ComboBox2.Items(e.Index), dfont, dbrush, New RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height))
         e.DrawFocusRectangle()
+        dbrush.Dispose()
+        Bfont.Dispose()
 
     End Sub
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
