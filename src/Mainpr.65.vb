@@ -83,8 +83,10 @@ Partial Public Class Mainpr
         LblSubsPrm.Visible = False
         txtSubsPrm.Visible = False
         txtSA.Enabled = True
+        txtMatAmt.Enabled = True
         Lblprojectedbonusrate.Visible = True
         txtBonusRate.Visible = True
+        txtBonusRate.Enabled = True
         ' Plans 159, 136, 171, 825 and 165 relabel this field. The reset restores the default
         ' caption before any branch runs.
         Lblprojectedbonusrate.Text = "Projected Bonus Rate"
@@ -535,6 +537,7 @@ Partial Public Class Mainpr
             ComboMode.Items.Add("Single")
             ' The "0" entries are the only term and PPT choices for this single-premium plan.
             ComboPolTerm.Items.Add("0")
+            ComboPPT.Items.Clear()
             ComboPPT.Items.Add("0")
 
             ''  CHECKBOX ENABLE FALSE TO DEFAULT (AFTER 149)
@@ -708,6 +711,7 @@ Partial Public Class Mainpr
             ' The term choices 06 to 24 are shown with the months label.
             lblMonths.Visible = True
             ComboPPT.Enabled = False
+            ComboPPT.Items.Clear()
             ComboPPT.Items.Add("01")
             ' PPT is fixed at "01", matching the single mode below.
             ComboPPT.Text = "01"
