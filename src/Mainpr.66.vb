@@ -212,9 +212,9 @@ Partial Public Class Mainpr
             If rst3.HasRows Then
                 ExRate = rst3.Item("ExtraPrm")
                 txtAgeExtraRate.Text = ExRate
-                ' The lower rate is held as an Integer, so a fractional table value is rounded to
-                ' a whole number before interpolating.
-                Dim ExtraRateA As Integer = txtAgeExtraRate.Text
+                ' The lower rate is held as a Double, so a fractional table value keeps its
+                ' fraction when interpolating.
+                Dim ExtraRateA As Double = txtAgeExtraRate.Text
                 rst3.Close()
                 cmd3.Dispose()
                 ConnXL3.Close()
@@ -239,7 +239,7 @@ Partial Public Class Mainpr
 
                     ExRate = rst.Item("ExtraPrm")
                     txtAgeExtraRate.Text = ExRate
-                    Dim ExtraRateB As Integer = txtAgeExtraRate.Text
+                    Dim ExtraRateB As Double = txtAgeExtraRate.Text
                     cmd.Dispose()
                     cmd = Nothing
                     ConnXL.Close()
@@ -261,11 +261,17 @@ Partial Public Class Mainpr
 
 
                 Else
-
+                    rst.Close()
+                    cmd.Dispose()
+                    ConnXL.Close()
+                    ConnXL.Dispose()
                 End If
 
             Else
-
+                rst3.Close()
+                cmd3.Dispose()
+                ConnXL3.Close()
+                ConnXL3.Dispose()
             End If
 
         Else
