@@ -130,7 +130,7 @@ Partial Public Class Mainpr
                 txtFABrate.Text = 0
             Else
 
-                If txtBonusRate.Text = "" Then
+                If txtFABrate.Text = "" Then
                     CalculateFABrate()
                 End If
             End If
@@ -179,7 +179,7 @@ Partial Public Class Mainpr
         SA -= 5000
         ' Climbs in 5000 steps until the rounded premium reaches the target. The SA kept is the
         ' first one whose premium is at least the target.
-        Do While TotPrm < PrmNB123
+        Do
             SA += 5000
 
             If Mode = "S" Then
@@ -203,7 +203,7 @@ Partial Public Class Mainpr
             If Mode = "M" Then TotPrm = Round(((Prate) - ((Prate * -5) / 100) - k) * SA / 1000 / 12)
             If Mode = "E" Then TotPrm = Round(((Prate) - ((Prate * 0) / 100) - k) * SA / 1000 / 12)
             If Mode = "S" Then TotPrm = Round(((Prate) - ((Prate * 0) / 100) - k) * SA / 1000 / 1)
-        Loop
+        Loop While TotPrm < PrmNB123
 
         txtSA.Text = SA
         txtPrm.Text = TotPrm
