@@ -575,6 +575,11 @@ Partial Public Class Mainpr
                                                 Val(ComboPolTerm.Text) >= 5 And Val(ComboPolTerm.Text) <= 35) Then
 
                                                 If D1(0, 2).Value = True Then
+                                                    D1(3, 2).Value = 0
+                                                    D1(4, 2).Value = 0
+                                                    D1(5, 2).Value = 0
+                                                    D1(6, 2).Value = 0
+                                                    D1(7, 2).Value = 0
                                                     If IsDBNull(D1(2, 2).Value) Then
                                                         D1(2, 2).Value = 0
                                                     End If
@@ -624,6 +629,7 @@ Partial Public Class Mainpr
                                                 End If
 
                                             ElseIf (D1(0, 2).Value = True And Val(ComboPolTerm.Text) >= 10 And Val(ComboPolTerm.Text) <= 35) Then
+                                                D1(8, 2).Value = 0
 
 
                                                 If IsDBNull(D1(2, 2).Value) Then
@@ -721,7 +727,7 @@ Partial Public Class Mainpr
                 End If
                 ' calcirRate() must run before cirRATE is read.
                 calcirRate()
-                Dim tircir As Double = D1(2, 3).Value
+                Dim tircir As Double = If(IsDBNull(D1(2, 3).Value), 0, Val(D1(2, 3).Value))
                 If PlanCode = "91" Or PlanCode = "091" Then
 
                     tircir = 0
@@ -872,6 +878,7 @@ Partial Public Class Mainpr
                                     End If
                                 End If
                             ElseIf (D1(0, 3).Value = True And Val(ComboPolTerm.Text) >= 10 And Val(ComboPolTerm.Text) <= 35) Then
+                                D1(8, 3).Value = 0
 
 
                                 If IsDBNull(D1(2, 3).Value) Then
