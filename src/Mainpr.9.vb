@@ -419,18 +419,24 @@ Lap:
         q = "select cashoption from cashoptions where  age = " & Val(txtLBD.Text) & " and planno=" & Val(txtPlanCode.Text) & " and term=" & Val(ComboPolTerm.Text) + Val(txtLBD.Text)
 
         Dim rt As OleDbConnection = New OleDbConnection(m.strConnXLDB)
-        If rt.State = ConnectionState.Open Then rt.Close()
-        rt.Open()
-        Dim cm As OleDbCommand = New OleDbCommand(q, rt)
-        Dim rdr As OleDbDataReader = cm.ExecuteReader()
-        ' If several rows match, the last one wins. With no match the cash option stays 0, and so
-        ' does the amount below.
-        Do While rdr.Read
-            CASH_OPTION = rdr("CashOption")
-        Loop
-        rt.Close()
-        rt.Dispose()
-        cm.Dispose()
+        Dim cm As OleDbCommand = Nothing
+        Dim rdr As OleDbDataReader = Nothing
+        Try
+            If rt.State = ConnectionState.Open Then rt.Close()
+            rt.Open()
+            cm = New OleDbCommand(q, rt)
+            rdr = cm.ExecuteReader()
+            ' If several rows match, the last one wins. With no match the cash option stays 0, and so
+            ' does the amount below.
+            Do While rdr.Read
+                CASH_OPTION = rdr("CashOption")
+            Loop
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            rt.Close()
+            rt.Dispose()
+            If cm IsNot Nothing Then cm.Dispose()
+        End Try
         LblPaymentOnDeath.Visible = True
         txtPaymentOnDeath.Visible = True
         LblSubsPrm.Visible = True
@@ -498,16 +504,22 @@ Lap:
         q = "select cashoption from cashoptions where  age = " & Val(txtLBD.Text) & " and planno=" & Val(txtPlanCode.Text) & " and term=" & Val(ComboPolTerm.Text) + Val(txtLBD.Text)
 
         Dim rt As OleDbConnection = New OleDbConnection(m.strConnXLDB)
-        If rt.State = ConnectionState.Open Then rt.Close()
-        rt.Open()
-        Dim cm As OleDbCommand = New OleDbCommand(q, rt)
-        Dim rdr As OleDbDataReader = cm.ExecuteReader()
-        Do While rdr.Read
-            CASH_OPTION = rdr("CashOption")
-        Loop
-        rt.Close()
-        rt.Dispose()
-        cm.Dispose()
+        Dim cm As OleDbCommand = Nothing
+        Dim rdr As OleDbDataReader = Nothing
+        Try
+            If rt.State = ConnectionState.Open Then rt.Close()
+            rt.Open()
+            cm = New OleDbCommand(q, rt)
+            rdr = cm.ExecuteReader()
+            Do While rdr.Read
+                CASH_OPTION = rdr("CashOption")
+            Loop
+        Finally
+            If rdr IsNot Nothing Then rdr.Close()
+            rt.Close()
+            rt.Dispose()
+            If cm IsNot Nothing Then cm.Dispose()
+        End Try
         LblPaymentOnDeath.Visible = True
         txtPaymentOnDeath.Visible = True
         LblSubsPrm.Visible = True
