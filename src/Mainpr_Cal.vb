@@ -280,7 +280,7 @@ Partial Public Class Mainpr
         PPT = CInt(Val(ComboPPT.Text))
         MatAmt = Val(txtMatAmt.Text)
         ' The premium is taken as entered, without a mode multiplier.
-        CombAnnualPrm = txtPrm.Text
+        CombAnnualPrm = Val(txtPrm.Text)
 
         If PPT < PolTerm Then
             CalIRR_LP(PolTerm, CombAnnualPrm, MatAmt, PPT)
@@ -482,7 +482,7 @@ Calmaturityamount178ERR:
 
 
         ' The last argument spreads the survival benefit over PolYear instalments.
-        CalIRR179(Val(ComboPolTerm.Text), Val(ComboPPT.Text), Prm, Val(txtMatAmt.Text), Val(txtSubsPrm.Text) / PolYear)
+        CalIRR179(Val(ComboPolTerm.Text), Val(ComboPPT.Text), Prm, Val(txtMatAmt.Text), If(PolYear = 0, 0, Val(txtSubsPrm.Text) / PolYear))
         txtIRR.Text = IRR
 
     End Sub
