@@ -85,7 +85,7 @@ Public Class Medical
                                     If txtPlan.Text = "171" Or txtPlan.Text = "175" Then
                                         txtSA.Text = "0"
                                         currentplansa = 0
-                                        skipStep4 = txtTRsa.Text = ""
+                                        skipStep4 = Val(txtTRsa.Text) = 0
                                     End If
 
                                     If skipStep4 = False Then
