@@ -63,23 +63,29 @@ Public Class MixPresentation
             g.DrawImage(PicCover.Image, New Rectangle(0, 0, 735, 917), New Rectangle(0, 0, 735, 917), GraphicsUnit.Pixel)
         End Using
         gr.DrawImage(image1, 0, 0, 735, 917)
+        image1.Dispose()
         ' The light gray copy is drawn 3 pixels down and right first, so the dark red text on top
         ' reads as having a drop shadow. Swapping the two calls hides the red text.
-        gr.DrawString(PlanName.Text, New Font("Arial", 17, FontStyle.Bold), Brushes.LightGray, New PointF(240, 450))
-        gr.DrawString(PlanName.Text, New Font("Arial", 17, FontStyle.Bold), Brushes.DarkRed, New PointF(237, 447))
-        gr.DrawString(clName.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(250, 620))
-        gr.DrawString("PREPARED BY :", New Font("Arial", 11, FontStyle.Bold), Brushes.Black, New PointF(290, 805))
+        DrawText(gr, PlanName.Text, 17, FontStyle.Bold, Brushes.LightGray, New PointF(240, 450))
+        DrawText(gr, PlanName.Text, 17, FontStyle.Bold, Brushes.DarkRed, New PointF(237, 447))
+        DrawText(gr, clName.Text, 12, FontStyle.Bold, Brushes.Black, New PointF(250, 620))
+        DrawText(gr, "PREPARED BY :", 11, FontStyle.Bold, Brushes.Black, New PointF(290, 805))
         ' Needs at least one AgencyMaster row for the chosen code. With no match, Rows(0) throws
         ' before any HTML is built.
-        gr.DrawString(myTable.Rows(0).Item(0).ToString, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 820))
-        gr.DrawString(myTable.Rows(0).Item(1).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(75, 835))
-        gr.DrawString(myTable.Rows(0).Item(2).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 855))
-        gr.DrawString(myTable.Rows(0).Item(3).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 870))
-        gr.DrawString(myTable.Rows(0).Item(4).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 885))
+        DrawText(gr, myTable.Rows(0).Item(0).ToString, 10, FontStyle.Bold, Brushes.Black, New PointF(75, 820))
+        DrawText(gr, myTable.Rows(0).Item(1).ToString, 9, FontStyle.Bold, Brushes.Black, New PointF(75, 835))
+        DrawText(gr, myTable.Rows(0).Item(2).ToString, 9, FontStyle.Regular, Brushes.Black, New PointF(75, 855))
+        DrawText(gr, myTable.Rows(0).Item(3).ToString, 9, FontStyle.Regular, Brushes.Black, New PointF(75, 870))
+        DrawText(gr, myTable.Rows(0).Item(4).ToString, 9, FontStyle.Regular, Brushes.Black, New PointF(75, 885))
+        gr.Dispose()
+        blackPen.Dispose()
+        greenPen.Dispose()
         ' The cover is written to a fixed file that the HTML below uses as a table background. It
         ' must be saved before DocumentText is set, and each render overwrites it.
         img.Save(Application.StartupPath & "\ImageName.jpg", Imaging.ImageFormat.Jpeg)
+        Dim oldPdf As Image = PicPDF.Image
         PicPDF.Image = img
+        If oldPdf IsNot Nothing Then oldPdf.Dispose()
 
         List = "<!doctype html>" & _
         "<html>" & _
@@ -227,6 +233,11 @@ Public Class MixPresentation
         End If
         Return t
     End Function
+    Private Sub DrawText(ByVal g As Graphics, ByVal s As String, ByVal size As Single, ByVal style As FontStyle, ByVal br As Brush, ByVal pt As PointF)
+        Using f As New Font("Arial", size, style)
+            g.DrawString(s, f, br, pt)
+        End Using
+    End Sub
     ''' <summary>
     ''' Re-renders using the current agency code and check boxes. The cover image is not rebuilt
     ''' here.
@@ -339,15 +350,19 @@ Public Class MixPresentation
             g.DrawImage(PicCover.Image, New Rectangle(0, 0, 735, 917), New Rectangle(0, 0, 735, 917), GraphicsUnit.Pixel)
         End Using
         gr.DrawImage(image1, 0, 0, 735, 917)
-        gr.DrawString(PlanName.Text, New Font("Arial", 17, FontStyle.Bold), Brushes.LightGray, New PointF(240, 450))
-        gr.DrawString(PlanName.Text, New Font("Arial", 17, FontStyle.Bold), Brushes.DarkRed, New PointF(237, 447))
-        gr.DrawString(clName.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(250, 620))
-        gr.DrawString("PREPARED BY :", New Font("Arial", 11, FontStyle.Bold), Brushes.Black, New PointF(290, 805))
-        gr.DrawString(myTable.Rows(0).Item(0).ToString, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 820))
-        gr.DrawString(myTable.Rows(0).Item(1).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(75, 835))
-        gr.DrawString(myTable.Rows(0).Item(2).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 855))
-        gr.DrawString(myTable.Rows(0).Item(3).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 870))
-        gr.DrawString(myTable.Rows(0).Item(4).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 885))
+        image1.Dispose()
+        DrawText(gr, PlanName.Text, 17, FontStyle.Bold, Brushes.LightGray, New PointF(240, 450))
+        DrawText(gr, PlanName.Text, 17, FontStyle.Bold, Brushes.DarkRed, New PointF(237, 447))
+        DrawText(gr, clName.Text, 12, FontStyle.Bold, Brushes.Black, New PointF(250, 620))
+        DrawText(gr, "PREPARED BY :", 11, FontStyle.Bold, Brushes.Black, New PointF(290, 805))
+        DrawText(gr, myTable.Rows(0).Item(0).ToString, 10, FontStyle.Bold, Brushes.Black, New PointF(75, 820))
+        DrawText(gr, myTable.Rows(0).Item(1).ToString, 9, FontStyle.Bold, Brushes.Black, New PointF(75, 835))
+        DrawText(gr, myTable.Rows(0).Item(2).ToString, 9, FontStyle.Regular, Brushes.Black, New PointF(75, 855))
+        DrawText(gr, myTable.Rows(0).Item(3).ToString, 9, FontStyle.Regular, Brushes.Black, New PointF(75, 870))
+        DrawText(gr, myTable.Rows(0).Item(4).ToString, 9, FontStyle.Regular, Brushes.Black, New PointF(75, 885))
+        gr.Dispose()
+        blackPen.Dispose()
+        greenPen.Dispose()
         img.Save(Application.StartupPath & "\ImageName.jpg", Imaging.ImageFormat.Jpeg)
         PicPDF.Image = img
 
