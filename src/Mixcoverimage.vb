@@ -178,9 +178,25 @@ Public Class Mixcoverimage
         ' Placed at (70,155) it spans x 70..687 and y 155..373, leaving a 48 px right margin on
         ' the 735 px canvas.
         g.DrawImage(savedImg1, 70, 155, 617, 218)
+        g.Dispose()
+        r.Dispose()
+        yellow.Dispose()
+        savedImg.Dispose()
+        savedImg1.Dispose()
+        SetPreview(b)
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Shows b in PictureBox1 and releases the previous preview unless it was handed to MixPresentation.
+    ''' </summary>
+    Private Sub SetPreview(ByVal b As Image)
+        Dim old As Image = PictureBox1.Image
         PictureBox1.Image = b
-
-
+        If old IsNot Nothing AndAlso old IsNot MixPresentation.PicCover.Image Then
+            old.Dispose()
+        End If
     End Sub
 
     ''' <summary>
@@ -463,11 +479,18 @@ Public Class Mixcoverimage
             Dim srcRect As New Rectangle(0, 0, 617, 218)
             Dim destRect As New Rectangle(0, 0, 617, 218)
 
-            ' Relies on showimage having set PicSmoll.Image first.
-            ss.DrawImage(PicSmoll.Image, destRect, srcRect, GraphicsUnit.Pixel)
+            ' Uses the plan image showimage last set in PicSmoll, if any.
+            If PicSmoll.Image IsNot Nothing Then
+                ss.DrawImage(PicSmoll.Image, destRect, srcRect, GraphicsUnit.Pixel)
+            End If
         End Using
         g.DrawImage(savedImg1, 70, 155, 617, 218)
-        PictureBox1.Image = b
+        g.Dispose()
+        r.Dispose()
+        yellow.Dispose()
+        savedImg.Dispose()
+        savedImg1.Dispose()
+        SetPreview(b)
 
 
     End Sub
