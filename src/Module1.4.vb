@@ -59,9 +59,9 @@ Partial Module m
             If polterm >= 11 And polterm <= 15 And Plancode = 933 Then BonusRate = 41 : PlancodeCur = "1115833"
             If polterm >= 16 And polterm <= 20 And Plancode = 933 Then BonusRate = 45 : PlancodeCur = "1620833"
             If polterm >= 21 And polterm <= 99 And Plancode = 933 Then BonusRate = 49 : PlancodeCur = "2199833"
-            If polterm >= 11 And polterm <= 15 And Plancode = 934 Then BonusRate = 38 : PlancodeCur = "1115832"
-            If polterm >= 16 And polterm <= 20 And Plancode = 934 Then BonusRate = 42 : PlancodeCur = "1620832"
-            If polterm >= 21 And polterm <= 99 And Plancode = 934 Then BonusRate = 48 : PlancodeCur = "2199832"
+            If polterm >= 11 And polterm <= 15 And Plancode = 934 Then BonusRate = 38 : PlancodeCur = "1115834"
+            If polterm >= 16 And polterm <= 20 And Plancode = 934 Then BonusRate = 42 : PlancodeCur = "1620834"
+            If polterm >= 21 And polterm <= 99 And Plancode = 934 Then BonusRate = 48 : PlancodeCur = "2199834"
 
             If polterm = 16 And Plancode = 936 Then BonusRate = 45 : PlancodeCur = "0510814"
             If polterm = 21 And Plancode = 936 Then BonusRate = 50 : PlancodeCur = "1115814"
