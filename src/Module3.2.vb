@@ -665,11 +665,11 @@ Partial Module Module3
             mm = Mid(sDate, 4, 2)
             dd = Mid(sDate, 1, 2)
             yyyy = Mid(sDate, 7, 11)
-            ' Only input where the day and the year parts are both blank is stopped here, and it
+            ' Input with a blank or non-numeric day, month or year part is stopped here, and it
             ' is stopped with no message.
-            If Not (Not Trim(dd) = "" Or Not Trim(dd) = "" Or Not Trim(yyyy) = "") Then
+            If Not (Not Trim(dd) = "" And Not Trim(mm) = "" And Not Trim(yyyy) = "") Then
                 valid = False
-            ElseIf Not (IsNumeric(dd) Or IsNumeric(dd) Or IsNumeric(yyyy)) Then
+            ElseIf Not (IsNumeric(dd) And IsNumeric(mm) And IsNumeric(yyyy)) Then
                 valid = False
             ElseIf mm <= 0 Or mm > 12 Then
                 ' Range failures show their own message box before returning False. Blank or
@@ -717,6 +717,7 @@ Partial Module Module3
                 End If
             End If
         Catch ex As Exception
+            valid = False
             failed = True
         End Try
         ' Whichever path ran, the result is the value of valid. The loop ends on its first pass
