@@ -102,10 +102,11 @@ Partial Module Module3
         Public Shared Sub GetAgentProfile()
 
             Dim selectSQL As String = "select * from agentprofile"
-            Dim cmd As OleDb.OleDbCommand
-            Dim Ragent As OleDb.OleDbDataReader
+            Dim cmd As OleDb.OleDbCommand = Nothing
+            Dim Ragent As OleDb.OleDbDataReader = Nothing
             Dim agentconnection As OleDb.OleDbConnection
             agentconnection = New OleDb.OleDbConnection(strConnAgent)
+            Try
             If agentconnection.State = ConnectionState.Open Then agentconnection.Close()
             agentconnection.Open()
             cmd = New OleDb.OleDbCommand(selectSQL, agentconnection)
@@ -134,10 +135,10 @@ Partial Module Module3
                 AgentTelephone = Convert.ToString(Ragent("AgntPhNo"))
             End If
             If Not IsDBNull(Ragent("AgntPhNo2")) Then
-                AgentTelephone2 = "0"
+                AgentTelephone2 = Convert.ToString(Ragent("AgntPhNo2"))
             End If
             If Not IsDBNull(Ragent("AgntPhNo3")) Then
-                AgentTelephone3 = "0"
+                AgentTelephone3 = Convert.ToString(Ragent("AgntPhNo3"))
             End If
             If Not IsDBNull(Ragent("AgntAddLine1")) Then
                 AgentAddress1 = Convert.ToString(Ragent("AgntAddLine1"))
@@ -187,12 +188,15 @@ Partial Module Module3
             If Not IsDBNull(Ragent("ZonalManager")) Then
                 m_zonM = Convert.ToString(Ragent("ZonalManager"))
             End If
-            ' The connection is closed and disposed only when every step above succeeds.
+            ' The reader, command and connection are closed and disposed whether or not the steps above succeed.
+            Finally
+            If Ragent IsNot Nothing Then Ragent.Close()
             agentconnection.Close()
             agentconnection.Dispose()
             agentconnection = Nothing
-            cmd.Dispose()
+            If cmd IsNot Nothing Then cmd.Dispose()
             cmd = Nothing
+            End Try
 
         End Sub
 
