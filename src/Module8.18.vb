@@ -318,7 +318,7 @@ Partial Module Module8
             SVEnd(2507) = 26.48
             SVEnd(2508) = 28.47
             SVEnd(2509) = 30.61
-            SVEnd(2510) = 32.61
+            SVEnd(2510) = 32.91
             SVEnd(2511) = 35.42
             SVEnd(2512) = 38.1
             SVEnd(2513) = 40.98
@@ -412,7 +412,7 @@ Partial Module Module8
             SVEnd(2821) = 57.25
             SVEnd(2822) = 61.2
             SVEnd(2823) = 65.68
-            SVEnd(2824) = 77.31
+            SVEnd(2824) = 71.31
             SVEnd(2825) = 77.49
             SVEnd(2826) = 84.27
             SVEnd(2827) = 91.74
@@ -598,7 +598,7 @@ Partial Module Module8
             SVEnd(3427) = 70.6
             SVEnd(3428) = 74
             SVEnd(3429) = 77.4
-            SVEnd(3430) = 31.3
+            SVEnd(3430) = 81.3
             SVEnd(3431) = 85.4
             SVEnd(3432) = 89.8
             SVEnd(3433) = 94.7
@@ -1200,7 +1200,7 @@ Partial Module Module8
             SVEnd(4929) = 44.2
             SVEnd(4930) = 46.1
             SVEnd(4931) = 48
-            SVEnd(4932) = 48.9
+            SVEnd(4932) = 49.9
             SVEnd(4933) = 51.9
             SVEnd(4934) = 53.9
             SVEnd(4935) = 56
