@@ -663,14 +663,14 @@ Partial Module Module8
         ''' <summary>
         ''' Returns True for keys to reject and False for keys to let through, so it reads as a
         ''' "handled" flag. Rejected keys are: a second dot, any non-digit other than dot or
-        ''' backspace, and any digit once two decimals are already present. Control keys other than
+        ''' backspace, and any digit typed after two decimals with nothing selected. Control keys other than
         ''' backspace also count as non-digits and are rejected.
         ''' </summary>
         Public Shared Function NumbersOnly(ByVal pstrChar As Char, ByVal oTextBox As TextBox) As Boolean
             ' Nothing ever changes this value, so it stays 0 in the test below.
             Dim intDots As Integer = 0
             Dim intD As Integer
-            ' The check is on the text before the key is added and ignores the caret position.
+            ' The check is on the text before the key is added.
             If Convert.ToString(pstrChar) = "." Then
                 intD = 1
             Else
@@ -686,12 +686,13 @@ Partial Module Module8
             ElseIf Not (Convert.ToString(pstrChar) <> "." And CStr(pstrChar) <> vbBack) Then
                 ' Only allow 0-9, dot, backspace 
                 NumbersOnly = False
-            ElseIf InStr(oTextBox.Text, ".") = 0 Or Len(Mid(oTextBox.Text, InStr(oTextBox.Text, ".") + 1, 3)) < 2 Then
+            ElseIf InStr(oTextBox.Text, ".") = 0 Or Len(Mid(oTextBox.Text, InStr(oTextBox.Text, ".") + 1, 3)) < 2 Or oTextBox.SelectionLength > 0 Or oTextBox.SelectionStart < InStr(oTextBox.Text, ".") Then
                 ' only allow first 2 print after the "." 
                 NumbersOnly = CBool(IIf(IsNumeric(pstrChar), False, True))
             Else
                 ' This is reached only when the text already has a dot followed by two or more
-                ' characters and the key is neither a dot nor backspace. For example, with "12.50"
+                ' characters, the caret is after the dot with nothing selected, and the key is
+                ' neither a dot nor backspace. For example, with "12.50" and the caret at the end,
                 ' a typed "7" returns True.
                 NumbersOnly = True
             End If
@@ -703,14 +704,14 @@ Partial Module Module8
         ''' matched. Returns False on any exception, and the exception is discarded.
         ''' </summary>
         Public Shared Function UpdateBonus(ByVal customercode As String, ByVal Policyno As String, ByVal VastedBonus As Double, ByVal Surrendervalues As Double, ByVal LoanValue As Double, ByVal Maturityvalue As Double, ByVal Caldate As String) As Boolean
+            Dim MyConnect As OleDbConnection = Nothing
+            Dim con As OleDbCommand = Nothing
             Try
-                Dim MyConnect As OleDbConnection
                 MyConnect = New OleDbConnection(strConnAgent)
                 If MyConnect.State = ConnectionState.Open Then
                     MyConnect.Close()
                 End If
                 Dim strArr(14) As String
-                Dim con As OleDbCommand
                 Dim StrQuery As String
                 ' OLE DB binds "?" placeholders by position only. The value added first fills the
                 ' first "?", and so on.
@@ -754,6 +755,8 @@ Partial Module Module8
             Catch ex As Exception
                 ' Covers a missing or bad connection string, an unreachable database and SQL
                 ' errors alike. Callers see only False.
+                If con IsNot Nothing Then con.Dispose()
+                If MyConnect IsNot Nothing Then MyConnect.Dispose()
                 Return False
             End Try
         End Function
