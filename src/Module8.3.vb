@@ -16,14 +16,12 @@ Partial Module Module8
                 strMonth = Mid(sDate, 4, 2)
                 strDate = Mid(sDate, 1, 2)
                 strYear = Mid(sDate, 7, 11)
-                If Trim(strDate) = "" And Trim(strDate) = "" And Trim(strYear) = "" Then
+                If Trim(strDate) = "" Or Trim(strMonth) = "" Or Trim(strYear) = "" Then
                     bReturn = False
                 Else
-                    If IsNumeric(strDate) = False And IsNumeric(strDate) = False And IsNumeric(strYear) = False Then
+                    If IsNumeric(strDate) = False Or IsNumeric(strMonth) = False Or IsNumeric(strYear) = False Then
                         bReturn = False
                     Else
-                        ' A non-numeric month makes CDbl throw. The Catch below takes it, so no
-                        ' message is shown.
                         If CDbl(strMonth) > 0 And CDbl(strMonth) <= 12 Then
                             If CDbl(strMonth) = 1 Or CDbl(strMonth) = 3 Or CDbl(strMonth) = 5 Or CDbl(strMonth) = 7 Or CDbl(strMonth) = 8 Or CDbl(strMonth) = 10 Or CDbl(strMonth) = 12 Then
                                 'if month = 1 or 3 or 5 or 7 or 8 or 10 or 12
@@ -42,7 +40,7 @@ Partial Module Module8
                                     bReturn = False
                                     flag1 = True
                                 End If
-                            ElseIf CDbl(strMonth) = 2 And strYear Mod 4 <> 0 Then
+                            ElseIf CDbl(strMonth) = 2 And (strYear Mod 4 <> 0 Or (strYear Mod 100 = 0 And strYear Mod 400 <> 0)) Then
                                 If CDbl(strDate) <= 0 Or CDbl(strDate) > 28 Then
                                     AlertMsg = AlertMsg & "Enter Days Between 1 TO 28" & Chr(13) & Chr(10)
                                     MsgBox(AlertMsg, MsgBoxStyle.Information)
