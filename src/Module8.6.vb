@@ -94,7 +94,7 @@ Partial Module Module8
             JSMatV(2804) = 3646
             JSMatV(2904) = 3643
             JSMatV(3004) = 3644
-            JSMatV(3104) = 3737
+            JSMatV(3104) = 3637
             JSMatV(3204) = 3632
             JSMatV(3304) = 3623
             JSMatV(3404) = 3610
@@ -1396,7 +1396,7 @@ Partial Module Module8
             JSMatV(2909) = 9669
             JSMatV(3009) = 9647
             JSMatV(3109) = 9627
-            JSMatV(3209) = 6598
+            JSMatV(3209) = 9598
             JSMatV(3309) = 9562
             JSMatV(3409) = 9517
             JSMatV(3509) = 9473
