@@ -3,7 +3,7 @@ Partial Module Module8
         ''' <summary>
         ''' Fills T149 with this plan's rates, then stores the rate for code Par in NewSystemTPRate.
         ''' Nothing is returned, so callers must read NewSystemTPRate after the call. A Par from 0
-        ''' to 6409 gives whatever T149 holds at that index. A Par of 6410 or more gives 0. A
+        ''' to 10000 gives whatever T149 holds at that index. A Par above 10000 gives 0. A
         ''' negative Par throws IndexOutOfRangeException at the lookup at the end.
         ''' </summary>
         Public Shared Sub GetPrmRate149(ByVal Par As Integer)
@@ -1060,9 +1060,8 @@ Partial Module Module8
             T149(4305) = 274.65F
             T149(4310) = 136.15F
             ' These 64xx and 65xx codes are written among the 43xx ones. The guard at the end
-            ' returns 0 for any Par of 6410 or more. So lookups of 6410, 6411 and 6505 to 6510
-            ' give 0 whatever is stored here, and of this batch only 6405, 6406 and 6408 can reach
-            ' the lookup.
+            ' returns 0 only for a Par above 10000, so every code in this batch can reach the
+            ' lookup.
             T149(6410) = 167.6F
             T149(6411) = 152.25
             T149(6408) = 205.05F
@@ -1496,21 +1495,21 @@ Partial Module Module8
             T149(6308) = 202.95F
             T149(6307) = 232.75
             T149(6310) = 165.6F
-            ' 6407 and 6409 complete the 64xx group, which runs from 6405 to 6411. 6409 is the
-            ' highest code the guard below lets through to T149.
+            ' 6407 and 6409 complete the 64xx group, which runs from 6405 to 6411. Every code up
+            ' to 10000 passes the guard below to T149.
             T149(6407) = 235.05F
             T149(6409) = 181.9F
-            ' Codes of 6410 and up stop here and never index T149. This also keeps a Par above
+            ' Codes above 10000 stop here and never index T149. This keeps a Par above
             ' 10000 from going past the array's upper bound. The low end has no check, so a
             ' negative Par goes on to the lookup.
-            If Par >= 6410 Then
-                ' If T149 has a numeric element type, an unfilled code below 6410 also yields 0,
-                ' so a rate of 0 cannot tell a code at or above the cutoff from a code that was
+            If Par > 10000 Then
+                ' If T149 has a numeric element type, an unfilled code up to 10000 also yields 0,
+                ' so a rate of 0 cannot tell a code above the cutoff from a code that was
                 ' never filled.
                 NewSystemTPRate = 0
                 Exit Sub
             End If
-            ' Any Par from 0 to 6409 is a valid index. A code in that range that was never
+            ' Any Par from 0 to 10000 is a valid index. A code in that range that was never
             ' assigned, such as 1804 or 1858, gives the element default. A negative Par throws
             ' IndexOutOfRangeException here.
             NewSystemTPRate = T149(Par)
