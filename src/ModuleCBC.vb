@@ -149,7 +149,7 @@ Module ModuleCBC
             JSmatV(2804) = 3646
             JSmatV(2904) = 3643
             JSmatV(3004) = 3644
-            JSmatV(3104) = 3737
+            JSmatV(3104) = 3637
             JSmatV(3204) = 3632
             JSmatV(3304) = 3623
             JSmatV(3404) = 3610
@@ -1434,7 +1434,7 @@ Module ModuleCBC
             JSmatV(2909) = 9669
             JSmatV(3009) = 9647
             JSmatV(3109) = 9627
-            JSmatV(3209) = 6598
+            JSmatV(3209) = 9598
             JSmatV(3309) = 9562
             JSmatV(3409) = 9517
             JSmatV(3509) = 9473
