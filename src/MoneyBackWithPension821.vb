@@ -327,8 +327,9 @@ Public Class MoneyBackWithPension821
     End Sub
 
     Private Sub OldQT_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles OldQT.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Panel2.Visible = False
-        Dim I As Integer = OldQT.CurrentCell.RowIndex
+        Dim I As Integer = e.RowIndex
         Dim QT As String = OldQT.Item(0, I).Value
         AllDetails(QT)
 
