@@ -59,6 +59,8 @@ Public Class MyDiary
                 ' index i. Starting at two rows means row 0 exists before the first read.
                 D1.RowCount = D1.RowCount + 1
             Loop
+            rd.Close()
+            objConn.Close()
 
 
 
@@ -106,6 +108,8 @@ Public Class MyDiary
 
                 D1.RowCount = D1.RowCount + 1
             Loop
+            rd.Close()
+            objConn.Close()
 
 
     End Sub
@@ -134,7 +138,7 @@ Public Class MyDiary
     End Sub
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If txtNMD.Text = "" Then txtNMD.Text = "00/00/0000"
-        If txtNMT.Text = "" Then txtNMT.Text = "00/00/00"
+        If txtNMT.Text = "" Then txtNMT.Text = "00:00:00"
 
         ' The nine values are bound by position, so the AddWithValue calls below must stay in the
         ' same order as this column list. Dates and times are stored as the pickers' display text,
