@@ -204,9 +204,11 @@ Public Class NAV2
         Reader1 = cmd1.ExecuteReader()
 
         ' Only the first matching row is read, and the query has no ORDER BY. With no match,
-        ' txtNAV keeps its previous value.
+        ' txtNAV is cleared.
         If Reader1.Read() Then
             txtNAV.Text = Val(Reader1.Item("NAV"))
+        Else
+            txtNAV.Text = ""
         End If
 
         cmd1.Dispose()
@@ -230,7 +232,7 @@ Public Class NAV2
 
         ' For example, NAV 12.3456 × 150 units = 1851.84. Math.Round rounds a midpoint to even, so
         ' 0.125 gives 0.12.
-        txtFundValue.Text = Math.Round(Val(txtNAV.Text) * Val(txtUnitsCount.Text), 2)
+        txtFundValue.Text = Math.Round(CDbl(txtNAV.Text) * CDbl(txtUnitsCount.Text), 2)
 
     End Sub
 
