@@ -114,7 +114,9 @@ Partial Public Class NOPU
                 top2 = "0"
             End If
 
-            top1 = myText2.Split("/")(1)
+            If myText2.Split("/").Length > 1 Then
+                top1 = myText2.Split("/")(1)
+            End If
             If top1 = "" Then
                 top1 = "0"
             End If
@@ -277,6 +279,7 @@ Partial Public Class NOPU
             If WebBrowser1.DocumentText.Contains("Next Due Date</span>") Then
                 InsertComm()
                 lblStatus.Text = "Part :" & i + 1 & "/1"
+                xxx = "1"
 
                 For Each bdrck In WebBrowser1.Document.GetElementsByTagName("span")
                     Dim dsdc As HtmlElement = bdrck
@@ -396,6 +399,7 @@ Partial Public Class NOPU
             sSQL = "update NewPolicyMaster set FUP=? Where PolicyNumber=?"
 
             oConn = New OleDbConnection(strConnAgent)
+            Try
             If oConn.State = ConnectionState.Closed Then
                 oConn.Open()
             End If
@@ -405,8 +409,10 @@ Partial Public Class NOPU
             oCmd.Parameters.AddWithValue("@FUP", If(FUPs, ""))
             oCmd.Parameters.AddWithValue("@PolicyNumber", If(POLICY, ""))
             oCmd.ExecuteNonQuery()
+            Finally
             oConn.Close()
             oConn.Dispose()
+            End Try
             oConn = Nothing
         End If
 
