@@ -160,6 +160,7 @@ Partial Public Class NOPU
             Dim StrQry As String = "", Conn As OleDbConnection
             StrQry = "update NewPolicyMaster set Term=?, Premium=?, PremiumTax=?, FUP=?, StatusCode='3', NewStatusCode='3' Where PolicyNumber=? "
             Conn = New OleDbConnection((strConnAgent))
+            Try
             If Conn.State = ConnectionState.Closed Then Conn.Open()
             Dim CMD01 As New OleDbCommand(StrQry, Conn)
             ' OLE DB parameters are positional. The order of these Add calls must match the order
@@ -171,9 +172,11 @@ Partial Public Class NOPU
             CMD01.Parameters.AddWithValue("@FUP", If(FUPs, ""))
             CMD01.Parameters.AddWithValue("@PolicyNumber", If(POLICY, ""))
             CMD01.ExecuteNonQuery()
+            Finally
             Conn.Close()
             Conn.Dispose()
             Conn = Nothing
+            End Try
         End If
     End Sub
 
