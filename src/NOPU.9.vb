@@ -213,6 +213,9 @@ Partial Public Class NOPU
             MessageBox.Show("Please download Policy First.. ", "Exception", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        If BackgroundWorker2.IsBusy Then
+            Exit Sub
+        End If
         xLOGINTYPE = "MPIN"
         xAddress = "Y"
         PictureBox4.Visible = True
