@@ -251,9 +251,9 @@ Partial Public Class NOPU
         Dim b As Integer
         Dim Bmp As Bitmap
         Dim Bmp2 As Bitmap
+        Dim Cwidth = WebBrowser1.Size.Width
+        Dim cHeight = WebBrowser1.Size.Height
         Try
-            Dim Cwidth = WebBrowser1.Size.Width
-            Dim cHeight = WebBrowser1.Size.Height
             Dim cActualHeight = WebBrowser1.Document.Body.ScrollRectangle.Height
             Dim cActualWidth = WebBrowser1.Document.Body.ScrollRectangle.Width
             ' The browser is grown to the page's full scroll size so DrawToBitmap captures the
@@ -314,12 +314,18 @@ Partial Public Class NOPU
             Bmp2.Save(Application.StartupPath & "\Policy Images (" & txtAgency.Text & ")\" & PolicyNumber & ".jpg", ImageFormat.Jpeg)
             Bmp2.Dispose()
             Bmp2 = Nothing
-            WebBrowser1.Size = New Size(Cwidth, cHeight)
+            BlackWhite1.Dispose()
+            BlackWhite.Dispose()
+            Bmp.Dispose()
+            Bmp1.Dispose()
+            ClientPanel.Dispose()
 
         Catch ex As Exception
             Dim exceptionText As String = ex.Message
             MessageBox.Show(exceptionText, "Exception", MessageBoxButtons.OK, _
             MessageBoxIcon.Error)
+        Finally
+            WebBrowser1.Size = New Size(Cwidth, cHeight)
         End Try
     End Sub
     ''' <summary>
