@@ -123,7 +123,7 @@ Partial Public Class NOPU_O
         If RG(0) = 1 Then MainHeader = "Referer: https://customer.onlinelic.in/LICEPS/Login/begin.do" & vbNewLine
         ' Login order is fixed: code 0 opens the sign-in page and code 1 submits RG(1) agency,
         ' RG(2) password and RG(3) AnsQ.
-        If RG(0) = 1 Then ReferAd1 = " https://customer.onlinelic.in/LICEPS/Login/secureLogin.do?&%7BactionForm.userName%7D=" & RG(1) & "&%7BactionForm.password%7D=" & RG(2) & "&%7BactionForm.qreply%7D=" & RG(3)
+        If RG(0) = 1 Then ReferAd1 = " https://customer.onlinelic.in/LICEPS/Login/secureLogin.do?&%7BactionForm.userName%7D=" & Uri.EscapeDataString("" & RG(1)) & "&%7BactionForm.password%7D=" & Uri.EscapeDataString("" & RG(2)) & "&%7BactionForm.qreply%7D=" & Uri.EscapeDataString("" & RG(3))
 
         'FUP
         If RG(0) = 31 Then MainHeader = "Referer: https://customer.onlinelic.in/LICEPS/appmanager/Agent/AgentHome"
@@ -183,7 +183,7 @@ Partial Public Class NOPU_O
         ' Code 103 is the only POST. It sends AnsQ as a UTF-8 form body, and its Content-Type line
         ' is put ahead of the Referer header from HeaderText.
         If RG(0) = 103 Then
-            Dim PostData As String = "{BactionForm.qreply}=" & AnsQ
+            Dim PostData As String = "{actionForm.qreply}=" & AnsQ
 
             ASCIIArg = System.Text.Encoding.UTF8
             BArg = ASCIIArg.GetBytes(PostData)
@@ -258,6 +258,7 @@ Partial Public Class NOPU_O
             strcon = strcon & "'" & "00/00/0000" & "',"
             strcon = strcon & "?)"
             Conn = New OleDbConnection(strConnAgent)
+            Try
             If Conn.State = ConnectionState.Closed Then
                 Conn.Open()
             End If
@@ -274,11 +275,13 @@ Partial Public Class NOPU_O
             CMD.Parameters.AddWithValue("@CusCode", TempCusCode)
             CMD.Parameters.AddWithValue("@AgencyCode", AgencyCode)
             CMD.ExecuteNonQuery()
-            CMD.Dispose()
+            Finally
+            If CMD IsNot Nothing Then CMD.Dispose()
             CMD = Nothing
             Conn.Close()
             Conn.Dispose()
             Conn = Nothing
+            End Try
             Dim strconcust As String = ""
             Dim CMDcust As OleDbCommand
             Dim Conncust As OleDbConnection
@@ -289,16 +292,19 @@ Partial Public Class NOPU_O
             strconcust = strconcust & "'" & TempPolCode & "',"
             strconcust = strconcust & "'" & TempCusCode & "')"
             Conncust = New OleDbConnection(strConnAgent)
+            Try
             If Conncust.State = ConnectionState.Closed Then
                 Conncust.Open()
             End If
             CMDcust = New OleDbCommand(strconcust, Conncust)
             CMDcust.ExecuteNonQuery()
-            CMDcust.Dispose()
+            Finally
+            If CMDcust IsNot Nothing Then CMDcust.Dispose()
             CMDcust = Nothing
             Conncust.Close()
             Conncust.Dispose()
             Conncust = Nothing
+            End Try
             PB01.Visible = False
         End If
     End Sub
