@@ -70,6 +70,7 @@ Partial Public Class NOPU_O
                 QueryUpdate = "update NewPolicyMaster set CusName=?, DOM=?, Term=?, PPT=?, Premium=?, PremiumTax=?, FUP=?, StatusCode=?, NewStatusCode=?, BranchCode=? Where PolicyNumber=? "
             End If
             Dim con As New OleDbConnection(strConnAgent)
+            Try
             If con.State = ConnectionState.Closed Then con.Open()
             Dim cmd As New OleDbCommand(QueryUpdate, con)
             cmd.Parameters.AddWithValue("@CusName", CusName)
@@ -88,8 +89,10 @@ Partial Public Class NOPU_O
             If BranchCode <> "XXXXX" Then cmd.Parameters.AddWithValue("@BranchCode", BranchCode)
             cmd.Parameters.AddWithValue("@PolicyNumber", POLICY)
             cmd.ExecuteNonQuery()
+            Finally
             con.Close()
             con.Dispose()
+            End Try
             con = Nothing
         End If
     End Sub
@@ -350,6 +353,8 @@ Partial Public Class NOPU_O
         g.DrawImage(mainImage, 0, 0, mainImage.Width, mainImage.Height)
         g.DrawImage(cutimage2, int1, int2, cutimage2.Width, cutimage2.Height)
         g.Dispose()
+        mainImage.Dispose()
+        cutimage2.Dispose()
         Return bmpnewone
     End Function
 
@@ -408,7 +413,9 @@ Partial Public Class NOPU_O
             Dim Filename As String = String.Concat(X)
             ' Image.FromFile keeps the file open until the image is disposed.
             Dim img As Image = Image.FromFile(Filename)
+            Dim oldImg As Image = PictureBox6.Image
             PictureBox6.Image = img
+            If oldImg IsNot Nothing Then oldImg.Dispose()
         Else
             PictureBox6.Image = Nothing
             PictureBox6.BackColor = Color.White
@@ -504,6 +511,8 @@ Partial Public Class NOPU_O
             Dim PolicyName As Bitmap = ImagePartCopy(bpic2, 3, 122, 155, 11)
             '' Printing DOC or Issue date
             Dim PolicyDOC As Bitmap = ImagePartCopy(bpic2, 3, 142, 78, 11)
+            bpic2.Dispose()
+            img1.Dispose()
             ' Each paste returns a new bitmap built from the previous one. All clips are placed on
             ' the row at y=22, left to right.
             Dim oneBitmap As Bitmap = ImagePartPaste(img2, PolicySet, 112, 22)
@@ -512,6 +521,16 @@ Partial Public Class NOPU_O
             Dim oneBitmap4 As Bitmap = ImagePartPaste(oneBitmap3, PolicyName, 632, 22)
             Dim oneBitmap5 As Bitmap = ImagePartPaste(oneBitmap4, PolicyDOC, 790, 22)
             PolBaseImage.Image = oneBitmap5
+            img2.Dispose()
+            PolicySet.Dispose()
+            PolicySA.Dispose()
+            PolicyTerm.Dispose()
+            PolicyName.Dispose()
+            PolicyDOC.Dispose()
+            oneBitmap.Dispose()
+            oneBitmap2.Dispose()
+            oneBitmap3.Dispose()
+            oneBitmap4.Dispose()
         End If
     End Sub
 
