@@ -69,6 +69,7 @@ Partial Public Class NOPU_O
         If (Not System.IO.File.Exists(System.Windows.Forms.Application.StartupPath + "\" + txtAgency.Text + poststring + ".txt") = True) Then
 
             oWrite = System.IO.File.CreateText(System.Windows.Forms.Application.StartupPath + "\" + txtAgency.Text + poststring + ".txt")
+            Try
 
 
         Dim i4 As Integer = 0
@@ -88,7 +89,9 @@ Partial Public Class NOPU_O
             oWrite.WriteLine(RD(no) & "|" & RD(DGVTwo.Rows(i4).Cells(1).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(2).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(3).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(4).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(5).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(6).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(7).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(8).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(9).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(10).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(11).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(12).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(13).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(14).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(15).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(16).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(17).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(18).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(19).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(20).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(21).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(22).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(23).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(24).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(25).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(26).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(27).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(28).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(29).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(30).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(31).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(32).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(33).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(34).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(35).Value) & "|" & RD(DGVTwo.Rows(i4).Cells(36).Value) & "|")
         Next
         oWrite.Flush()
+            Finally
             oWrite.Close()
+            End Try
         End If
         ' The written file is read back and echoed to the console one line at a time.
         Dim sr As StreamReader = System.IO.File.OpenText(locat)
