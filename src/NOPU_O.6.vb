@@ -160,10 +160,11 @@ Partial Public Class NOPU_O
                                        "Where PolicyNumber=? "
 
             Dim ObjDbConnect As New OleDbConnection(strConnAgent)
+            Try
             If ObjDbConnect.State = ConnectionState.Closed Then
                 ObjDbConnect.Open()
             End If
-            Dim ObjAgentCmdUpdateFUP As New OleDbCommand(PreCreate, ObjDbConnect)
+            Using ObjAgentCmdUpdateFUP As New OleDbCommand(PreCreate, ObjDbConnect)
             ' OleDb binds ? placeholders by position, not by name, so these Add calls must stay in
             ' the same order as the placeholders in PreCreate.
             ObjAgentCmdUpdateFUP.Parameters.AddWithValue("@Term", Term)
@@ -173,10 +174,13 @@ Partial Public Class NOPU_O
             ObjAgentCmdUpdateFUP.Parameters.AddWithValue("@FUP", FUPs)
             ObjAgentCmdUpdateFUP.Parameters.AddWithValue("@PolicyNumber", POLICY)
             ObjAgentCmdUpdateFUP.ExecuteNonQuery()
+            End Using
 
+            Finally
             ObjDbConnect.Close()
             ObjDbConnect.Dispose()
             ObjDbConnect = Nothing
+            End Try
 
         End If
 
