@@ -63,9 +63,9 @@ Partial Public Class NOPU_O
         ' out from the rows already in the grid.
         Dim PerPageInList As Integer = 2, checkPagingNext As String, CurrentPage As Integer
         If DataGridView1.Rows.Count > 0 Then
-            ' VB's "/" divides as a Double and assigning to an Integer rounds half to even. With
-            ' 20 rows per page, 50 rows gives 2.5 and page 2, while 70 rows gives 3.5 and page 4.
-            CurrentPage = DataGridView1.Rows.Count / 20
+            ' With 20 rows per page, the whole pages already in the grid are counted and the
+            ' loop restarts at the page after them.
+            CurrentPage = DataGridView1.Rows.Count \ 20 + 1
             PerPageInList = CurrentPage
         End If
         CaptchaPanel.Visible = False
@@ -176,9 +176,10 @@ Partial Public Class NOPU_O
             waitplease(WebBrowser1)
             Threading.Thread.Sleep(200)
 
-            ' GetElementById returns Nothing when the go-to-page input is absent, so any results
-            ' page without it throws here.
-            checkPagingNext = WebBrowser1.Document.GetElementById("Agnet_Pol_Search_portlet_43_2{actionForm.goToPage}").GetAttribute("Value")
+            ' GetElementById returns Nothing when the go-to-page input is absent, so the value is
+            ' only read when the input is present.
+            Dim goToPageInput As HtmlElement = WebBrowser1.Document.GetElementById("Agnet_Pol_Search_portlet_43_2{actionForm.goToPage}")
+            If goToPageInput IsNot Nothing Then checkPagingNext = goToPageInput.GetAttribute("Value")
             '===================================================Extract Data From WebBrowser===================================
             If WebBrowser1.DocumentText.Contains("COMMENCEMENT DATE") Then
                 InsertDataFrom_WB1()
