@@ -128,7 +128,7 @@ Public Class NewBussines
 
         DV.Rows.Clear()
         Dim No As Integer
-        Dim sa As Integer
+        Dim sa As Long
         Dim prem As Integer
         sa = 0
         prem = 0
@@ -169,7 +169,7 @@ Public Class NewBussines
 
             If fDate = True Then
                 No = No + 1
-                ' The totals are Integer, so CInt rounds each value before it is added.
+                ' The totals are whole numbers, so CInt rounds each value before it is added.
                 sa = sa + CInt(rdr("SumAssured"))
                 prem = prem + CInt(rdr("PremiumTax"))
                 Dim pN As String
@@ -212,6 +212,10 @@ Public Class NewBussines
                 DV.Rows.Add(pN, cn, doca, fup, sua, pt, prm, md, cd, dob, agc)
             End If
         Loop
+        rdr.Close()
+        cmd2.Dispose()
+        con.Close()
+        con.Dispose()
         If No = 0 Then
             MsgBox("Record Not Found..", 16, u.strCompany)
         End If
