@@ -57,7 +57,7 @@ Partial Public Class NewLSM
                 End If
                 '***** CALC NBY
 
-                If doneloop = True OrElse (m - m1) Mod gg2 = 0 Then
+                If doneloop = True OrElse (gg2 <> 0 AndAlso (m - m1) Mod gg2 = 0) Then
                     If doneloop = False Then
                         Dim mnyrs As Integer
                         mnyrs = (m - m1) / gg2
