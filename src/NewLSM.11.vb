@@ -209,9 +209,11 @@ Partial Public Class NewLSM
                                                 End If
                                             Else
                                                 x = 0
+                                                MV = 0
                                             End If
                                         Else
                                             MsgBox("Error in DOC/FUP" & xPol, MsgBoxStyle.Information, m.strCompany)
+                                            SV = 0 : LV = 0 : MV = 0
                                         End If
                                     End If
                                 End If
