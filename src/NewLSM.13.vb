@@ -333,6 +333,7 @@ Partial Public Class NewLSM
                                 If rdrLSMmrate.HasRows Then
                                     mortalityrate = rdrLSMmrate("Mrate")
                                 End If
+                                rdrLSMmrate.Close()
                                 ' compute present year totsv
 
                                 mortalitycost = (DA + prevyearLV) * mortalityrate / 1000
@@ -363,6 +364,7 @@ Partial Public Class NewLSM
 
                             'compute for full years
                             InstlnoIndex = 0
+                            prevyearLV = 0
                             ' Projects the same yearly roll-up over the whole term to give the
                             ' maturity value.
                             Do While InstlnoIndex < xComPeriod
@@ -383,6 +385,7 @@ Partial Public Class NewLSM
                                 If rdrLSMmrate.HasRows Then
                                     mortalityrate = rdrLSMmrate("Mrate")
                                 End If
+                                rdrLSMmrate.Close()
 
                                 ' compute present year totsv
 
@@ -407,6 +410,9 @@ Partial Public Class NewLSM
                             ConnLSM.Dispose()
                             ConnLSM = Nothing
                         End If
+                    End If
+                    If ConnLSM IsNot Nothing Then
+                        ConnLSM.Dispose()
                     End If
                 End If
                 firsttimeonly = False
