@@ -244,6 +244,7 @@ Line555:
         xSQLString = xSQLString & " where pmPolicyNumber= ?"
 
         cnOLEDB = New OleDbConnection(strConnAgent)
+        Try
         If cnOLEDB.State = ConnectionState.Closed Then cnOLEDB.Open()
         cmdOleDb = New OleDbCommand(xSQLString, cnOLEDB)
         cmdOleDb.Parameters.AddWithValue("?", Val(vestedbonus))
@@ -255,9 +256,10 @@ Line555:
         cmdOleDb.ExecuteNonQuery()
         cmdOleDb.Dispose()
         cmdOleDb = Nothing
-
-        cnOLEDB.Close()
-        cnOLEDB.Dispose()
+        Finally
+            cnOLEDB.Close()
+            cnOLEDB.Dispose()
+        End Try
         cnOLEDB = Nothing
 
     End Sub
@@ -281,6 +283,7 @@ Line555:
         strSQL = strSQL & " commmonth =" & "?" & ") and ("
         strSQL = strSQL & " SAfrom <=" & "?" & " and " & " SAto >=" & "?" & ")"
 
+        Try
         If cnOLEDB.State = ConnectionState.Closed Then cnOLEDB.Open()
         cmdOleDb = New OleDbCommand(strSQL, cnOLEDB)
         cmdOleDb.Parameters.AddWithValue("?", Convert.ToString(AorJ))
@@ -290,7 +293,8 @@ Line555:
         rdOLEDBdr.Read()
 
 
-        ' With no matching row, VBonDOC keeps whatever value it held before.
+        ' With no matching row, VBonDOC is 0.
+        VBonDOC = 0
         If Not rdOLEDBdr.HasRows Then
             MsgBox("No Vested Bonus in Table WL " & "Year =" & Mid(xDOC, 7, 4) & _
                     "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, MsgBoxStyle.Information, strCompany)
@@ -331,7 +335,11 @@ Line555:
             cnOLEDB.Close()
         End If
 
-        cnOLEDB.Dispose()
+        Finally
+            If rdOLEDBdr IsNot Nothing Then rdOLEDBdr.Close()
+            cnOLEDB.Close()
+            cnOLEDB.Dispose()
+        End Try
         cnOLEDB = Nothing
 
         vestedbonus = ((VBonDOC - VBonFUP) * xsa / 1000).ToString
