@@ -25,6 +25,7 @@ Partial Public Class NewLSM
                         " poltermfrom <=?" & " and " & _
                               " poltermto >=?" & ")"
 
+        Try
         If cn.State = ConnectionState.Closed Then cn.Open()
         Dim cmdCalYear As New OleDbCommand(strCalYear, cn)
         ' Mid(xDOC, 7, 4) takes characters 7 to 10, the year of a dd/mm/yyyy date: "15/03/1998"
@@ -42,10 +43,15 @@ Partial Public Class NewLSM
 
         If Not rwCalYear.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & Me.cmbPlanCode.Text & "-" & Me.cmbPolTerm.Text & "-" & Me.cmbPPT.Text, MsgBoxStyle.Information, m.strCompany)
+            VBonDOC = 0
         Else
             VBonDOC = rwCalYear("bonusAmount")
         End If
         cn.Close()
+        Catch
+            cn.Dispose()
+            Throw
+        End Try
 
         ' Reset so that when premiums ran on to 2012 or later nothing is subtracted and the whole
         ' start-year rate applies.
@@ -134,6 +140,7 @@ Partial Public Class NewLSM
 
         If Not rwCalYear.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & Me.cmbPlanCode.Text & "-" & Me.cmbPolTerm.Text & "-" & Me.cmbPPT.Text, MsgBoxStyle.Information, m.strCompany)
+            VBonDOC = 0
         Else
             VBonDOC = rwCalYear("bonusAmount")
         End If
@@ -167,7 +174,7 @@ Partial Public Class NewLSM
             rw.Read()
 
             If Not rw.HasRows OrElse rw("BONUSaMOUNT").ToString = "" Then
-                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & Me.cmbPlanCode.Text & "-" & Me.cmbPolTerm.Text & "-" & Me.cmbPPT.Text, MsgBoxStyle.Information, m.strCompany)
+                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & "Plan:" & Me.cmbPlanCode.Text & "-" & Me.cmbPolTerm.Text & "-" & Me.cmbPPT.Text, MsgBoxStyle.Information, m.strCompany)
             Else
                 VBonFUP = rw("bonusamount")
             End If
@@ -211,6 +218,7 @@ Partial Public Class NewLSM
 
         If Not rwCalYear.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & Me.cmbPlanCode.Text & "-" & Me.cmbPolTerm.Text & "-" & Me.cmbPPT.Text, MsgBoxStyle.Information, m.strCompany)
+            VBonDOC = 0
         Else
             VBonDOC = rwCalYear("bonusAmount")
         End If
@@ -241,7 +249,7 @@ Partial Public Class NewLSM
             rw.Read()
 
             If Not rw.HasRows OrElse rw("BONUSaMOUNT").ToString = "" Then
-                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & Me.cmbPlanCode.Text & "-" & Me.cmbPolTerm.Text & "-" & Me.cmbPPT.Text, MsgBoxStyle.Information, m.strCompany)
+                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & "Plan:" & Me.cmbPlanCode.Text & "-" & Me.cmbPolTerm.Text & "-" & Me.cmbPPT.Text, MsgBoxStyle.Information, m.strCompany)
             Else
                 VBonFUP = rw("bonusamount")
             End If
