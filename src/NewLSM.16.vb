@@ -19,6 +19,7 @@ Partial Public Class NewLSM
         Strc = Strc & " poltermfrom <=" & Val(xpolterm) & " and "
         Strc = Strc & " poltermto >=" & Val(xpolterm) & ")"
 
+        Try
         If cn.State = ConnectionState.Closed Then
             cn.Open()
         End If
@@ -27,13 +28,16 @@ Partial Public Class NewLSM
         Dtr.Read()
         If Not Dtr.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
+            VBonDOC = 0
         Else
             VBonDOC = Dtr("bonusAmount")
         End If
         VBonFUP = 0
         ' The connection is closed and reopened so the second command does not run while the first
         ' reader is still open on it.
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
         ' The year is characters 4 to 7 of xfup, so "06/2008" gives 2008. From 2012 on, nothing is
         ' deducted and VBonFUP stays 0.
         If Val(Mid(xfup, 4, 4)) < 2012 Then
@@ -90,6 +94,7 @@ Partial Public Class NewLSM
         Dtr.Read()
         If Not Dtr.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
+            VBonDOC = 0
         Else
             VBonDOC = Dtr("bonusamount")
         End If
@@ -150,6 +155,7 @@ Partial Public Class NewLSM
         Dtr.Read()
         If Not Dtr.HasRows Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
+            VBonDOC = 0
         Else
             VBonDOC = Dtr("bonusAmount")
         End If
