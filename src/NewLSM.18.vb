@@ -22,6 +22,7 @@ Partial Public Class NewLSM
         Dim ErrorBit005 As Boolean = False
         Dim ErrorBit14 As Boolean = False
         Dim ErrorBit48 As Boolean = False
+        Dim Done102 As Boolean = False
         Dim ErrorBit88 As Boolean = False
         Dim ErrorBit165 As Boolean = False
         Dim ErrorBit103 As Boolean = False
@@ -142,10 +143,10 @@ Partial Public Class NewLSM
                 End If
                 'Milestone Policy
                 If ErrorBit14 = False Then
-                    ' Plan 102 is tested again further down the chain. When ErrorBit48 stays
-                    ' False, that later branch is reached too and reuses the xDOC and xFUP built
-                    ' here.
+                    ' Plan 102 is tested again further down the chain. That later branch is
+                    ' skipped once this branch has run, so this result is the one that stands.
                     If cmbPlanCode.Text = "102" Then
+                        Done102 = True
                         DataErrorBit = False
                         Call ValidateFields14()
                         ' ErrorBit48 holds the result for plan 102, not plan 48.
@@ -563,10 +564,10 @@ Partial Public Class NewLSM
                                                             End If
 
                                                             If Err75_93 = False Then
-                                                                ' This branch is reached for plan 102 only after the
-                                                                ' earlier plan-102 branch has passed validation. So
-                                                                ' xDOC and xFUP already hold the values built there.
-                                                                If cmbPlanCode.Text = "102" Then
+                                                                ' This branch is skipped for plan 102 when the
+                                                                ' earlier plan-102 branch has already run, so that
+                                                                ' result is not replaced here.
+                                                                If cmbPlanCode.Text = "102" And Done102 = False Then
                                                                     DataErrorBit = False
                                                                     Call ValidateFields14()
                                                                     ' ErrorBit106 holds the result of this second
