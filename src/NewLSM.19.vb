@@ -91,6 +91,7 @@ Partial Public Class NewLSM
         ' The FUP checks look only at month and year. The day part is never read here.
         If Mid(FUPdate.Text, 4, 2) = "" Then
             MsgBox("Month of FUP not OK", vbInformation, m.strCompany)
+            DataErrorBit = True
             Exit Sub
         End If
         If Mid(FUPdate.Text, 7, 4) <> "" Then
@@ -165,6 +166,7 @@ Partial Public Class NewLSM
         End If
         If Mid(FUPdate.Text, 4, 2) = "" Then
             MsgBox("Month of FUP not OK", vbInformation, m.strCompany)
+            DataErrorBit = True
             Exit Sub
         End If
         If Mid(FUPdate.Text, 7, 4) <> "" Then
