@@ -48,6 +48,7 @@ Partial Public Class NewLSM
         CmbStatusCode.Items.Add("Inforce")
         CmbStatusCode.Items.Add("Paid up")
         CmbStatusCode.Items.Add("Others")
+        CmbStatusCode.SelectedIndex = 0
 
         Label16.Visible = False
         fillgrid()
