@@ -54,6 +54,7 @@ Partial Public Class NewLSM
 
                 If Mid(FUPdate.Text, 4, 2) = "" Then
                     MsgBox("Month of FUP not OK", MsgBoxStyle.Information, m.strCompany)
+                    DataErrorBit = True
                 ElseIf Not Mid(FUPdate.Text, 7, 4) = "" Then
                     If Mid(FUPdate.Text, 4, 2).Length < 2 Then
                         Mid(FUPdate.Text, 4, 2) = "0" & Mid(FUPdate.Text, 4, 2)
@@ -125,6 +126,7 @@ Partial Public Class NewLSM
 
             If Mid(FUPdate.Text, 4, 2) = "" Then
                 MsgBox("Month of FUP not OK", MsgBoxStyle.Information, m.strCompany)
+                DataErrorBit = True
             ElseIf Not Mid(FUPdate.Text, 7, 4) = "" Then
                 If Mid(FUPdate.Text, 4, 2).Length < 2 Then
                     Mid(FUPdate.Text, 4, 2) = "0" & Mid(FUPdate.Text, 4, 2)
@@ -190,6 +192,7 @@ Partial Public Class NewLSM
 
                 If Mid(FUPdate.Text, 4, 2) = "" Then
                     MsgBox("Month of FUP not OK", MsgBoxStyle.Information, m.strCompany)
+                    DataErrorBit = True
                 ElseIf Not Mid(FUPdate.Text, 7, 4) = "" Then
                     If Mid(FUPdate.Text, 4, 2).Length < 2 Then
                         Mid(FUPdate.Text, 4, 2) = "0" & Mid(FUPdate.Text, 4, 2)
@@ -256,6 +259,7 @@ Partial Public Class NewLSM
 
                 If Mid(FUPdate.Text, 4, 2) = "" Then
                     MsgBox("Month of FUP not OK", MsgBoxStyle.Information, m.strCompany)
+                    DataErrorBit = True
                 ElseIf Not Mid(FUPdate.Text, 7, 4) = "" Then
                     If Mid(FUPdate.Text, 4, 2).Length < 2 Then
                         Mid(FUPdate.Text, 4, 2) = "0" & Mid(FUPdate.Text, 4, 2)
@@ -276,6 +280,7 @@ Partial Public Class NewLSM
             End If
         Else
             MsgBox("Policy Term and PPT need to be different", MsgBoxStyle.Information, m.strCompany)
+            DataErrorBit = True
         End If
     End Sub
 
@@ -297,15 +302,17 @@ Partial Public Class NewLSM
         sql3 = "select * from NewPolicyMaster where StatusCode='2' or  StatusCode='3' order by PolicyNumber"
 
         Dim cn3 As OleDbConnection = New OleDbConnection(m.strConnAgent)
-        cn3.Open()
         Dim cmd3 As OleDbCommand = New OleDbCommand(sql3, cn3)
-        Dim reader3 As OleDbDataReader = cmd3.ExecuteReader()
+        Dim reader3 As OleDbDataReader = Nothing
+        Try
+        cn3.Open()
+        reader3 = cmd3.ExecuteReader()
 
         Do While reader3.Read()
 
 
             ' Rows with an empty policy number are skipped and take no serial number.
-            If Not (reader3("PolicyNumber") = "" Or IsDBNull(reader3("PolicyNumber"))) Then
+            If Not (IsDBNull(reader3("PolicyNumber")) OrElse reader3("PolicyNumber") = "") Then
 
                 D1.Rows.Add()
 
@@ -341,13 +348,16 @@ Partial Public Class NewLSM
 
         Loop
 
-        ' The connection is closed after the loop ends, so every matching record has been read
-        ' before it closes.
+        Finally
+        ' The connection is closed once the loop ends or fails; on a normal finish every matching
+        ' record has been read before it closes.
+        If reader3 IsNot Nothing Then reader3.Close()
         cn3.Close()
         cn3.Dispose()
         cn3 = Nothing
         cmd3.Dispose()
         cmd3 = Nothing
+        End Try
 
     End Sub
 
