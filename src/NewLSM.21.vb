@@ -3,7 +3,7 @@ Partial Public Class NewLSM
     Inherits System.Windows.Forms.Form
 
     Private Sub clearfields()
-        Dim cmbDay, cmbMonth, cmbYear As ComboBox
+        Dim cmbDay As New ComboBox, cmbMonth As New ComboBox, cmbYear As New ComboBox
 
         Mid(DOCdate.Text, 1, 2) = ""
         Mid(DOCdate.Text, 4, 2) = ""
@@ -87,11 +87,12 @@ Partial Public Class NewLSM
             If txtDate.Length < 2 Then txtDate = "0" & txtDate
             If txtMonth.Length < 2 Then txtMonth = "0" & txtMonth
 
+            txtDOC = calBLS01.txtDOC
+            txtDOC.Text = txtDate & "/" & txtMonth & "/" & Mid(DOCdate.Text, 7, 4)
+
             txtMonth = Mid(FUPdate.Text, 4, 2)
             If txtMonth.Length < 2 Then txtMonth = "0" & txtMonth
 
-            txtDOC = calBLS01.txtDOC
-            txtDOC.Text = txtDate & "/" & txtMonth & "/" & Mid(DOCdate.Text, 7, 4)
             ' The FUP date carries only month and year.
             calBLS01.txtFUP.Text = txtMonth & "/" & Mid(FUPdate.Text, 7, 4)
 
