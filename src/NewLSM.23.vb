@@ -102,6 +102,7 @@ Partial Public Class NewLSM
         Dim PNo As String
 
         ' Column 1 holds the policy number, as filled by both search handlers.
+        If D1.CurrentCell Is Nothing Then Exit Sub
         DRN = D1.CurrentCell.RowIndex
         PNo = D1.Item(1, DRN).Value
 
@@ -117,6 +118,7 @@ Partial Public Class NewLSM
 
         SQLs = "select * from NewPolicyMaster where PolicyNumber=?"
         Sconn = New OleDbConnection(u.strConnAgent)
+        Try
         If Sconn.State = ConnectionState.Closed Then Sconn.Open()
 
         Scmd = New OleDbCommand(SQLs, Sconn)
@@ -137,19 +139,22 @@ Partial Public Class NewLSM
             txtModalPremium.Text = Common.Null(SDr.Item("Premium"))
             ComboMode.Text = Common.Null(SDr.Item("Mode"))
             ' An empty DOC or FUP leaves the picker at its current value.
-            If Not (SDr.Item("DOC") = "" Or IsDBNull(SDr.Item("DOC"))) Then DOCdate.Text = Common.Null(SDr.Item("DOC"))
-            If Not (SDr.Item("FUP") = "" Or IsDBNull(SDr.Item("FUP"))) Then FUPdate.Text = Common.Null(SDr.Item("FUP"))
+            If Not (IsDBNull(SDr.Item("DOC")) OrElse SDr.Item("DOC") = "") Then DOCdate.Text = Common.Null(SDr.Item("DOC"))
+            If Not (IsDBNull(SDr.Item("FUP")) OrElse SDr.Item("FUP") = "") Then FUPdate.Text = Common.Null(SDr.Item("FUP"))
             Statuscode = Common.Null(SDr.Item("StatusCode"))
             ' Only codes 3 and 2 are mapped. Any other code leaves the status box unchanged.
             If Statuscode = "3" Then CmbStatusCode.Text = "Inforce"
             If Statuscode = "2" Then CmbStatusCode.Text = "Paid up"
         Loop
-        Scmd.Dispose()
-        Scmd = Nothing
+        Finally
+            If SDr IsNot Nothing Then SDr.Close()
+            If Scmd IsNot Nothing Then Scmd.Dispose()
+            Scmd = Nothing
 
-        Sconn.Close()
-        Sconn.Dispose()
-        Sconn = Nothing
+            Sconn.Close()
+            Sconn.Dispose()
+            Sconn = Nothing
+        End Try
 
     End Sub
 
@@ -239,6 +244,7 @@ Partial Public Class NewLSM
             & " CusName Like ? and StatusCode='2' order by PolicyNumber"
 
         Sconn = New OleDbConnection(m.strConnAgent)
+        Try
         Sconn.Open()
 
 
@@ -252,7 +258,7 @@ Partial Public Class NewLSM
         Do While SDr.Read
             ' Rows without a policy number are skipped. Every grid row then has a number for
             ' D1_CellClick, and skipped rows use no serial.
-            If Not (SDr.Item("PolicyNumber") = "" Or IsDBNull(SDr.Item("PolicyNumber"))) Then
+            If Not (IsDBNull(SDr.Item("PolicyNumber")) OrElse SDr.Item("PolicyNumber") = "") Then
 
                 D1.Rows.Add()
                 Sr += 1
@@ -283,12 +289,15 @@ Partial Public Class NewLSM
 
             End If
         Loop
-        Sconn.Close()
-        Sconn.Dispose()
-        Sconn = Nothing
+        Finally
+            If SDr IsNot Nothing Then SDr.Close()
+            Sconn.Close()
+            Sconn.Dispose()
+            Sconn = Nothing
 
-        Scmd.Dispose()
-        Scmd = Nothing
+            If Scmd IsNot Nothing Then Scmd.Dispose()
+            Scmd = Nothing
+        End Try
 
     End Sub
 
@@ -311,6 +320,7 @@ Partial Public Class NewLSM
         SQLs = "select * from NewPolicyMaster where PolicyNumber Like ? and StatusCode='3' or  PolicyNumber Like ? and StatusCode='2' order by PolicyNumber"
 
         Sconn = New OleDbConnection(m.strConnAgent)
+        Try
         Sconn.Open()
 
         Scmd = New OleDbCommand(SQLs, Sconn)
@@ -319,7 +329,7 @@ Partial Public Class NewLSM
         Scmd.Parameters.AddWithValue("@PolicyNumber2", "%" & searchPolicy.Text & "%")
         SDr = Scmd.ExecuteReader
         Do While SDr.Read
-            If Not (SDr.Item("PolicyNumber") = "" Or IsDBNull(SDr.Item("PolicyNumber"))) Then
+            If Not (IsDBNull(SDr.Item("PolicyNumber")) OrElse SDr.Item("PolicyNumber") = "") Then
 
                 D1.Rows.Add()
                 Sr += 1
@@ -348,12 +358,15 @@ Partial Public Class NewLSM
 
             End If
         Loop
-        Sconn.Close()
-        Sconn.Dispose()
-        Sconn = Nothing
+        Finally
+            If SDr IsNot Nothing Then SDr.Close()
+            Sconn.Close()
+            Sconn.Dispose()
+            Sconn = Nothing
 
-        Scmd.Dispose()
-        Scmd = Nothing
+            If Scmd IsNot Nothing Then Scmd.Dispose()
+            Scmd = Nothing
+        End Try
     End Sub
 
 End Class
