@@ -70,8 +70,8 @@ Partial Public Class NewLSM
             End If
 
             ' True when the gap is not a whole number of instalments, as with 63 months on
-            ' quarterly mode.
-            installmentFlag = Not ((FUPmm - DOCmm) Mod iCollect = 0)
+            ' quarterly mode, or when the mode sets no instalment.
+            installmentFlag = iCollect = 0 OrElse Not ((FUPmm - DOCmm) Mod iCollect = 0)
 
             If (Not installmentFlag) Then
                 ' Less than 36 months paid gives no paid-up, surrender or loan value.
