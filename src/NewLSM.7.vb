@@ -187,11 +187,13 @@ CheckSP:
             End If
             OverDue = False
             FABvalue = pMaturityValue
+            MV = pMaturityValue
             goback1 = True
             GoTo CheckOverDue
         End If
         Goback = False
         FABvalue = 0
+        MV = 0
         goback1 = True
         GoTo CheckGoback
     End Sub
@@ -370,7 +372,8 @@ CheckMaturity:
             vestedbonus = 0
             SV = 0 : LV = 0
             MV = 0
-            GoTo CheckMaturity
+            goback1 = True
+            GoTo StartAgain
         End If
         OverDue = False
         ' A lapsed policy with three or more paid years reruns the write with the paid-up value
