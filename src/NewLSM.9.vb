@@ -189,6 +189,7 @@ Partial Public Class NewLSM
         Dim rd1 As OleDb.OleDbDataReader
         cmd1 = New OleDb.OleDbConnection(m.strConnXLDB)
         If cmd1.State = ConnectionState.Closed Then cmd1.Open()
+        Try
         Dim sqlm As String = "Select matsa from jeevansaralmatvalues where age=? and term=?"
         Dim cmdm As New OleDb.OleDbCommand(sqlm, cmd1)
         cmdm.Parameters.AddWithValue("@age", Age)
@@ -199,7 +200,9 @@ Partial Public Class NewLSM
         If rd1.HasRows Then
             matsa = rd1("matsa")
         End If
-        cmd1.Close()
+        Finally
+            cmd1.Close()
+        End Try
         Matsa1 = 0
         If RemainingYearMonths > 0 Then
             Dim DiffinMatsa As Double
