@@ -35,7 +35,7 @@ Partial Public Class NewLSM
 
             ' The gap from commencement to FUP must be a whole number of instalments, and only Y,
             ' H, Q and M set an interval.
-            If (StartPolicyYear - PolicyYear) Mod YearInAdvanceOrArrear = 0 Then
+            If YearInAdvanceOrArrear <> 0 AndAlso (StartPolicyYear - PolicyYear) Mod YearInAdvanceOrArrear = 0 Then
                 If (StartPolicyYear - PolicyYear) >= 36 Then
                     Dim PPTCompleted As Integer = StartPolicyYear - PolicyYear
                     ' This truncates to whole years, so 41 months gives 3.
@@ -237,6 +237,7 @@ Partial Public Class NewLSM
 
             Else
                 CurrentRate = 0
+                MV = 0
             End If
             '********************************************************************************
         Else
