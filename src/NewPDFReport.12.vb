@@ -44,12 +44,12 @@ Partial Module NewPDFReport
             Dim Remark(100) As String
             Dim TR As Integer
             ' Example: 45 rows gives TR = 2, RemainDVRows = 5, and pages of 20, 20 and 5 rows.
-            ' For 40 rows, TR = 2 and the third page gets 0 data rows.
-            TR = Math.Floor(DGV.RowCount / 20) 'Total Full Pages
+            ' For 40 rows, TR = 1 and both pages get 20 data rows.
+            TR = Math.Floor((DGV.RowCount - 1) / 20) 'Index of Last Page
             Dim PageCount As Integer
             PageCount = Math.Ceiling(DGV.RowCount / 20) ' Total Number of Pages
             Dim RemainDVRows As Integer
-            RemainDVRows = DGV.RowCount Mod 20 ' Remaining Rows Should display on last page
+            RemainDVRows = DGV.RowCount - TR * 20 ' Remaining Rows Should display on last page
             For j As Integer = 0 To TR
                 Remark(j) = "20"
             Next
