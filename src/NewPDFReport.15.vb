@@ -39,14 +39,14 @@ Partial Module NewPDFReport
             Dim fCount As Integer
             ' "/" gives a Double here, so Floor and Ceiling act on the true quotient. For 45 rows,
             ' 45 / 20 = 2.25, which gives fCount 2, pCount 3 and lCount 5.
-            fCount = Math.Floor(DGV.RowCount / 20)
+            fCount = Math.Ceiling(DGV.RowCount / 20) - 1
             Dim pCount As Integer
             pCount = Math.Ceiling(DGV.RowCount / 20)
             Dim lCount As Integer
-            lCount = DGV.RowCount Mod 20
+            lCount = DGV.RowCount - fCount * 20
             ' Every page slot starts at 20 rows, and then the last slot takes the remainder. With
-            ' 45 rows the pages hold 20, 20 and 5. With exactly 40 rows, fCount is 2 and lCount is
-            ' 0, so a third page is added with no data rows.
+            ' 45 rows the pages hold 20, 20 and 5. With exactly 40 rows, fCount is 1 and lCount is
+            ' 20, so two full pages are added.
             For i As Integer = 0 To fCount
                 AddY(i) = "20"
             Next
