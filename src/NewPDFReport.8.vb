@@ -255,6 +255,7 @@ Partial Module NewPDFReport
                                XBrushes.Black, New XRect(20, 813, 0, 0), XStringFormats.TopLeft)
                 gfx.DrawString("                     proposed insurance. The benefits are not guaranteed and the actual results may depend on the future performance of the insurer.", Arial7R,
                                XBrushes.Black, New XRect(20, 820, 0, 0), XStringFormats.TopLeft)
+                gfx.Dispose()
 
             Next
 
