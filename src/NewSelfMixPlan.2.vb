@@ -79,6 +79,8 @@ Partial Public Class NewSelfMixPlan
                 lblSex.Visible = True
                 ComboSex.Visible = True
             Else
+                lblSex.Visible = False
+                ComboSex.Visible = False
                 If txtPlan.Text = "861" Then
                     PlanOption861()
                 Else
@@ -133,8 +135,7 @@ Partial Public Class NewSelfMixPlan
             ComboFor905.Items.Add("Option 2 (Limited Premium)")
             ComboFor905.SelectedIndex = 0
         End If
-        ' The label and combo are shown only for plan 861, since this also runs from CbPPT for
-        ' other plans.
+        ' The label and combo are shown only for plan 861.
         If txtPlan.Text = "861" Then
             lbl905.Text = "Option (Plan 861)"
             lbl905.Visible = True
@@ -270,11 +271,10 @@ Partial Public Class NewSelfMixPlan
             ' This runs before the option lists are rebuilt, so the rate uses the option that was
             ' selected before.
             TPRate()
-            ' Both option builders run for every plan. Each one shows the option combo only for
-            ' its own plan. PlanOption861 runs last, so its items are the ones left in
-            ' ComboFor905.
-            PlanOption853()
-            PlanOption861()
+            ' Only the option builder for the current plan runs. Each one shows the option combo
+            ' only for its own plan.
+            If txtPlan.Text = "953" Then PlanOption853()
+            If txtPlan.Text = "861" Then PlanOption861()
             addMode()
         End If
     End Sub
