@@ -90,15 +90,15 @@ Partial Public Class NewSelfMixPlan
         Dim i As Integer
         i = Term
         TempMat = txtPrm.Text
-        InitialNAV = OnlyNumber(GrothSt)
-        GrowthNAV = OnlyNumber(GrothPre)
+        InitialNAV = Val(GrothSt)
+        GrowthNAV = Val(GrothPre)
         GNav = 0
         TempNAV = 0
         TempPrm = GrowthNAV / 100
 
-        ' The loop runs Term + 1 times, not Term. Example: NAV 10, growth 5%, term 1 compounds
+        ' The loop runs Term times. Example: NAV 10, growth 5%, term 2 compounds
         ' twice, 10 to 10.5 to 11.025.
-        For i = 0 To Term
+        For i = 1 To Term
             ' NAV is rounded to 4 places before each compounding step, so the rounding builds up
             ' over the term.
             InitialNAV = Math.Round(CDec(InitialNAV), 4, MidpointRounding.AwayFromZero)
@@ -518,13 +518,14 @@ Partial Public Class NewSelfMixPlan
             ' previous values.
             If Plan = 932 Or Plan = 934 Then
                 Age = 0
-                ' Val turns a blank or cancelled reply into "0", which passes IsNumeric, so the
-                ' rate lookup gets age 0.
-                temp = Val(InputBox("PWB Proposer Age (18 to 55)", Title:=u.strCompany))
+                ' A blank or cancelled reply is not numeric, so no PWB figures are set.
+                temp = InputBox("PWB Proposer Age (18 to 55)", Title:=u.strCompany)
                 If IsNumeric(temp) Then
                     ' The PWB age is kept in Page for use beyond this method.
                     Page = Val(temp)
                     Age = Val(temp)
+                Else
+                    Exit Sub
                 End If
                 PWBRate = 0
                 PWBterm = Val(CbTerm.Text)
