@@ -501,9 +501,10 @@ Partial Public Class NewSelfMixPlan
         ad = Nothing
     End Sub
     Private Sub OldQT_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles OldQT.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         QuotPanel.Location = New System.Drawing.Point(-1000, 145)
         Dim i As Integer
-        i = OldQT.CurrentCell.RowIndex
+        i = e.RowIndex
         Dim Qtcode As String
         ' Column 0 holds QTCode, which AllDetails uses to reload the whole quotation.
         Qtcode = OldQT.Item(0, i).Value
