@@ -13,7 +13,7 @@ Partial Public Class NewSelfMixPlan
         Dim cnt As Integer = 0
         Dim Command As OleDbCommand
         Dim Cn As OleDbConnection
-        Dim rs As OleDbDataReader
+        Dim rs As OleDbDataReader = Nothing
         Dim sql As String
         Dim total As Integer = 0
         Dim tyly As Integer = 0
@@ -21,6 +21,7 @@ Partial Public Class NewSelfMixPlan
 
         sql = "select * from NewQuotations where QTCode=?"
         Cn = New OleDbConnection(Module8.u.strConnAgent)
+        Try
         If Cn.State = ConnectionState.Closed Then
             Cn.Open()
         End If
@@ -81,8 +82,11 @@ Partial Public Class NewSelfMixPlan
 
         Command.Dispose()
         Command = Nothing
-        Cn.Close()
-        Cn.Dispose()
+        Finally
+            If rs IsNot Nothing Then rs.Close()
+            Cn.Close()
+            Cn.Dispose()
+        End Try
         Cn = Nothing
         txtTSA.Text = total
         txtTY.Text = tyly
