@@ -348,7 +348,10 @@ Partial Public Class NewSinglePlan
             FP = 52.17 * (1.03 ^ i) * 12
         End If
         ''only in base 1200 case
-        PP = allocation803(i, "802Allocation", mode)
+        Dim alloc As Object = allocation803(i, "802Allocation", mode)
+        If alloc IsNot Nothing AndAlso alloc.ToString() <> "" Then
+            PP = alloc
+        End If
         ''only in base 1200 case
         If (mode <> "Single") And Val(lastAg) <= 4 And i = Val(lastAg) - 1 Then
             Select Case i
