@@ -192,11 +192,10 @@ Partial Public Class NewSinglePlan
         If CbPPT.Text = "" Then Exit Sub
 
         TPRate()
-        ' Both calls clear and refill ComboFor905 whatever the plan; the plan check inside them
-        ' only sets the label and visibility. PlanOption861 runs last, so its items are the ones
-        ' left in the list.
-        PlanOption853()
-        PlanOption861()
+        ' Each call clears and refills ComboFor905, so only the chosen plan's own option list is
+        ' rebuilt here.
+        If txtPlan.Text = "953" Then PlanOption853()
+        If txtPlan.Text = "861" Then PlanOption861()
         addMode()
     End Sub
 
@@ -658,7 +657,7 @@ Partial Public Class NewSinglePlan
             CbPPT.Items.Add(CbTerm.Text)
             CbPPT.Items.Add("1")
         End If
-        If PlanNo = 830 Then
+        If PlanNo = 930 Then
 
             If ages <= 57 Then
                 CbPPT.Items.Add("8")
