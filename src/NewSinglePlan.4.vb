@@ -825,7 +825,7 @@ Partial Public Class NewSinglePlan
     End Sub
 
     ' To understand relation amidst Txt_Boxes Age, DOB And DOC
-    Private Sub DOB_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DOB.KeyUp
+    Private Sub DOB_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DOB.KeyDown
         ' Only the box the user last typed in may start a recalculation. When calculateageTwo
         ' writes DOB.Text, DOB.TextChanged fires with DOBEnteredBit False, so the date is not
         ' turned back into an age in a loop.
@@ -833,12 +833,12 @@ Partial Public Class NewSinglePlan
         DOCEnteredBit = False
         AGEEnteredBit = False
     End Sub
-    Private Sub DOC_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DOC.KeyUp
+    Private Sub DOC_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DOC.KeyDown
         DOBEnteredBit = False
         DOCEnteredBit = True
         AGEEnteredBit = False
     End Sub
-    Private Sub txtAge_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtAge.KeyUp
+    Private Sub txtAge_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtAge.KeyDown
         DOBEnteredBit = False
         DOCEnteredBit = False
         AGEEnteredBit = True
@@ -879,15 +879,18 @@ Partial Public Class NewSinglePlan
         If txtAge.Text = "" Then
 
         Else
-            ' CInt throws here when DOC does not start with two digits, so the age box reacts only
-            ' once DOC holds a full date in this layout.
-            cug = CInt(Mid(DOC.Text, 1, 2))
-            thyn = CInt(Mid(DOC.Text, 4, 2))
-            YrChk = CInt(Mid(DOC.Text, 7, 4))
+            ' CInt throws here when DOC does not start with two digits; that is caught and DOB is
+            ' left as it is, so the age box reacts only once DOC holds a full date in this layout.
+            Try
+                cug = CInt(Mid(DOC.Text, 1, 2))
+                thyn = CInt(Mid(DOC.Text, 4, 2))
+                YrChk = CInt(Mid(DOC.Text, 7, 4))
 
-            ' The first six characters keep the separators too. CInt on the age throws if it is
-            ' not a whole number, so "35 yrs" fails here even though Val reads it elsewhere.
-            DOB.Text = Mid(DOC.Text, 1, 6) & CStr(YrChk - CInt(txtAge.Text))
+                ' The first six characters keep the separators too. CInt on the age throws if it is
+                ' not a whole number, so "35 yrs" fails here even though Val reads it elsewhere.
+                DOB.Text = Mid(DOC.Text, 1, 6) & CStr(YrChk - CInt(txtAge.Text))
+            Catch ex As InvalidCastException
+            End Try
 
 
         End If
