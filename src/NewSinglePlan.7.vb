@@ -190,12 +190,14 @@ Partial Public Class NewSinglePlan
 
         Dim strSQL As String = "select * from NewQuotations where QTCode=?"
         Dim objConn As New OleDbConnection(u.strConnAgent)
+        Dim results As OleDbDataReader = Nothing
+        Try
         If objConn.State = ConnectionState.Closed Then objConn.Open()
         Dim objCmd As New OleDbCommand(strSQL, objConn)
         ' OleDb binds parameters by position to the "?", so the name given here plays no part in
         ' matching. A Nothing code is sent as an empty string.
         objCmd.Parameters.AddWithValue("@QTCode", If(val, ""))
-        Dim results As OleDbDataReader = objCmd.ExecuteReader()
+        results = objCmd.ExecuteReader()
         Dim s As Integer
         While results.Read()
             ' Only the first matching row fills the form. Later rows are read and counted but
@@ -250,8 +252,11 @@ Partial Public Class NewSinglePlan
         End While
         objCmd.Dispose()
         objCmd = Nothing
-        objConn.Close()
-        objConn.Dispose()
+        Finally
+            If results IsNot Nothing Then results.Close()
+            objConn.Close()
+            objConn.Dispose()
+        End Try
         objConn = Nothing
     End Sub
 
