@@ -24,6 +24,8 @@ Partial Public Class NewSinglePlan
         ' single row.
         If toPension.Checked Then
             X.ConvertToPension = "YES"
+        Else
+            X.ConvertToPension = "NO"
         End If
         With DVPlan
             ' The last grid row is never read. In a grid that lets users add rows, that row is the
@@ -208,13 +210,12 @@ Partial Public Class NewSinglePlan
                         PensionTo, MBBONUS, ByDefaultBonus, CI_Max, TR, CirSA, DataGridView1, OB, "Yes")
                 End If
 
-                ' Runs once per plan and sums every row then in DataGridView1. DataGridView1 is
-                ' not cleared between plans, so each Total also counts earlier plans' rows and
-                ' their Total rows.
-                DoSummaryDV1()
             Next
+            ' Runs once, after every plan, and sums every row then in DataGridView1.
+            DoSummaryDV1()
             ' Resets the pension flag only after every plan has been processed. If any calculation
-            ' throws, the reset is skipped and the flag stays "YES".
+            ' throws, the reset is skipped and the flag stays "YES" until the next run sets it
+            ' from the checkbox.
             X.ConvertToPension = "NO"
         End With
     End Sub
