@@ -488,6 +488,7 @@ Partial Public Class P850
                 annuityhly = hrebatetbp * sa_value
                 annuityqly = qrebatetbp * sa_value
                 annuityecs = mrebatetbp * sa_value
+                rebate4 = 0
 
             End If
             earlypremium = ((ytbp * 4) / 100)
@@ -718,6 +719,7 @@ Partial Public Class P850
                 annuityhly = hrebatetbp * sa_value
                 annuityqly = qrebatetbp * sa_value
                 annuityecs = mrebatetbp * sa_value
+                rebate4 = 0
 
             End If
             earlypremium = ((ytbp * 4) / 100)
@@ -878,6 +880,7 @@ Partial Public Class P850
                 annuityhly = hrebatetbp * sa_value
                 annuityqly = qrebatetbp * sa_value
                 annuityecs = mrebatetbp * sa_value
+                rebate4 = 0
 
             End If
             calculatedpremium = mtbp
