@@ -189,8 +189,8 @@ Partial Public Class P850
                     dplan_no_q = 10256.4
                     dplan_no_m = 10256.12
 
-                    ' There is no Case Else here. A joint-life age outside 30 to 85 assigns no
-                    ' rate, and the four fields keep their earlier values.
+                    ' A joint-life age outside 30 to 85 gives all four rates as 0, as option 8
+                    ' does for the monthly rate.
                     Select Case iage_jointlife
                         Case 30
                             ytbp = tbdata.dgetSDTBPTZ(iage, iterm, dplan_no_y)
@@ -472,6 +472,11 @@ Partial Public Class P850
                             htbp = tbdata.dgetSDTBPEFi(iage, iterm, dplan_no_h)
                             qtbp = tbdata.dgetSDTBPEFi(iage, iterm, dplan_no_q)
                             mtbp = tbdata.dgetSDTBPEFi(iage, iterm, dplan_no_m)
+                        Case Else
+                            ytbp = 0
+                            htbp = 0
+                            qtbp = 0
+                            mtbp = 0
 
 
                     End Select
