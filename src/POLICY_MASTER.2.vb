@@ -136,6 +136,7 @@ Partial Public Class POLICY_MASTER
         If MsgBox("Want to delete Policy....", MsgBoxStyle.YesNo, "DELETE") = MsgBoxResult.Yes Then
             conagent = New OleDbConnection(u.strConnAgent)
             conagent.Open()
+            Try
             ' OleDb binds ? placeholders by position, not by name, so the parameter name added
             ' below is only a label and the order of Add calls is what counts.
             cmdAgent = New OleDbCommand("delete from PolicyMaster where PMPolicyNumber=?", conagent)
@@ -147,7 +148,10 @@ Partial Public Class POLICY_MASTER
             cmdAgent.ExecuteNonQuery()
             MsgBox("Record Deleted Successfully........", MsgBoxStyle.Information, u.strCompany)
             cmdAgent.Clone()
-            conagent.Close()
+            Finally
+                If cmdAgent IsNot Nothing Then cmdAgent.Dispose()
+                conagent.Close()
+            End Try
             ' Clearing the entry fields and then refilling the grid keeps the screen from showing
             ' the deleted policy in either place.
             clear()
