@@ -215,7 +215,7 @@ Partial Public Class POLICY_MASTER
                                                         ' gives 30 Mod 3 = 0 and passes. Yearly gives 30 Mod
                                                         ' 12 = 6, which sets fupdev, skips the save and
                                                         ' shows "FUP incorrect" at the end.
-                                                        fupdev = workCounter Mod modex > 0
+                                                        fupdev = workCounter < 0 Or workCounter Mod modex > 0
                                                     End If
                                                 Else
                                                     txtFUPyyyy.Focus()
@@ -444,6 +444,9 @@ Partial Public Class POLICY_MASTER
                                                                 xc.Dispose()
                                                                 MsgBox("Record Update successful....", vbInformation, u.strCompany)
                                                             End If
+                                                            rd.Close()
+                                                            cn.Close()
+                                                            cn.Dispose()
                                                             ' After a successful insert or update the form is
                                                             ' emptied for the next policy.
                                                             txtPMCustomerName.ReadOnly = False
