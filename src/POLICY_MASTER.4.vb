@@ -19,6 +19,9 @@ Partial Public Class POLICY_MASTER
         dtrCustomer.Read()
         If dtrCustomer.HasRows = False Then
             Call MsgBox("First Save the Policy Master", MsgBoxStyle.Information, strCompany)
+            dtrCustomer.Close()
+            cn.Close()
+            cn.Dispose()
             Exit Sub
         Else
 
@@ -249,8 +252,8 @@ Partial Public Class POLICY_MASTER
             Call MsgBox("Incorrect Date: " & DOB, MsgBoxStyle.Information, strCompany)
             Exit Sub
         End If
-        ' Day must be 1 to 30; the 31st is rejected here.
-        If Not (Val(Mid(DOB, 1, 2)) > 0 And Val(Mid(DOB, 1, 2)) < 31) Then
+        ' Day must be 1 to 31.
+        If Not (Val(Mid(DOB, 1, 2)) > 0 And Val(Mid(DOB, 1, 2)) < 32) Then
             Call MsgBox("Incorrect Date", MsgBoxStyle.Information, strCompany)
             Exit Sub
         End If
@@ -283,7 +286,7 @@ Partial Public Class POLICY_MASTER
             Call MsgBox("Incorrect Date: " & DOB, MsgBoxStyle.Information, strCompany)
             Exit Sub
         End If
-        If Not (Val(Mid(DOB, 1, 2)) > 0 And Val(Mid(DOB, 1, 2)) < 31) Then
+        If Not (Val(Mid(DOB, 1, 2)) > 0 And Val(Mid(DOB, 1, 2)) < 32) Then
             Call MsgBox("Incorrect Date", MsgBoxStyle.Information, strCompany)
             Exit Sub
         End If
@@ -328,7 +331,7 @@ Partial Public Class POLICY_MASTER
     Public Sub editDD(ByVal DD As Integer)
 
         errorbit = False
-        ' Day range here is 1 to 31, one wider than CheckDOB. errorbit is reset on every call, so
+        ' Day range here is 1 to 31, the same as CheckDOB. errorbit is reset on every call, so
         ' it only reflects the last value checked.
         If Not (DD > 0 And DD < 32) Then
             errorbit = True
