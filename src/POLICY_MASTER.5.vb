@@ -5,8 +5,8 @@ Partial Public Class POLICY_MASTER
 
     Private Sub FindCIRiderRate(ByVal EntryAge, ByVal PolTerm, ByVal ppt)
         Dim CritSel As String
-        If Age < 20 Then
-            Age = 20
+        If EntryAge < 20 Then
+            EntryAge = 20
         End If
         CritSel = ("SELECT rate from CIRates where age = ?")
         CritSel = CritSel & " and term = ? and premterm = ?"
@@ -354,7 +354,7 @@ Partial Public Class POLICY_MASTER
     End Sub
 
     Private Sub txtPMCustomerName_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
-        Dim CurVal As Boolean
+        Dim CurVal As Boolean = True
         Dim KeyIsDelete As Boolean = False
         Dim PrevVal As Boolean = False
         Dim KeyIsLower As Boolean = False
@@ -377,7 +377,7 @@ Partial Public Class POLICY_MASTER
             End If
         End If
 
-        If KeyIsDelete Or PrevVal Then
+        If KeyIsDelete Then
             If KeyIsDelete Or KeyIsLower Then
                 If KeyIsDelete Or KeyIsUpper Then
                     KeyIsDelete = False
