@@ -356,6 +356,7 @@ Partial Public Class POLICY_MASTER
                 Dim cropRectangle As New Rectangle(0, 0, 334, 384)
                 newGraph7.DrawImage(myImage, cropRectangle, imageRectangle, GraphicsUnit.Pixel)
             End Using
+            myImage.Dispose()
 
             Dim bmpb As Bitmap = MyImageColorBlack
             ' This runs once for each of 334 x 384 = 128,256 pixels.
@@ -468,6 +469,12 @@ Partial Public Class POLICY_MASTER
             newGraph5.DrawString("Sum Assured        :", New Font("Arial", 8, FontStyle.Regular), Brushes.Black, New PointF(2, 45))
             newGraph5.DrawString("Premium & Mode  :", New Font("Arial", 8, FontStyle.Regular), Brushes.Black, New PointF(2, 65))
             newGraph5.DrawString("D.O.C.                   :", New Font("Arial", 8, FontStyle.Regular), Brushes.Black, New PointF(2, 85))
+            newGraph.Dispose() : newGraph1.Dispose() : newGraph2.Dispose() : newGraph3.Dispose()
+            newGraph4.Dispose() : newGraph5.Dispose() : newGraph5a.Dispose()
+            MyImageT.Dispose() : MyImageT1.Dispose() : MyImageT2.Dispose() : MyImageT3.Dispose()
+            MyImageT4.Dispose() : MyImageT5a.Dispose() : bmpb.Dispose()
+            RotatedImage1.Dispose() : RotatedImage2.Dispose() : RotatedImage3.Dispose()
+            RotatedImage4.Dispose() : RotatedImage5.Dispose() : RotatedImage7.Dispose()
             PictureBox2.Image = MyImageT5
         End If
     End Sub
