@@ -88,6 +88,10 @@ Partial Module Pdfpages
         Dim daInsured As New OleDbDataAdapter(cmdInsured)
         Dim dtInsured As New DataTable
         daInsured.Fill(dtInsured)
+        daInsured.Dispose()
+        cmdInsured.Dispose()
+        dbConnInsured.Close()
+        dbConnInsured.Dispose()
 
         Dim DatTst1 As New DataGridView
 
