@@ -147,49 +147,49 @@ Partial Module Pdfpages
                         ' Cell text is cut to its first 45 characters so long values are less
                         ' likely to run into the next column. The column spacing in space() still
                         ' has to allow for 45 characters in Arial8.
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(0)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(0), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(0)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(0), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 2 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(1)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(1), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(1)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(1), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 3 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(2)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(2), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(2)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(2), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 4 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(3)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(3), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(3)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(3), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 5 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(4)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(4), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(4)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(4), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 6 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(5)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(5), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(5)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(5), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 7 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(6)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(6), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(6)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(6), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 8 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(7)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(7), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(7)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(7), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 9 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(8)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(8), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(8)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(8), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 10 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(9)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(9), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(9)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(9), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 11 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(10)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(10), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(10)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(10), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 12 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(11)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(11), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(11)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(11), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 13 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(12)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(12), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(12)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(12), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 14 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(13)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(13), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(13)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(13), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 15 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(14)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(14), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(14)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(14), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     ' Rows are spaced 20 points apart. With Tops 90 and 20 rows, rows sit at y 90
                     ' through 470, and the next free line is 490. Tops and totalrowsperpage must
@@ -339,49 +339,49 @@ Partial Module Pdfpages
 
                     xg.DrawString(k + 1, Arial8, XBrushes.Black, New XRect(25, toppp, 0, 0), XStringFormats.TopLeft)
                     If countColumn >= 1 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(0)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(0), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(0)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(0), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 2 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(1)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(1), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(1)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(1), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 3 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(2)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(2), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(2)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(2), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 4 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(3)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(3), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(3)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(3), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 5 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(4)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(4), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(4)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(4), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 6 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(5)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(5), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(5)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(5), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 7 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(6)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(6), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(6)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(6), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 8 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(7)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(7), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(7)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(7), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 9 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(8)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(8), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(8)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(8), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 10 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(9)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(9), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(9)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(9), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 11 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(10)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(10), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(10)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(10), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 12 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(11)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(11), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(11)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(11), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 13 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(12)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(12), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(12)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(12), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 14 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(13)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(13), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(13)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(13), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     If countColumn >= 15 Then
-                        xg.DrawString(Mid(DG.Rows(k).Cells(st1(14)).Value, 1, 45), Arial8, XBrushes.Black, New XRect(space(14), toppp, 0, 0), XStringFormats.TopLeft)
+                        xg.DrawString(Mid(PdfCellText(DG.Rows(k).Cells(st1(14)).Value), 1, 45), Arial8, XBrushes.Black, New XRect(space(14), toppp, 0, 0), XStringFormats.TopLeft)
                     End If
                     toppp = toppp + 20
                 Next k
@@ -450,6 +450,12 @@ Partial Module Pdfpages
         ' The document is returned unsaved. Saving or showing it is left to the caller.
         Return pdfdoc
 
+    End Function
+
+    ' A database null cell is printed as empty text; other values convert as before.
+    Private Function PdfCellText(ByVal v As Object) As String
+        If IsDBNull(v) Then Return ""
+        Return CStr(v)
     End Function
 
 End Module
