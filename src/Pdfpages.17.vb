@@ -311,7 +311,7 @@ Footertext() As String) As PdfDocument
                    25, 0, 0), XStringFormats.TopLeft)
                 End If
                 If countColumn >= 5 Then
-                    gfx.DrawString(headertext(4), Arial8, XBrushes.DarkBlue, New XRect(space(4), rowTop - _
+                    gfx.DrawString(headertext(4), Arial7, XBrushes.DarkBlue, New XRect(space(4), rowTop - _
                    25, 0, 0), XStringFormats.TopLeft)
                 End If
                 If countColumn >= 6 Then
