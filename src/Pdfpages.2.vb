@@ -127,16 +127,18 @@ Partial Module Pdfpages
         Dim cmdo As OleDbCommand = New OleDbCommand(strSQL, connn)
         Dim drr As OleDbDataReader
 
-        drr = cmdo.ExecuteReader
-        drr.Read()
-        ' With an empty table intTR is 0, so one page with no rows is laid out.
-        intTR = drr(0)
-
-        connn.Close()
-        connn.Dispose()
-        connn = Nothing
-        cmdo.Dispose()
-        cmdo = Nothing
+        Try
+            drr = cmdo.ExecuteReader
+            drr.Read()
+            ' With an empty table intTR is 0, so one page with no rows is laid out.
+            intTR = drr(0)
+        Finally
+            connn.Close()
+            connn.Dispose()
+            connn = Nothing
+            cmdo.Dispose()
+            cmdo = Nothing
+        End Try
 
         'Add All the data to array
         Dim strSQL_D As String
@@ -152,15 +154,17 @@ Partial Module Pdfpages
         If conn.State = ConnectionState.Open Then conn.Close()
         conn.Open()
         Dim cmd As OleDbCommand = New OleDbCommand(strSQL_D, conn)
-        dad = New OleDbDataAdapter(cmd)
-        dtt1 = New DataTable
-        dad.Fill(dtt1)
-
-        conn.Close()
-        conn.Dispose()
-        conn = Nothing
-        cmd.Dispose()
-        cmd = Nothing
+        Try
+            dad = New OleDbDataAdapter(cmd)
+            dtt1 = New DataTable
+            dad.Fill(dtt1)
+        Finally
+            conn.Close()
+            conn.Dispose()
+            conn = Nothing
+            cmd.Dispose()
+            cmd = Nothing
+        End Try
 
         intPre = 0
         Nat = 0
@@ -493,7 +497,7 @@ Partial Module Pdfpages
         'Summary Page
         Dim page6 As PdfPage = doc.AddPage()
         ' This page carries both the all-mode premium table and the summary of presentation.
-        Dim page5 As PdfPage = doc.AddPage()
+        Dim page5 As PdfPage = page6
         page5.Size = PageSize.A4
         Dim sp As Integer = 180
         Dim gfxC As XGraphics = XGraphics.FromPdfPage(page5)
