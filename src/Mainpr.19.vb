@@ -104,7 +104,7 @@ Partial Public Class Mainpr
 
     ''' <summary>
     ''' Plan 820 follows the steps of CalPrm075 but has a 100000 minimum, discounts of 2 and 1, and
-    ''' a rebate keyed on 195000.
+    ''' a rebate keyed on 200000.
     ''' </summary>
     Private Sub CalPrm820()
         Dim Plan As String
@@ -163,9 +163,7 @@ Partial Public Class Mainpr
         ' Single mode never gets the rebate, whatever the cover.
         If PayFreq = "Single" Then
             ADBRate = 0
-        ElseIf SA >= 195000 Then
-            ' Cover from 195000 to 199999 fails this test and gets 3, the same as cover above
-            ' 495000.
+        ElseIf SA >= 200000 Then
             If SA >= 200000 And SA <= 495000 Then
                 ADBRate = 2
             Else
@@ -329,7 +327,7 @@ Partial Public Class Mainpr
         ADBRate = 0
         If PayFreq = "Single" Then
             ADBRate = 0
-        ElseIf SA >= 195000 Then
+        ElseIf SA >= 200000 Then
             If SA >= 200000 And SA <= 495000 Then
                 ADBRate = 2
             Else
