@@ -63,9 +63,9 @@ Partial Public Class Mainpr
             Dim dirdiscount As Double = 0
             If Mid(ComboMode.Text, 1, 6) = "Single" Then
                 dirdiscount = 0
-            ElseIf SA >= 195000 Then
-                ' The rebate per thousand is 2 from 200,000 to 495,000. It is 3 from 195,000 to
-                ' 199,999 and above 495,000. There is none for Single mode or below 195,000.
+            ElseIf SA >= 200000 Then
+                ' The rebate per thousand is 2 from 200,000 to 495,000 and 3 above 495,000. There
+                ' is none for Single mode or below 200,000.
                 dirdiscount = If(SA >= 200000 And SA <= 495000, 2, 3)
             Else : dirdiscount = 0
             End If
@@ -109,7 +109,7 @@ Partial Public Class Mainpr
             Dim dirdiscount As Double = 0
             If Mid(ComboMode.Text, 1, 6) = "Single" Then
                 dirdiscount = 0
-            ElseIf SA >= 195000 Then
+            ElseIf SA >= 200000 Then
                 dirdiscount = If(SA >= 200000 And SA <= 495000, 2, 3)
             Else : dirdiscount = 0
             End If
@@ -147,7 +147,7 @@ Partial Public Class Mainpr
             Dim dirdiscount As Double = 0
             If Mid(ComboMode.Text, 1, 6) = "Single" Then
                 dirdiscount = 0
-            ElseIf SA >= 195000 Then
+            ElseIf SA >= 200000 Then
                 dirdiscount = If(SA >= 200000 And SA <= 495000, 2, 3)
             Else : dirdiscount = 0
             End If
@@ -201,7 +201,7 @@ Partial Public Class Mainpr
                         Dim dirdiscount91 As Double = 0
                         If Mid(ComboMode.Text, 1, 6) = "Single" Then
                             dirdiscount91 = 0
-                        ElseIf SA >= 195000 Then
+                        ElseIf SA >= 200000 Then
                             dirdiscount91 = If(SA >= 200000 And SA <= 495000, 2, 3)
                         Else : dirdiscount91 = 0
                         End If
@@ -242,7 +242,7 @@ Partial Public Class Mainpr
                 Dim dirdiscount As Double = 0
                 If Mid(ComboMode.Text, 1, 6) = "Single" Then
                     dirdiscount = 0
-                ElseIf SA >= 195000 Then
+                ElseIf SA >= 200000 Then
                     dirdiscount = If(SA >= 200000 And SA <= 495000, 2, 3)
                 Else : dirdiscount = 0
                 End If
@@ -294,7 +294,7 @@ Partial Public Class Mainpr
             Dim dirdiscount As Double = 0
             If Mid(ComboMode.Text, 1, 6) = "Single" Then
                 dirdiscount = 0
-            ElseIf SA >= 195000 Then
+            ElseIf SA >= 200000 Then
                 dirdiscount = If(SA >= 200000 And SA <= 495000, 2, 3)
             Else : dirdiscount = 0
             End If
