@@ -123,10 +123,10 @@ Partial Public Class Mainpr
                 Else
                     DRate = 0
                 End If
-                ' Plan 814 replaces the general bands. Below 195,000 it gets 0, 200,000 to 495,000
-                ' gets 2, and every other amount from 195,000 up gets 3.
+                ' Plan 814 replaces the general bands. Below 200,000 it gets 0, 200,000 to 495,000
+                ' gets 2, and every amount above 495,000 gets 3.
                 If PlanCode = "814" Then
-                    If SumAssured >= 195000 Then
+                    If SumAssured >= 200000 Then
                         If SumAssured >= 200000 And SumAssured <= 495000 Then
                             DRate = 2
                         Else
@@ -213,7 +213,7 @@ Partial Public Class Mainpr
                     DRate = 0
                 End If
                 If PlanCode = "814" Then
-                    If SumAssured >= 195000 Then
+                    If SumAssured >= 200000 Then
                         If SumAssured >= 200000 And SumAssured <= 495000 Then
                             DRate = 2
                         Else
@@ -288,7 +288,7 @@ Partial Public Class Mainpr
                     DRate = 0
                 End If
                 If PlanCode = "814" Then
-                    If SumAssured >= 195000 Then
+                    If SumAssured >= 200000 Then
                         If SumAssured >= 200000 And SumAssured <= 495000 Then
                             DRate = 2
                         Else
@@ -376,7 +376,7 @@ Partial Public Class Mainpr
                                 DRate1 = 0
                             End If
                             If PlanCode = "814" Then
-                                If SumAssured >= 195000 Then
+                                If SumAssured >= 200000 Then
                                     If SumAssured >= 200000 And SumAssured <= 495000 Then
                                         DRate1 = 2
                                     Else
@@ -454,7 +454,7 @@ Partial Public Class Mainpr
                         DRate = 0
                     End If
                     If PlanCode = "814" Then
-                        If SumAssured >= 195000 Then
+                        If SumAssured >= 200000 Then
                             If SumAssured >= 200000 And SumAssured <= 495000 Then
                                 DRate = 2
                             Else
@@ -539,7 +539,7 @@ Partial Public Class Mainpr
                 DRate = 0
             End If
             If PlanCode = "814" Then
-                If SumAssured >= 195000 Then
+                If SumAssured >= 200000 Then
                     If SumAssured >= 200000 And SumAssured <= 495000 Then
                         DRate = 2
                     Else
