@@ -70,9 +70,7 @@ Partial Public Class Mainpr
 
 
         ADBRate = 0
-        If SA > 50000 Then
-            ' Cover from 50001 to 54999 fails the inner test and gets 2, the same as cover above
-            ' 100000.
+        If SA >= 55000 Then
             If SA >= 55000 And SA <= 100000 Then ADBRate = 1 Else ADBRate = 2
         Else
             ADBRate = 0
@@ -245,7 +243,7 @@ Partial Public Class Mainpr
             End If
         End If
         ADBRate = 0
-        If SA > 50000 Then
+        If SA >= 55000 Then
             If SA >= 55000 And SA <= 100000 Then ADBRate = 1 Else ADBRate = 2
         Else
             ADBRate = 0
@@ -426,7 +424,7 @@ Partial Public Class Mainpr
                 End If
             End If
             ADBRate = 0
-            If SA > 50000 Then
+            If SA >= 55000 Then
                 If SA >= 55000 And SA <= 100000 Then ADBRate = 1 Else ADBRate = 2
             Else
                 ADBRate = 0
@@ -448,7 +446,7 @@ Partial Public Class Mainpr
             ' ComboPPT holds.
             FindTP_rate(Plan, PTerm, 1, NBD)
             SAPerMort = 0
-            If SA > 50000 Then
+            If SA >= 55000 Then
                 If SA >= 55000 And SA <= 100000 Then SAPerMort = 1 Else SAPerMort = 2
             Else
                 SAPerMort = 0
@@ -520,7 +518,7 @@ Partial Public Class Mainpr
 
 
         ADBRate = 0
-        If SA > 50000 Then
+        If SA >= 55000 Then
             If SA >= 55000 And SA <= 100000 Then ADBRate = 1 Else ADBRate = 2
         Else
             ADBRate = 0
@@ -606,7 +604,7 @@ Partial Public Class Mainpr
 
 
         ADBRate = 0
-        If SA > 50000 Then
+        If SA >= 55000 Then
             If SA >= 55000 And SA <= 100000 Then ADBRate = 1 Else ADBRate = 2
         Else
             ADBRate = 0
