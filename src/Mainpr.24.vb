@@ -199,9 +199,9 @@ Partial Public Class Mainpr
         End If
 
         sadis = 0
-        ' Exactly 50000 gets no rebate, 55000 to 100000 gets 0.5, and any other amount above 50000
-        ' gets 1.
-        If sumass > 50000 Then
+        ' Below 55000 gets no rebate, 55000 to 100000 gets 0.5, and any amount above 100000 gets
+        ' 1.
+        If sumass >= 55000 Then
             If sumass >= 55000 And sumass <= 100000 Then
                 sadis = 0.5
             Else
@@ -348,7 +348,7 @@ Partial Public Class Mainpr
         End If
 
         sadis = 0
-        If sumass > 50000 Then
+        If sumass >= 55000 Then
             If sumass >= 55000 And sumass <= 100000 Then
                 sadis = 0.5
             Else
