@@ -60,8 +60,8 @@ Partial Public Class Mainpr
         Else
 
             ' Loading is per thousand and is taken off the rate. 55000 to 100000 inclusive takes
-            ' 1, any other sum above 50000 takes 2, and 50000 or less takes none.
-            If mySA > 50000 Then
+            ' 1, any sum above 100000 takes 2, and below 55000 takes none.
+            If mySA >= 55000 Then
                 If mySA >= 55000 And mySA <= 100000 Then
                     extraloading = 1
                 Else
@@ -195,7 +195,7 @@ Partial Public Class Mainpr
             extraloading = 0
         Else
 
-            If mySA > 50000 Then
+            If mySA >= 55000 Then
                 If mySA >= 55000 And mySA <= 100000 Then
                     extraloading = 1
                 Else
@@ -315,7 +315,7 @@ Partial Public Class Mainpr
         extraloading = 0
 
         ' The loading here applies in every mode.
-        If mySA > 50000 Then
+        If mySA >= 55000 Then
             If mySA >= 55000 And mySA <= 100000 Then
                 extraloading = 1
             Else
