@@ -130,6 +130,25 @@ Public Class PresentationTests
         Pick(f.ComboMode, "Half-Yearly")
         Invoke(f, "CalPremium")
         Assert.Equal(Math.Round((rate - rate * 1.5 / 100 - 1) * 100000 / 1000 / 2), Val(f.txtPrm.Text))
+
+        ' Below the band of 55000 (plan 108, 52000) and of 200000 (plan 820, 195000) there is no rebate.
+        Pick(f.ComboMode, "Yearly")
+        f.txtPlanCode.Text = "108"
+        Pick(f.ComboPolTerm, "25")
+        Pick(f.ComboPPT, "18")
+        f.txtSA.Text = "52000"
+        rate = TPrates.ah.TPratesNew("108", "25", "18", "30")
+        Assert.True(rate > 0)
+        Invoke(f, "CalPrm108")
+        Assert.Equal(Math.Round((rate - rate * 3 / 100 - 0) * 52000 / 1000), Val(f.txtPrm.Text))
+        f.txtPlanCode.Text = "820"
+        Pick(f.ComboPolTerm, "20")
+        Pick(f.ComboPPT, "15")
+        f.txtSA.Text = "195000"
+        rate = TPrates.ah.TPratesNew("820", "20", "15", "30")
+        Assert.True(rate > 0)
+        Invoke(f, "CalPrm820")
+        Assert.Equal(Math.Round((rate - rate * 2 / 100 - 0) * 195000 / 1000), Val(f.txtPrm.Text))
     End Sub
 
     <Fact>
