@@ -14,7 +14,8 @@ Public Class PresentationTests
 
     Private Shared ReadOnly Tables() As String = {"inputtoPresentation", "bonusrates02", "svtable", "CashFlowSheet",
         "cashflowsheetSUMMARY", "cashflowsheetTOTALS", "cashflowsheetULIP", "CashFlowSheetVARLIFE", "packagecompocombos",
-        "graphtable", "singledoublepresentations", "NewImageLocations", "AgencyMaster", "AgentProfile", "customernameandaddress"}
+        "graphtable", "singledoublepresentations", "NewImageLocations", "AgencyMaster", "AgentProfile", "customernameandaddress",
+        "TPrates", "AgeExtraRates"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedFields As New Dictionary(Of Reflection.FieldInfo, Object)
     Private ReadOnly savedContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
@@ -131,6 +132,14 @@ Public Class PresentationTests
         Invoke(f, "CalPremium")
         Assert.Equal(Math.Round((rate - rate * 1.5 / 100 - 1) * 100000 / 1000 / 2), Val(f.txtPrm.Text))
 
+        ' Plan 106 (rate 50) with an age extra of 2 per 1000: the extra is part of the yearly figure
+        ' that each mode divides, so a quarter is ((50 - 1) * 100 + 200) / 4 and a month / 12.
+        Execute("insert into TPrates (Age, PlanNo, PremTerm, Rate, Term) values (30, 106, 20, 50, 20)")
+        Execute("insert into AgeExtraRates (age, ExtraPrm, plan, polterm) values (30, 2, 106, 20)")
+        f.txtPlanCode.Text = "106"
+        f.CBageExtraPrm.Checked = True
+        Invoke(f, "FillGrid106")
+        Assert.Equal({1275.0, 425.0}, {Val(f.D1(5, 0).Value), Val(f.D1(6, 0).Value)})
         ' Below the band of 55000 (plan 108, 52000) and of 200000 (plan 820, 195000) there is no rebate.
         Pick(f.ComboMode, "Yearly")
         f.txtPlanCode.Text = "108"
