@@ -97,6 +97,7 @@ Partial Public Class Mainpr
             d9 = d9 / x1
             d9 = System.Math.Round(d9)
             D1.Item(6, 0).Value = d9
+            D1.Item(8, 0).Value = 0
 
             ' The waiver row is zeroed first, so if proposer validation stops below, no earlier
             ' waiver amount stays in the totals.
@@ -221,6 +222,15 @@ Partial Public Class Mainpr
             d9 = System.Math.Round(d9)
 
             D1.Item(8, 0).Value = d9
+            D1.Item(3, 0).Value = 0
+            D1.Item(4, 0).Value = 0
+            D1.Item(5, 0).Value = 0
+            D1.Item(6, 0).Value = 0
+            D1.Item(3, 4).Value = "0"
+            D1.Item(4, 4).Value = "0"
+            D1.Item(5, 4).Value = "0"
+            D1.Item(6, 4).Value = "0"
+            D1.Item(7, 4).Value = "0"
             dototals()
         End If
 
