@@ -188,6 +188,7 @@ Partial Public Class Mainpr
 
             Pw = Round(Pw / GSTRate)
             D1(7, 0).Value = Pw
+            D1(8, 0).Value = 0
             dototals()
 
         Else
