@@ -135,6 +135,7 @@ Partial Public Class Mainpr
             Rate = (TPrate - (TPrate * exrates / 100) - (md)) * sa5 / 1000
             Rate = Math.Round(Rate / rowcount)
             D1(6, 0).Value = Rate
+            D1(8, 0).Value = 0
 
             ' These are cleared before the proposer checks, so an early exit below doesn't leave
             ' waiver premiums from an earlier quote on the grid.
