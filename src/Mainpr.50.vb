@@ -87,12 +87,14 @@ Partial Public Class Mainpr
             f = 4 : EEM = 0 : Premium = (((TPrate - (TPrate * EEM / 100)) - e) * SA / 1000) : Premium = Math.Round(Premium / (f)) : D1.Item(5, 0).Value = Premium
             f = 12 : EEM = 0 : Premium = (((TPrate - (TPrate * EEM / 100)) - e) * SA / 1000) : Premium = Math.Round(Premium / (f)) : D1.Item(6, 0).Value = Premium
             D1.Item(7, 0).Value = "0"
+            D1.Item(8, 0).Value = "0"
             dototals()
         Else
             EEM = 0
             ' Single premium has no mode discount but keeps the rebate from above. With TPrate 60
             ' and SA 5,000,000: (60 - 2) * 5000 = 290,000.
             Premium = (((TPrate - (TPrate * EEM / 100)) - e) * SA / 1000) : Premium = Math.Round(Premium / (1)) : D1.Item(8, 0).Value = Premium
+            D1.Item(3, 0).Value = "0" : D1.Item(4, 0).Value = "0" : D1.Item(5, 0).Value = "0" : D1.Item(6, 0).Value = "0"
             dototals()
         End If
         Dim bwa As Double = 0
