@@ -230,6 +230,7 @@ RetryForThird:
 
 
                     D1.Item(7, 0).Value = pPremVal
+                    D1.Item(8, 0).Value = 0
                     dototals()
 
                 Else
@@ -241,6 +242,11 @@ RetryForThird:
                     pPremVal = Math.Round(pPremVal / 1)
 
                     D1.Item(8, 0).Value = pPremVal
+                    D1.Item(3, 0).Value = 0
+                    D1.Item(4, 0).Value = 0
+                    D1.Item(5, 0).Value = 0
+                    D1.Item(6, 0).Value = 0
+                    D1.Item(7, 0).Value = 0
                     dototals()
                 End If
 
