@@ -140,6 +140,14 @@ Public Class PresentationTests
         f.CBageExtraPrm.Checked = True
         Invoke(f, "FillGrid106")
         Assert.Equal({1275.0, 425.0}, {Val(f.D1(5, 0).Value), Val(f.D1(6, 0).Value)})
+
+        ' Plan 165's accident cover (row 1) is capped at 5,000,000: the row shows the cover it prices.
+        f.txtPlanCode.Text = "165"
+        f.txtSA.Text = "6000000"
+        f.txtLBD.Text = "29"
+        f.D1(0, 1).Value = True
+        Invoke(f, "FillGrid165", 1000.0)
+        Assert.Equal({5000000.0, 5000.0}, {Val(f.D1(2, 1).Value), Val(f.D1(3, 1).Value)})
         ' Below the band of 55000 (plan 108, 52000) and of 200000 (plan 820, 195000) there is no rebate.
         Pick(f.ComboMode, "Yearly")
         f.txtPlanCode.Text = "108"
