@@ -233,6 +233,7 @@ Partial Public Class Mainpr
             txtSA.Text = "10000000"
         End If
         sumassuredrate = Val(txtSA.Text)
+        D1.Item(2, 0).Value = txtSA.Text
         ' These plans look up rates by age last birthday, while plan 179 uses age next birthday.
         If plano = "184" Or plano = "185" Then age = Val(txtLBD.Text)
         Dim strSQL As String
