@@ -10,7 +10,7 @@ Partial Public Class Mainpr
             If CBIncludeFAB.CheckState <> Windows.Forms.CheckState.Checked Then
                 txtFABrate.Text = 0
             Else
-                If txtBonusRate.Text = "" Then CalculateFABrate()
+                If txtFABrate.Text = "" Then CalculateFABrate()
             End If
             If CBIncludeFAB.Checked = False Then txtFABrate.Text = "0"
             ' For example, SA 100000, bonus 40, term 20 and FAB 50 give 100000 + 80000 + 5000 =
@@ -21,7 +21,7 @@ Partial Public Class Mainpr
             If CBIncludeFAB.CheckState <> Windows.Forms.CheckState.Checked Then
                 txtFABrate.Text = 0
             Else
-                If txtBonusRate.Text = "" Then calculateFABrateMoneyBack()
+                If txtFABrate.Text = "" Then calculateFABrateMoneyBack()
             End If
             If CBIncludeFAB.Checked = False Then txtFABrate.Text = "0"
             txtMatAmt.Text = Val(txtSA.Text) + Val(txtBonusRate.Text) * Val(txtSA.Text) * Val(ComboPolTerm.Text) / 1000 + Val(txtFABrate.Text) * Val(txtSA.Text) / 1000
