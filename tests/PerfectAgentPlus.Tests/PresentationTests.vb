@@ -15,7 +15,7 @@ Public Class PresentationTests
     Private Shared ReadOnly Tables() As String = {"inputtoPresentation", "bonusrates02", "svtable", "CashFlowSheet",
         "cashflowsheetSUMMARY", "cashflowsheetTOTALS", "cashflowsheetULIP", "CashFlowSheetVARLIFE", "packagecompocombos",
         "graphtable", "singledoublepresentations", "NewImageLocations", "AgencyMaster", "AgentProfile", "customernameandaddress",
-        "TPrates", "AgeExtraRates"}
+        "TPrates", "AgeExtraRates", "TPrates186", "mortrates805806"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedFields As New Dictionary(Of Reflection.FieldInfo, Object)
     Private ReadOnly savedContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
@@ -148,6 +148,7 @@ Public Class PresentationTests
         f.D1(0, 1).Value = True
         Invoke(f, "FillGrid165", 1000.0)
         Assert.Equal({5000000.0, 5000.0}, {Val(f.D1(2, 1).Value), Val(f.D1(3, 1).Value)})
+
         ' Below the band of 55000 (plan 108, 52000) and of 200000 (plan 820, 195000) there is no rebate.
         Pick(f.ComboMode, "Yearly")
         f.txtPlanCode.Text = "108"
@@ -166,6 +167,27 @@ Public Class PresentationTests
         Assert.True(rate > 0)
         Invoke(f, "CalPrm820")
         Assert.Equal(Math.Round((rate - rate * 2 / 100 - 0) * 195000 / 1000), Val(f.txtPrm.Text))
+
+        ' Plan 186, PPT 3, SA 200000, rates 400 / 300: the yearly columns take 2 % and the rebates
+        ' 7.5 / 3.75 off; the half-yearly columns 5 and 6 only the rebates, and are halved.
+        Execute("insert into TPrates186 (planno, term, premterm, age, FirstYear, Subseyear) values (186, 10, 3, 30, 400, 300)")
+        f.txtPlanCode.Text = "186"
+        Pick(f.ComboMode, "Yearly")
+        Pick(f.ComboPolTerm, "10")
+        Pick(f.ComboPPT, "3")
+        f.txtSA.Text = "200000"
+        Invoke(f, "FillGrid186")
+        Assert.Equal({76900.0, 58050.0, 39250.0, 29625.0}, {Val(f.D1(3, 0).Value), Val(f.D1(4, 0).Value), Val(f.D1(5, 0).Value), Val(f.D1(6, 0).Value)})
+
+        ' Plan 805 fund, no mortality rows, LA rate 8: each year grows by 1.14. A yearly 10000 less
+        ' 27.5 % is 7250, grown 8265; with 9250 in year 2 it is (9250 + 8265) x 1.14 = 19967.
+        Execute("delete from mortrates805806")
+        Pick(f.ComboPolTerm, "2")
+        f.txtPlanCode.Text = "805"
+        f.txtLArate.Text = "8"
+        f.txtSA.Text = "100000"
+        Invoke(f, "FindInstantMaturity805806", 10000.0)
+        Assert.Equal("19967", f.txtMatAmt.Text)
     End Sub
 
     <Fact>
