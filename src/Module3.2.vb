@@ -693,7 +693,7 @@ Partial Module Module3
                         valid = False
                         done = True
                     End If
-                ElseIf mm = 2 And yyyy Mod 4 <> 0 Then
+                ElseIf mm = 2 And (yyyy Mod 4 <> 0 Or (yyyy Mod 100 = 0 And yyyy Mod 400 <> 0)) Then
                     If dd <= 0 Or dd > 28 Then
                         msg &= "Enter Days Between 1 TO 28" & vbCrLf
                         MsgBox(msg, MsgBoxStyle.Information)
