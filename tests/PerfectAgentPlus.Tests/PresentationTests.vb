@@ -148,6 +148,9 @@ Public Class PresentationTests
         f.D1(0, 1).Value = True
         Invoke(f, "FillGrid165", 1000.0)
         Assert.Equal({5000000.0, 5000.0}, {Val(f.D1(2, 1).Value), Val(f.D1(3, 1).Value)})
+        ' Its guaranteed maturity per 1000 for entry age 31 and term 4.
+        Invoke(f, "CalculateGuaranteedMatAmount", 31, 4)
+        Assert.Equal(3637.0, CDbl(Member(f, "GMArate")))
 
         ' Below the band of 55000 (plan 108, 52000) and of 200000 (plan 820, 195000) there is no rebate.
         Pick(f.ComboMode, "Yearly")
