@@ -56,7 +56,7 @@ Partial Public Class NewLSM
             If Not Dtr01.HasRows Then
                 VBonFUP = 0
             ElseIf Dtr01("BONUSaMOUNT").ToString = "" Then
-                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
+                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
             Else
                 VBonFUP = Dtr01("bonusamount")
             End If
@@ -117,7 +117,7 @@ Partial Public Class NewLSM
                 VBonFUP = 0
             Else
                 If Dtr01("BONUSamount").ToString = "" Then
-                    MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
+                    MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
                 Else
                     VBonFUP = Dtr01("bonusamount")
                 End If
@@ -177,7 +177,7 @@ Partial Public Class NewLSM
             ' Unlike the other two tables, a missing row for the first unpaid premium year is
             ' reported here. VBonFUP still stays 0.
             If Not Dtr01.HasRows Then
-                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
+                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & "Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text, vbInformation, m.strCompany)
             Else
                 VBonFUP = Dtr01("bonusamount")
             End If
