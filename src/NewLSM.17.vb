@@ -58,6 +58,7 @@ Partial Public Class NewLSM
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & _
                 " Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text _
                 , MsgBoxStyle.Information, m.strCompany)
+            VBonDOC = 0
 
         Else
             VBonDOC = dr.Item("bonusAmount")
@@ -83,7 +84,7 @@ Partial Public Class NewLSM
             dr = cmd.ExecuteReader
             dr.Read()
             If dr.HasRows = False Then
-                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & _
+                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & _
                 " Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text _
                 , MsgBoxStyle.Information, m.strCompany)
 
@@ -132,6 +133,7 @@ Partial Public Class NewLSM
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & _
                 " Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text _
                 , MsgBoxStyle.Information, m.strCompany)
+            VBonDOC = 0
 
         Else
             VBonDOC = dr.Item("bonusAmount")
@@ -158,7 +160,7 @@ Partial Public Class NewLSM
             dr.Read()
             ' An empty BonusAmount is also treated as no rate.
             If dr.HasRows = False OrElse dr("BONUSaMOUNT").ToString = "" Then
-                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & _
+                MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xfup, 4, 4) & _
                     " Plan:" & cmbPlanCode.Text & "-" & cmbPolTerm.Text & "-" & cmbPPT.Text _
                     , MsgBoxStyle.Information, m.strCompany)
             Else
