@@ -22,6 +22,7 @@ Partial Public Class NewLSM
         Dim MOD088Error As Boolean = False
         Dim MOD102Error As Boolean = False
         Dim MOD102bError As Boolean = False
+        Dim Done102 As Boolean = False
         Dim MOD103Error As Boolean = False
         Dim MOD106Error As Boolean = False
         Dim MOD123Error As Boolean = False
@@ -150,10 +151,10 @@ Partial Public Class NewLSM
                     End If
                 End If
                 If MOD014Error = False Then
-                    ' Plan 102 is validated here and again in a second block further down. The
-                    ' xDOC and xFUP built in this block are what the second block passes on when
-                    ' the paying term is 1 or less.
+                    ' Plan 102 is tested again in a second block further down. That block is
+                    ' skipped once this one has run, so this result is the one that stands.
                     If cmbPlanCode.Text = "102" Then
+                        Done102 = True
                         Dim tempFUP As String = ""
                         Dim tempDOC As String = ""
                         DataErrorBit = False
@@ -559,17 +560,14 @@ Partial Public Class NewLSM
                                                                 End If
                                                             End If
                                                             If MOD075Error = False Then
-                                                                If cmbPlanCode.Text = "102" Then
+                                                                If cmbPlanCode.Text = "102" And Done102 = False Then
                                                                     Dim tempFUP As String = ""
                                                                     Dim tempDOC As String = ""
                                                                     DataErrorBit = False
                                                                     ValidateFields14()
                                                                     MOD102bError = DataErrorBit
                                                                     If MOD102bError = False Then
-                                                                        ' This block runs for plan 102 only after the first
-                                                                        ' plan-102 block has run in the same call with no
-                                                                        ' error. So xDOC and xFUP still hold the strings
-                                                                        ' that block built. Val gives 0 for blank or
+                                                                        ' The first plan-102 block has not run here. Val gives 0 for blank or
                                                                         ' non-numeric PPT, so such text takes the
                                                                         ' docalculations48S path here, while the plan-48
                                                                         ' test uses Not = 1 and sends 0 to docalculations88.
