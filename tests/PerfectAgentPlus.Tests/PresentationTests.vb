@@ -394,6 +394,27 @@ Public Class PresentationTests
             Assert.Equal(40500.0 - 40500.0 Mod 250, Val(f.txtLV.Text))
             ' Maturity: SA + FAB + vested bonus + bonus for the 10 years still to pay.
             Assert.True(Val(f.txtMatValue.Text) >= 100000.0 + 40000.0)
+
+            ' Plan 178 with two years paid has no maturity value yet: 0, not the plan-14 figure above.
+            f.cmbPlanCode.Text = "178"
+            f.cmbPolTerm.Text = "10"
+            f.cmbPPT.Text = "10"
+            f.txtSA.Text = "100000"
+            f.DOCdate.Value = Today.AddYears(-2)
+            f.FUPdate.Value = Today
+            Answering(Sub() Invoke(f, "btnCal_Click", f, EventArgs.Empty))
+            Assert.Equal("0", f.txtMatValue.Text)
+
+            ' A plan-14 policy past its 20-year term: the maturity message, then every value shown as 0.
+            f.cmbPlanCode.Text = "14"
+            f.cmbPolTerm.Text = "20"
+            f.cmbPPT.Text = "20"
+            f.txtSA.Text = "100000"
+            f.DOCdate.Value = Today.AddYears(-25)
+            f.FUPdate.Value = Today.AddYears(-5)
+            Dim said As List(Of String) = Answering(Sub() Invoke(f, "btnCal_Click", f, EventArgs.Empty))
+            Assert.Contains("Policy has matured", said)
+            Assert.Equal({"0", "0", "0", "0"}, {f.txtVB.Text, f.txtSV.Text, f.txtLV.Text, f.txtMatValue.Text})
         End Using
     End Sub
 
