@@ -166,9 +166,10 @@ Partial Public Class NewSinglePlan
 
 
     Private Sub OldQT_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles OldQT.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         QuotPanel.Location = New Point(-1000, 145)
         Dim rnd As Integer
-        rnd = OldQT.CurrentCell.RowIndex
+        rnd = e.RowIndex
         ' Column 0 holds QTCode, which AllDetails uses to load the quotation.
         Dim val As String = OldQT.Item(0, rnd).Value
         AllDetails(val)
