@@ -729,8 +729,9 @@ Public Class ChildPlan815
     End Sub
 
     Private Sub OldQT_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles OldQT.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Panel2.Visible = False
-        Dim RID As Integer = OldQT.CurrentCell.RowIndex
+        Dim RID As Integer = e.RowIndex
         Dim QTCode As String = OldQT.Item(0, RID).Value
         AllDetails(QTCode)
     End Sub
