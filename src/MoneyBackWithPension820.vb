@@ -381,9 +381,10 @@ Partial Public Class MoneyBackWithPension820
     End Sub
 
     Private Sub OldQT_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles OldQT.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Panel2.Visible = False
         Dim K As Integer
-        K = OldQT.CurrentCell.RowIndex
+        K = e.RowIndex
         Dim QTC As String = OldQT.Item(0, K).Value
         AllDetails(QTC)
     End Sub
