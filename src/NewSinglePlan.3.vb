@@ -40,8 +40,12 @@ Partial Public Class NewSinglePlan
                 lblSex.Visible = True
                 ComboSex.Visible = True
             ElseIf txtPlan.Text = "861" Then
+                lblSex.Visible = False
+                ComboSex.Visible = False
                 Call PlanOption861()
             ElseIf txtPlan.Text = "953" Then
+                lblSex.Visible = False
+                ComboSex.Visible = False
                 Call PlanOption853()
             Else
                 lbl905.Visible = False
