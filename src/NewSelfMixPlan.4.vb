@@ -576,23 +576,23 @@ Partial Public Class NewSelfMixPlan
     End Sub
 
     ''' <summary>
-    ''' The three KeyUp handlers record whether DOB, DOC or age was typed last, so only that field's
+    ''' The three KeyDown handlers record whether DOB, DOC or age was typed last, so only that field's
     ''' TextChanged recalculates. When calculateageTwo sets DOB.Text from the age, DOB's flag is
     ''' already False, so calculateage does not run in turn.
     ''' </summary>
-    Private Sub DOB_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles DOB.KeyUp
+    Private Sub DOB_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles DOB.KeyDown
         DOBEnteredBit = True
         DOCEnteredBit = False
         AGEEnteredBit = False
     End Sub
 
-    Private Sub DOC_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles DOC.KeyUp
+    Private Sub DOC_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles DOC.KeyDown
         DOBEnteredBit = False
         DOCEnteredBit = True
         AGEEnteredBit = False
     End Sub
 
-    Private Sub txtAge_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtAge.KeyUp
+    Private Sub txtAge_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtAge.KeyDown
         DOBEnteredBit = False
         DOCEnteredBit = False
         AGEEnteredBit = True
@@ -629,13 +629,16 @@ Partial Public Class NewSelfMixPlan
         Dim CLYY As Integer
         If txtAge.Text = "" Then Exit Sub
         ' A DOC that is too short, or has non-digits in these positions, makes these Integer
-        ' conversions throw InvalidCastException.
-        VDATE = Mid(DOC.Text, 1, 2)
-        VMONTH = Mid(DOC.Text, 4, 2)
-        VYEARF = Mid(DOC.Text, 7, 4)
-        ' A non-numeric age throws here; a blank age has already exited above.
-        CLYY = VYEARF - CType(txtAge.Text, Integer)
-        DOB.Text = Mid(DOC.Text, 1, 6) & CLYY
+        ' conversions throw InvalidCastException; that is caught and DOB is left as it is.
+        Try
+            VDATE = Mid(DOC.Text, 1, 2)
+            VMONTH = Mid(DOC.Text, 4, 2)
+            VYEARF = Mid(DOC.Text, 7, 4)
+            ' A non-numeric age throws here too; a blank age has already exited above.
+            CLYY = VYEARF - CType(txtAge.Text, Integer)
+            DOB.Text = Mid(DOC.Text, 1, 6) & CLYY
+        Catch ex As InvalidCastException
+        End Try
     End Sub
 
 End Class
