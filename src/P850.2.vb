@@ -53,17 +53,17 @@ Partial Public Class P850
 
         txttitle.Text = "Mr."
     End Sub
-    Private Sub DOB_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DOB.KeyUp
+    Private Sub DOB_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DOB.KeyDown
         DOBEnteredBit = True
         DOCEnteredBit = False
         AGEEnteredBit = False
     End Sub
-    Private Sub DOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DOC.KeyUp
+    Private Sub DOC_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DOC.KeyDown
         DOBEnteredBit = False
         DOCEnteredBit = True
         AGEEnteredBit = False
     End Sub
-    Private Sub txtAge_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAge.KeyUp
+    Private Sub txtAge_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAge.KeyDown
         DOBEnteredBit = False
         DOCEnteredBit = False
         AGEEnteredBit = True
@@ -87,14 +87,18 @@ Partial Public Class P850
 
             Dim icday, icmonth, icyear, idbyear, idbdate As Integer
 
-            icday = CInt(Mid(DOC.Text, 1, 2))
-            icmonth = CInt(Mid(DOC.Text, 4, 2))
-            icyear = CInt(Mid(DOC.Text, 7, 4))
+            Try
+                icday = CInt(Mid(DOC.Text, 1, 2))
+                icmonth = CInt(Mid(DOC.Text, 4, 2))
+                icyear = CInt(Mid(DOC.Text, 7, 4))
 
-            ' DOB keeps the day and month of DOC and moves back only the year. For example, DOC
-            ' 01/04/2024 with age 40 gives 01/04/1984. An empty age leaves DOB unchanged.
-            idbyear = icyear - CInt(txtAge.Text)
-            DOB.Text = Mid(DOC.Text, 1, 6) + CStr(idbyear)
+                ' DOB keeps the day and month of DOC and moves back only the year. For example, DOC
+                ' 01/04/2024 with age 40 gives 01/04/1984. An empty or non-numeric age leaves DOB
+                ' unchanged.
+                idbyear = icyear - CInt(txtAge.Text)
+                DOB.Text = Mid(DOC.Text, 1, 6) + CStr(idbyear)
+            Catch ex As InvalidCastException
+            End Try
 
         End If
 
