@@ -90,14 +90,14 @@ Partial Public Class NewSinglePlan
         Res2 = Mid(Me.CbMode.Text, 1, 1)
         Dim Dura As Integer = Term
         Dim Prm As String = txtPrm.Text
-        Prm1 = OnlyNumber(GrothSt)
-        Gro1 = OnlyNumber(GrothPre)
+        Prm1 = Val(GrothSt)
+        Gro1 = Val(GrothPre)
         Growth1 = Gro1 / 100
         Dim T As Double = 0
         Dim T1 As Double = 0
-        ' Runs Term + 1 times, rounding to 4 places away from zero before each step. Example: NAV
-        ' 10, growth 5 and Term 2 give 10.5, 11.025 and 11.57625.
-        For y As Integer = 0 To Term
+        ' Runs Term times, rounding to 4 places away from zero before each step. Example: NAV
+        ' 10, growth 5 and Term 2 give 10.5 and 11.025.
+        For y As Integer = 1 To Term
             Prm1 = Convert.ToDouble(Decimal.Round(Prm1, 4, MidpointRounding.AwayFromZero))
             T = Prm1
             T1 = Prm1 * Growth1
@@ -110,7 +110,7 @@ Partial Public Class NewSinglePlan
         If Res2 = "Q" Then : Prm = Prm * 4 : End If
         If Res2 = "E" Then : Prm = Prm * 12 : End If
         ' The result is annual premium × Term / 10 × final NAV + SA, rounded half to even.
-        ' Example: 12000 yearly, Term 2, NAV 11.57625 and SA 100000 give 127783.
+        ' Example: 12000 yearly, Term 2, NAV 11.025 and SA 100000 give 126460.
         Prm = Math.Round(Prm * Term / 10 * Val(Prm1) + Val(txtSA.Text))
 
         Res1 = Prm
