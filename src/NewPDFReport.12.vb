@@ -326,6 +326,7 @@ Partial Module NewPDFReport
                 ' many rows or notes the page has.
                 g.DrawString("Disclaimer : The figures presented in this entire illustration are indicative and solely for the purpose of understanding the possible benefits from the", Arial7R, XBrushes.Black, New XRect(20, 813, 0, 0), XStringFormats.TopLeft)
                 g.DrawString("                     proposed insurance. The benefits are not guaranteed and the actual results may depend on the future performance of the insurer.", Arial7R, XBrushes.Black, New XRect(20, 820, 0, 0), XStringFormats.TopLeft)
+                g.Dispose()
 
             Next
 
