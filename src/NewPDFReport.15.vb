@@ -284,6 +284,7 @@ Partial Module NewPDFReport
                 xGrap.DrawLine(tWidt_2, New XPoint(580, ChY + 35), New XPoint(15, ChY + 35))
                 xGrap.DrawString("Disclaimer : The figures presented in this entire illustration are indicative and solely for the purpose of understanding the possible benefits from the", Arial7R, XBrushes.Black, New XRect(20, 813, 0, 0), XStringFormats.TopLeft)
                 xGrap.DrawString("                     proposed insurance. The benefits are not guaranteed and the actual results may depend on the future performance of the insurer.", Arial7R, XBrushes.Black, New XRect(20, 820, 0, 0), XStringFormats.TopLeft)
+                xGrap.Dispose()
 
             Next
 
