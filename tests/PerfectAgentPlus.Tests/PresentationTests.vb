@@ -357,6 +357,24 @@ Public Class PresentationTests
         Dim text As String = System.Text.RegularExpressions.Regex.Replace(PdfText(pdf), "\s+", " ")
         Assert.Contains("Modewise Summary of Installment Premiums", text)
         Assert.Contains("01/04/2024 828 0 1 5,00,000 0 3,195 0 0 0 3,083", text)
+
+        ' A table of exactly 20 rows fills one agent-copy page, with no empty page after it.
+        Dim grid As New DataGridView() With {.AllowUserToAddRows = False}
+        For c As Integer = 0 To 21
+            grid.Columns.Add("C" & c, "C" & c)
+        Next
+        For r As Integer = 1 To 20
+            grid.Rows.Add(Enumerable.Repeat(CObj("1"), 22).ToArray())
+        Next
+        Dim code As String = Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentations828.GDComboAgencyCode.Text
+        Using doc As New PdfDocument()
+            NewPDFReport.ac.AddPageAgentCopy828("62", "Ravi Kumar", code, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, grid, doc)
+            Assert.Equal(1, doc.PageCount)
+        End Using
+        Using doc As New PdfDocument()
+            NewPDFReport.ac.AddPageAgentCopy("Ravi Kumar", "62", code, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, grid, doc)
+            Assert.Equal(1, doc.PageCount)
+        End Using
     End Sub
 
     <Fact>
