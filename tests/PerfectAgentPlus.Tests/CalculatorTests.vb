@@ -234,6 +234,13 @@ Public Class CalculatorTests
         Assert.True(f.DataGridView1.Rows.Count >= 22)
         Assert.Equal(f.DataGridView1.Rows.Count, g.DataGridView1.Rows.Count)
         Assert.True(Pages(pdf) >= 2)
+
+        ' Plan 835's maturity: NAV 10.5 grows 5 % a year for the term of 2 (11.025, 11.57625), so 12000 yearly
+        ' with SA 100000 gives 12000 x 2 / 10 x 11.57625 + 100000.
+        Pick(f.CbMode, "Yearly")
+        f.txtPrm.Text = "12000"
+        f.txtSA.Text = "100000"
+        Assert.Equal("127783", Invoke(f, "MatCal835", "10.5", "5", 2))
     End Sub
 
     <Fact>
@@ -267,6 +274,13 @@ Public Class CalculatorTests
         Assert.Equal(30, CInt(f.DataGridView2.Rows(0).Cells(1).Value))
         Assert.Equal("Total", f.DataGridView2.Rows(22).Cells(0).Value)
         Assert.True(Pages(pdf) >= 2)
+
+        ' Plan 835's maturity: NAV 10.5 grows 5 % a year for the term of 2 (11.025, 11.57625), so 12000 yearly
+        ' with SA 100000 gives 12000 x 2 / 10 x 11.57625 + 100000.
+        Pick(f.CbMode, "Yearly")
+        f.txtPrm.Text = "12000"
+        f.txtSA.Text = "100000"
+        Assert.Equal("127783", Invoke(f, "MatCal835", "10.5", "5", 2))
     End Sub
 
     <Fact>
