@@ -185,7 +185,7 @@ Partial Public Class PremiumCalculation
         ElseIf IsNumeric(Mid(DOB, 7, 4)) = False Then
             MsgBox("Incorrect Date: " & DOB, MsgBoxStyle.Information, strCompany)
 
-        ElseIf Not (Val(Mid(DOB, 1, 2)) > 0 And Val(Mid(DOB, 1, 2)) < 31) Then
+        ElseIf Not (Val(Mid(DOB, 1, 2)) > 0 And Val(Mid(DOB, 1, 2)) < 32) Then
             MsgBox("Incorrect Date", MsgBoxStyle.Information, strCompany)
 
         ElseIf Not (Val(Mid(DOB, 4, 2)) > 0 And Val(Mid(DOB, 4, 2)) < 13) Then
