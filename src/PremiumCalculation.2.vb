@@ -206,8 +206,8 @@ Partial Public Class PremiumCalculation
     ''' parameter.
     ''' </summary>
     Private Sub FindCIRiderRate(ByVal EntryAge, ByVal PolTerm, ByVal ppt)
-        ' An Age below 20 is raised to 20.
-        If Age < 20 Then Age = 20
+        ' An entry age below 20 is looked up as 20.
+        If EntryAge < 20 Then EntryAge = 20
         Dim SqlStringCIRate As String
 
         Dim XLConnCIRate As OleDbConnection
