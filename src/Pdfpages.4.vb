@@ -121,49 +121,49 @@ Partial Module Pdfpages
                         ' st1 maps a printed column to a grid column index, so printed order can
                         ' differ from grid order. Cell text is cut to its first 45 characters to
                         ' limit overlap with the next column at space(1).
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(0)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(0), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(0)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(0), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 2 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(1)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(1), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(1)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(1), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 3 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(2)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(2), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(2)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(2), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 4 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(3)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(3), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(3)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(3), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 5 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(4)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(4), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(4)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(4), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 6 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(5)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(5), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(5)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(5), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 7 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(6)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(6), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(6)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(6), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 8 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(7)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(7), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(7)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(7), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 9 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(8)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(8), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(8)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(8), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 10 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(9)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(9), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(9)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(9), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 11 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(10)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(10), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(10)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(10), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 12 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(11)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(11), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(11)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(11), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 13 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(12)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(12), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(12)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(12), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 14 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(13)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(13), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(13)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(13), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 15 Then
-                        gfx3.DrawString(Mid(DG.Rows(r).Cells(st1(14)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(14), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx3.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(14)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(14), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     ' Each row moves down by a fixed 20 points, whatever the font size or text
                     ' length.
@@ -302,49 +302,49 @@ Partial Module Pdfpages
                 For r As Integer = row To row + If(intNow > 0, intNow, totalrowsperpage) - 1 Step 1
                     gfx.DrawString(r + 1, Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(25, topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     If countColumn >= 1 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(0)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(0), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(0)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(0), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 2 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(1)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(1), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(1)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(1), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 3 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(2)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(2), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(2)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(2), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 4 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(3)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(3), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(3)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(3), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 5 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(4)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(4), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(4)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(4), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 6 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(5)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(5), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(5)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(5), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 7 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(6)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(6), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(6)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(6), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 8 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(7)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(7), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(7)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(7), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 9 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(8)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(8), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(8)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(8), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 10 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(9)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(9), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(9)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(9), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 11 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(10)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(10), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(10)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(10), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 12 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(11)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(11), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(11)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(11), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 13 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(12)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(12), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(12)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(12), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 14 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(13)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(13), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(13)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(13), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     If countColumn >= 15 Then
-                        gfx.DrawString(Mid(DG.Rows(r).Cells(st1(14)).Value, 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(14), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+                        gfx.DrawString(Mid(PdfCellText(DG.Rows(r).Cells(st1(14)).Value), 1, 45), Arial8, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(space(14), topheader, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                     End If
                     topheader = topheader + 20
                 Next
