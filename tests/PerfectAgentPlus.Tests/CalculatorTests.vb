@@ -305,6 +305,13 @@ Public Class CalculatorTests
         Assert.Equal(41, f.DataGridView1.Rows.Count)
         Assert.Equal(1018000, CInt(f.DataGridView1.Rows(0).Cells(4).Value))
         Assert.True(Pages(pdf) >= 2)
+
+        ' Under 5 lakh the monthly rate takes no rebate, whatever a larger price before it left.
+        f.txtSA.Text = "6000000"
+        f.Button4.PerformClick()
+        f.txtSA.Text = "400000"
+        f.Button4.PerformClick()
+        Assert.Equal(CInt(Math.Round(P850.mtbp * 400 / 12)).ToString(), f.txtMP.Text)
     End Sub
 
     <Fact>
