@@ -56,6 +56,12 @@ Public Class PdfTests
         Assert.Contains("POL-030", page2)
         Assert.Contains("30000", page2)
         Assert.Contains("465000", page2)
+
+        ' A database null cell is printed empty and the list is still written.
+        Dim dg As New DataGridView() With {.AllowUserToAddRows = False}
+        dg.Columns.Add("PolicyNo", "Policy No.") : dg.Columns.Add("Mobile", "Mobile No.")
+        dg.Rows.Add("POL-031", DBNull.Value)
+        Assert.Equal(1, Perfect_Agent_Plus.Pdfpages.TestNew(dg, 1, 2, {0, 1}, {50, 110}, 70, 25, {"Policy No.", "Mobile No."}, "Closed Policies", "", {"", ""}).PageCount)
     End Sub
 
 End Class
