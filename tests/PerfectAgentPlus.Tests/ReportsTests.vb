@@ -146,6 +146,11 @@ Public Class ReportsTests
 
         Assert.Equal("1", form.Label2.Text)
         Assert.Contains("1 H7000085 Name H7000085 10/06/2026", Printed(form))
+
+        ' With no agency code on record the row is still printed.
+        Execute("update SBMaster set SBAgencyCode=NULL")
+        Assert.Empty(Answering(Sub() form.Button14.PerformClick()))
+        Assert.Contains("1 H7000085 Name H7000085 10/06/2026", Printed(form))
     End Sub
 
     <Fact>
