@@ -86,6 +86,14 @@ Public Class ReportsMastersTests
         master.txtSA.Text = "500000"
         master.txtPolTerm.Text = "20"
         master.txtPrmTerm.Text = "20"
+        ' A FUP before the commencement month is refused, though its 3 months fit the quarterly mode.
+        Dim docMonth As String = master.txtDOCmm.Text
+        master.txtDOCmm.Text = "12"
+        master.ComboMode.Text = "Quarterly"
+        master.txtFUPMM.Text = "9"
+        master.txtFUPyyyy.Text = master.txtDOCyyyy.Text
+        Assert.Equal({"FUP incorrect"}, Answering(Sub() master.btnSAVE.PerformClick()))
+        master.txtDOCmm.Text = docMonth
         master.ComboMode.Text = "Yearly"
         master.txtFUPMM.Text = CStr(Today.Month)
         master.txtFUPyyyy.Text = CStr(Today.Year + 1)
