@@ -43,11 +43,11 @@ Partial Public Class Mainpr
         Rate = 0.0
         OPRate = 0.0
 
-        ' The rebate per 1000 of sum assured is 0 in Single mode or below 195000. It is 2 from
-        ' 200000 to 495000, and 3 for every other sum from 195000 up.
+        ' The rebate per 1000 of sum assured is 0 in Single mode or below 200000. It is 2 from
+        ' 200000 to 495000, and 3 above.
         If Mode = "Single" Then
             OPRate = 0.0
-        ElseIf SA >= 195000 Then
+        ElseIf SA >= 200000 Then
             If SA >= 200000 And SA <= 495000 Then
                 OPRate = 2
             Else
