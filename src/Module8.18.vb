@@ -379,7 +379,7 @@ Partial Module Module8
             SVEnd(2714) = 38.44
             SVEnd(2715) = 41.31
             SVEnd(2716) = 44.39
-            SVEnd(2717) = 47.17
+            SVEnd(2717) = 47.71
             SVEnd(2718) = 50.5
             SVEnd(2719) = 53.63
             SVEnd(2720) = 57.14
