@@ -27,7 +27,8 @@ Module ModuleEP2
             GetChildControls = childControls
         End Function
         ''' <summary>
-        ''' Returns True for a key to reject: a non-digit, a second dot, or a third decimal digit.
+        ''' Returns True for a key to reject: a non-digit, a second dot, or a third decimal digit typed
+        ''' after the dot with nothing selected.
         ''' </summary>
         Public Shared Function NumbersOnly(ByVal pstrChar As Char, ByVal oTextBox As TextBox) As Boolean
             Dim Foundit As Integer = 0
@@ -37,7 +38,7 @@ Module ModuleEP2
                 NumbersOnly = True
             ElseIf Not ((Not (Convert.ToString(pstrChar) = Chr(46))) And (Not (pstrChar = vbBack))) Then
                 NumbersOnly = False
-            ElseIf (InStr(oTextBox.Text, Chr(46)) = 0) Or Len(Mid(oTextBox.Text, InStr(oTextBox.Text, Chr(46)) + 1, 3)) < 2 Then
+            ElseIf (InStr(oTextBox.Text, Chr(46)) = 0) Or Len(Mid(oTextBox.Text, InStr(oTextBox.Text, Chr(46)) + 1, 3)) < 2 Or oTextBox.SelectionLength > 0 Or oTextBox.SelectionStart < InStr(oTextBox.Text, Chr(46)) Then
                 NumbersOnly = IIf(IsNumeric(pstrChar), False, True)
             Else
                 NumbersOnly = True
