@@ -228,7 +228,9 @@ Partial Public Class NOPU
             MessageBox.Show("Please download Policy First.. ", "Exception", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-
+        If BackgroundWorker2.IsBusy Then
+            Exit Sub
+        End If
 
         xLOGINTYPE = "OTP"
         xAddress = "Y"
