@@ -114,7 +114,7 @@ Partial Public Class NOPU
             re = "https://customer.onlinelic.in/LICEPS/Login/begin.do?agent" & vbNewLine
         End If
         If RG(0) = 1 Then
-            chd = " https://customer.onlinelic.in/LICEPS/Login/secureLogin.do?&%7BactionForm.userName%7D=" & RG(1) & "&%7BactionForm.password%7D=" & RG(2) & "&%7BactionForm.qreply%7D=" & RG(3)
+            chd = " https://customer.onlinelic.in/LICEPS/Login/secureLogin.do?&%7BactionForm.userName%7D=" & Uri.EscapeDataString("" & RG(1)) & "&%7BactionForm.password%7D=" & Uri.EscapeDataString("" & RG(2)) & "&%7BactionForm.qreply%7D=" & Uri.EscapeDataString("" & RG(3))
         End If
 
         If RG(0) = 31 Then
@@ -191,7 +191,7 @@ Partial Public Class NOPU
             Dim PostData As String
             Dim encoding As System.Text.Encoding
             Dim postDataBytes As Byte()
-            PostData = "{BactionForm.qreply}=" & Me.AnsQ
+            PostData = "{actionForm.qreply}=" & Me.AnsQ
             encoding = System.Text.Encoding.UTF8
             postDataBytes = encoding.GetBytes(PostData)
             ' Passing a body makes Navigate send a POST. The Content-Type header tells the server
