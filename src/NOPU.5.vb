@@ -244,6 +244,8 @@ Partial Public Class NOPU
         g.DrawImage(copypageImage, 0, 0, copypageImage.Width, copypageImage.Height)
         g.DrawImage(pasteImage, int1, int2, pasteImage.Width, pasteImage.Height)
         g.Dispose()
+        copypageImage.Dispose()
+        pasteImage.Dispose()
         Return finalImage
     End Function
     Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
@@ -273,7 +275,9 @@ Partial Public Class NOPU
             Pic_Path = Application.StartupPath + "\Policy Images (" + txtAgency.Text + ")\" + txtPolicyNo.Text + ".jpg"
 
             Img = System.Drawing.Image.FromFile(Pic_Path.Replace("\"c, Path.DirectorySeparatorChar))
+            Dim oldImg As Image = PictureBox6.Image
             PictureBox6.Image = Img
+            If oldImg IsNot Nothing Then oldImg.Dispose()
         Else
             PictureBox6.Image = Nothing
             PictureBox6.BackColor = Color.White
@@ -343,12 +347,24 @@ Partial Public Class NOPU
             Dim cpyImage3 As Bitmap = ImagePartCopy(secondpage, 174, 102, 19, 11)
             Dim cpyImage4 As Bitmap = ImagePartCopy(secondpage, 3, 122, 155, 11)
             Dim cpyImage5 As Bitmap = ImagePartCopy(secondpage, 3, 142, 78, 11)
+            secondpage.Dispose()
+            image.Dispose()
             Dim paseImage1 As Bitmap = ImagePartPaste(firstpage, cpyImage, 112, 22)
             Dim paseImage2 As Bitmap = ImagePartPaste(paseImage1, cpyImage2, 533, 22)
             Dim paseImage3 As Bitmap = ImagePartPaste(paseImage2, cpyImage3, 583, 22)
             Dim paseImage4 As Bitmap = ImagePartPaste(paseImage3, cpyImage4, 632, 22)
             Dim paseImage5 As Bitmap = ImagePartPaste(paseImage4, cpyImage5, 790, 22)
             PolBaseImage.Image = paseImage5
+            firstpage.Dispose()
+            cpyImage.Dispose()
+            cpyImage2.Dispose()
+            cpyImage3.Dispose()
+            cpyImage4.Dispose()
+            cpyImage5.Dispose()
+            paseImage1.Dispose()
+            paseImage2.Dispose()
+            paseImage3.Dispose()
+            paseImage4.Dispose()
         End If
 
     End Sub
