@@ -264,6 +264,7 @@ Partial Public Class NOPU
             ' The two inserts use separate connections and no transaction. If the second insert
             ' fails, the policy row stays without a customer row.
             Dim conn As New System.Data.OleDb.OleDbConnection(strConnAgent)
+            Try
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
@@ -279,8 +280,10 @@ Partial Public Class NOPU
             command.ExecuteNonQuery()
             command.Dispose()
             command = Nothing
+            Finally
             conn.Close()
             conn.Dispose()
+            End Try
             conn = Nothing
 
             ' CusNameUpdate later finds this customer row through PolCode.
@@ -290,6 +293,7 @@ Partial Public Class NOPU
             SQLs = SQLs & "?,"
             SQLs = SQLs & "?)"
             Dim conn1 As New System.Data.OleDb.OleDbConnection(strConnAgent)
+            Try
             If conn1.State = ConnectionState.Closed Then
                 conn1.Open()
             End If
@@ -299,8 +303,10 @@ Partial Public Class NOPU
             command1.ExecuteNonQuery()
             command1.Dispose()
             command1 = Nothing
+            Finally
             conn1.Close()
             conn1.Dispose()
+            End Try
             conn1 = Nothing
 
             ' The bar is hidden only after an insert. When the policy already exists, it stays
@@ -368,6 +374,7 @@ Partial Public Class NOPU
                 SQL = "update NewPolicyMaster set CusName=?, DOM=?, Term=" & Term & ", PPT=" & PPT & ", Premium=" & Premiums & ", PremiumTax=" & Premiums & ", FUP=?, DOC=?, SumAssured=?, StatusCode=?, NewStatusCode=?, BranchCode=? Where PolicyNumber=? "
             End If
             Dim conn As New System.Data.OleDb.OleDbConnection(strConnAgent)
+            Try
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
@@ -387,8 +394,10 @@ Partial Public Class NOPU
             End If
             command.Parameters.AddWithValue("?", If(POLICY, ""))
             command.ExecuteNonQuery()
+            Finally
             conn.Close()
             conn.Dispose()
+            End Try
             conn = Nothing
         End If
     End Sub
