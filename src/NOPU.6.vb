@@ -52,6 +52,7 @@ Partial Public Class NOPU
         End If
         If Not File.Exists(Apath) Then
             Dim sr As StreamWriter = File.CreateText(Apath)
+            Try
             Dim i As Integer
             Dim DespDtls As String
             ' Each line starts with "PC" and the 1-based row number, followed by cells 1 to 36,
@@ -76,7 +77,9 @@ Partial Public Class NOPU
 
             Next
             sr.Flush()
+            Finally
             sr.Close()
+            End Try
         End If
 
         ' The finished file is read back and written to the console one line at a time.
