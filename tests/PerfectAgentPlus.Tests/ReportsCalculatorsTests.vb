@@ -286,6 +286,15 @@ Public Class ReportsCalculatorsTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub FundValue_UnitsTypedWithAThousandsSeparator_AreMultipliedWhole()
+        Dim f As NAV2 = Shown(New NAV2)
+        f.txtNAV.Text = "12.5"
+        f.txtUnitsCount.Text = "1,500"
+        f.btnCalculate.PerformClick()
+        Assert.Equal(18750.0, CDbl(f.txtFundValue.Text))
+    End Sub
+
     ' ---- helpers ----
 
     ''' <summary>
