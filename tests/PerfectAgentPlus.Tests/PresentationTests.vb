@@ -162,6 +162,12 @@ Public Class PresentationTests
         Assert.True(rate > 0)
         Invoke(f, "CalPrm108")
         Assert.Equal(Math.Round((rate - rate * 3 / 100 - 0) * 52000 / 1000), Val(f.txtPrm.Text))
+        ' Its accident cover follows the sum assured when that is raised.
+        f.D1(0, 1).Value = True
+        Invoke(f, "FillGrid108")
+        f.txtSA.Text = "55000"
+        Invoke(f, "FillGrid108")
+        Assert.Equal(55000.0, Val(f.D1(2, 1).Value))
         f.txtPlanCode.Text = "820"
         Pick(f.ComboPolTerm, "20")
         Pick(f.ComboPPT, "15")
