@@ -96,18 +96,19 @@ Partial Module Pdfpages
         cmdSelect.Dispose() : cmdSelect = Nothing
 
         ' The totals cover every row, not just one page. They are printed once, under the last
-        ' data row. They are Integer sums, so a running total past 2,147,483,647 raises an
-        ' overflow error, and a DBNull cell fails the conversion.
-        Dim sum0 As Integer, sum1 As Integer, sum2 As Integer, sum3 As Integer
+        ' data row. They are Double sums, and a blank (DBNull) cell counts as 0. Each total is
+        ' rounded once at the end, as IC groups only whole numbers.
+        Dim sum0 As Double, sum1 As Double, sum2 As Double, sum3 As Double
         sum0 = 0 : sum1 = 0 : sum2 = 0 : sum3 = 0
         For i = 0 To DataGrid.DV1.Rows.Count - 1
             ' Cells 4, 5, 6 and 9 are premium, tax saved, net premium and maturity. Risk cover,
             ' surrender and loan values get no total.
-            sum0 += DataGrid.DV1.Rows(i).Cells(4).Value
-            sum1 += DataGrid.DV1.Rows(i).Cells(5).Value
-            sum2 += DataGrid.DV1.Rows(i).Cells(6).Value
-            sum3 += DataGrid.DV1.Rows(i).Cells(9).Value
+            sum0 += Val(Convert.ToString(DataGrid.DV1.Rows(i).Cells(4).Value))
+            sum1 += Val(Convert.ToString(DataGrid.DV1.Rows(i).Cells(5).Value))
+            sum2 += Val(Convert.ToString(DataGrid.DV1.Rows(i).Cells(6).Value))
+            sum3 += Val(Convert.ToString(DataGrid.DV1.Rows(i).Cells(9).Value))
         Next
+        sum0 = Math.Round(sum0) : sum1 = Math.Round(sum1) : sum2 = Math.Round(sum2) : sum3 = Math.Round(sum3)
 
         ' Page 2 holds up to 30 rows, and each later page holds up to 38. Up to 30 years gives 1
         ' page, 31 to 68 gives 2, and 69 to 106 gives 3. For 107 or more years Pages stays 0, so
