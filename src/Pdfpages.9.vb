@@ -114,18 +114,24 @@ Partial Module Pdfpages
 
         Dim cn1 As OleDbConnection = New OleDbConnection(m.strConnXLDB)
         If cn1.State = ConnectionState.Open Then cn1.Close()
-        cn1.Open()
-        Dim cmd1 As OleDbCommand = New OleDbCommand(sql, cn1)
-        Dim Dr As OleDbDataReader = cmd1.ExecuteReader()
-        ' COUNT always returns exactly one row, which is 0 for an empty sheet, so a single Read is
-        ' enough.
-        Dr.Read()
-        pdToYear = CInt(Dr.Item(0))
-        cn1.Close()
-        cn1.Dispose()
-        cn1 = Nothing
-        cmd1.Dispose()
-        cmd1 = Nothing
+        Dim cmd1 As OleDbCommand = Nothing
+        Dim Dr As OleDbDataReader = Nothing
+        Try
+            cn1.Open()
+            cmd1 = New OleDbCommand(sql, cn1)
+            Dr = cmd1.ExecuteReader()
+            ' COUNT always returns exactly one row, which is 0 for an empty sheet, so a single Read is
+            ' enough.
+            Dr.Read()
+            pdToYear = CInt(Dr.Item(0))
+        Finally
+            If Dr IsNot Nothing Then Dr.Close()
+            cn1.Close()
+            cn1.Dispose()
+            cn1 = Nothing
+            If cmd1 IsNot Nothing Then cmd1.Dispose()
+            cmd1 = Nothing
+        End Try
 
         ' The order of these columns fixes every Item(n) index used below: 0 year, 1 age, 2 and 3
         ' risk cover, 4 premium, 5 tax saved, 6 premium PT, 7 SV, 8 loan and 9 SBMat. Item(n) is
