@@ -144,6 +144,7 @@ Partial Public Class Pen814
         Dim baseGp As Graphics = Graphics.FromImage(bm)
         baseGp.Clear(Color.YellowGreen)
         Dim lineColor As New Pen(Color.Black, 2)
+        lineColor.Dispose()
         lineColor = New Pen(Color.Yellow, 17)
         Dim fillbox As New Bitmap(735, 917)
         Using g2 = Graphics.FromImage(fillbox)
@@ -154,6 +155,8 @@ Partial Public Class Pen814
             g2.DrawImage(images.R1.Image, dr, sr, GraphicsUnit.Pixel)
         End Using
         baseGp.DrawImage(fillbox, 0, 0, 735, 917)
+        baseGp.Dispose()
+        lineColor.Dispose()
         PicCover.Image = bm
     End Sub
 
