@@ -35,6 +35,10 @@ Partial Public Class Pen814
 
         Dim pcX As New Pen(Color.Black, 2)
         Dim pcX1 As New Pen(Color.Yellow, 17)
+        Dim fntTitle As New Font("Arial", 12, FontStyle.Bold)
+        Dim fntAgency As New Font("Arial", 10, FontStyle.Bold)
+        Dim fntBold9 As New Font("Arial", 9, FontStyle.Bold)
+        Dim fntRegular9 As New Font("Arial", 9, FontStyle.Regular)
         Dim bmp1 As New Bitmap(735, 917)
         Using grr As Graphics = Graphics.FromImage(bmp1)
 
@@ -53,26 +57,35 @@ Partial Public Class Pen814
 
 
         ' Text is drawn after the cover image so it lies on top of it.
-        gg.DrawString(txttitle.Text & " " & txtName.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(270, 530))
+        gg.DrawString(txttitle.Text & " " & txtName.Text, fntTitle, Brushes.Black, New PointF(270, 530))
 
-        gg.DrawString("for Annual Income of Rs. " & txtYlyPrmBudget.Text & "/- ", New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(230, 570))
+        gg.DrawString("for Annual Income of Rs. " & txtYlyPrmBudget.Text & "/- ", fntTitle, Brushes.Black, New PointF(230, 570))
 
-        gg.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(240, 590))
+        gg.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, fntTitle, Brushes.Black, New PointF(240, 590))
 
 
         ' Rows(0) needs the agency code to match at least one row; with no match this line throws.
         ' Items 0 to 4 follow the SELECT order: name, religion, joined address, mobile, email.
-        gg.DrawString(dbAgencydata.Rows(0).Item(0).ToString, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(140, 820))
-        gg.DrawString(dbAgencydata.Rows(0).Item(1).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(140, 835))
-        gg.DrawString(dbAgencydata.Rows(0).Item(2).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 855))
-        gg.DrawString(dbAgencydata.Rows(0).Item(3).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 870))
-        gg.DrawString(dbAgencydata.Rows(0).Item(4).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 885))
+        gg.DrawString(dbAgencydata.Rows(0).Item(0).ToString, fntAgency, Brushes.Black, New PointF(140, 820))
+        gg.DrawString(dbAgencydata.Rows(0).Item(1).ToString, fntBold9, Brushes.Black, New PointF(140, 835))
+        gg.DrawString(dbAgencydata.Rows(0).Item(2).ToString, fntRegular9, Brushes.Black, New PointF(140, 855))
+        gg.DrawString(dbAgencydata.Rows(0).Item(3).ToString, fntRegular9, Brushes.Black, New PointF(140, 870))
+        gg.DrawString(dbAgencydata.Rows(0).Item(4).ToString, fntRegular9, Brushes.Black, New PointF(140, 885))
+        gg.Dispose()
+        pcX.Dispose()
+        pcX1.Dispose()
+        fntTitle.Dispose()
+        fntAgency.Dispose()
+        fntBold9.Dispose()
+        fntRegular9.Dispose()
 
         ' The HTML below points its table background at this file by path, so it must be written
         ' before DocumentText is set; each call overwrites it.
         bmp.Save(Application.StartupPath & "\ImageName.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
 
+        Dim oldImage As Image = PicPDF.Image
         PicPDF.Image = bmp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
         Dim String1 As String = "<!doctype html><html><head><title>My First Web Page</title></head><!-- Codes by HTML.am --><!-- Start Styles. Move the 'style' tags and everything between them to between the 'head' tags --><style type='text/css'> .myTable{background-color:#eee;border-collapse:collapse; } .myTable th { background-color:#62A5A4;color:white; } .myTable td, .myTable th { padding:5px;border:1px solid #000; }</style><!-- End Styles --><body bgcolor='#E6E6FA'><TABLE BORDER='0' cellpadding='1' CELLSPACING='1'  WIDTH='735' HEIGHT='917' BACKGROUND='" & Application.StartupPath & "\ImageName.jpg'><TR><TD></TD></TR></TABLE >" & _
                                 "<h3>&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp; Cash Flow Summary</h3><table WIDTH='735' class='myTable' background='" & Application.StartupPath & "\Images\back.gif' >"
