@@ -172,10 +172,10 @@ Partial Public Class Pen814
             Next
 
             ' After the loop, CurrentY5 is 12 past the last printed row. These lines therefore
-            ' bracket that row. They are drawn on page 2 when there are several pages, and on page
-            ' 1 when there is only one.
+            ' bracket that row. They are drawn on the last page when there are several pages, and
+            ' on page 1 when there is only one.
             If modulo3 > 1 Then
-                If x2 = 2 Then
+                If x2 = modulo3 Then
                     pg3.DrawLine(pen2Wt5, New XPoint(580, CurrentY5 - 12), New XPoint(15, CurrentY5 - 12))
                     pg3.DrawLine(pen2Wt5, New XPoint(580, CurrentY5 - 2), New XPoint(15, CurrentY5 - 2))
                 End If
