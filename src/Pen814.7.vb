@@ -2,7 +2,7 @@ Partial Public Class Pen814
     Inherits System.Windows.Forms.Form
 
     Private Sub NewPages4(ByVal document As PdfSharp.Pdf.PdfDocument)
-        Dim a, c, d, e As Integer
+        Dim a, c, d, e, w As Integer
         Dim cnnagentcode As OleDb.OleDbConnection = New OleDb.OleDbConnection(u.strConnAgent)
         Dim ds As DataSet = New DataSet
         Dim dt As New DataTable
@@ -83,11 +83,13 @@ Partial Public Class Pen814
             gfx1.DrawLine(myPen2, New PdfSharp.Drawing.XPoint(580, j - 58), New PdfSharp.Drawing.XPoint(15, j - 58))
 
             ' Only the first matching agency row is printed.
+            If dt.Rows.Count > 0 Then
             gfx1.DrawString(dt.Rows(0).Item(0).ToString, font11, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 44, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx1.DrawString(dt.Rows(0).Item(1).ToString, font11, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 54, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx1.DrawString(dt.Rows(0).Item(2).ToString, font9, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 64, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx1.DrawString(dt.Rows(0).Item(3).ToString, font9, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 74, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx1.DrawString(dt.Rows(0).Item(4).ToString, font9, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 84, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+            End If
 
 
             gfx1.DrawString("Proposer’s Name", font11, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 115, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
@@ -130,10 +132,9 @@ Partial Public Class Pen814
             gfx1.DrawString("Receivable", font4, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(482, j - 15, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx1.DrawString("Available", font4, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(531, j - 15, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
 
-            Dim w As Integer
-            ' w is reset from the budget at the start of every page, so desired income growth
-            ' starts over on each page rather than running on from the previous page.
-            w = Val(txtYlyPrmBudget.Text)
+            ' w is set from the budget on the first page only, so desired income growth runs on
+            ' from the previous page.
+            If f = 1 Then w = Val(txtYlyPrmBudget.Text)
             ' c and d are inclusive row indexes, so each full page draws d − c + 1 = 45 rows.
             For i = c To d
                 gfx1.DrawString(DataGridView6.Rows(i).Cells(0).Value, font1, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(42, j, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
@@ -144,9 +145,8 @@ Partial Public Class Pen814
                 gfx1.DrawString(DataGridView6.Rows(i).Cells(5).Value, font1, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(240, j, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
                 gfx1.DrawString(DataGridView6.Rows(i).Cells(6).Value, font1, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(283, j, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)  ' Premium
 
-                ' The last row of every page, not only of the table, gets a blank desired income,
-                ' because d marks the end of the current page.
-                If i = d Then
+                ' Only the last row of the table gets a blank desired income.
+                If i = DataGridView6.Rows.Count - 1 Then
                     sss(14) = ""
                 Else
                     ' Integer w rounds each grown value, so growth compounds on the rounded
@@ -168,9 +168,9 @@ Partial Public Class Pen814
                 j = j + 12
             Next
             If a > 1 Then
-                ' With more than one page the closing rules and notes are drawn only when f is 2.
+                ' With more than one page the closing rules and notes are drawn only on the last page.
                 ' A single page gets them on page 1, handled below.
-                If f = 2 Then
+                If f = a Then
                     ' These rules close the table: one 12 points up on the last row and one just
                     ' below it.
                     gfx1.DrawLine(myPen2, New PdfSharp.Drawing.XPoint(580, j - 12), New PdfSharp.Drawing.XPoint(15, j - 12))
