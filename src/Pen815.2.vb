@@ -177,7 +177,13 @@ Partial Public Class Pen815
             graphic.DrawImage(images.R2.Image, destRectangle, sourceRectangle, GraphicsUnit.Pixel)
         End Using
         g.DrawImage(bm, 0, 0, 735, 917)
+        bm.Dispose()
+        g.Dispose()
+        TextPen.Dispose()
+        p2.Dispose()
+        Dim oldCover As Image = Me.PicCover.Image
         Me.PicCover.Image = bmp
+        If oldCover IsNot Nothing Then oldCover.Dispose()
 
     End Sub
 
