@@ -54,21 +54,35 @@ Partial Public Class Pen815
         End Try
 
         g2234.DrawImage(QMB, 0, 0, 735, 917)
+        QMB.Dispose()
+
+        Dim fntArial12B As New Font("Arial", 12, FontStyle.Bold)
+        Dim fntArial10B As New Font("Arial", 10, FontStyle.Bold)
+        Dim fntArial9B As New Font("Arial", 9, FontStyle.Bold)
+        Dim fntArial9R As New Font("Arial", 9, FontStyle.Regular)
 
         ' Text positions are fixed pixel points on the 735 x 917 cover and are not measured. Long
         ' names or amounts can run past the page edge.
-        g2234.DrawString(txttitle.Text & " " & txtName.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(270, 530))
-        g2234.DrawString("for Annual Income of Rs. " & txtYlyPrmBudget.Text & "/- ", New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(230, 570))
-        g2234.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(240, 590))
+        g2234.DrawString(txttitle.Text & " " & txtName.Text, fntArial12B, Brushes.Black, New PointF(270, 530))
+        g2234.DrawString("for Annual Income of Rs. " & txtYlyPrmBudget.Text & "/- ", fntArial12B, Brushes.Black, New PointF(230, 570))
+        g2234.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, fntArial12B, Brushes.Black, New PointF(240, 590))
 
         ' If no AgencyMaster row matches the chosen agency code, Rows(0) throws before anything is
         ' drawn or shown.
-        g2234.DrawString(dt.Rows(0)(0).ToString, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(140, 820))
-        g2234.DrawString(dt.Rows(0)(1).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(140, 835))
-        g2234.DrawString(dt.Rows(0)(2).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 855))
-        g2234.DrawString(dt.Rows(0)(3).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 870))
+        g2234.DrawString(dt.Rows(0)(0).ToString, fntArial10B, Brushes.Black, New PointF(140, 820))
+        g2234.DrawString(dt.Rows(0)(1).ToString, fntArial9B, Brushes.Black, New PointF(140, 835))
+        g2234.DrawString(dt.Rows(0)(2).ToString, fntArial9R, Brushes.Black, New PointF(140, 855))
+        g2234.DrawString(dt.Rows(0)(3).ToString, fntArial9R, Brushes.Black, New PointF(140, 870))
 
-        g2234.DrawString(dt.Rows(0)(4).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 885))
+        g2234.DrawString(dt.Rows(0)(4).ToString, fntArial9R, Brushes.Black, New PointF(140, 885))
+
+        fntArial12B.Dispose()
+        fntArial10B.Dispose()
+        fntArial9B.Dispose()
+        fntArial9R.Dispose()
+        myPen12.Dispose()
+        myPen11.Dispose()
+        g2234.Dispose()
 
         ' The HTML cover table loads this file by path as its background, so it must be saved
         ' before DocumentText is set. Each call overwrites the same file name.
