@@ -148,10 +148,10 @@ Partial Public Class Pen815
 
                 nnn1 = nnn1 + 12
             Next
-            ' The closing pair of rules under the last row is drawn only on page 2 of a multi-page
-            ' run, or on page 1 when there is a single page.
+            ' The closing pair of rules under the last row is drawn only on the last page of a
+            ' multi-page run, or on page 1 when there is a single page.
             If j > 1 Then
-                If i = 2 Then
+                If i = j Then
                     gfx.DrawLine(penb, New XPoint(580, nnn1 - 12), New XPoint(15, nnn1 - 12))
                     gfx.DrawLine(penb, New XPoint(580, nnn1 - 2), New XPoint(15, nnn1 - 2))
                 End If
