@@ -39,6 +39,7 @@ Partial Public Class Pen815
 
 
                                     If RCount > 0 Then aa45 = aa45 + 1 Else aa45 = aa45
+                                    Dim inc As Integer = Val(txtYlyPrmBudget.Text)
                                     For d = 1 To aa45
                                         ' Only the last page cuts the row range short at the final
                                         ' grid row. Every other page draws exactly 45 rows.
@@ -147,12 +148,11 @@ Partial Public Class Pen815
                                         gfx.DrawString("Prem. Pymt.", font141, XBrushes.Black, New XRect(428, tx - 15, 0, 0), XStringFormats.TopLeft)
                                         gfx.DrawString("Receivable", font141, XBrushes.Black, New XRect(482, tx - 15, 0, 0), XStringFormats.TopLeft)
                                         gfx.DrawString("Available", font141, XBrushes.Black, New XRect(531, tx - 15, 0, 0), XStringFormats.TopLeft)
-                                        ' The desired income restarts from the yearly budget on
-                                        ' every page, because inc is declared inside the page
-                                        ' loop. Val returns a Double, and assigning it to this
+                                        ' The desired income carries on from page to page,
+                                        ' because inc is declared before the page loop. Val
+                                        ' returns a Double, and assigning it to this
                                         ' Integer drops the fraction on the first value and rounds
                                         ' on each later step.
-                                        Dim inc As Integer = Val(txtYlyPrmBudget.Text)
                                         For i = CountI To CountJ
                                             gfx.DrawString(DataGridView6.Rows(i).Cells(0).Value, font171, XBrushes.Black, New XRect(42, tx, 0, 0), XStringFormats.TopLeft)
                                             gfx.DrawString(DataGridView6.Rows(i).Cells(1).Value, font171, XBrushes.Black, New XRect(67, tx, 0, 0), XStringFormats.TopLeft)
@@ -161,13 +161,13 @@ Partial Public Class Pen815
                                             gfx.DrawString(DataGridView6.Rows(i).Cells(4).Value, font171, XBrushes.Black, New XRect(200, tx, 0, 0), XStringFormats.TopLeft)
                                             gfx.DrawString(DataGridView6.Rows(i).Cells(5).Value, font171, XBrushes.Black, New XRect(240, tx, 0, 0), XStringFormats.TopLeft)
                                             gfx.DrawString(DataGridView6.Rows(i).Cells(6).Value, font171, XBrushes.Black, New XRect(283, tx, 0, 0), XStringFormats.TopLeft)
-                                            ' The last row of every page leaves the desired-income
+                                            ' The last row of the grid leaves the desired-income
                                             ' column blank. Every other row first grows inc by the
                                             ' inflation rate, so the first row already shows one
                                             ' year's growth. For example, a budget of 10000 at 6%
                                             ' shows 10600 and then 11236. This also leaves sss(14)
-                                            ' empty after each page.
-                                            If i = CountJ Then
+                                            ' empty after the last page.
+                                            If i = DataGridView6.Rows.Count - 1 Then
                                                 sss(14) = ""
                                             Else
                                                 inc = inc + inc * Val(txtinflationrate.Text) / 100
@@ -188,10 +188,10 @@ Partial Public Class Pen815
                                             tx = tx + 12
                                         Next
                                         ' With several pages, the closing rules and disclaimers
-                                        ' are drawn only on page 2. With a single page, they are
+                                        ' are drawn only on the last page. With a single page, they are
                                         ' drawn on page 1.
                                         If aa45 > 1 Then
-                                            If d = 2 Then
+                                            If d = aa45 Then
                                                 gfx.DrawLine(pen1, New XPoint(590 - 10, tx - 12), New XPoint(10 + 5, tx - 12))
                                                 gfx.DrawLine(pen1, New XPoint(590 - 10, tx - 2), New XPoint(10 + 5, tx - 2))
                                                 gfx.DrawString("• Perfect Plan Happy Retirement is a combination of LIC plans specially researched to meet the objective of securing a financially", font141, XBrushes.Black, New XRect(35, tx + 10, 0, 0), XStringFormats.TopLeft)
