@@ -249,9 +249,9 @@ Partial Public Class Pen815
 
 
             For i = c To d
-                ' The last index in each page's window gets the label "Total" in place of a serial
+                ' The grid's last row gets the label "Total" in place of a serial
                 ' number.
-                If i = d Then
+                If i = DataGridView3.Rows.Count - 1 Then
                     gfx.DrawString("Total", font7, XBrushes.Black,
                         New XRect(42, rowno, 0, 0),
                         XStringFormats.TopLeft)
