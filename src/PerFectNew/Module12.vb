@@ -413,7 +413,7 @@ Module Module12
                         Counter_chunk6 = Counter_chunk6 + 1
                     Loop Until Counter_chunk6 > n0f_6_chunk_forlatefee
                     dl = dl + tmpAmt
-                    p_ValidUpto = DateAdd("m", nr, p_ValidUpto)
+                    p_ValidUpto = DateAdd("m", nr * LC, ConvertDate(FUPDate))
                 End While
                 LateFee = LC
                 NorAmt = Math.Round(dl - (Val(PremAmt) * LC), 0)
@@ -422,7 +422,7 @@ Module Module12
                 ' nMonths is the rounded month count for the last installment charged. The search
                 ' below finds the last day on which that count, and so the fee, stays the same.
                 nMonths = TotalInterest
-                p_ValidUpto = DateAdd("m", -nr, p_ValidUpto)
+                p_ValidUpto = DateAdd("m", nr * (LC - 1), ConvertDate(FUPDate))
                 p_CalDate = ConvertDate(CalDate)
                 ' Example: last due date 01/01 and CalDate 10/03. The count first rises to 3 on
                 ' 16/03, at 2 months 15 days, so ValidTo is 15/03. The day-by-day search starts
@@ -437,13 +437,19 @@ Module Module12
                 Loop While TotalInterest <= nMonths
                 ValidTo = DateAdd("d", -1, p_CalDate)
             End If
-            ' The ByRef outputs are written only here. After any exception the catch below leaves
-            ' the caller's values unchanged.
+            ' The ByRef outputs are written here. After any exception the catch below sets iserror
+            ' and empties them, which callers read as nothing computed.
             ValidUpto = ValidTo
             InsPd = LateFee
             LateFee_val = NorAmt
             Total = TotalAmt
         Catch ex As Exception
+            iserror = True
+            errormsg = ex.Message
+            ValidUpto = ""
+            InsPd = ""
+            LateFee_val = ""
+            Total = ""
         End Try
     End Sub
     '---GETTING DIFFERENCE AMONG TWO DATES---
@@ -654,15 +660,15 @@ Module Module12
                 Exit Function
             End If
 
-            ' These strings are converted with the current culture, unlike the ConvertDate calls.
-            eff_date = year_val
-            CalcDate_date = CalcDate
+            ' Both strings are read as dd/mm/yyyy by ConvertDate.
+            eff_date = ConvertDate(year_val)
+            CalcDate_date = ConvertDate(CalcDate)
             diffdate1 = 0
             Principal_Ad = 0
 
             ' Each pass is one installment from year_val up to CalcDate, and diffdate1 counts
             ' them. "Single" mode stops after the first.
-            While eff_date <= CDate(CalcDate)
+            While eff_date <= ConvertDate(CalcDate)
                 diffdate1 = diffdate1 + 1
                 diffDate22 = MyDateDiff(CalcDate, Format(eff_date, "dd/MM/yyyy"))
                 l5 = diffDate22.years
