@@ -62,7 +62,7 @@ Partial Module perfectDBnew
             'money back plans
             count = 0
             For x = 0 To PlanDetails.Length - 1
-                If PlanDetails(x)(2) = "M" And PlanDetails(x)(8) <= age And PlanDetails(x)(9) >= age Then
+                If PlanDetails(x)(2) = "M" And PlanDetails(x)(8) <= age And PlanDetails(x)(9) >= age And (PlanDetails(x)(0) <> "192" Or sex = "F") Then
 
                     count += 1
                 End If
@@ -227,7 +227,7 @@ Partial Module perfectDBnew
             'money back plans
             count = 0
             For x = 0 To PlanDetails.Length - 1
-                If PlanDetails(x)(2) = "M" And PlanDetails(x)(14) = "0" And PlanDetails(x)(8) <= age And PlanDetails(x)(9) >= age Then
+                If PlanDetails(x)(2) = "M" And PlanDetails(x)(14) = "0" And PlanDetails(x)(8) <= age And PlanDetails(x)(9) >= age And (PlanDetails(x)(0) <> "192" Or sex = "F") Then
 
                     count += 1
                 End If
