@@ -16,7 +16,7 @@ Partial Public Class PremiumCalculation
                 strError = True
                 GoTo nextf
             End If
-            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
             ' Entry age rounds up once six or more months have passed since the last birthday, so
             ' 34 years 6 months prices as 35.
             If diffmm >= 6 Then
