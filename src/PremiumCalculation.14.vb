@@ -54,7 +54,7 @@ Partial Public Class PremiumCalculation
 
             Mode = pmMODE.Text
             IntAge = 0
-            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
             ' Entry age is rounded to the nearest birthday: a remainder of 6 months or more in
             ' diffmm counts as the next year, so 34 years 7 months gives 35.
             If diffmm >= 6 Then
