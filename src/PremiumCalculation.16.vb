@@ -29,13 +29,13 @@ Partial Public Class PremiumCalculation
         ' Rounds down to a multiple of 5000, e.g. 37000 becomes 35000.
         If Val(PMSumAssured.Text) Mod 5000 <> 0 Then PMSumAssured.Text = Val(PMSumAssured.Text) - (Val(PMSumAssured.Text) Mod 5000)
 
-        Dim PL As Integer = pmpolicyterm.Text
+        Dim PL As Integer = Val(pmpolicyterm.Text)
         Dim Premterm As Integer = "01"
 
         Dim Qsum As Double = Val(PMSumAssured.Text)
         pmMODE.Text = "Single"
 
-        CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+        CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
         ' Six months or more count as a full year, e.g. 34 years 6 months gives age 35.
         If diffmm >= 6 Then
             Age = diffyyyy + 1
@@ -325,7 +325,7 @@ Partial Public Class PremiumCalculation
         PayModeF = pmMODE.Text
         Qsum = Val(PMSumAssured.Text)
 
-        CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+        CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
         If diffmm >= 6 Then
             Age = diffyyyy + 1
         Else
