@@ -302,6 +302,9 @@ Partial Public Class PremiumCalculation
                                                         MsgBox("Enter valid proposer's age.", MsgBoxStyle.Information, u.strCompany)
                                                         sw7 = True
                                                     End If
+                                                Else
+                                                    txtPWBsa.Text = ""
+                                                    txtPWBprm.Text = ""
                                                 End If
                                             ElseIf cbPWB.Checked = True Then
                                                 Call calPWB178CIR(Val(EntryAge.Text), Val(pmpolicyterm.Text), Val(pmpremiumterm.Text))
@@ -310,6 +313,9 @@ Partial Public Class PremiumCalculation
                                                 ' is per 100 of that sum: 14425 at rate 3 gives 433.
                                                 txtPWBsa.Text = Val(txtABprm.Text) + Val(txtBasicSAModalPremium.Text) + Val(txtTRprm.Text)
                                                 txtPWBprm.Text = Math.Round(Val(txtPWBsa.Text) * PWBrates178 / 100)
+                                            Else
+                                                txtPWBsa.Text = ""
+                                                txtPWBprm.Text = ""
                                             End If
                                         End If
                                         If sw1 = True OrElse sw2 = False Then
