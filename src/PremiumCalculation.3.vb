@@ -354,7 +354,7 @@ Partial Public Class PremiumCalculation
     End Sub
     ''' <summary>
     ''' Writes TRrate168, not TRrate, so it does not disturb the other term rider results. This
-    ''' query has no ridercode filter.
+    ''' query filters on rider code 1.
     ''' </summary>
     Private Sub FindTermRiderRate168(ByVal rateAge, ByVal Polterm, ByVal ppt)
         Dim cmd As OleDbCommand
@@ -367,14 +367,14 @@ Partial Public Class PremiumCalculation
         ' premterm 10.
         If Polterm <> ppt Then
             sqlstr1 = "select rate from RidersRateNew where age = ? and "
-            sqlstr1 = sqlstr1 & " term = ? and premterm = ?"
+            sqlstr1 = sqlstr1 & " term = ? and premterm = ? and ridercode = 1"
             cmd = New OleDbCommand(sqlstr1, dbConnection)
             cmd.Parameters.AddWithValue("@age", rateAge)
             cmd.Parameters.AddWithValue("@term", Polterm)
             cmd.Parameters.AddWithValue("@premterm", ppt)
         Else
             sqlstr1 = "select rate from RidersRateNew where age = ? and "
-            sqlstr1 = sqlstr1 & " term = ? and premterm=100"
+            sqlstr1 = sqlstr1 & " term = ? and premterm=100 and ridercode = 1"
             cmd = New OleDbCommand(sqlstr1, dbConnection)
             cmd.Parameters.AddWithValue("@age", rateAge)
             cmd.Parameters.AddWithValue("@term", Polterm)
