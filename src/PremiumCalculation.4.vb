@@ -13,10 +13,11 @@ Partial Public Class PremiumCalculation
         Else
             sSQL = "select Rate from PWBrate178 where  age =? and AccumulationPeriod=? and premterm= 6"
         End If
-        Dim cmd As OleDb.OleDbCommand
+        Dim cmd As OleDb.OleDbCommand = Nothing
         Dim conn As OleDb.OleDbConnection
-        Dim dr As OleDb.OleDbDataReader
+        Dim dr As OleDb.OleDbDataReader = Nothing
         conn = New OleDb.OleDbConnection(Module8.u.strConnXLDB)
+        Try
         If conn.State = ConnectionState.Open Then conn.Close()
         conn.Open()
         cmd = New OleDb.OleDbCommand(sSQL, conn)
@@ -32,7 +33,10 @@ Partial Public Class PremiumCalculation
             PWBrates178 = dr.Item("rate")
         End If
 
-        conn.Close() : conn.Dispose() : conn = Nothing
-        cmd.Dispose() : cmd = Nothing
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            conn.Close() : conn.Dispose() : conn = Nothing
+            If cmd IsNot Nothing Then cmd.Dispose() : cmd = Nothing
+        End Try
     End Sub
 End Class
