@@ -33,6 +33,7 @@ Partial Public Class PremiumCalculation
             PMSumAssured.Text = Val(PMSumAssured.Text) - Val(PMSumAssured.Text) Mod 5000
             MsgBox("Sum Assured made multiple of 5000.", MsgBoxStyle.Information, u.strCompany)
         End If
+        SumAssured = Val(PMSumAssured.Text)
         EntryAge.Text = diffyyyy
         EntAge = Val(EntryAge.Text)
         ' Only modes starting with Y, H or Q are priced. Any other mode sets no flag, so the
@@ -108,7 +109,7 @@ Partial Public Class PremiumCalculation
                     BAge = 0
                     ' The rider is priced only when the proposer's age is present, numeric and at
                     ' least 18.
-                    If txtPropAge.Text <> "" And Val(txtPropAge.Text) >= 18 And IsNumeric(txtPropAge.Text) Then
+                    If txtPropAge.Text <> "" And IsNumeric(txtPropAge.Text) Then
                         BAge = Val(txtPropAge.Text)
                         SApl = BAge < 18
                         If Not SApl Then
@@ -160,7 +161,7 @@ Partial Public Class PremiumCalculation
                                 Bw = Bw / 100
                                 txtPWBprm.Text = Val(txtPWBsa.Text) * Bw
                             Else
-                                txtPWBprm.Text = Math.Round(Val(txtPWBsa.Text) * (Bw - Bw * 1.5 / 100 / 100) / 100)
+                                txtPWBprm.Text = Math.Round(Val(txtPWBsa.Text) * (Bw - Bw * 1.5 / 100) / 100)
 
                             End If
 
