@@ -41,6 +41,7 @@ Partial Public Class PremiumCalculation
             MsgBox("Sum Assured made multiple of 5000.", MsgBoxStyle.Information, u.strCompany)
         End If
 
+        SAss = Val(PMSumAssured.Text)
         EntryAge.Text = diffyyyy
         EAge = Val(EntryAge.Text)
 
@@ -381,6 +382,11 @@ Partial Public Class PremiumCalculation
                 Else
                     AgeDifferenceFactor = 0
                 End If
+
+                dtr.Close()
+                conn.Close()
+                conn.Dispose()
+                cmd.Dispose()
 
                 Dim AgeOfOlderlife As Integer
                 AgeOfOlderlife = 0
