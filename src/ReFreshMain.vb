@@ -33,10 +33,13 @@ Public Class ReFreshMain
         ' A Nothing policy number is sent as an empty string. OleDb binds "?" parameters by
         ' position, not by name.
         olecmd.Parameters.AddWithValue("?", If(PolicyNo, ""))
-        olecmd.ExecuteNonQuery()
-        olecmd.Dispose()
-        oleconn.Close()
-        oleconn.Dispose()
+        Try
+            olecmd.ExecuteNonQuery()
+        Finally
+            olecmd.Dispose()
+            oleconn.Close()
+            oleconn.Dispose()
+        End Try
     End Sub
     Private Sub DeleteCusMaster(ByVal CusCode As String)
         Dim olecmd As OleDbCommand
@@ -48,10 +51,13 @@ Public Class ReFreshMain
         Dim SQLS As String = "delete from  NewCustomarMaster where CusCode=?"
         olecmd = New OleDbCommand(SQLS, oleconn)
         olecmd.Parameters.AddWithValue("?", If(CusCode, ""))
-        olecmd.ExecuteNonQuery()
-        olecmd.Dispose()
-        oleconn.Close()
-        oleconn.Dispose()
+        Try
+            olecmd.ExecuteNonQuery()
+        Finally
+            olecmd.Dispose()
+            oleconn.Close()
+            oleconn.Dispose()
+        End Try
     End Sub
     Private Sub DeleteTermMaster()
         Dim olecmd As OleDbCommand
@@ -62,10 +68,13 @@ Public Class ReFreshMain
         End If
         Dim SQLS As String = "delete from TempPolMaster"
         olecmd = New OleDbCommand(SQLS, oleconn)
-        olecmd.ExecuteNonQuery()
-        olecmd.Dispose()
-        oleconn.Close()
-        oleconn.Dispose()
+        Try
+            olecmd.ExecuteNonQuery()
+        Finally
+            olecmd.Dispose()
+            oleconn.Close()
+            oleconn.Dispose()
+        End Try
     End Sub
 #End Region
     Private Sub DeleteAll()
@@ -125,9 +134,10 @@ Public Class ReFreshMain
         ' Clearing first stops the rows of different agency codes from piling up.
         DataGridView1.Rows.Clear()
         Dim SrNo As Integer = 0
+        Dim oleconn As OleDbConnection = Nothing
+        Dim olerd As OleDbDataReader = Nothing
         Try
 
-            Dim oleconn As OleDbConnection
             oleconn = New OleDbConnection(u.strConnAgent)
             If oleconn.State = ConnectionState.Closed Then
                 oleconn.Open()
@@ -135,7 +145,7 @@ Public Class ReFreshMain
             Dim olecmd As OleDbCommand = New OleDbCommand("select * from NewPolicyMaster where AgencyCode=?", oleconn)
             ' With a DropDownList combo, Text is always one of the loaded items.
             olecmd.Parameters.AddWithValue("?", GDComboAgencyCode.Text)
-            Dim olerd As OleDbDataReader = olecmd.ExecuteReader()
+            olerd = olecmd.ExecuteReader()
             While olerd.Read()
                 SrNo = SrNo + 1
                 Dim PolicyNumber As String = NV(olerd("PolicyNumber"))
@@ -155,7 +165,10 @@ Public Class ReFreshMain
             oleconn = Nothing
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, u.strCompany)
+        Finally
+            If olerd IsNot Nothing Then olerd.Close()
+            If oleconn IsNot Nothing Then oleconn.Dispose()
         End Try
 
     End Sub
