@@ -44,13 +44,13 @@ Public Class Revival
         'before trying to capture it.
         If WebBrowser1.Document Is Nothing Then Exit Sub
 
+        Dim w As Integer = WebBrowser1.Size.Width
+        Dim h As Integer = WebBrowser1.Size.Height
         Try
             'if webbrowser1 size is lesser than the size
             'of the content inside it, then this will ensure that the 
             'entire content is captured. Else the bitmap will only have 
             'the visible control part
-            Dim w As Integer = WebBrowser1.Size.Width
-            Dim h As Integer = WebBrowser1.Size.Height
             ' cw holds the content height and ch the width, so Size(ch, cw) below is width by
             ' height.
             Dim cw As Integer = WebBrowser1.Document.Body.ScrollRectangle.Height
@@ -81,6 +81,9 @@ Public Class Revival
             Using g As Graphics = Graphics.FromImage(resizedImage)
                 g.DrawImage(img, New Rectangle(0, 0, 360, 290), New Rectangle(0, 0, 360, 290), GraphicsUnit.Pixel)
             End Using
+            img.Dispose()
+            bitmap.Dispose()
+            pb.Dispose()
             'Save the Bitmap as Jpeg if file directory does not exist create PT & save as jpeg
 
             If Not System.IO.Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.Desktop) & "\PT") Then
@@ -102,6 +105,7 @@ Public Class Revival
             WebBrowser1.Size = New Size(w, h)
 
         Catch ex As Exception
+            WebBrowser1.Size = New Size(w, h)
             MessageBox.Show(ex.Message, "Exception", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
