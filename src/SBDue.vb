@@ -140,16 +140,16 @@ Public Class SBDue
 
     End Sub
     Private Function DOC_AY(ByVal AY As String) As String
-        ' Builds a SQL day number as (year - 1950) * 365 + month * 30 + day, with AY years added
+        ' Builds a SQL day number as (year - 1950) * 372 + month * 31 + day, with AY years added
         ' to the year. AY is pasted in as text, so it may be a column expression such as
         ' "(Term-3)", as PLan_103 uses.
-        Return "((((mid(DOC,7,4)+" & AY & ")-1950)*365) + (mid(DOM,4,2)*30) + mid(DOM,1,2))"
+        Return "((((mid(DOC,7,4)+" & AY & ")-1950)*372) + (mid(DOC,4,2)*31) + mid(DOC,1,2))"
     End Function
     Private Function DTD(ByVal CD As String) As String
         ' Uses the same scale as DOC_AY so both sides of the SQL comparison line up. CD must be
-        ' dd/MM/yyyy. For example, 15/06/2024 gives 74 * 365 + 6 * 30 + 15 = 27205. The result is
+        ' dd/MM/yyyy. For example, 15/06/2024 gives 74 * 372 + 6 * 31 + 15 = 27729. The result is
         ' returned as text so it can be pasted into SQL.
-        Dim DTDM As String = ((Mid(CD, 7, 4) - 1950) * 365) + (Mid(CD, 4, 2) * 30) + Mid(CD, 1, 2)
+        Dim DTDM As String = ((Mid(CD, 7, 4) - 1950) * 372) + (Mid(CD, 4, 2) * 31) + Mid(CD, 1, 2)
         Return DTDM
     End Function
     Private Function PLan_820_75_125_128_156_160_192() As String
@@ -404,6 +404,7 @@ Public Class SBDue
         End If
 
 
+        Try
         cmd = New OleDbCommand(sql, conn2)
         cmd.Parameters.AddWithValue("@AgencyCode", GDComboAgencyCode.Text)
         dr1 = cmd.ExecuteReader()
@@ -465,6 +466,9 @@ Public Class SBDue
             End If
 
         End While
+        Finally
+            conn2.Close()
+        End Try
         If RowCount = 0 Then
             MsgBox("Record Not Found..", MsgBoxStyle.Critical, u.strCompany)
 
