@@ -56,8 +56,9 @@ Partial Public Class SO814815
             MsgBox("Please Enter To Age", MsgBoxStyle.Critical, q.strCompany)
             Exit Sub
         End If
-        ' Equal From and To ages are accepted.
-        If Val(txtFromAge.Text) <= Val(txtToAge.Text) Then
+        ' Equal From and To ages are accepted. The last SO years leave the row range, so at least
+        ' one policy row must remain.
+        If Val(txtFromAge.Text) <= Val(txtToAge.Text) And Val(txtFromAge.Text) <= Val(txtToAge.Text) - Val(txtSO.Text) + 1 Then
             Plan = 814
         Else
             MsgBox("Please Enter Valid Age Min And Max Age ", MsgBoxStyle.Critical, q.strCompany)
@@ -326,6 +327,10 @@ Partial Public Class SO814815
             gfx.DrawImage(images.R1.Image, destRec2, cropRec, GraphicsUnit.Pixel)
         End Using
         gfxCover.DrawImage(bmppic11, 0, 0, 735, 917)
+        gfxCover.Dispose()
+        myPenCover.Dispose()
+        YellowPen.Dispose()
+        bmppic11.Dispose()
         PicCover.Image = BmCover
     End Sub
 
