@@ -52,20 +52,32 @@ Partial Public Class SO814815
         ' A new Bitmap starts fully transparent, so any area the cover leaves empty shows the
         ' YellowGreen fill.
         G.DrawImage(bitm3, 0, 0, 735, 917)
+        bitm3.Dispose()
+        Dim fnt12B As New Font("Arial", 12, FontStyle.Bold)
+        Dim fnt10B As New Font("Arial", 10, FontStyle.Bold)
+        Dim fnt9B As New Font("Arial", 9, FontStyle.Bold)
+        Dim fnt9R As New Font("Arial", 9, FontStyle.Regular)
         ' These text positions are fixed pixel offsets on the 735x917 layout and must move if the
         ' cover size changes.
-        G.DrawString(txttitle.Text & " " & txtName.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(270, 530))
-        G.DrawString("for Annual Income of Rs. " & txtYlyPrmBudget.Text & "/- ", New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(230, 570))
-        G.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(240, 590))
+        G.DrawString(txttitle.Text & " " & txtName.Text, fnt12B, Brushes.Black, New PointF(270, 530))
+        G.DrawString("for Annual Income of Rs. " & txtYlyPrmBudget.Text & "/- ", fnt12B, Brushes.Black, New PointF(230, 570))
+        G.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, fnt12B, Brushes.Black, New PointF(240, 590))
 
 
         ' Row 0 is always used, so a code with no AgencyMaster row throws here. Columns 0 to 4
         ' follow the SELECT order: name, religion, address, mobile and email.
-        G.DrawString(myDataTable3.Rows(0)(0).ToString(), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(140, 820))
-        G.DrawString(myDataTable3.Rows(0)(1).ToString(), New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(140, 835))
-        G.DrawString(myDataTable3.Rows(0)(2).ToString(), New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 855))
-        G.DrawString(myDataTable3.Rows(0)(3).ToString(), New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 870))
-        G.DrawString(myDataTable3.Rows(0)(4).ToString(), New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(140, 885))
+        G.DrawString(myDataTable3.Rows(0)(0).ToString(), fnt10B, Brushes.Black, New PointF(140, 820))
+        G.DrawString(myDataTable3.Rows(0)(1).ToString(), fnt9B, Brushes.Black, New PointF(140, 835))
+        G.DrawString(myDataTable3.Rows(0)(2).ToString(), fnt9R, Brushes.Black, New PointF(140, 855))
+        G.DrawString(myDataTable3.Rows(0)(3).ToString(), fnt9R, Brushes.Black, New PointF(140, 870))
+        G.DrawString(myDataTable3.Rows(0)(4).ToString(), fnt9R, Brushes.Black, New PointF(140, 885))
+        fnt12B.Dispose()
+        fnt10B.Dispose()
+        fnt9B.Dispose()
+        fnt9R.Dispose()
+        G.Dispose()
+        myPen.Dispose()
+        myPen1.Dispose()
 
         ' The HTML below uses this file as a table background by its path, so it must be written
         ' before DocumentText is set. Every run overwrites the same file.
