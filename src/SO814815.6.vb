@@ -126,10 +126,10 @@ Partial Public Class SO814815
 
             Next
 
-            ' The closing double rule under the last row is drawn only on page 2 when there are
+            ' The closing double rule under the last row is drawn only on the last page when there are
             ' several pages, or on page 1 when there is just one.
             If pagecount1 > 1 Then
-                If ener = 2 Then
+                If ener = pagecount1 Then
                     xgrafx.DrawLine(blackline2, New XPoint(580, yaxes - 12), New XPoint(15, yaxes - 12))
                     xgrafx.DrawLine(blackline2, New XPoint(580, yaxes - 2), New XPoint(15, yaxes - 2))
                 End If
