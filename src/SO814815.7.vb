@@ -50,6 +50,10 @@ Partial Public Class SO814815
         iStart = 0
         iEnd = iCount - 1
         iRow3 = DataGridView6.Rows.Count
+        Dim StaticVlaue As Integer
+        ' This is set from the budget once, so the inflation compounding carries on across
+        ' pages.
+        StaticVlaue = Val(txtYlyPrmBudget.Text)
         For iPage = 1 To iTotalPages
             ' The last page ends at the final row instead of a full block of iCount.
             If iPage = iTotalPages Then
@@ -192,10 +196,6 @@ Partial Public Class SO814815
                 gfx3.DrawString("Available", bfnt4, XBrushes.Black,
                 New XRect(531, yPoint1 - 15, 0, 0), XStringFormats.TopLeft)
 
-            Dim StaticVlaue As Integer
-            ' This is reset from the budget on every page, so the inflation compounding starts
-            ' again on each page.
-            StaticVlaue = Val(txtYlyPrmBudget.Text)
             For iRow3 = iStart To iEnd
                 gfx3.DrawString(DataGridView6.Rows(iRow3).Cells(0).Value, fnt4, XBrushes.Black,
                 New XRect(42, yPoint1, 0, 0), XStringFormats.TopLeft)
@@ -212,9 +212,9 @@ Partial Public Class SO814815
                     gfx3.DrawString(DataGridView6.Rows(iRow3).Cells(6).Value, fnt4, XBrushes.Black,
                     New XRect(283, yPoint1, 0, 0), XStringFormats.TopLeft)
 
-                    ' The last row drawn on each page gets a blank income cell. sss(14) is shared
+                    ' The last row of the table gets a blank income cell. sss(14) is shared
                     ' form state and keeps the last value written here after this method returns.
-                    If iRow3 = iEnd Then
+                    If iRow3 = DataGridView6.Rows.Count - 1 Then
                         sss(14) = ""
                     Else
                         ' The value grows by the inflation percentage on each row, and storing it
@@ -241,10 +241,10 @@ Partial Public Class SO814815
                 yPoint1 = yPoint1 + 12
             Next
 
-            ' With more than one page, the closing rules and notes are drawn only on page 2. With
-            ' a single page they go on page 1.
+            ' With more than one page, the closing rules and notes are drawn only on the last page.
+            ' With a single page they go on page 1.
             If iTotalPages > 1 Then
-                If iPage = 2 Then
+                If iPage = iTotalPages Then
                     ' Frames the last drawn row. yPoint1 - 12 is that row's top, and yPoint1 - 2
                     ' sits just under its text.
                     gfx3.DrawLine(myPen8, New XPoint(580, yPoint1 - 12), New XPoint(15, yPoint1 - 12))
