@@ -22,8 +22,11 @@ Public Class STATUS
             Exit Sub
         End If
 
+        Dim sizes As Size = WebBrowser1.Size
+        Dim bmp As Bitmap = Nothing
+        Dim bmm As Bitmap = Nothing
+        Dim bmm2 As Bitmap = Nothing
         Try
-            Dim sizes As Size = WebBrowser1.Size
 
             Dim visibleWidth As Integer = sizes.Width
             Dim visibleHeight As Integer = sizes.Height
@@ -35,13 +38,13 @@ Public Class STATUS
             ' The browser is enlarged to the full page so DrawToBitmap captures more than the
             ' visible area; the size is set back after saving.
             WebBrowser1.Size = New Size(pageHeight, pageWidth)
-            Dim bmp As New Bitmap(pageHeight, pageWidth)
+            bmp = New Bitmap(pageHeight, pageWidth)
             WebBrowser1.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
 
             Dim strPath As String = Application.StartupPath
             Dim pc As New PictureBox
-            Dim bmm As New System.Drawing.Bitmap(bmp)
-            Dim bmm2 As New System.Drawing.Bitmap(500, 500)
+            bmm = New System.Drawing.Bitmap(bmp)
+            bmm2 = New System.Drawing.Bitmap(500, 500)
             Using gx As Graphics = Graphics.FromImage(bmm2)
                 ' Only the top-left 500×500 pixels of the captured page are kept.
                 gx.DrawImage(bmm, New Rectangle(0, 0, 500, 500), New Rectangle(0, 0, 500, 500), GraphicsUnit.Pixel)
@@ -63,6 +66,11 @@ Public Class STATUS
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Exception", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+        Finally
+            WebBrowser1.Size = sizes
+            If bmm2 IsNot Nothing Then bmm2.Dispose()
+            If bmm IsNot Nothing Then bmm.Dispose()
+            If bmp IsNot Nothing Then bmp.Dispose()
         End Try
 
         MsgBox("Image Saved.", MsgBoxStyle.Information, "Perfect Agent Plus")
