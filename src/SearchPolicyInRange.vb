@@ -51,10 +51,9 @@ Public Class SearchPolicyInRange
     End Sub
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
-        ' Under On Error Resume Next, a failing statement is skipped and the next one runs. A row
-        ' can still reach the grid after one of its lines fails, and the totals below are still
-        ' written.
-        On Error Resume Next
+        ' A failing statement jumps to SearchError, which reports the error instead of writing
+        ' the totals.
+        On Error GoTo SearchError
 
         ' At least one mode is required, since with all five unticked every Y, H, Q, M and S
         ' policy would be excluded.
@@ -179,8 +178,8 @@ Public Class SearchPolicyInRange
             If FromToDate(DateFrom.Text, DateTo.Text, docDOC) = True Then
                 NoPolicies = NoPolicies + 1
                 ' Totals are Integer. CInt rounds fractions to the nearest even whole number (2.5
-                ' becomes 2), and a sum past 2,147,483,647 raises an overflow, which On Error
-                ' Resume Next skips.
+                ' becomes 2), and a sum past 2,147,483,647 raises an overflow, which jumps to
+                ' SearchError.
                 Premium = Premium + CInt(RDRPolicy("Premium"))
 
                 TotalSA = TotalSA + CInt(RDRPolicy("SumAssured"))
@@ -228,6 +227,10 @@ Public Class SearchPolicyInRange
         txtSumAssured.Text = TotalSA
         ' Closing the connection also ends the reader still open on it.
         ConPolicy.Close()
+        Exit Sub
+SearchError:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, u.strCompany)
+        If ConPolicy IsNot Nothing Then ConPolicy.Close()
 
     End Sub
     ''' <summary>
@@ -235,7 +238,7 @@ Public Class SearchPolicyInRange
     ''' checked sort option. Keep the two in step when changing columns or filters.
     ''' </summary>
     Private Sub showdata()
-        On Error Resume Next
+        On Error GoTo ShowError
 
         If CheckBox1.Checked = False And CheckBox2.Checked = False And CheckBox3.Checked = False And CheckBox4.Checked = False And CheckBox5.Checked = False Then
             MsgBox("Please Select Mode..", MsgBoxStyle.Critical, u.strCompany)
@@ -405,6 +408,10 @@ Public Class SearchPolicyInRange
         txtPremium.Text = Premium
         txtSumAssured.Text = TotalSA
         ConPolicy.Close()
+        Exit Sub
+ShowError:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, u.strCompany)
+        If ConPolicy IsNot Nothing Then ConPolicy.Close()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         u.Report_DOC = True
