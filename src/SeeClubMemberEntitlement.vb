@@ -148,13 +148,14 @@ Public Class SeeClubMemberEntitlement
         ' year read.
         S = "select * from Futurecommsummary order by calyear"
         Dim CN As New OleDb.OleDbConnection(w.strConnAgent)
+        Try
         If CN.State = ConnectionState.Open Then CN.Close()
         CN.Open()
         ' Rows start at 30 and grow by one per record, so count never reaches RowCount whatever
         ' the record count.
         D2.RowCount = 30
         Dim cmd As New OleDb.OleDbCommand(S, CN)
-        Dim dr As OleDbDataReader = cmd.ExecuteReader
+        Using dr As OleDbDataReader = cmd.ExecuteReader
         Do While dr.Read = True
             D2.Item(0, count).Value = dr("calyear")
             D2.Item(1, count).Value = dr("totalpolcount")
@@ -177,7 +178,11 @@ Public Class SeeClubMemberEntitlement
             D2.RowCount = D2.RowCount + 1
             count = count + 1
         Loop
-        CN.Close()
+        End Using
+        Finally
+            CN.Close()
+            CN.Dispose()
+        End Try
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
