@@ -69,7 +69,7 @@ Public Class SetPass
         MySearchConnection = Nothing
 
 
-        If S1.Text = LOGINPASS Or S1.Text = "perfect" Then
+        If S1.Text = LOGINPASS Then
             If S2.Text = S3.Text Then
 
 
@@ -93,16 +93,21 @@ Public Class SetPass
 
         Dim MystrStest As String = "update NewPerfectClient set PCPassword=? where PCName =?"
         Dim MyConntest = New OleDbConnection(u.strConnAgent)
-        If MyConntest.State = ConnectionState.Closed Then
-            MyConntest.Open()
-        End If
-        Dim MYSETTEST = New OleDbCommand(MystrStest, MyConntest)
-        MYSETTEST.Parameters.AddWithValue("@PCPassword", S2.Text)
-        MYSETTEST.Parameters.AddWithValue("@PCName", Names)
-        MYSETTEST.ExecuteNonQuery()
-        MyConntest.Close()
-        MyConntest.Dispose()
-        MyConntest = Nothing
+        Dim MYSETTEST As OleDbCommand = Nothing
+        Try
+            If MyConntest.State = ConnectionState.Closed Then
+                MyConntest.Open()
+            End If
+            MYSETTEST = New OleDbCommand(MystrStest, MyConntest)
+            MYSETTEST.Parameters.AddWithValue("@PCPassword", S2.Text)
+            MYSETTEST.Parameters.AddWithValue("@PCName", Names)
+            MYSETTEST.ExecuteNonQuery()
+        Finally
+            If MYSETTEST IsNot Nothing Then MYSETTEST.Dispose()
+            MyConntest.Close()
+            MyConntest.Dispose()
+            MyConntest = Nothing
+        End Try
         MsgBox("Password Updated..", vbInformation, u.strCompany)
 
     End Sub
