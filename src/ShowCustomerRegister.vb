@@ -105,10 +105,11 @@ Public Class ShowCustomerRegister
             ElseIf Mid(DR("PMMode"), 1, 1) = "S" Then
                 cvtMode = 1
             Else
-                ' Return ends the whole listing at this policy, so later policies are not shown
+                ' Exit While ends the whole listing at this policy, so later policies are not shown
                 ' and the totals keep only what was added so far.
                 MsgBox("Mode Incorrect" & DR("PMpolicyNumber"))
-                Return
+                DR.Close()
+                Exit While
             End If
             ' Yearly premium, e.g. quarterly 2500 * 4 = 10000.
             D1Policies(7, Me.DR).Value = Round(DR("PMTotalmodalpremium") * cvtMode)
