@@ -17,8 +17,9 @@ Public Class ShowHPPBenefitsChart
         sqlj = sqlj & "?,?,?,?,?,?,?" & ")"
 
         Dim summaryadd As New OleDb.OleDbConnection(m.strConnXLDB)
-        If summaryadd.State = ConnectionState.Closed Then summaryadd.Open()
         Dim addPrintsummary As New OleDb.OleDbCommand(sqlj, summaryadd)
+        Try
+        If summaryadd.State = ConnectionState.Closed Then summaryadd.Open()
         ' OleDb binds ? placeholders by position and ignores these names, so the AddWithValue
         ' order must match the column list above.
         addPrintsummary.Parameters.AddWithValue("@csrno", tcsrno)
@@ -31,11 +32,13 @@ Public Class ShowHPPBenefitsChart
         ' parameters are untyped, so callers must pass numbers for the premiums.
         addPrintsummary.Parameters.AddWithValue("@totalpremium", Tidbpremium + Tmsbpremium)
         addPrintsummary.ExecuteNonQuery()
+        Finally
         addPrintsummary.Dispose()
         addPrintsummary = Nothing
         summaryadd.Close()
         summaryadd.Dispose()
         summaryadd = Nothing
+        End Try
     End Sub
 
 
