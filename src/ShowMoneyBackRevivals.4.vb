@@ -18,6 +18,8 @@ Partial Public Class ShowMoneyBackRevivals
 
         Dim myFlag1 As Boolean = False
         Dim myFlag As Boolean = False
+        Dim conAvp95 As OleDbConnection = Nothing
+        Dim dtrAvp95 As OleDbDataReader = Nothing
 
         Try
             ' An empty grid means nothing has been loaded, so the user is told to create the file
@@ -49,9 +51,8 @@ Partial Public Class ShowMoneyBackRevivals
 
                 Dim strQuery As String
 
-                Dim conAvp95 As New OleDbConnection(u.strConnAgent)
+                conAvp95 = New OleDbConnection(u.strConnAgent)
                 Dim comAvp95 As OleDbCommand
-                Dim dtrAvp95 As OleDbDataReader
 
                 'Fetching CustomerCode from DataGridView
                 Dim strCusCode As String = ""
@@ -95,17 +96,17 @@ Partial Public Class ShowMoneyBackRevivals
 
                 ' Zero-padding here is required by the text date comparison and by the day and
                 ' month values read below.
-                If Val(txtDOCdd.Text) < 10 Then
+                If Len(txtDOCdd.Text) < 2 Then
                     txtDOCdd.Text = "0" & txtDOCdd.Text
                 End If
-                If Val(txtDOCmm.Text) < 10 Then
+                If Len(txtDOCmm.Text) < 2 Then
                     txtDOCmm.Text = "0" & txtDOCmm.Text
                 End If
 
-                If Val(txtFUPdd.Text) < 10 Then
+                If Len(txtFUPdd.Text) < 2 Then
                     txtFUPdd.Text = "0" & txtFUPdd.Text
                 End If
-                If Val(txtFUPmm.Text) < 10 Then
+                If Len(txtFUPmm.Text) < 2 Then
                     txtFUPmm.Text = "0" & txtFUPmm.Text
                 End If
 
@@ -304,7 +305,8 @@ Exit4:
                             txtValidUptoYYYY1.Text = newyear1.ToString()
 
                             txtValidUptoDD2.Text = newday1.ToString()
-                            ' The second valid-upto date keeps the same day one month later. Month
+                            ' The second valid-upto date keeps the same day one month later, capped
+                            ' at that month's last day. Month
                             ' 13 wraps to 1 with the year plus one, so 15/12/2024 becomes
                             ' 15/01/2025.
                             txtValidUptoMM2.Text = Val(newmonth1.ToString()) + 1
@@ -314,6 +316,7 @@ Exit4:
                                 txtValidUptoMM2.Text = 1
                                 txtValidUptoYYYY2.Text = Val(txtValidUptoYYYY2.Text) + 1
                             End If
+                            txtValidUptoDD2.Text = Math.Min(Val(newday1), ar(CInt(Val(txtValidUptoMM2.Text)) - 1)).ToString()
 
                             conAvp95.Close()
                             conAvp95.Dispose()
@@ -336,6 +339,10 @@ Exit4:
 
         Catch ex As Exception
             myFlag1 = True
+            MsgBox(ex.Message, MsgBoxStyle.Critical, u.strCompany)
+        Finally
+            If dtrAvp95 IsNot Nothing Then dtrAvp95.Close()
+            If conAvp95 IsNot Nothing Then conAvp95.Dispose()
         End Try
 
     End Sub
