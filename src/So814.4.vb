@@ -70,6 +70,11 @@ Partial Public Class So814
         End Try
         ' The 617x218 panel is placed at (70,155) on top of the main picture.
         g.DrawImage(bitMap2, 70, 155, 617, 218)
+        g.Dispose()
+        blackPen.Dispose()
+        ypen.Dispose()
+        bitMap.Dispose()
+        bitMap2.Dispose()
 
         ' The bitmap stays in use by PicCover, so it is not disposed here.
         PicCover.Image = bm
