@@ -19,7 +19,7 @@ Partial Module TPrates
             If A = "FFS" Then B = 241.75
             If A = "FFT" Then B = 242.4
             If A = "FFU" Then B = 243.1
-            If A = "FFV" Then B = 243.35
+            If A = "FFV" Then B = 243.85
             If A = "FFW" Then B = 244.6
             If A = "FFX" Then B = 245.45
             If A = "FFY" Then B = 246.35
@@ -431,7 +431,7 @@ Partial Module TPrates
             If A = "NNf" Then B = 94.0
             If A = "NNg" Then B = 94.6
             If A = "NNh" Then B = 95.2
-            If A = "NNi" Then B = 95.35
+            If A = "NNi" Then B = 95.85
             If A = "NNj" Then B = 96.5
             If A = "NNk" Then B = 97.2
             If A = "NNl" Then B = 97.9
@@ -599,7 +599,7 @@ Partial Module TPrates
             ' Row RR stops at Ä, 41 columns.
             If A = "RRS" Then B = 66.35
             If A = "RRT" Then B = 66.6
-            If A = "RRU" Then B = 65.85
+            If A = "RRU" Then B = 66.85
             If A = "RRV" Then B = 67.15
             If A = "RRW" Then B = 67.45
             If A = "RRX" Then B = 67.75
