@@ -19,7 +19,7 @@ Partial Module TPrates
             If A = "UUP" Then B = 40.4
             If A = "MMQ" Then B = 63.5
             If A = "QQQ" Then B = 55.35
-            If A = "QQQ" Then B = 74.5
+            If A = "QQQ" Then B = 55.35
             If A = "UUQ" Then B = 40.55
             If A = "MMR" Then B = 63.7
             If A = "QQR" Then B = 55.5
