@@ -551,7 +551,7 @@ Public Shared Function Plan114(ByVal A As String) As Double
         If A = "dûK" Then B = 42.15
         If A = "dûP" Then B = 35.1
         If A = "dûU" Then B = 31.95
-        If A = "dûZ" Then B = 30.79
+        If A = "dûZ" Then B = 30.75
         If A = "dûe" Then B = 30.4
         If A = "dûj" Then B = 30.45
         If A = "eûK" Then B = 43.8
