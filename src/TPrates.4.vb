@@ -208,7 +208,7 @@ Partial Module TPrates
                 B = 831.35
             End If
             If A = "KBR" Then
-                B = 831.25
+                B = 831.35
             End If
             If A = "KBS" Then
                 B = 831.35
