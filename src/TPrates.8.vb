@@ -15,7 +15,7 @@ Partial Module TPrates
             If A = "FFS" Then B = 216.65
             If A = "FFT" Then B = 216.65
             If A = "FFU" Then B = 216.65
-            If A = "FFV" Then B = 216.8
+            If A = "FFV" Then B = 216.65
             If A = "FFW" Then B = 216.65
             If A = "FFX" Then B = 216.65
             If A = "FFY" Then B = 216.65
@@ -128,7 +128,7 @@ Partial Module TPrates
             If A = "HHi" Then B = 152.55
             If A = "HHj" Then B = 152.65
             If A = "HHk" Then B = 152.75
-            If A = "HHl" Then B = 152.6
+            If A = "HHl" Then B = 152.9
             If A = "HHm" Then B = 153.05
             If A = "HHn" Then B = 153.2
             If A = "HHo" Then B = 153.4
@@ -250,7 +250,7 @@ Partial Module TPrates
             If A = "KKa" Then B = 106.5
             If A = "KKb" Then B = 106.5
             If A = "KKc" Then B = 106.55
-            If A = "KKd" Then B = 106.75
+            If A = "KKd" Then B = 106.6
             If A = "KKe" Then B = 106.65
             If A = "KKf" Then B = 106.75
             If A = "KKg" Then B = 106.8
