@@ -20,24 +20,27 @@ Public Class TotalPl
     Private Sub FillAgeents()
 
         Dim OleDbConnection As New OleDbConnection(strConnAgent)
-        If OleDbConnection.State = 0 Then OleDbConnection.Open()
-        Dim FillCode As OleDbCommand
-        FillCode = New System.Data.OleDb.OleDbCommand("select AgencyCode from AgencyMaster order by AgencySerial", OleDbConnection)
-        Dim FillCodeRead As OleDbDataReader
-        FillCodeRead = FillCode.ExecuteReader
-        While FillCodeRead.Read
-            GDComboAgencyCode.Items.Add(FillCodeRead.Item("AgencyCode"))
-        End While
-        ' Setting index 0 raises SelectedIndexChanged, which opens a second connection while this
-        ' reader is still open. If AgencyMaster has no rows, this line throws.
-        GDComboAgencyCode.SelectedIndex = 0
-        FillCodeRead.Close()
-        FillCodeRead = Nothing
-        FillCode.Dispose()
-        FillCode = Nothing
-        OleDbConnection.Close()
-        OleDbConnection.Dispose()
-        OleDbConnection = Nothing
+        Dim FillCode As OleDbCommand = Nothing
+        Dim FillCodeRead As OleDbDataReader = Nothing
+        Try
+            If OleDbConnection.State = 0 Then OleDbConnection.Open()
+            FillCode = New System.Data.OleDb.OleDbCommand("select AgencyCode from AgencyMaster order by AgencySerial", OleDbConnection)
+            FillCodeRead = FillCode.ExecuteReader
+            While FillCodeRead.Read
+                GDComboAgencyCode.Items.Add(FillCodeRead.Item("AgencyCode"))
+            End While
+            ' Setting index 0 raises SelectedIndexChanged, which opens a second connection while this
+            ' reader is still open. The index is only set when AgencyMaster has rows.
+            If GDComboAgencyCode.Items.Count > 0 Then GDComboAgencyCode.SelectedIndex = 0
+        Finally
+            If FillCodeRead IsNot Nothing Then FillCodeRead.Close()
+            FillCodeRead = Nothing
+            If FillCode IsNot Nothing Then FillCode.Dispose()
+            FillCode = Nothing
+            OleDbConnection.Close()
+            OleDbConnection.Dispose()
+            OleDbConnection = Nothing
+        End Try
     End Sub
 
     Private Sub GDComboAgencyCode_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles GDComboAgencyCode.SelectedIndexChanged
