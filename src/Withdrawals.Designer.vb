@@ -121,7 +121,7 @@ Partial Class Withdrawals
         Me.CBW1.Name = "CBW1"
         Me.CBW1.Size = New System.Drawing.Size(57, 17)
         Me.CBW1.TabIndex = 13
-        Me.CBW1.Text = "CBW2"
+        Me.CBW1.Text = "CBW1"
         Me.CBW1.UseVisualStyleBackColor = True
         '
         'CBW3
