@@ -324,17 +324,19 @@ Partial Public Class X
             End If
 
             Dim A As Integer = 0
-            Dim con As New SQLiteConnection(DBConnection)
+            Using con As New SQLiteConnection(DBConnection)
             con.Open()
             Dim cmd As SQLiteCommand = con.CreateCommand
             cmd.CommandText = CallSql
-            Dim Reader2 As SQLiteDataReader = cmd.ExecuteReader()
+            Using Reader2 As SQLiteDataReader = cmd.ExecuteReader()
             ' When several rows match, the factors from the last row read are kept.
             While Reader2.Read()
                 Res = AllCal.GetVal(Reader2, 1)
                 Bor = AllCal.GetVal(Reader2, 2)
             End While
+            End Using
             con.Close()
+            End Using
         Catch ex As Exception
         End Try
         Dim BonusRateC As Double = BonusRate
