@@ -16,23 +16,27 @@ Partial Public Class X
             Dim reader As SQLiteDataReader
 
             Dim SlNo As Integer = 0
-            Dim SqlConnectionObj As SQLiteConnection = New SQLiteConnection(DBConnection)
+            Using SqlConnectionObj As SQLiteConnection = New SQLiteConnection(DBConnection)
             SqlConnectionObj.Open()
-            Dim command As SQLiteCommand = SqlConnectionObj.CreateCommand
+            Using command As SQLiteCommand = SqlConnectionObj.CreateCommand
             command.CommandText = query
             command.Parameters.AddWithValue("@PlanNumb", Convert.ToString(Plan))
             command.Parameters.AddWithValue("@PPT", PPT)
             command.Parameters.AddWithValue("@Duration", Year)
             reader = command.ExecuteReader()
+            Using reader
             ' If several rows match, the last one read wins; if none match, Factor stays empty.
             While reader.Read()
                 Factor = AllCal.GetVal(reader, 0)
             End While
-            ' Any failure while opening or reading is swallowed, so Factor stays empty and the
-            ' result is no error but a value with no guaranteed part and no bonus part.
+            End Using
+            End Using
+            ' Any failure while opening or reading is passed on to the caller instead of
+            ' producing a value.
             SqlConnectionObj.Close()
+            End Using
         Catch ex As Exception
-
+            Throw
         End Try
 
         ' A missing factor counts as 0 per cent, yet the final additional bonus below is still
