@@ -11,7 +11,7 @@ Public Class XXXXX
         Dim XLConnection As OleDbConnection
         Dim XLConstr As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\PerfectNDB.mdb;Jet OLEDB:Database Password=<database-password>"
         Dim query1, query2 As String
-        Dim XLDataAdapter As OleDbDataAdapter
+        Dim XLDataAdapter As OleDbDataAdapter = Nothing
         Dim i As Integer
 
         query1 = "select * From NewCustomarMaster"
@@ -41,8 +41,11 @@ Public Class XXXXX
                 MsgBox(XLDataSet.Tables(1).Rows(i)(0) & "  --  " & XLDataSet.Tables(1).Rows(i)(1))
             Next
         Catch ex As Exception
-            ' Any failure shows this message, including a table with fewer than two columns.
-            MsgBox("Can not open connection ! ")
+            ' Any failure shows its own error message, including a table with fewer than two columns.
+            MsgBox(ex.Message)
+        Finally
+            If XLDataAdapter IsNot Nothing Then XLDataAdapter.Dispose()
+            XLConnection.Close()
         End Try
 
     End Sub
