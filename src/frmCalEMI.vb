@@ -49,6 +49,11 @@ Public Class frmCalEMI
             jn = Val(txtiRate.Text) / repmode
             ' pn is a Short. Capping the term at 50 years keeps it at most 50 * 12 = 600 payments.
             pn = Val(txtRterm.Text) * repmode
+            If pn = 0 Then
+                MsgBox("Term Breaches parameters")
+                txtRterm.Focus()
+                Exit Sub
+            End If
             rint = rint / (100 * repmode)
             Dim powr As Double
             Dim lint As Double
