@@ -257,6 +257,7 @@ d4:
                 Loop
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
