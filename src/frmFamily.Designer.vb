@@ -404,7 +404,7 @@ Partial Class frmFamily
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(177, Byte), Integer), CType(CType(226, Byte), Integer), CType(CType(225, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(666, 498)
+        Me.ClientSize = New System.Drawing.Size(666, 524)
         Me.Controls.Add(Me.txtColonyName)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.Label5)
