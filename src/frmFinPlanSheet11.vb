@@ -135,7 +135,7 @@ Public Class frmFinPlanSheet11
                     i = 0
                     ' One is subtracted because the first year is filled before the loop. Accepted
                     ' entries are therefore 2 to 101 years, which fits Income indices 1 to 101.
-                    NoOfYrs = Val(txtYears.Text) - 1
+                    NoOfYrs = Math.Max(Math.Min(Val(txtYears.Text) - 1, 101), 0)
                     If NoOfYrs < 1 Or NoOfYrs > 100 Then
                         MsgBox("Years Incorrect")
                         txtYears.Focus()
@@ -156,7 +156,7 @@ Public Class frmFinPlanSheet11
                             Else
                                 ' Growth compounds on the already rounded previous year. For
                                 ' example, 100000 at 10% gives 110000, then 121000.
-                                Income(i + 1) = Math.Round(Income(i) * (1 + Val(txtGrowthRate.Text / 100)), 0)
+                                Income(i + 1) = Math.Round(Income(i) * (1 + Val(txtGrowthRate.Text) / 100), 0)
                             End If
                             ComboIncome.Items.Add("Income in Year " & Str(YearHLV) & "..." & Str(Income(i + 1)))
                             NoOfYrs = NoOfYrs - 1
