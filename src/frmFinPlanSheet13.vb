@@ -124,7 +124,13 @@ Public Class frmFinPlanSheet13
             Exit Sub
         End If
 
-        If Nper > 60 Then
+        If Not IsNumeric(ComboDuration.Text) Then
+            MsgBox("Year has to be numeric only", MsgBoxStyle.Information, w.strCompany)
+            ComboDuration.Focus()
+            Exit Sub
+        End If
+
+        If CDbl(ComboDuration.Text) > 60 Then
             MsgBox("Working for provided for Pension for over 60 years", MsgBoxStyle.Information, w.strCompany)
             Exit Sub
         End If
