@@ -149,10 +149,9 @@ Public Class frmFinPlanSheet2
 
     Private Sub txtInflationRate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInflationRate.TextChanged
         Dim vinfl As Double
-        Dim vYrs As Short
+        Dim vYrs As Double
         vinfl = Val(txtInflationRate.Text)  'annual inflation %
-        ' Val's Double is converted to Short. A year count above 32767 throws, and this handler
-        ' has no Try.
+        ' Val's Double is kept as Double, so a large year count does not overflow here.
         vYrs = Val(txtAfterYears.Text)  'after years
         ' Example: 10000 at 3.5% for 10 years is 10000 * 1.41060, which gives 14106.
         txtMlyAmtAfterInflation.Text = Math.Round(Val(txtMlyPenReqd.Text) * (1 + vinfl / 100) ^ vYrs)  'formula for inflated value of investment
@@ -206,8 +205,7 @@ Public Class frmFinPlanSheet2
         Dim n, n1, n2, j As Short
         Dim m1, m2, m, m3 As Double
         Dim mx As Object
-        ' Any exception is swallowed. The instalment boxes not yet written keep their earlier
-        ' values and no message is shown.
+        ' On any exception the instalment boxes are cleared and a message is shown.
         Try
 
             ' txtIntRate and txtCorpusReqd are not checked here. An empty interest rate goes in
@@ -443,7 +441,7 @@ Public Class frmFinPlanSheet2
                 Do While True
                     If n2 = 0 Then    'making some factor
                         ' Weekly: rate r/5200 over n*52 periods. From 631 years up, the period
-                        ' count no longer fits in Short and the exception is swallowed above.
+                        ' count no longer fits in Short and the Catch below clears the boxes.
                         j = n * 52 'n=after how many years............... for amt reqd 
                         Do
                             m = m + m1 * (1 + r / 5200) ^ j   'm1 is each item sum,......for giving different factors
@@ -490,7 +488,13 @@ Public Class frmFinPlanSheet2
                 Ex_flag = True
             End If
         Catch ex As Exception
-
+            txtAnnualInstalment.Text = ""
+            txtHlyInstalment.Text = ""
+            txtQlyInstalment.Text = ""
+            txtMlyInstalment.Text = ""
+            txtWeeklyInstalment.Text = ""
+            txtSinglePayment.Text = ""
+            MsgBox("Instalments could not be worked out for these values")
         End Try
         Ex_flag = False
     End Sub
@@ -567,9 +571,10 @@ Public Class frmFinPlanSheet2
     End Sub
 
     Private Sub txtReturnRate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtReturnRate.TextChanged
-        ' Only the exact text "0" shows the message. Text such as "0.0" gives Val 0, so it shows
-        ' nothing and leaves the fund unchanged.
-        If txtReturnRate.Text = "0" Then
+        ' Any non-empty text whose value is 0, such as "0" or "0.0", shows the message and clears
+        ' the fund.
+        If txtReturnRate.Text <> "" AndAlso Val(txtReturnRate.Text) = 0 Then
+            txtCorpusReqd.Text = ""
             MsgBox("Return should be more than 0")
         ElseIf Val(txtReturnRate.Text) > 0 Then
             txtCorpusReqd.Text = Math.Round(Val(txtYlyAmtAfterInflation.Text) * 100 / Val(txtReturnRate.Text))
