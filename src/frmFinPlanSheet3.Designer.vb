@@ -229,7 +229,7 @@ Partial Class frmFinPlanSheet3
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Life Time Pension"
         Me.TopMost = True
-        Me.WindowState = System.Windows.Forms.FormWindowState.Minimized
+        Me.WindowState = System.Windows.Forms.FormWindowState.Normal
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
