@@ -39,8 +39,7 @@ Public Class frmFinPlanSheet5A
             txtInterestRate.Focus()
             Exit Sub
         End If
-        ' Here modevalue and MonthsInMode come only from ComboMode_SelectedIndexChanged, while the
-        ' key handlers set them from the combo text.
+        ' Here, as in the key handlers, modevalue and MonthsInMode are set from the combo text.
         If ComboMode.Text <> "" Then
             If txtYEARS.Text = "" Then
                 ' Blank years and months are written back as "0", so the boxes show the values
@@ -53,6 +52,19 @@ Public Class frmFinPlanSheet5A
                     txtMonths.Text = "0"
                 End If
                 If Val(txtMonths.Text) <= 12 And Val(txtMonths.Text) >= 0 Then
+                    If ComboMode.Text = "Yearly" Then
+                        modevalue = 1
+                        MonthsInMode = 12
+                    ElseIf ComboMode.Text = "Half Yearly" Then
+                        modevalue = 2
+                        MonthsInMode = 6
+                    ElseIf ComboMode.Text = "Quarterly" Then
+                        modevalue = 4
+                        MonthsInMode = 3
+                    Else
+                        modevalue = 12
+                        MonthsInMode = 1
+                    End If
                     ' NPeriod is a Short, so a period count above 32767 throws OverflowException
                     ' (monthly mode, more than 2730 years).
                     Dim NPeriod As Short = Val(txtYEARS.Text) * modevalue
