@@ -162,9 +162,9 @@ Public Class frmFinPlanSheet7
         If String.IsNullOrEmpty(txtmonths.Text) Then
             txtmonths.Text = "0"
         Else
-            If Convert.ToInt32(txtmonths.Text) > 11 Then
+            If Val(txtmonths.Text) > 11 Then
                 txtmonths.Text = "11"
-            ElseIf Convert.ToInt32(txtmonths.Text) < 1 Then
+            ElseIf Val(txtmonths.Text) < 1 Then
                 txtmonths.Text = "0"
             End If
         End If
