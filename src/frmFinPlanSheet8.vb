@@ -62,7 +62,7 @@ Public Class frmFinPlanSheet8
                 i = Val(txtDiscountRate.Text)
                 i = i / (100 * k)
                 denominator = (1 + i) ^ totalperiod
-                pv = (1 - (1 / denominator)) / i
+                If i = 0 Then pv = totalperiod Else pv = (1 - (1 / denominator)) / i
 
                 ' Rounded to two decimals before the leftover-month discount, so the result can
                 ' differ from rounding once at the end.
@@ -221,9 +221,9 @@ Public Class frmFinPlanSheet8
     Private Sub txtMM_Leave(sender As System.Object, e As System.EventArgs) Handles txtMM.Leave
         If String.IsNullOrEmpty(txtMM.Text) Then
             txtMM.Text = "0"
-        ElseIf Convert.ToInt32(txtMM.Text) > 11 Then
+        ElseIf Val(txtMM.Text) > 11 Then
             txtMM.Text = "11"
-        ElseIf Convert.ToInt32(txtMM.Text) < 1 Then
+        ElseIf Val(txtMM.Text) < 1 Then
             txtMM.Text = "0"
         End If
 
