@@ -456,7 +456,7 @@ Public Class frmFixDurationPension
         Else
             e.Handled = False
         End If
-        e.Handled = System.Object.Equals(e.KeyChar, txtReturnRate)
+        e.Handled = ModuleEP2.z.NumbersOnly(e.KeyChar, txtReturnRate)
     End Sub
 
     Private Sub txtReturnRate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtReturnRate.TextChanged
