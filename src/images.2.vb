@@ -124,7 +124,13 @@ Partial Public Class images
 
         ' The HTML below uses this file as a table background, so it has to be written before
         ' DocumentText is set.
+        grfxImg.Dispose()
         bmpImg.Save(Application.StartupPath + "\ImageName.jpg", Drawing.Imaging.ImageFormat.Jpeg)
+        bmpImg.Dispose()
+        bmpMain.Dispose()
+        bmpMain1.Dispose()
+        penBlack.Dispose()
+        pen.Dispose()
 
         Dim WDt As String = "<!doctype html><html><head><title>My First Web Page</title></head><!-- Codes by HTML.am --><!-- Start Styles. Move the 'style' tags and everything between them to between the 'head' tags --><style type='text/css'> .myTable{background-color:#eee;border-collapse:collapse; } .myTable th { background-color:#62A5A4;color:white; } .myTable td, .myTable th { padding:5px;border:1px solid #000; }</style><!-- End Styles --><body><TABLE BORDER='0' cellpadding='1' CELLSPACING='1'  WIDTH='735' HEIGHT='917' BACKGROUND='" + Application.StartupPath + "\ImageName.jpg'><TR><TD></TD></TR></TABLE ><h1>Presentation</h1><table WIDTH='735' class='myTable' background='" + Application.StartupPath + "\Images\back.gif' >"
         Dim st As String
@@ -138,12 +144,12 @@ Partial Public Class images
         ' Totals are kept only for premium, tax saved, net premium and maturity value. Surrender
         ' and loan values stay blank in the total row.
         For i As Integer = 0 To dt1.Rows.Count - 1
-            ' The cell text is converted implicitly to Integer, so an empty cell (a DBNull shows
-            ' as "") or a non-numeric cell throws here.
-            sum = sum + (dt1.Rows(i).Item(4).ToString)
-            y = y + (dt1.Rows(i).Item(5).ToString)
-            z = z + (dt1.Rows(i).Item(6).ToString)
-            j1 = j1 + (dt1.Rows(i).Item(9).ToString)
+            ' The cell text is converted implicitly to Integer. An empty cell (a DBNull shows
+            ' as "") counts as zero, and a non-numeric cell throws here.
+            sum = sum + If(dt1.Rows(i).Item(4).ToString = "", "0", dt1.Rows(i).Item(4).ToString)
+            y = y + If(dt1.Rows(i).Item(5).ToString = "", "0", dt1.Rows(i).Item(5).ToString)
+            z = z + If(dt1.Rows(i).Item(6).ToString = "", "0", dt1.Rows(i).Item(6).ToString)
+            j1 = j1 + If(dt1.Rows(i).Item(9).ToString = "", "0", dt1.Rows(i).Item(9).ToString)
 
             st = st & "<TR><TD>" & dt1.Rows(i).Item(0).ToString & "</TD><TD>" & dt1.Rows(i).Item(1).ToString & "</TD><TD>" & IC(dt1.Rows(i).Item(2).ToString) & "</TD><TD>" & IC(dt1.Rows(i).Item(3).ToString) & "</TD><TD>" & IC(dt1.Rows(i).Item(4).ToString) & "</TD><TD>" & IC(dt1.Rows(i).Item(5).ToString) & "</TD><TD>" & IC(dt1.Rows(i).Item(6).ToString) & "</TD><TD>" & IC(dt1.Rows(i).Item(7).ToString) & "</TD><TD>" & IC(dt1.Rows(i).Item(8).ToString) & "</TD><TD>" & IC(dt1.Rows(i).Item(9).ToString) & "</TD></TR>"
 
