@@ -34,7 +34,7 @@ Partial Public Class images
         Dim ctl As Control
         ' Me.Controls holds only direct children, so picture boxes inside a group box are skipped.
         For Each ctl In Me.Controls
-            If TypeOf ctl Is PictureBox Then
+            If TypeOf ctl Is PictureBox AndAlso ctl.BackgroundImage IsNot Nothing Then
                 ' Files are named after each control and overwrite earlier ones; the kk folder
                 ' must already exist.
                 ctl.BackgroundImage.Save(Application.StartupPath & "\Images\kk\" & ctl.Name & ".jpg", Imaging.ImageFormat.Jpeg)
