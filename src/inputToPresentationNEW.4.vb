@@ -41,6 +41,7 @@ Partial Public Class inputtoPresentationNEW
         cmd.Parameters.AddWithValue("@csrno", m.CSRNO)
         Dim rd As OleDbDataReader
         rd = cmd.ExecuteReader
+        Try
         While rd.Read
             If rd.HasRows Then
                 ' Plans in this list take their payor-benefit premium from the chldPWB columns;
@@ -144,10 +145,13 @@ Partial Public Class inputtoPresentationNEW
 
         End While
 
+        Finally
+        rd.Close()
         cmd.Dispose()
         cmd = Nothing
         cnn.Close()
         cnn.Dispose()
         cnn = Nothing
+        End Try
     End Sub
 End Class
