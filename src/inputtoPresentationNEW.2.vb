@@ -54,6 +54,8 @@ Partial Public Class inputtoPresentationNEW
             sqlStmt = "select * from inputtopresentation where psrno1=? and  csrno=? order by csrno, psrno1,psrno2"
         End If
         Dim I2C1 As New OleDb.OleDbConnection(m.strConnXLDB)
+        Dim I2RD As OleDb.OleDbDataReader = Nothing
+        Try
         If I2C1.State = ConnectionState.Closed Then
             I2C1.Open()
         End If
@@ -63,8 +65,8 @@ Partial Public Class inputtoPresentationNEW
         ' string.
         I2cmd.Parameters.AddWithValue("@psrno1", If(m.PSRNo1, ""))
         I2cmd.Parameters.AddWithValue("@csrno", m.CSRNO)
-        Dim I2RD As OleDb.OleDbDataReader = I2cmd.ExecuteReader()
-        While I2RD.Read()
+        If sqlStmt <> "" Then I2RD = I2cmd.ExecuteReader()
+        While I2RD IsNot Nothing AndAlso I2RD.Read()
             If I2RD.HasRows = False Then Exit While
             ' These plan codes take their waiver rider premium from the CIRPWB columns. Every
             ' other plan takes it from the chldPWB columns, so a plan placed in the wrong group
@@ -171,8 +173,11 @@ Partial Public Class inputtoPresentationNEW
             ' read.
             D1.Item(11, cnt - 1).Value = True
         End If
+        Finally
+            If I2RD IsNot Nothing Then I2RD.Close()
         I2C1.Close()
         I2C1.Dispose()
+        End Try
         I2C1 = Nothing
         ' The _T totals below add the _P values as they stand after this call, so it must come
         ' first.
