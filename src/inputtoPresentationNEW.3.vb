@@ -420,8 +420,15 @@ Partial Public Class inputtoPresentationNEW
         cmdEntryAge.Parameters.AddWithValue("?", If(xpsrno2, ""))
         cmdEntryAge.Parameters.AddWithValue("?", If(xcsrno, ""))
         Dim drEntryAge As OleDbDataReader = cmdEntryAge.ExecuteReader
-        drEntryAge.Read()
-        Return drEntryAge.Item("entryage")
+        Try
+            drEntryAge.Read()
+            Return drEntryAge.Item("entryage")
+        Finally
+            drEntryAge.Close()
+            cmdEntryAge.Dispose()
+            cnEntryAge.Close()
+            cnEntryAge.Dispose()
+        End Try
     End Function
 
     Private Function GetUnUsedSerialNumber()
