@@ -38,7 +38,7 @@ Partial Module CTPrate
             If A = "VJm" Then B = 8.81
             If A = "VJl" Then B = 8.28
 
-            If A = "VJk" Then B = 7.26
+            If A = "VJk" Then B = 7.76
             If A = "VJj" Then B = 7.26
             If A = "VJi" Then B = 6.78
             If A = "VJh" Then B = 6.33
@@ -1003,7 +1003,7 @@ Partial Module CTPrate
             If A = "TTg" Then B = 3.28
             If A = "TTf" Then B = 3.05
             If A = "TTe" Then B = 2.83
-            If A = "TTd" Then B = 2.52
+            If A = "TTd" Then B = 2.63
             If A = "TTc" Then B = 2.44
             If A = "TTb" Then B = 2.26
             If A = "TTa" Then B = 2.09
@@ -1210,7 +1210,7 @@ Partial Module CTPrate
             If A = "OOq" Then B = 5.65
             If A = "OOp" Then B = 5.31
             If A = "OOo" Then B = 4.98
-            If A = "OOn" Then B = 4.56
+            If A = "OOn" Then B = 4.66
             If A = "OOm" Then B = 4.35
             If A = "OOl" Then B = 4.06
             If A = "OOk" Then B = 3.78
@@ -1485,7 +1485,7 @@ Partial Module CTPrate
             If A = "IIÅ" Then B = 12.44
             If A = "IIÄ" Then B = 11.92
             If A = "IIÃ" Then B = 11.38
-            If A = "IIÂ" Then B = 10.58
+            If A = "IIÂ" Then B = 10.85
             If A = "IIÁ" Then B = 10.31
             If A = "IIÀ" Then B = 9.77
             If A = "IIŸ" Then B = 9.25
