@@ -53,7 +53,7 @@ Public Class otherClass
         Dim TotalAnnualPremium As Double = 0
 
         Dim cmd As OleDbCommand
-        Dim dr As OleDbDataReader
+        Dim dr As OleDbDataReader = Nothing
         Dim conn As OleDbConnection
 
         Dim YR As String = Date.Today.Year
@@ -74,6 +74,7 @@ Public Class otherClass
         End If
 
         conn = New OleDbConnection(m.strConnXLDB)
+        Try
         If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
@@ -194,8 +195,11 @@ Public Class otherClass
         ' Column 11 flags only the last data row. The guard skips it when the query returned no
         ' rows, since RowNum - 1 would be -1.
         If RowNum > 0 Then Mainpr.D13.Item(11, RowNum - 1).Value = True
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         conn.Close()
         conn.Dispose()
+        End Try
         conn = Nothing
 
         ' This has to run before the combined totals below, because it resets the _P boxes and
@@ -218,12 +222,13 @@ Public Class otherClass
         txtTTRSA_P.Text = "0"
         txtTCIRSA_P.Text = "0"
         Dim strOrderStat As String
-        Dim cmd As OleDbCommand
-        Dim dr As OleDbDataReader
+        Dim cmd As OleDbCommand = Nothing
+        Dim dr As OleDbDataReader = Nothing
         Dim conn As OleDbConnection
 
         strOrderStat = "select * from EarlierPolicies where  Xcsrno=" + CStr(m.CSRNO)
         conn = New OleDbConnection(m.strConnAgent)
+        Try
         If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
@@ -252,10 +257,13 @@ Public Class otherClass
 
             End If
         Loop
-        cmd.Dispose()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
+        If cmd IsNot Nothing Then cmd.Dispose()
         cmd = Nothing
         conn.Close()
         conn.Dispose()
+        End Try
         conn = Nothing
     End Sub
 
