@@ -92,23 +92,22 @@ Public Class partpayment
         Strcomm = Nothing
     End Sub
     ''' <summary>
-    ''' Loads a saved part payment back into the form by policy number, including its customer code.
+    ''' Loads a saved part payment back into the form by its customer code.
     ''' </summary>
     Private Sub AllDetails2(ByVal a As String)
         Dim strsql As String
         Dim Strcomm As OleDbConnection
         Dim odbCmd As OleDbCommand
         Dim dataR As OleDbDataReader
-        strsql = "select * from Partpayment where Ppolicy=?"
+        strsql = "select * from Partpayment where Cid=?"
         Strcomm = New OleDbConnection(u.strConnAgent)
         If Strcomm.State = ConnectionState.Closed Then
             Strcomm.Open()
         End If
         odbCmd = New OleDbCommand(strsql, Strcomm)
-        odbCmd.Parameters.AddWithValue("@Ppolicy", If(a, ""))
+        odbCmd.Parameters.AddWithValue("@Cid", If(a, ""))
         dataR = odbCmd.ExecuteReader
-        ' Rows are matched by policy number. If several part payments share the policy, the fields
-        ' end up holding the last row read. If none match, the fields keep their earlier values.
+        ' Rows are matched by customer code. If none match, the fields keep their earlier values.
         While dataR.Read
             CCode.Text = dataR("Cid")
             PName.Text = dataR("PName")
@@ -135,9 +134,10 @@ Public Class partpayment
         Strcomm = Nothing
     End Sub
     ''' <summary>
-    ''' CCode is left alone so the next customer code stays ready for the following save.
+    ''' CCode is set to the next customer code so it is ready for the following save.
     ''' </summary>
     Private Sub Clear()
+        CCode.Text = CountNextValue("Partpayment")
         PName.Text = ""
 
         Ppolicy.Text = ""
@@ -317,7 +317,7 @@ Public Class partpayment
         Dim da As OleDbDataAdapter
         Dim dtable As DataTable
         Dim Strcomm As OleDbConnection
-        Sql = "select Ppolicy,PName,Pplan,Pterm,Pppt,PMode,PPremium,PCommDate,PFUP from Partpayment"
+        Sql = "select Ppolicy,PName,Pplan,Pterm,Pppt,PMode,PPremium,PCommDate,PFUP,Cid from Partpayment"
         Strcomm = New OleDbConnection(u.strConnAgent)
         cmd = New OleDbCommand(Sql, Strcomm)
         Strcomm.Open()
@@ -347,6 +347,7 @@ Public Class partpayment
         DataGridView2.Columns(7).Width = 70
         DataGridView2.Columns(8).HeaderText = "FUP"
         DataGridView2.Columns(8).Width = 70
+        DataGridView2.Columns(9).Visible = False
     End Sub
     '////////////////////Saving////////////////// 
     Private Sub SavedPolMaster()
@@ -373,6 +374,7 @@ Public Class partpayment
         strsql = strsql & "?)"
 
         strcomm = New OleDbConnection(u.strConnAgent)
+        Try
         If strcomm.State = ConnectionState.Closed Then
             strcomm.Open()
         End If
@@ -398,9 +400,14 @@ Public Class partpayment
         odbCmd.ExecuteNonQuery()
         odbCmd.Dispose()
         odbCmd = Nothing
-        strcomm.Close()
-        strcomm.Dispose()
-        strcomm = Nothing
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        Finally
+            strcomm.Close()
+            strcomm.Dispose()
+            strcomm = Nothing
+        End Try
         MsgBox("Record Saved Successfully")
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -442,11 +449,15 @@ Public Class partpayment
             odbCmd.Parameters.AddWithValue("@PAgentCode", PAgentCode.Text)
             odbCmd.Parameters.AddWithValue("@POtherDetails", POtherDetails.Text)
             odbCmd.Parameters.AddWithValue("@WhereCid", CCode.Text)
-            odbCmd.ExecuteNonQuery()
+            Dim iRows As Integer = odbCmd.ExecuteNonQuery()
             strcomm.Close()
             strcomm.Dispose()
             strcomm = Nothing
-            MsgBox("Record Update Successfully")
+            If iRows > 0 Then
+                MsgBox("Record Update Successfully")
+            Else
+                MsgBox("No record found to update")
+            End If
         End If
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -457,9 +468,9 @@ Public Class partpayment
         Dim i As Integer
         i = DataGridView2.CurrentCell.RowIndex
 
-        ' Column 0 of this grid holds Ppolicy, so the form is refilled by policy number, not by
-        ' customer code.
-        Dim valName As String = CType(DataGridView2.Item(0, i).Value, String)
+        ' Column 9 of this grid holds the hidden Cid, so the form is refilled by customer code,
+        ' not by policy number.
+        Dim valName As String = CType(DataGridView2.Item(9, i).Value, String)
         Dim ValPolicy As String = valName
         AllDetails2(ValPolicy)
 
@@ -475,9 +486,9 @@ Public Class partpayment
                 Dim Strcomm As OleDbConnection
                 Strcomm = New OleDbConnection(u.strConnAgent)
                 Strcomm.Open()
-                ' Removes every part-payment row for this policy number, not only the one last
-                ' shown.
-                Dim Cmd As OleDbCommand = New OleDbCommand("delete from Partpayment where Ppolicy=?", Strcomm)
+                ' Removes only the part-payment row last shown, matched by its customer code.
+                Dim Cmd As OleDbCommand = New OleDbCommand("delete from Partpayment where Cid=? and Ppolicy=?", Strcomm)
+                Cmd.Parameters.AddWithValue("@Cid", CCode.Text)
                 Cmd.Parameters.AddWithValue("@Ppolicy", Ppolicy.Text)
                 Cmd.ExecuteNonQuery()
                 Cmd.Dispose()
