@@ -380,7 +380,7 @@ Partial Module perfectDBnew
 
                 ' Example: BonusRate 40, S 500000 and T 10 give 40 * 500000 * 10 / 1000 = 200000.
                 disc = BonusRate * S * T / 1000
-                Basic = S
+                If PN <> 820 And PN <> 821 Then Basic = S
             End If
             'end----in here we caculate the conversion fee and Basic amount for Perfect Term, Budget Term, Kotipathala with bonus.
 
@@ -557,7 +557,7 @@ Partial Module perfectDBnew
                     End If
 
                     disc = BonusRate * SumAssured * T / 1000
-                    Basic = SumAssured
+                    If PN <> 820 And PN <> 821 Then Basic = SumAssured
                 End If
                 'end----in here we caculate the conversion fee and Basic amount for Perfect Term, Budget Term, Kotipathala, Business Kotipathala, Poorna Sampatha, Basic term with bonus.
 
