@@ -73,12 +73,12 @@ Partial Module perfectDBnew
                     PTbonusY = Math.Round(((Pbonus - (Pbonus * -5) / 100 - AF) * S / 1000) / 12)
                     PTbonusE = Math.Round(((Pbonus - (Pbonus * 0) / 100 - AF) * S / 1000) / 12)
                 End If
-                ' For single premium, AF is re-banded and used as a percentage of the rate. With
-                ' Pbonus 1000 and AF 5, 950 is charged per thousand.
-                If PN = 818 And T = 1 Then
+                ' For single premium (paying term 1), AF is re-banded and taken off the rate per
+                ' thousand, as PC does. With Pbonus 1000 and AF 5, 995 is charged per thousand.
+                If PN = 818 And P = 1 Then
                     If S <= 295000 Then AF = 0
                     If S >= 300000 Then AF = 5
-                    PTbonusS = Math.Round(((Pbonus - Pbonus * AF / 100) * S / 1000))
+                    PTbonusS = Math.Round(((Pbonus - Pbonus * 0 / 100 - AF) * S / 1000) / 1)
                 End If
                 ' For 816, AF is a percentage of the rate. With T 9, S 150000 and AF 8, the
                 ' premium is Pbonus*0.92*150.
