@@ -431,7 +431,7 @@ Partial Module perfectDBnew
             If A = 34 And B = 22 And C = 100 Then GST = 6.85
             If A = 34 And B = 23 And C = 100 Then GST = 7.2
             If A = 34 And B = 24 And C = 100 Then GST = 7.5
-            If A = 34 And B = 25 And C = 100 Then GST = 7.35
+            If A = 34 And B = 25 And C = 100 Then GST = 7.85
             If A = 34 And B = 26 And C = 100 Then GST = 8.15
             ' Age 35 ends at term 25; the A + B <= 60 limit applies the same way here as in the
             ' other blocks.
@@ -1575,7 +1575,7 @@ Partial Module perfectDBnew
             If A = 27 And B = 17 And C = 14 Then GST = 2.9
             If A = 28 And B = 17 And C = 14 Then GST = 3.2
             If A = 29 And B = 17 And C = 14 Then GST = 3.55
-            If A = 30 And B = 17 And C = 14 Then GST = 3.65
+            If A = 30 And B = 17 And C = 14 Then GST = 3.95
             If A = 31 And B = 17 And C = 14 Then GST = 4.4
             If A = 32 And B = 17 And C = 14 Then GST = 4.9
             If A = 33 And B = 17 And C = 14 Then GST = 5.45
@@ -1761,7 +1761,7 @@ Partial Module perfectDBnew
             If A = 30 And B = 25 And C = 22 Then GST = 5.5
             If A = 31 And B = 25 And C = 22 Then GST = 6.1
             If A = 32 And B = 25 And C = 22 Then GST = 6.75
-            If A = 33 And B = 25 And C = 22 Then GST = 7.15
+            If A = 33 And B = 25 And C = 22 Then GST = 7.45
             If A = 34 And B = 25 And C = 22 Then GST = 8.25
             If A = 35 And B = 25 And C = 22 Then GST = 9.1
 
