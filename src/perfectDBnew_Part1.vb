@@ -106,7 +106,7 @@ Module perfectDBnew_Part1
                 ' so 2533 gives 1013.
                 If plan = 814 Or plan = 815 Or plan = 820 Or plan = 821 _
                     Or plan = 822 Or plan = 823 Or plan = 827 Or plan = 830 _
-                    Or plan = 832 Or plan = 833 Or plan = 835 Or plan = 841 Or plan = 847 Then
+                    Or plan = 832 Or plan = 833 Or plan = 835 Or plan = 836 Or plan = 838 Or plan = 841 Or plan = 847 Then
                     If Year1 = 0 Then
                         ProductiBonus = (AgentComm * 40) \ 100
                     End If
@@ -165,8 +165,8 @@ Module perfectDBnew_Part1
         End Function
         ''' <summary>
         ''' Runs the same year loop as AgentCommissionChart but returns numbers instead of HTML. The
-        ''' bonus plan list here is this method's own. If term is zero or less, every element is
-        ''' zero.
+        ''' bonus plan list here is the same as the chart's. If term is zero or less, every element
+        ''' is zero.
         ''' </summary>
         Public Shared Function AgentCommissionMSG(ByVal plan As Integer, ByVal term As Integer, ByVal ppt As Integer, ByVal Year As Integer, ByVal Prem As Integer) As Integer()
             Dim Year1, Incoming, plan1, term1, ppt1, Prem1, Total_Incoming, Total_Tax, Total_Base_Prem, Total_Commission, Total_Bonus, Total_TotalCommission As Integer
@@ -197,7 +197,7 @@ Module perfectDBnew_Part1
                 ' only and is 40% of that year's commission, with the fraction dropped.
                 If plan = 814 Or plan = 815 _
                     Or plan = 820 Or plan = 821 Or plan = 822 Or plan = 823 _
-                    Or plan = 830 Or plan = 832 Or plan = 833 Or plan = 835 _
+                    Or plan = 827 Or plan = 830 Or plan = 832 Or plan = 833 Or plan = 835 _
                     Or plan = 836 Or plan = 838 Or plan = 841 Or plan = 847 Then
                     If Year1 = 0 Then
                         ProductiBonus = (AgentComm * 40) \ 100
@@ -493,7 +493,7 @@ Module perfectDBnew_Part1
             If plan = 836 And ppt = 10 And Year <= 1 Then
                 PercentAgentComm = 20
             End If
-            If plan = 836 And ppt >= 10 And Year <= 1 Then
+            If plan = 836 And ppt > 10 And Year <= 1 Then
                 PercentAgentComm = 25
             End If
             If plan = 836 And ppt >= 10 And Year >= 2 And Year <= 3 Then
