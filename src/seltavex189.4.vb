@@ -67,6 +67,8 @@ Partial Public Class seltavex189
             strSQLIN = "select * from inputtopresentation where psrno1=? and  csrno=? order by csrno, psrno1,psrno2"
         End If
         Dim MyConnIN As OleDbConnection = New OleDbConnection(m.strConnXLDB)
+        Dim MyDataReaderIN As OleDbDataReader = Nothing
+        Try
         If MyConnIN.State = ConnectionState.Closed Then
             MyConnIN.Open()
         End If
@@ -77,7 +79,7 @@ Partial Public Class seltavex189
             MyCommandIN.Parameters.AddWithValue("@psrno1", m.PSRNo1)
             MyCommandIN.Parameters.AddWithValue("@csrno", m.CSRNO)
         End If
-        Dim MyDataReaderIN As OleDbDataReader = MyCommandIN.ExecuteReader
+        MyDataReaderIN = MyCommandIN.ExecuteReader
         While MyDataReaderIN.Read()
             If Not MyDataReaderIN.HasRows Then
                 Exit While
@@ -217,8 +219,13 @@ Partial Public Class seltavex189
             D1.Item(11, lloop - 1).Value = True
 
         End If
-        MyConnIN.Close()
-        MyConnIN.Dispose()
+        Finally
+            If MyDataReaderIN IsNot Nothing Then
+                MyDataReaderIN.Close()
+            End If
+            MyConnIN.Close()
+            MyConnIN.Dispose()
+        End Try
         MyConnIN = Nothing
         ' This runs before the grand totals so that whatever it leaves in the _P boxes is included
         ' in them.
