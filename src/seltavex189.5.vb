@@ -2,6 +2,7 @@ Imports System.Data.OleDb
 Imports System.String
 Partial Public Class seltavex189
     Inherits System.Windows.Forms.Form
+    Private MultiInputFailed As Boolean
 
     Private Sub AddPreviousPolicies()
         ' Totals restart at zero so repeated calls do not add on top of earlier results.
@@ -162,6 +163,7 @@ Partial Public Class seltavex189
                 ' path.
                 If FirstFound <> 1 Then
                     EnterMulti()
+                    If MultiInputFailed Then Exit Sub
                 Else
                     EnterSingle(FirstFoundRow)
                 End If
@@ -262,6 +264,7 @@ Partial Public Class seltavex189
         Dim cmdEquo As OleDbCommand
         Dim LoanQ As String
         Logic = ""
+        MultiInputFailed = False
         ' Clearing the table first leaves it holding only the plans checked in this run.
         LoanQ = "delete from singledoublepresentations "
 
@@ -316,6 +319,7 @@ Partial Public Class seltavex189
                         cmdEq = Nothing
                     Else
                         MsgBox("Enter Multi : Input to Presentation", MsgBoxStyle.Information, m.strCompany)
+                        MultiInputFailed = True
                         ' Rows already inserted for earlier checked plans stay in the table when
                         ' the loop stops here.
                         Exit Sub
@@ -409,6 +413,10 @@ Partial Public Class seltavex189
         ' the field throws.
         strEntryAge = Dr("entryage")
         GetEntryAge = strEntryAge
+        Dr.Close()
+        cmd.Dispose()
+        conn.Close()
+        conn.Dispose()
 
     End Function
     Private Function GetUnUsedSerialNumber()
