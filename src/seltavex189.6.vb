@@ -39,9 +39,11 @@ Partial Public Class seltavex189
         Dim m_conn As New OleDb.OleDbConnection(m.strConnXLDB)
         If (m_conn.State = ConnectionState.Closed) Then m_conn.Open()
         Dim m_cmd As New OleDb.OleDbCommand(sql, m_conn)
+        Dim m_rd As OleDb.OleDbDataReader = Nothing
+        Try
         m_cmd.Parameters.AddWithValue("psrno1", m.PSRNo1)
         m_cmd.Parameters.AddWithValue("csrno", m.CSRNO)
-        Dim m_rd As OleDb.OleDbDataReader = m_cmd.ExecuteReader
+        m_rd = m_cmd.ExecuteReader
         ' With no matching records, all totals stay 0 and the grid keeps its two empty rows.
         While m_rd.Read
 
@@ -49,7 +51,7 @@ Partial Public Class seltavex189
                 ' These plan codes take the waiver premium from the chldPWB columns; all other
                 ' plans use CIRPWB. PlanCode is compared as text, so "41" and "041" are different
                 ' values and each must be listed.
-                If Not (m_rd!PlanCode = "41" Or m_rd!PlanCode = "041" Or m_rd!PlanCode = "50" Or m_rd!PlanCode = "051" Or m_rd!PlanCode = "102" Or m_rd!PlanCode = "184" Or m_rd!PlanCode = "185" Or m_rd!PlanCode = "159") Then
+                If Not (m_rd!PlanCode = "41" Or m_rd!PlanCode = "041" Or m_rd!PlanCode = "50" Or m_rd!PlanCode = "050" Or m_rd!PlanCode = "51" Or m_rd!PlanCode = "051" Or m_rd!PlanCode = "102" Or m_rd!PlanCode = "184" Or m_rd!PlanCode = "185" Or m_rd!PlanCode = "159") Then
                     D1(0, m_row).Value = m_rd!Plancode & "-" & m_rd!PolicyTerm & "-" & m_rd!PremiumTerm
                     D1(1, m_row).Value = m_rd!basesumassured
                     D1(2, m_row).Value = m_rd!AccSumAssured
@@ -143,8 +145,11 @@ Partial Public Class seltavex189
                 D1.RowCount = D1.RowCount + 1
             End If
         End While
+        Finally
+        If m_rd IsNot Nothing Then m_rd.Close()
         m_cmd.Dispose() : m_cmd = Nothing
         m_conn.Close() : m_conn.Dispose() : m_conn = Nothing
+        End Try
 
     End Sub
 
