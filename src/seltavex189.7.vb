@@ -4,9 +4,9 @@ Partial Public Class seltavex189
     Private Sub txtDOB1_Leave(sender As System.Object, e As System.EventArgs) Handles txtDOB1.Leave
         Dim temp As String, CD As String
         temp = txtDOB1.Text
-        CD = Now.Day & "/" & Now.Month & "/" & Now.Year
+        CD = Now.ToString("dd'/'MM'/'yyyy")
         ' The age is recalculated only when the picker no longer shows today's date. That date is
-        ' built as day/month/year without zero padding.
+        ' built as dd/MM/yyyy with zero padding.
         If temp <> CD Then
             q.ageEnteredBit = False
             dobLength = 0
