@@ -7,7 +7,7 @@ Public Class SetPolicyStatus
         Me.DataGridView2.Rows.Add("", "", "", "", "")
         ' Cell 1 is the Term column, whose shared list is empty, so this row offers only plan
         ' 815's terms. Row 0 exists only after the Add above.
-        Me.AddVal(Me.DataGridView2.Rows(0).Cells(1), "815")
+        Me.AddVal(DirectCast(Me.DataGridView2.Rows(0).Cells(1), DataGridViewComboBoxCell), "815")
 
 
         Me.DataGridView1.Rows.Add("", "", "", "", "", "", "", "", "", "")
@@ -96,6 +96,6 @@ Public Class SetPolicyStatus
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Me.AddVal(Me.DataGridView2.Rows(0).Cells(1), "814")
+        Me.AddVal(DirectCast(Me.DataGridView2.Rows(0).Cells(1), DataGridViewComboBoxCell), "814")
     End Sub
 End Class
