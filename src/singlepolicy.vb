@@ -31,8 +31,8 @@ Public Class singlepolicy
             GDComboAgencyCode.Items.Add(dr.Item("AgencyCode"))
         End While
         ' Setting the index raises SelectedIndexChanged. With no AgencyMaster rows the list is
-        ' empty, and index 0 throws.
-        GDComboAgencyCode.SelectedIndex = 0
+        ' empty, and no index is set.
+        If GDComboAgencyCode.Items.Count > 0 Then GDComboAgencyCode.SelectedIndex = 0
         dr.Close()
         dr = Nothing
         cmd.Dispose()
@@ -146,7 +146,7 @@ Public Class singlepolicy
         If cn2.State = ConnectionState.Closed Then cn2.Open()
         Dim sSql2 As String
         ' The count runs before the grid is cleared. When an agency has no policies whose Mode
-        ' starts with "S", the method exits and the earlier list and counts stay on screen.
+        ' starts with "S", the grid and counts are emptied and the method exits.
         sSql2 = "Select count(*) from  NewPolicyMaster where AgencyCode=? And Mid(Mode,1,1)='S'"
         cmd2 = New OleDbCommand(sSql2, cn2)
         cmd2.Parameters.AddWithValue("@AgencyCode", GDComboAgencyCode.Text)
@@ -158,6 +158,10 @@ Public Class singlepolicy
         cn2.Dispose()
         cn2 = Nothing
         If TotalCount = 0 Then
+            DataGridView1.Rows.Clear()
+            txtNoOfPolicies.Text = "0"
+            txtClosed.Text = "0"
+            txtInforce.Text = "0"
             MsgBox("Record Not Found..", MsgBoxStyle.Critical, u.strCompany)
             Exit Sub
         End If
