@@ -13,7 +13,7 @@ Class utility
             Return "Q"
         ElseIf mode = "single" Then
             Return "S"
-        ElseIf mode = "P" Then
+        ElseIf mode = "p" Then
             Return "P"
         End If
         Return String.Empty
@@ -50,8 +50,6 @@ Class utility
             End Select
 
             Dim ltDiff As diff = MyDateDiff(CalDate, FUPDate)
-            MsgBox(CalDate & " " & FUPDate)
-            MsgBox(ltDiff.days & " " & ltDiff.months & " " & ltDiff.years)
             ' More than 14 leftover days counts as a whole month, so 1y 2m 20d gives 15.
             Dim MonthsDiff As Double = (ltDiff.years * 12) + ltDiff.months + If(ltDiff.days <= 14, 0, 1)
 
@@ -110,7 +108,6 @@ Class utility
                         End If
                     Next
                     Total_latefee += latefee
-                    MsgBox(Total_latefee)
 
                 Else
                     Total_latefee = latefee + (PremAmt * DifferenceinDate)
