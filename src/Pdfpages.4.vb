@@ -27,7 +27,7 @@ Partial Module Pdfpages
         End If
         ' Pages 1 to a-1 are always full and take the first branch. Page a always takes the Else
         ' branch, which also sizes the leftover rows and draws the footer. With zero rows, a is 0
-        ' and no page is added, but the save dialog still opens.
+        ' and no page is added, so a message is shown instead of the save dialog.
         For i = 1 To a Step 1
             If i <= a - 1 Then
                 Dim page3 As PdfSharp.Pdf.PdfPage = page51.AddPage()
@@ -410,8 +410,13 @@ Partial Module Pdfpages
         Next
         Adresss = "No"
         ' Save the document...
+        If page51.PageCount = 0 Then
+            MsgBox("Record Not Found.......", MsgBoxStyle.Information, Module8.u.strCompany)
+            Exit Sub
+        End If
 
         Dim saveFileDialog3 As New SaveFileDialog
+        Try
         saveFileDialog3.Title = "Save PDF File As"
         saveFileDialog3.DefaultExt = "pdf"
         ' The default file name comes from saveFileName, which is set elsewhere in the module.
@@ -430,8 +435,9 @@ Partial Module Pdfpages
             MsgBox("File Has Been Successfully Saved...", MsgBoxStyle.Information, Module8.u.strCompany)
         End If
 
-        ' The dialog is released here on the normal path. If Save throws, this line is not
-        ' reached.
+        Finally
+        ' The dialog is released here, whether or not Save throws.
         saveFileDialog3.Dispose()
+        End Try
     End Sub
 End Module
