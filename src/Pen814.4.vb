@@ -264,13 +264,14 @@ err:
         gfx.DrawString("for Annual Income of Rs. " & sss(14) & "/-", fontSmall, XBrushes.Black, New XRect(215, 475, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString("from age " & sss(12) & " to " & sss(13) & "", fontSmall, XBrushes.Black, New XRect(241, 490, 0, 0), XStringFormats.TopLeft)
 
-        ' Row 0 must exist; an unknown agency code raises an error that StartPro's handler
-        ' catches.
+        ' An unknown agency code leaves the agency lines blank.
+        If dt.Rows.Count > 0 Then
         gfx.DrawString(dt.Rows(0).Item(0).ToString, fontBoldSmall, XBrushes.Black, New XRect(140, 680, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dt.Rows(0).Item(1).ToString, fontBoldSmall, XBrushes.Black, New XRect(140, 690, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dt.Rows(0).Item(2).ToString, fontSmall, XBrushes.Black, New XRect(140, 700, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dt.Rows(0).Item(3).ToString, fontSmall, XBrushes.Black, New XRect(140, 710, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dt.Rows(0).Item(4).ToString, fontSmall, XBrushes.Black, New XRect(140, 720, 0, 0), XStringFormats.TopLeft)
+        End If
 
     End Sub
 
