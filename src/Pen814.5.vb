@@ -38,13 +38,15 @@ Partial Public Class Pen814
         ' Drawn first so that the text drawn afterwards lies on top. In points, the image spans x
         ' 10 to 581 and y 50 to 768, inside A4's 595 by 842.
         gfx.DrawImage(ImageFind("R4A"), 10, 50, 571, 718)
-        ' Throws if no agency row matches the code. Item indices follow the select list: name,
-        ' religion, address, mobile, email.
+        ' Left blank if no agency row matches the code. Item indices follow the select list:
+        ' name, religion, address, mobile, email.
+        If dt.Rows.Count > 0 Then
         gfx.DrawString(dt.Rows(0).Item(0).ToString, font4, XBrushes.Black, New XRect(140, 90, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dt.Rows(0).Item(1).ToString, font4, XBrushes.Black, New XRect(140, 100, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dt.Rows(0).Item(2).ToString, font5, XBrushes.Black, New XRect(140, 110, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dt.Rows(0).Item(3).ToString, font5, XBrushes.Black, New XRect(140, 120, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dt.Rows(0).Item(4).ToString, font5, XBrushes.Black, New XRect(140, 130, 0, 0), XStringFormats.TopLeft)
+        End If
 
         gfx.DrawString("Perfect Plan Happy Retirement-I", font4, XBrushes.Teal, New XRect(240, 160, 0, 0), XStringFormats.TopLeft)
         ' Zero-size rectangles with TopLeft act as anchor points, so text never wraps. Long
