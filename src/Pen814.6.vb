@@ -117,13 +117,15 @@ Partial Public Class Pen814
             pg3.DrawLine(pen2Wt5, New XPoint(580, CurrentY5 - 113), New XPoint(15, CurrentY5 - 113))
             pg3.DrawLine(pen2Wt5, New XPoint(580, CurrentY5 - 58), New XPoint(15, CurrentY5 - 58))
 
-            ' Every page reads the first AgencyMaster row. At least one agency must match sss(17),
-            ' or this call throws.
+            ' Every page reads the first AgencyMaster row. When no agency matches sss(17), the
+            ' agency lines are left blank.
+            If dt.Rows.Count > 0 Then
             pg3.DrawString(dt.Rows(0)(0).ToString, PrintFH5H, XBrushes.Black, New XRect(90, 44, 0, 0), XStringFormats.TopLeft)
             pg3.DrawString(dt.Rows(0)(1).ToString, PrintFH5H, XBrushes.Black, New XRect(90, 54, 0, 0), XStringFormats.TopLeft)
             pg3.DrawString(dt.Rows(0)(2).ToString, PrintF5, XBrushes.Black, New XRect(90, 64, 0, 0), XStringFormats.TopLeft)
             pg3.DrawString(dt.Rows(0)(3).ToString, PrintF5, XBrushes.Black, New XRect(90, 74, 0, 0), XStringFormats.TopLeft)
             pg3.DrawString(dt.Rows(0)(4).ToString, PrintF5, XBrushes.Black, New XRect(90, 84, 0, 0), XStringFormats.TopLeft)
+            End If
 
             pg3.DrawString("Proposer’s Name", PrintFH5H, XBrushes.Black, New XRect(90, 115, 0, 0), XStringFormats.TopLeft)
             pg3.DrawString(sss(11), PrintF5, XBrushes.Black, New XRect(200, 115, 0, 0), XStringFormats.TopLeft)
