@@ -85,11 +85,13 @@ Partial Public Class Pen814
             gfx.DrawLine(XPen3, pt02, New XPoint(15, yPoint - 85))
 
             ' Columns 0 to 4 follow the SELECT order: name, religion, address, mobile, email.
+            If ddds.Rows.Count > 0 Then
             gfx.DrawString(ddds.Rows(0)(0).ToString, font2, XBrushes.Black, New XRect(90, 44, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(ddds.Rows(0)(1).ToString, font2, XBrushes.Black, New XRect(90, 54, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(ddds.Rows(0)(2).ToString, headfont1, XBrushes.Black, New XRect(90, 64, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(ddds.Rows(0)(3).ToString, headfont1, XBrushes.Black, New XRect(90, 74, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(ddds.Rows(0)(4).ToString, headfont1, XBrushes.Black, New XRect(90, 84, 0, 0), XStringFormats.TopLeft)
+            End If
 
             gfx.DrawString("Proposer’s Name", font4, XBrushes.Black, New XRect(90, 115, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(sss(11), font3, XBrushes.Black, New XRect(200, 115, 0, 0), XStringFormats.TopLeft)
