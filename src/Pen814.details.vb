@@ -95,14 +95,16 @@ Partial Public Class Pen814
             gfx.DrawLine(p1, New PdfSharp.Drawing.XPoint(580, yy1 - 58), New PdfSharp.Drawing.XPoint(15, yy1 - 58))
 
 
-            ' Rows(0) is read on every page, so the agency code must match at least one
-            ' AgencyMaster row. Item(0) to Item(4) follow the SELECT column order: name, religion,
+            ' Rows(0) is read on every page; with no matching AgencyMaster row the agency lines
+            ' are left blank. Item(0) to Item(4) follow the SELECT column order: name, religion,
             ' address, mobile, email.
+            If creadatatable.Rows.Count > 0 Then
             gfx.DrawString(creadatatable.Rows(0).Item(0).ToString, font21, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 44, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx.DrawString(creadatatable.Rows(0).Item(1).ToString, font21, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 54, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx.DrawString(creadatatable.Rows(0).Item(2).ToString, font2, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 64, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx.DrawString(creadatatable.Rows(0).Item(3).ToString, font2, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 74, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx.DrawString(creadatatable.Rows(0).Item(4).ToString, font2, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 84, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
+            End If
 
             gfx.DrawString("Proposer’s Name", font21, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(90, 115, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
             gfx.DrawString(sss(11), font2, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(200, 115, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
