@@ -159,6 +159,13 @@ Public Class CalculatorTests
                 Dim sa As Double = Val(policies.Rows(0).Cells(6).Value)
                 Assert.Matches("814/12/12\s+" & sa & "\s+0\s+38\s", text)
                 Assert.Matches("(?m)^\s*12\s+42\s.*\s" & (sa + sa * 38 * 12 / 1000) & "\s", text)
+
+                ' With no agency chosen the presentation is still written, without the agency lines.
+                IO.File.Delete(pdf)
+                CType(Member(f, "GDComboAgencyCode"), ComboBox).SelectedIndex = -1
+                Dim said As List(Of String) = Answering(Sub() Invoke(f, "Button2_Click", f, EventArgs.Empty))
+                Assert.Empty(said)
+                Assert.True(IO.File.Exists(pdf))
             End Using
         Finally
             Execute("delete from AgencyMaster where AgencyCode='H5-814'")
