@@ -75,10 +75,14 @@ Partial Module Pdfpages
         Dim cmdImp As New OleDb.OleDbCommand(strtotal, cntTotal)
         ' A COUNT query always returns exactly one row, so the single Read is enough to reach the
         ' value.
-        Dim rdrImp As OleDb.OleDbDataReader : rdrImp = cmdImp.ExecuteReader : rdrImp.Read()
-        TYears = rdrImp(0)
-        cntTotal.Close() : cntTotal.Dispose() : cntTotal = Nothing
-        cmdImp.Dispose() : cmdImp = Nothing
+        Dim rdrImp As OleDb.OleDbDataReader
+        Try
+            rdrImp = cmdImp.ExecuteReader : rdrImp.Read()
+            TYears = rdrImp(0)
+        Finally
+            cntTotal.Close() : cntTotal.Dispose() : cntTotal = Nothing
+            cmdImp.Dispose() : cmdImp = Nothing
+        End Try
 
         Dim strSelect As String = "select xYear, xAge, xNaturalRiskCover, xAccidentRiskCover, xAnnualisedPremium, xTaxSaved, xAnnualisedPremiumPT, xSVamount, xLoanAmount, xSBMatAmount from CashFlowSheetSummary"
         Dim conImport As New OleDb.OleDbConnection(m.strConnXLDB)
