@@ -63,16 +63,19 @@ Partial Module Pdfpages
         End If
         dbConn.Open()
         cmd = New OleDbCommand(commandtext, dbConn)
+        Try
         reader = cmd.ExecuteReader()
 
         reader.Read()
 
         ' A Count query returns one row, whose first column holds the count.
         iNo = reader(0)
+        Finally
         dbConn.Close()
         dbConn.Dispose()
         dbConn = Nothing
         cmd.Dispose()
+        End Try
         cmd = Nothing
 
         ' The column order here sets positions 0 to 9, which the index list passed to
