@@ -384,6 +384,40 @@ Public Class PresentationTests
     End Sub
 
     <Fact>
+    Public Sub MultiPlans_TotalsTheCashFlowOfEveryPlan()
+        ' Two years of the summed cash flow: premiums with paise, and a year with no tax saved.
+        Execute("delete from cashflowsheetSUMMARY")
+        Execute("insert into cashflowsheetSUMMARY (xYear, xAge, xNaturalRiskCover, xAccidentRiskCover, xAnnualisedPremium, xTaxSaved, xAnnualisedPremiumPT, xSVamount, xLoanAmount, xSBMatAmount) values (2020, 30, 100000, 0, 1000.4, 300, 700.4, 0, 0, 0)")
+        Execute("insert into cashflowsheetSUMMARY (xYear, xAge, xNaturalRiskCover, xAccidentRiskCover, xAnnualisedPremium, xTaxSaved, xAnnualisedPremiumPT, xSVamount, xLoanAmount, xSBMatAmount) values (2021, 31, 100000, 0, 1000.4, NULL, 1000.4, 0, 0, 5000)")
+        Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.PicPDF.Image = New System.Drawing.Bitmap(10, 10)
+        Dim pdf As String = System.IO.Path.Combine(Folder("ECircular"), "multi.pdf")
+        Keep(pdf)
+        System.IO.File.Delete(pdf)
+
+        ' The user saves the presentation as pdf.
+        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                    If box.Controls.OfType(Of Label)().Any(Function(l) l.Text = "File name:") Then
+                        box.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = pdf
+                        box.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                    Else
+                        box.Close()
+                    End If
+                Next
+            End Sub
+        answer.Start()
+        Try
+            Perfect_Agent_Plus.Pdfpages.MultiPlans()
+        Finally
+            answer.Dispose()
+        End Try
+
+        Assert.Matches("Total\s+2,001\s+300\s+1,701\s+5,000", PdfText(pdf))
+    End Sub
+
+    <Fact>
     Public Sub NewLSM_Plan14WithoutMaster_GivesLoanSurrenderAndMaturity()
         ' A 20-year endowment of 100000 started 10 years ago, paid yearly up to today; the rates the
         ' user fills: the vested bonus of its start year (400 per 1000) and the SV factor at 10 years.
