@@ -409,6 +409,10 @@ Public Class CalculatorTests
         Dim fab As Double = Val(f.DataGridView3.Rows(12).Cells(14).Value)
         Assert.Matches("814 / 24 / 24\s+" & sa & "\s+" & fab & "\s+48\s", text)
         Assert.Matches("(?m)^\s*\d+\s+54\s.*\s" & (sa + sa * 48 * 24 / 1000 + sa * fab / 1000) & "\s", text)
+
+        ' A settlement option longer than the ages leave room for is refused, not a crash.
+        f.txtSO.Text = "30"
+        Assert.Equal({"Please Enter Valid Age Min And Max Age "}, Answering(Sub() f.Button2.PerformClick()).ToArray())
     End Sub
 
     <Fact>
