@@ -444,6 +444,16 @@ Public Class CalculatorTests
         Dim sa As Double = Val(f.DataGridView3.Rows(0).Cells(6).Value)
         Assert.Matches("815/15/15\s+" & sa & "\s+10\s+41\s", text)
         Assert.Matches("(?m)^\s*\d+\s+45\s.*\s" & (sa + sa * 41 * 15 / 1000 + sa * 10 / 1000) & "\s", text)
+
+        ' The desired income grows 5 % a year from 45 on, across the page break after age 89 (row 45).
+        f.txtinflationrate.Text = "5.00"
+        f.Button2.PerformClick()
+        text = PdfText(pdf)
+        Dim inc As Integer = 100000
+        For age As Integer = 45 To 90
+            inc = inc + inc * 5 / 100
+            If age >= 89 Then Assert.Matches("(?m)^\s*\d+\s+" & age & "\s.*\s" & inc & "\s", text)
+        Next
     End Sub
 
     <Fact>
