@@ -48,44 +48,62 @@ Partial Public Class So814
         End Using
 
         gr.DrawImage(cover, 0, 0, 735, 917)
+        cover.Dispose()
+        Dim fnt17B As New Font("Arial", 17, FontStyle.Bold)
+        Dim fnt12B As New Font("Arial", 12, FontStyle.Bold)
+        Dim fnt18B As New Font("Arial", 18, FontStyle.Bold)
+        Dim fnt10B As New Font("Arial", 10, FontStyle.Bold)
+        Dim fnt11B As New Font("Arial", 11, FontStyle.Bold)
+        Dim fnt9B As New Font("Arial", 9, FontStyle.Bold)
+        Dim fnt9R As New Font("Arial", 9, FontStyle.Regular)
 
         ch = txttitle.Text & " " & txtName.Text
 
         ' Each title is drawn twice: light gray 3 px down and right, then dark red on top, giving
         ' a drop shadow. Swapping the order hides the red text.
-        gr.DrawString(Lines(0), New Font("Arial", 17, FontStyle.Bold), Brushes.LightGray, New PointF(95, 45))
-        gr.DrawString(Lines(0), New Font("Arial", 17, FontStyle.Bold), Brushes.DarkRed, New PointF(92, 42))
+        gr.DrawString(Lines(0), fnt17B, Brushes.LightGray, New PointF(95, 45))
+        gr.DrawString(Lines(0), fnt17B, Brushes.DarkRed, New PointF(92, 42))
 
-        gr.DrawString(Lines(1), New Font("Arial", 17, FontStyle.Bold), Brushes.LightGray, New PointF(105, 65))
-        gr.DrawString(Lines(1), New Font("Arial", 17, FontStyle.Bold), Brushes.DarkRed, New PointF(102, 62))
+        gr.DrawString(Lines(1), fnt17B, Brushes.LightGray, New PointF(105, 65))
+        gr.DrawString(Lines(1), fnt17B, Brushes.DarkRed, New PointF(102, 62))
 
-        gr.DrawString("Exclusively Prepared For :    " & ch, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(120, 440))
+        gr.DrawString("Exclusively Prepared For :    " & ch, fnt12B, Brushes.Black, New PointF(120, 440))
 
-        gr.DrawString(Lines(2), New Font("Arial", 18, FontStyle.Bold), Brushes.LightGray, New PointF(290, 490))
-        gr.DrawString(Lines(2), New Font("Arial", 18, FontStyle.Bold), Brushes.DarkRed, New PointF(287, 487))
+        gr.DrawString(Lines(2), fnt18B, Brushes.LightGray, New PointF(290, 490))
+        gr.DrawString(Lines(2), fnt18B, Brushes.DarkRed, New PointF(287, 487))
 
         ' Lines must hold at least 15 entries (indexes 0 to 14) or drawing throws
         ' IndexOutOfRangeException.
-        gr.DrawString(Lines(3), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 520))
-        gr.DrawString(Lines(4), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 540))
-        gr.DrawString(Lines(5), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 560))
-        gr.DrawString(Lines(6), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 580))
-        gr.DrawString(Lines(7), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 600))
-        gr.DrawString(Lines(8), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 620))
-        gr.DrawString(Lines(9), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 640))
-        gr.DrawString(Lines(10), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 660))
-        gr.DrawString(Lines(11), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 680))
-        gr.DrawString(Lines(12), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 700))
-        gr.DrawString(Lines(13), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 720))
-        gr.DrawString(Lines(14), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 740))
-        gr.DrawString("PREPARED BY :", New Font("Arial", 11, FontStyle.Bold), Brushes.Black, New PointF(290, 805))
+        gr.DrawString(Lines(3), fnt10B, Brushes.Black, New PointF(75, 520))
+        gr.DrawString(Lines(4), fnt10B, Brushes.Black, New PointF(75, 540))
+        gr.DrawString(Lines(5), fnt10B, Brushes.Black, New PointF(75, 560))
+        gr.DrawString(Lines(6), fnt10B, Brushes.Black, New PointF(75, 580))
+        gr.DrawString(Lines(7), fnt10B, Brushes.Black, New PointF(75, 600))
+        gr.DrawString(Lines(8), fnt10B, Brushes.Black, New PointF(75, 620))
+        gr.DrawString(Lines(9), fnt10B, Brushes.Black, New PointF(75, 640))
+        gr.DrawString(Lines(10), fnt10B, Brushes.Black, New PointF(75, 660))
+        gr.DrawString(Lines(11), fnt10B, Brushes.Black, New PointF(75, 680))
+        gr.DrawString(Lines(12), fnt10B, Brushes.Black, New PointF(75, 700))
+        gr.DrawString(Lines(13), fnt10B, Brushes.Black, New PointF(75, 720))
+        gr.DrawString(Lines(14), fnt10B, Brushes.Black, New PointF(75, 740))
+        gr.DrawString("PREPARED BY :", fnt11B, Brushes.Black, New PointF(290, 805))
         ' Throws if no AgencyMaster row matches the chosen code. Item indexes follow the SELECT
         ' order: 0 name, 1 religion, 2 address, 3 mobile number, 4 email.
-        gr.DrawString(objDataTable.Rows(0).Item(0).ToString(), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 820))
-        gr.DrawString(objDataTable.Rows(0).Item(1).ToString(), New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(75, 835))
-        gr.DrawString(objDataTable.Rows(0).Item(2).ToString(), New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 855))
-        gr.DrawString(objDataTable.Rows(0).Item(3).ToString(), New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 870))
-        gr.DrawString(objDataTable.Rows(0).Item(4).ToString(), New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 885))
+        gr.DrawString(objDataTable.Rows(0).Item(0).ToString(), fnt10B, Brushes.Black, New PointF(75, 820))
+        gr.DrawString(objDataTable.Rows(0).Item(1).ToString(), fnt9B, Brushes.Black, New PointF(75, 835))
+        gr.DrawString(objDataTable.Rows(0).Item(2).ToString(), fnt9R, Brushes.Black, New PointF(75, 855))
+        gr.DrawString(objDataTable.Rows(0).Item(3).ToString(), fnt9R, Brushes.Black, New PointF(75, 870))
+        gr.DrawString(objDataTable.Rows(0).Item(4).ToString(), fnt9R, Brushes.Black, New PointF(75, 885))
+        fnt17B.Dispose()
+        fnt12B.Dispose()
+        fnt18B.Dispose()
+        fnt10B.Dispose()
+        fnt11B.Dispose()
+        fnt9B.Dispose()
+        fnt9R.Dispose()
+        gr.Dispose()
+        myPen.Dispose()
+        s.Dispose()
 
 
         ' The HTML built below uses this file as the cover table's background, so it must be
