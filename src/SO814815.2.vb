@@ -331,7 +331,9 @@ Partial Public Class SO814815
         myPenCover.Dispose()
         YellowPen.Dispose()
         bmppic11.Dispose()
+        Dim oldCover As Image = PicCover.Image
         PicCover.Image = BmCover
+        If oldCover IsNot Nothing Then oldCover.Dispose()
     End Sub
 
 
