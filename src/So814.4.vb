@@ -77,7 +77,9 @@ Partial Public Class So814
         bitMap2.Dispose()
 
         ' The bitmap stays in use by PicCover, so it is not disposed here.
+        Dim oldCover As Image = PicCover.Image
         PicCover.Image = bm
+        If oldCover IsNot Nothing Then oldCover.Dispose()
     End Sub
     ''' <summary>
     ''' Writes indexes 0 to 14, so Lines must already hold at least 15 elements before this runs.
