@@ -60,8 +60,9 @@ Partial Public Class PremiumCalculation
         End If
 
         Dim cmd As OleDbCommand
-        Dim rdr As OleDbDataReader
+        Dim rdr As OleDbDataReader = Nothing
         cmd = New OleDbCommand(SqlstringBP, XLConn)
+        Try
         rdr = cmd.ExecuteReader
         rdr.Read()
         If Not rdr.HasRows Then
@@ -74,11 +75,14 @@ Partial Public Class PremiumCalculation
             ' matches it.
             PWBrates178 = rdr.Item("PWBPRM")
         End If
+        Finally
+        If rdr IsNot Nothing Then rdr.Close()
         cmd.Dispose()
         cmd = Nothing
         XLConn.Close()
         XLConn.Dispose()
         XLConn = Nothing
+        End Try
 
     End Sub
 
