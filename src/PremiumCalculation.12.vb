@@ -23,7 +23,7 @@ Partial Public Class PremiumCalculation
                 cbCIR.Checked = False
                 ' Age is read from diffyyyy straight after this call, so the call must come before
                 ' that read.
-                CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+                CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
                 Age = diffyyyy
                 EntryAge.Text = Age
 
@@ -87,7 +87,7 @@ Partial Public Class PremiumCalculation
                             If Not (triderAgeInvalid) Then
                                 ' Math.Round rounds halves to even, so an age of 30.5 becomes 30.
                                 enAge = Math.Round(Val(txtPropAge.Text))
-                                CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+                                CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
                                 Age = diffyyyy
                                 EntryAge.Text = Age
                                 Dim term1 As Integer
