@@ -25,7 +25,7 @@ Partial Public Class PremiumCalculation
 
         If (pmPLANCODE.Text = "162") Then
 
-            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
             ' The age rounds to the nearest birthday: 6 or more months past counts as the next
             ' year. For example, 34 years 6 months gives 35.
             If diffmm >= 6 Then
