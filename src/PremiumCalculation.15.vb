@@ -37,7 +37,7 @@ Partial Public Class PremiumCalculation
             End If
             If pptmodecheck = False Then ' mode check For 1 ppt misssed
                 If Val(pmpolicyterm.Text) <> Val(pmpremiumterm.Text) Then ' pterm not equal pptterm
-                    Call CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+                    Call CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
                     ' Age nearest birthday: six or more completed months past the last birthday
                     ' rounds up. So 34 years 7 months gives 35, and 34 years 5 months gives 34.
                     If diffmm >= 6 Then
@@ -254,7 +254,7 @@ Partial Public Class PremiumCalculation
 
                     ' Regular-pay branch: policy term equals premium term. Rider rate lookups here
                     ' pass 100 as the premium term, not the entered one.
-                    Call CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+                    Call CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
                     If diffmm >= 6 Then
                         Age = diffyyyy + 1
                     Else
