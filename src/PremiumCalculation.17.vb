@@ -26,7 +26,7 @@ Partial Public Class PremiumCalculation
             ' form.
             If sw1 = True OrElse pmPLANCODE.Text = "178" Then
                 If Not sw1 Then
-                    Call CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+                    Call CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
                     ' Six or more extra months round the age up. For example, 34 years 7 months
                     ' gives Age 35.
                     If (diffmm >= 6) Then
