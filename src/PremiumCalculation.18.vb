@@ -8,7 +8,7 @@ Partial Public Class PremiumCalculation
     Private Sub calprm179()
         Dim SA As Double
         If Not pmMODE.Text = "Single" Then
-            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
             ' Age goes to the nearest birthday. For example, 34 years 6 months gives 35, and 34
             ' years 5 months gives 34. Plans 184 and 185 use completed years instead.
             If diffmm >= 6 Then
@@ -112,7 +112,7 @@ Partial Public Class PremiumCalculation
             pmMODE.Focus()
         ElseIf Not pmMODE.Text = "Monthly - Ordinary" Then
             'Call calculate age
-            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
             Age = diffyyyy
             EntryAge.Text = Age
             'Find Tabular Premium
@@ -267,7 +267,7 @@ Partial Public Class PremiumCalculation
             pmMODE.Focus()
         ElseIf Not pmMODE.Text = "Monthly - Ordinary" Then
             'Call calculate age
-            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
             Age = diffyyyy
             EntryAge.Text = Age
             'Find Tabular Premium
