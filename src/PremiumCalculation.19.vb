@@ -8,7 +8,7 @@ Partial Public Class PremiumCalculation
         If Mid(pmMODE.Text, 1, 1) <> "Y" And Mid(pmMODE.Text, 1, 1) <> "H" Then
             MsgBox("Only Yly/Hly Modes allowed.", vbInformation, u.strCompany)
         Else
-            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
             ' Six or more odd months count as the next birthday. For example, 34 years 6 months
             ' gives entry age 35.
             If diffmm >= 6 Then
@@ -157,7 +157,7 @@ Partial Public Class PremiumCalculation
                 Else
                     If Not strPrmCal Then
                         If pmMODE.Text = "Single" Then
-                            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+                            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
                             If diffmm >= 6 Then
                                 Age = diffyyyy + 1
                             Else
@@ -174,7 +174,7 @@ Partial Public Class PremiumCalculation
                             txtTotalModalPremium.Text = Math.Round((Val(PMSumAssured.Text) * TPrate / 1000), 0)
                             POLICY_MASTER.txtTotalModalPremium.Text = Math.Round((Val(PMSumAssured.Text) * TPrate / 1000), 0)
                         Else
-                            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdocdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
+                            CalAge(Val(pmdocdd.Text), Val(pmdocmm.Text), Val(pmdocyyyy.Text), Val(pmdobdd.Text), Val(pmdobmm.Text), Val(pmdobyyyy.Text))
                             If diffmm >= 6 Then
                                 Age = diffyyyy + 1
                             Else
