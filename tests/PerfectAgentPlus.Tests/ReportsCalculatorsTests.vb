@@ -68,6 +68,12 @@ Public Class ReportsCalculatorsTests
         ' the first 5 lakh; the rest at 1.15 less (terms 20 to 24).
         Assert.Equal("30", calc.EntryAge.Text)
         Assert.Equal(CStr(Math.Round(500000 * 45.545 / 1000 + 100000 * (45.545 - 1.15) / 1000, 0)), calc.txtBasicSAModalPremium.Text)
+
+        ' Born 20 July, commencing 5 January: 29 years 5 months 15 days is entry age 29, not 30.
+        calc.pmdobdd.Text = "20" : calc.pmdobmm.Text = "07" : calc.pmdobyyyy.Text = "1995"
+        calc.pmdocdd.Text = "05" : calc.pmdocmm.Text = "01" : calc.pmdocyyyy.Text = "2025"
+        Answering(Sub() calc.btncAL.PerformClick())
+        Assert.Equal("29", calc.EntryAge.Text)
     End Sub
 
     <Fact>
