@@ -12,7 +12,7 @@ Imports Perfect_Agent_Plus
 Public Class ReportsCalculatorsTests
     Implements IDisposable
 
-    Private Shared ReadOnly Tables() As String = {"TPrates", "NewPolicyMaster", "bonusrates02", "svtable"}
+    Private Shared ReadOnly Tables() As String = {"TPrates", "NewPolicyMaster", "bonusrates02", "svtable", "PWBrates102and109"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedCulture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private ReadOnly forms As New List(Of Form)
@@ -99,6 +99,16 @@ Public Class ReportsCalculatorsTests
         ' Plan 14 has no rate rows, in the table or in the program: it is not priced at plan 75's rate.
         calc.pmPLANCODE.Text = "014"
         Assert.Equal({"Please enter only valid values"}, Answering(Sub() calc.btncAL.PerformClick()))
+
+        ' Plan 41 prices the sum assured it rounds down to 120000: rate 50 less 1.5 % for yearly mode and 1
+        ' = 48.25 a thousand gives 5790; the waiver rate 4 less 1.5 % gives 5790 * 3.94 / 100 = 228.
+        Execute("insert into TPrates (Age, PlanNo, PremTerm, Rate, Term) values (5, 41, 16, 50, 16)")
+        Execute("insert into PWBrates102and109 (duration, age2631) values (16, '4')")
+        calc.pmPLANCODE.Text = "041" : calc.PMSumAssured.Text = "123456" : calc.txtPropAge.Text = "30"
+        calc.pmpolicyterm.Text = "16" : calc.pmpremiumterm.Text = "16" : calc.pmdobyyyy.Text = "2019"
+        Assert.Equal({"Sum Assured made multiple of 5000."}, Answering(Sub() calc.btncAL.PerformClick()))
+        Assert.Equal("5790", calc.txtBasicSAModalPremium.Text)
+        Assert.Equal("228", calc.txtPWBprm.Text)
     End Sub
 
     <Fact>
