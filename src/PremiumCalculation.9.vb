@@ -142,9 +142,9 @@ Partial Public Class PremiumCalculation
                         Dim propage As Integer
                         propage = 0
 
-                        ' A blank, non-numeric or under-18 age stops here, before any rider or
-                        ' total is written.
-                        If (Not (txtPropAge.Text = "" Or Val(txtPropAge.Text) < 18 Or Not (IsNumeric(txtPropAge.Text)))) Then
+                        ' A blank or non-numeric age stops here, before any rider or total is
+                        ' written.
+                        If (Not (txtPropAge.Text = "" Or Not (IsNumeric(txtPropAge.Text)))) Then
                             propage = Val(txtPropAge.Text)
                         Else
                             MsgBox("Please enter proposer's age")
