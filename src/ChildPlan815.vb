@@ -43,9 +43,9 @@ Public Class ChildPlan815
     End Sub
 
     Private Sub txtDOBc_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDOBc.Leave
-        ' The age is recalculated only when the text differs from today's date written as d/M/yyyy
-        ' without leading zeros.
-        If txtDOBc.Text <> (Now.Day & "/" & Now.Month & "/" & Now.Year) Then
+        ' The age is recalculated only when the text differs from today's date written as
+        ' dd/MM/yyyy.
+        If txtDOBc.Text <> Now.ToString("dd'/'MM'/'yyyy") Then
             q.ageEnteredBit = False
             dobLength = 0
             Dim DD, MM, YYYY As Integer
@@ -115,7 +115,7 @@ Public Class ChildPlan815
     End Sub
 
     Private Sub txtDOB_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDOB.Leave
-        If txtDOB.Text <> (Now.Day & "/" & Now.Month & "/" & Now.Year) Then
+        If txtDOB.Text <> Now.ToString("dd'/'MM'/'yyyy") Then
             q.ageEnteredBit = False
             dobLength = 0
             Dim DD, MM, YYYY As Integer
