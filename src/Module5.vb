@@ -303,6 +303,7 @@ Module Module5
         End If
 
         acp = New OleDbConnection(m.strConnXLDB)
+        Try
         If acp.State = ConnectionState.Closed Then acp.Open()
         cmdSel = New OleDbCommand(str, acp)
         ' A Nothing PSR number is passed as an empty string to the positional parameter.
@@ -405,8 +406,11 @@ Module Module5
         ' The last plan loaded is ticked in the selection column (11) by default.
         If n > 0 Then Mainpr.D13(11, n - 1).Value = True
 
+        Finally
+        If rdr IsNot Nothing Then rdr.Close()
         acp.Close()
         acp.Dispose()
+        End Try
         acp = Nothing
 
         ' This must run before the totals below, because each _T total is the current (_C) figure
