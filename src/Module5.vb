@@ -932,6 +932,10 @@ Module Module5
         ' whatever the query reads.
         xAge = Mainpr.txtEntryAge.Text
         GetEntryAge = xAge
+        rdr.Close()
+        cmdlaset.Dispose()
+        accset.Close()
+        accset.Dispose()
 
     End Function
 
