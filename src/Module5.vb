@@ -18,6 +18,7 @@ Module Module5
     Dim txtTSinglePremium As New System.Windows.Forms.TextBox
 
     Dim RowNum As Integer
+    Dim MultiInputFailed As Boolean
     Dim MatAmt913 As Double
     Dim LA913 As Double
 
@@ -566,6 +567,7 @@ Module Module5
                     ' EnterMulti has to fill singledoublepresentations before
                     ' InitialiseComboControls reads that table further down.
                     EnterMulti()
+                    If MultiInputFailed Then Exit Sub
                 Else
                     Call EnterSingle(Selected_row)
                 End If
@@ -755,6 +757,7 @@ Module Module5
         Dim i As Integer
         Dim strDel As String = ""
 
+        MultiInputFailed = False
         ' The table is emptied first so it holds only this run's selection. The later
         ' combo-linking steps depend on this.
         strDel = "delete from singledoublepresentations "
@@ -829,6 +832,7 @@ Module Module5
                         ' Leaving here keeps any rows already inserted for earlier selected plans;
                         ' the remaining selected rows are not added.
                         MsgBox("Enter Multi : Input to Presentation", vbInformation, m.strCompany)
+                        MultiInputFailed = True
                         Exit Sub
                     End If
                 End If
