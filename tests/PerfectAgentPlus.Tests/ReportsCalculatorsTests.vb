@@ -178,6 +178,17 @@ Public Class ReportsCalculatorsTests
         Assert.Equal("20000", f.txtosPremiumAmount.Text)
         Assert.Equal("973", f.txtLateFee.Text)
         Assert.Equal("20973", f.txtTotalDues.Text)
+
+        ' Monthly from 31 January: on 29 March only the January and February premiums are due.
+        Execute("insert into NewPolicyMaster (PolicyNumber, CusName, PlanCode, Term, PPT, DOC, FUP, SumAssured, Mode, Premium, AgencyCode) values (?,?,?,?,?,?,?,?,?,?,?)",
+                "R2LFC002", "R2 MONTHLY", "814", 20, 20, "31/01/2015", "31/01/2025", 200000, "Monthly", 1000, "R2AG")
+        Invoke(f, "Button2_Click", f.Button2, EventArgs.Empty)
+        row = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(0).Value) = "R2LFC002").Index
+        f.DataGridView1.CurrentCell = f.DataGridView1(0, row)
+        Invoke(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(0, row))
+        f.ThisdayDD.Text = "29" : f.ThisdayMM.Text = "3" : f.ThisdayYYYY.Text = "2025"
+        f.Button1.PerformClick()
+        Assert.Equal("2", f.txtPremiumCount.Text)
     End Sub
 
     <Fact>
