@@ -107,7 +107,7 @@ Partial Module perfectDBnew
             If tim = 10 And dur = 6 Then FCTR = 63.82
             If tim = 10 And dur = 6.5 Then FCTR = 66.67
             If tim = 10 And dur = 7 Then FCTR = 69.53
-            If tim = 10 And dur = 7.5 Then FCTR = 72.84
+            If tim = 10 And dur = 7.5 Then FCTR = 72.64
             If tim = 10 And dur = 8 Then FCTR = 75.76
             If tim = 10 And dur = 8.5 Then FCTR = 79.16
             If tim = 10 And dur = 9 Then FCTR = 82.57
@@ -1443,7 +1443,7 @@ Partial Module perfectDBnew
             If tim = 38 And dur = 34.5 Then FCTR = 74.99
             If tim = 38 And dur = 35 Then FCTR = 77.92
             If tim = 38 And dur = 35.5 Then FCTR = 81.17
-            If tim = 38 And dur = 36 Then FCTR = 84.46
+            If tim = 38 And dur = 36 Then FCTR = 84.42
             If tim = 38 And dur = 36.5 Then FCTR = 88.08
             If tim = 38 And dur = 37 Then FCTR = 91.74
             ' Term 39 runs from 9.16 at duration 2 to 91.74 at 38, with 28.51 at 19.5. It is the
