@@ -911,7 +911,7 @@ Partial Module perfectDBnew
                 SvValue = 17.66
             End If
             If D = 4 And T = 15 Then
-                SvValue = 17.58
+                SvValue = 17.85
             End If
             If D = 5 And T = 15 Then
                 SvValue = 18.16
