@@ -217,7 +217,7 @@ Partial Module perfectDBnew
                 x = 69.53
             End If
             If Y = 7.5 And T = 10 Then
-                x = 72.84
+                x = 72.64
             End If
             If Y = 8 And T = 10 Then
                 x = 75.76
