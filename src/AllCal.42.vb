@@ -117,7 +117,7 @@ Partial Public Class AllCal
         If Y = 6.0 And T = 10.0 Then Return 63.82
         If Y = 6.5 And T = 10.0 Then Return 66.67
         If Y = 7.0 And T = 10.0 Then Return 69.53
-        If Y = 7.5 And T = 10.0 Then Return 72.84
+        If Y = 7.5 And T = 10.0 Then Return 72.64
         If Y = 8.0 And T = 10.0 Then Return 75.76
         If Y = 8.5 And T = 10.0 Then Return 79.16
         ' Y = 9.0 = T - 1 ends the T = 10 block at 82.57. Y = 9.5 and 10.0 with T = 10 return 0.
@@ -1574,7 +1574,7 @@ Partial Public Class AllCal
         If Y = 34.5 And T = 38.0 Then Return 74.99
         If Y = 35.0 And T = 38.0 Then Return 77.92
         If Y = 35.5 And T = 38.0 Then Return 81.17
-        If Y = 36.0 And T = 38.0 Then Return 84.46
+        If Y = 36.0 And T = 38.0 Then Return 84.42
         If Y = 36.5 And T = 38.0 Then Return 88.08
         ' Y = 37.0 = T - 1 ends the T = 38 block at 91.74. Y = 37.5 and 38.0 with T = 38 return 0.
         If Y = 37.0 And T = 38.0 Then Return 91.74
