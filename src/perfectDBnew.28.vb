@@ -4141,7 +4141,7 @@ Partial Module perfectDBnew
                 x = 81.17
             End If
             If Y = 36 And T = 38 Then
-                x = 84.46
+                x = 84.42
             End If
             If Y = 36.5 And T = 38 Then
                 x = 88.08
