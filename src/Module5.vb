@@ -272,7 +272,7 @@ Module Module5
         Dim str As String
         Dim acp As OleDbConnection
         Dim cmdSel As OleDbCommand
-        Dim rdr As OleDbDataReader
+        Dim rdr As OleDbDataReader = Nothing
 
         'Get Today's Year
 
@@ -442,11 +442,12 @@ Module Module5
         Dim xSql As String
         xSql = "select * from EarlierPolicies where  Xcsrno=" & m.CSRNO
 
-        Dim cmd As OleDbCommand
+        Dim cmd As OleDbCommand = Nothing
         Dim conx As OleDbConnection
-        Dim dbrd As OleDbDataReader
+        Dim dbrd As OleDbDataReader = Nothing
 
         conx = New OleDbConnection(m.strConnAgent)
+        Try
         If conx.State = ConnectionState.Closed Then conx.Open()
 
         cmd = New OleDbCommand(xSql, conx)
@@ -476,11 +477,14 @@ Module Module5
             End If
 
         Loop
-        cmd.Dispose()
+        Finally
+        If dbrd IsNot Nothing Then dbrd.Close()
+        If cmd IsNot Nothing Then cmd.Dispose()
         cmd = Nothing
 
         conx.Close()
         conx.Dispose()
+        End Try
         conx = Nothing
 
     End Sub
