@@ -120,8 +120,8 @@ Partial Public Class GeneratePresentation
             GDComboAgencyCode.Items.Add(dtr2.Item("AgencyCode"))
         End While
 
-        ' Throws if AgencyMaster has no rows.
-        GDComboAgencyCode.SelectedIndex = 0
+        ' With no AgencyMaster rows the list is empty, and no index is set.
+        If GDComboAgencyCode.Items.Count > 0 Then GDComboAgencyCode.SelectedIndex = 0
         dtr2.Close()
         dtr2 = Nothing
         Cmd.Dispose()
