@@ -122,6 +122,10 @@ Public Class NewBussines
         ' This count covers the whole agency, ignoring the date range and modes. An agency with
         ' policies but none in range is caught later by the No = 0 check.
         If count = 0 Then
+            DV.Rows.Clear()
+            txtNoOfPolicies.Text = "0"
+            txtSumAssured.Text = "0"
+            txtPremium.Text = "0"
             MsgBox("Record Not Found..", 16, u.strCompany)
             Exit Sub
         End If
