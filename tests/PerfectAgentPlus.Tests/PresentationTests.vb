@@ -303,6 +303,10 @@ Public Class PresentationTests
         Assert.True(c.Visible)
         Assert.Equal(c.ClientSize, c.WebBrowser1.Size)
         Assert.Contains("Commission Flow Summary", c.Label1.Text)
+        ' Plan 836 at a paying term of 10 pays 20 % in year 1, and the chart shows the same 40 % bonus as the headline figures.
+        Dim msg() As Integer = perfectDBnew_Part1.af.AgentCommissionMSG(836, 20, 10, 2020, 4000)
+        Assert.Equal({800, 300, 200, 320}, msg.Take(4).ToArray())
+        Assert.Contains("<td>800</td><td>320</td>", perfectDBnew_Part1.af.AgentCommissionChart(836, 20, 10, 2020, 4000))
     End Sub
 
     <Fact>
