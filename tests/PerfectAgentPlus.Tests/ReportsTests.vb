@@ -158,8 +158,12 @@ Public Class ReportsTests
         Dim calc As frmCalEMI = Shown(New frmCalEMI)
         calc.txtLoanAmt.Text = "100000"
         calc.txtiRate.Text = "12"
-        calc.txtRterm.Text = "1"
+        calc.txtRterm.Text = "0"
         calc.comboMode.SelectedItem = "Monthly"
+        ' A term of 0 years has no payments: refused, not an endless instalment.
+        Assert.Equal({"Term Breaches parameters"}, Answering(Sub() calc.cmdCalculate.PerformClick()))
+        Assert.Equal("", calc.txtEMI.Text)
+        calc.txtRterm.Text = "1"
         calc.cmdCalculate.PerformClick()
         Assert.Equal("8884.88", calc.txtEMI.Text)
 
