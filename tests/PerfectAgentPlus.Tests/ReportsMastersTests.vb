@@ -14,7 +14,7 @@ Public Class ReportsMastersTests
 
     Private Shared ReadOnly Tables() As String = {"AgencyMaster", "WebRro", "BranchMaster", "CompanyNames", "NewFamilyMaster",
         "CustomerMaster", "PolicyMaster", "PolicymasterCOPY", "FamilyMaster", "NewPolicyMaster", "NewCustomarMaster", "NewPerfectClient", "TempPolMaster",
-        "NewCompanyMaster", "LoanMaster"}
+        "NewCompanyMaster", "LoanMaster", "Partpayment"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedCulture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private ReadOnly forms As New List(Of Form)
@@ -355,6 +355,21 @@ Public Class ReportsMastersTests
         AnsweringYes(Sub() f.btnDelete.PerformClick())
         Assert.Equal(0, Query("select * from LoanMaster").Rows.Count)
         Assert.Equal(0, f.DataGridView1.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PartPayment_ClickedPaymentOfAPolicyWithTwoIsShownAndDeleteRemovesOnlyIt()
+        Execute("delete from Partpayment")
+        For Each p In {({"CC1", 100}), ({"CC2", 200})}
+            Execute("insert into Partpayment (Cid, PName, Ppolicy, PCommDate, PFUP, Pplan, Pterm, Pppt, PMode, PPremium, PPayDate, PBalance, PAmtDeposit, PRebate, PAgentCode, POtherDetails) values (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)",
+                    p(0), "R2 HOLDER", "R2PP0001", "15/12/2015", "15/06/2024", "814", 20, 20, "Yly", 5000, "10/02/2024", 0, p(1), 0, "R2AG", "")
+        Next
+        Dim f = Shown(New partpayment())
+        f.DataGridView2.CurrentCell = f.DataGridView2(0, 0)
+        Invoke(f, "DataGridView2_CellClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal({"CC1", "100"}, {f.CCode.Text, f.PAmtDeposit.Text})
+        AnsweringYes(Sub() f.Button4.PerformClick())
+        Assert.Equal({"CC2"}, Query("select Cid from Partpayment").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
     End Sub
 
     <Fact>
