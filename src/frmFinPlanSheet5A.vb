@@ -336,8 +336,7 @@ Public Class frmFinPlanSheet5A
         If String.IsNullOrEmpty(txtMonths.Text) Then
             txtMonths.Text = "0"
         Else
-            ' Convert.ToInt32 throws FormatException for text that is not a whole number.
-            Dim newValue As Integer = Convert.ToInt32(txtMonths.Text)
+            Dim newValue As Double = Val(txtMonths.Text)
             ' On leaving, months are clamped to 0-11. While typing, the handlers accept up to 12,
             ' which in Yearly mode counts as one extra period.
             If newValue > 11 Then
