@@ -314,6 +314,18 @@ Public Class ReportsCalculatorsTests
     End Sub
 
     <Fact>
+    Public Sub PresentValue_AtAZeroDiscountRate_IsTheUndiscountedSum()
+        Dim f As frmFinPlanSheet8 = Shown(New frmFinPlanSheet8)
+        f.txtInstalment.Text = "1000"
+        f.comboMode.SelectedItem = "Yearly"
+        f.txtYYYY.Text = "2"
+        f.txtMM.Text = "0"
+        f.txtDiscountRate.Text = "0"
+        f.cmdCalculate.PerformClick()
+        Assert.Equal("2000", f.txtPV.Text)
+    End Sub
+
+    <Fact>
     Public Sub FundValue_UnitsTypedWithAThousandsSeparator_AreMultipliedWhole()
         Dim f As NAV2 = Shown(New NAV2)
         f.txtNAV.Text = "12.5"
