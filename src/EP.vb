@@ -181,6 +181,7 @@ Public Class EP
         Dim dbconn1 As New OleDbConnection(Module3.q.strConnAgent)
         If dbconn1.State = ConnectionState.Open Then dbconn1.Close()
         dbconn1.Open()
+        Try
         Dim drtemp As OleDbDataReader = New OleDbCommand(tempstr, dbconn1).ExecuteReader
         While drtemp.Read
             D1.Item(0, ctr).Value = drtemp.Item("calyear")
@@ -194,7 +195,9 @@ Public Class EP
             D1.RowCount += 1
             ctr += 1
         End While
-        dbconn1.Close()
+        Finally
+            dbconn1.Close()
+        End Try
         txtTotalCommReceived.Text = totstd.ToString
     End Sub
 
