@@ -94,11 +94,11 @@ Partial Public Class ABC_New_Reports
     End Function
 
     ''' <summary>
-    ''' The year comes from DOC plus AY. The month and day are read from DOM. AY is pasted into the
+    ''' The year comes from DOC plus AY, and the month and day from DOC. AY is pasted into the
     ''' filter as it is, so it must be numeric text.
     ''' </summary>
     Private Function DOC_AY(ByVal AY As String) As String 'Add Years To DOC
-        Return "((((mid(DOC,7,4)+" & AY & ")-1950)*365) + (mid(DOM,4,2)*30) + mid(DOM,1,2))"
+        Return "((((mid(DOC,7,4)+" & AY & ")-1950)*365) + (mid(DOC,4,2)*30) + mid(DOC,1,2))"
     End Function
 
     Private Function DOBDOM(ByVal CD As String) As String
