@@ -61,6 +61,11 @@ Public Class ReportsTests
         Assert.Equal("H7000003", report.DataGridView1.Rows(0).Cells(1).Value)
         ' Plan 820 pays 20 % of the sum assured (500000) at 5, 10 and 15 years.
         Assert.Equal("100000", CStr(report.DataGridView1.Rows(0).Cells(8).Value))
+
+        ' The instalment is dated from DOC, so a policy with no maturity date is listed as well.
+        AddPolicy("H7000005", Today.AddYears(-5), 20, Today.AddMonths(1), "820", 20000)
+        Execute("update NewPolicyMaster set DOM='' where PolicyNumber='H7000005'")
+        Assert.Equal(2, RunReport("7").DataGridView1.Rows.Count)
     End Sub
 
     <Fact>
@@ -338,6 +343,12 @@ Public Class ReportsTests
         Assert.Single(rows)
         Assert.Contains(rows(0).Cells.Cast(Of DataGridViewCell)(), Function(c) CStr(c.Value) = "H7000060")
         Assert.Equal("1", f.txtPolicies.Text)
+
+        ' The instalment is dated from DOC, so a policy with no maturity date is listed as well.
+        AddPolicy("H7000062", Today.AddYears(-5), 20, Today.AddMonths(1), "820", 20000)
+        Execute("update NewPolicyMaster set DOM='' where PolicyNumber='H7000062'")
+        Assert.Empty(Answering(Sub() f.btnGenerateSB.PerformClick()))
+        Assert.Equal("2", f.txtPolicies.Text)
     End Sub
 
     <Fact>
