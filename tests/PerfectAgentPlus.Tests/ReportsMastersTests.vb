@@ -405,6 +405,10 @@ Public Class ReportsMastersTests
         f.S1.Text = "wrong" : f.S2.Text = "new1" : f.S3.Text = "new1"
         Assert.Equal({"Invalid Old Password"}, Answering(Sub() f.Button3.PerformClick()))
         Assert.Equal("old", Query("select PCPassword from NewPerfectClient").Rows(0)(0))
+        ' A fixed word is no old password either.
+        f.S1.Text = "perfect"
+        Assert.Equal({"Invalid Old Password"}, Answering(Sub() f.Button3.PerformClick()))
+        Assert.Equal("old", Query("select PCPassword from NewPerfectClient").Rows(0)(0))
 
         f.S1.Text = "old" : f.S3.Text = "new2"
         Assert.Equal({"Confirm Password is Not Same.."}, Answering(Sub() f.Button3.PerformClick()))
