@@ -151,8 +151,7 @@ Public Class ShowSummaryBenefitsArogya
         Dim currentTime As DateTime = DateTime.Now
         ' Every 2 in the stamp becomes 9 and every 0 becomes 7, so "103025" turns into "173795".
         Dim stampPart As String = Replace(Replace(currentTime.ToString("ddMMyyyyhhmmss"), "2", "9"), "0", "7")
-        ' sss(11) is read here after NewPages2 has assigned it, so the file name prefix is
-        ' whatever that method left in it, not the name typed in txtName.
+        ' sss(11) holds the name typed in txtName, so the file name starts with it.
         Dim fileName As String = sss(11) + stampPart + ".pdf"
         Dim strFolderPath As String = Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "\Perfect Plan Presentation"
         If Not System.IO.Directory.Exists(strFolderPath) Then
@@ -252,7 +251,6 @@ L0:
             gfx.DrawLine(pen10, New XPoint(565 + 15, sy - 113), New XPoint(0 + 15, sy - 113))
             gfx.DrawLine(pen10, New XPoint(565 + 15, sy - 58), New XPoint(0 + 15, sy - 58))
 
-            sss(11) = "ds"
             sss(3) = "d"
             sss(15) = "dfs"
             gfx.DrawString(dt1.Rows(0).Item(0).ToString, FonthSignature1, XBrushes.Black, New XRect(75 + 15, 44, 0, 0), XStringFormats.TopLeft)
