@@ -290,10 +290,10 @@ L0:
             gfx.DrawString("Benefit", fntuu, XBrushes.Black, New XRect(455, sy - 15, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString("Benefit", fntuu, XBrushes.Black, New XRect(525, sy - 15, 0, 0), XStringFormats.TopLeft)
             Dim k As Integer = logoStartIndex
-            ' The upper bound is two below logoEndIndex. On the last page that is Rows.Count - 3,
-            ' which is the last filled row, because the grid count stays two above the number of
-            ' records read.
-            For But = k To logoEndIndex - 2
+            ' Earlier pages run to logoEndIndex. On the last page the upper bound is two below
+            ' logoEndIndex, that is Rows.Count - 3, which is the last filled row, because the grid
+            ' count stays two above the number of records read.
+            For But = k To If(currentPage = totalPagespage, logoEndIndex - 2, logoEndIndex)
                 gfx.DrawString(CType(D1.Rows(But).Cells(0).Value, String), fnt, XBrushes.Black, New XRect(35, sy, 0, 0), XStringFormats.TopLeft)
                 gfx.DrawString(CType(D1.Rows(But).Cells(2).Value, String), fnt, XBrushes.Black, New XRect(67, sy, 0, 0), XStringFormats.TopLeft)
                 gfx.DrawString(CType(D1.Rows(But).Cells(3).Value, String), fnt, XBrushes.Black, New XRect(120, sy, 0, 0), XStringFormats.TopLeft)
