@@ -119,23 +119,30 @@ Public Class ShowSummaryBenefitsArogya
 
         ' The light gray copy is drawn first, 3 pixels down and to the right, so the dark red
         ' title drawn over it appears shadowed.
-        gPage.DrawString("JEEVAN AROGYA (904)", New Font("Arial", 17, FontStyle.Bold), Brushes.LightGray, New PointF(230, 450))
-        gPage.DrawString("JEEVAN AROGYA (904)", New Font("Arial", 17, FontStyle.Bold), Brushes.DarkRed, New PointF(227, 447))
+        Using fntTitle As New Font("Arial", 17, FontStyle.Bold), fntName As New Font("Arial", 11, FontStyle.Bold), fntAgencyName As New Font("Arial", 10, FontStyle.Bold), fntAgencyBold As New Font("Arial", 9, FontStyle.Bold), fntAgency As New Font("Arial", 9, FontStyle.Regular)
+            gPage.DrawString("JEEVAN AROGYA (904)", fntTitle, Brushes.LightGray, New PointF(230, 450))
+            gPage.DrawString("JEEVAN AROGYA (904)", fntTitle, Brushes.DarkRed, New PointF(227, 447))
 
-        gPage.DrawString(txttitle.Text & " " & txtName.Text, New Font("Arial", 11, FontStyle.Bold), Brushes.Black, New PointF(250, 630))
-        gPage.DrawString("PREPARED BY :", New Font("Arial", 11, FontStyle.Bold), Brushes.Black, New PointF(290, 805))
+            gPage.DrawString(txttitle.Text & " " & txtName.Text, fntName, Brushes.Black, New PointF(250, 630))
+            gPage.DrawString("PREPARED BY :", fntName, Brushes.Black, New PointF(290, 805))
 
-        ' Rows(0) needs the agency code to match a row in AgencyMaster. Items are read by
-        ' position, so the select list order must stay name, religion, address, mobile, email.
-        gPage.DrawString(dt1.Rows(0).Item(0).ToString, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 820))
-        gPage.DrawString(dt1.Rows(0).Item(1).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(75, 835))
-        gPage.DrawString(dt1.Rows(0).Item(2).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 855))
-        gPage.DrawString(dt1.Rows(0).Item(3).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 870))
-        gPage.DrawString(dt1.Rows(0).Item(4).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 885))
+            ' Rows(0) needs the agency code to match a row in AgencyMaster. Items are read by
+            ' position, so the select list order must stay name, religion, address, mobile, email.
+            gPage.DrawString(dt1.Rows(0).Item(0).ToString, fntAgencyName, Brushes.Black, New PointF(75, 820))
+            gPage.DrawString(dt1.Rows(0).Item(1).ToString, fntAgencyBold, Brushes.Black, New PointF(75, 835))
+            gPage.DrawString(dt1.Rows(0).Item(2).ToString, fntAgency, Brushes.Black, New PointF(75, 855))
+            gPage.DrawString(dt1.Rows(0).Item(3).ToString, fntAgency, Brushes.Black, New PointF(75, 870))
+            gPage.DrawString(dt1.Rows(0).Item(4).ToString, fntAgency, Brushes.Black, New PointF(75, 885))
+        End Using
 
         ' NewPages1 draws PicCover.Image into the PDF, so img must run before it, as StartPro
         ' does.
         PicCover.Image = bmpOut
+        gPage.Dispose()
+        penBoarder.Dispose()
+        penBlue.Dispose()
+        bmpPicCoverPage.Dispose()
+        bmpPicJeevanArogya.Dispose()
     End Sub
 
     Private Sub StartPro()
