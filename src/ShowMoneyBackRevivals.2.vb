@@ -78,19 +78,19 @@ Partial Public Class ShowMoneyBackRevivals
 
         ' Two-digit day and month are required by the string date comparison and by the values
         ' stored in the revival row.
-        If Val(txtDOCdd.Text) < 10 Then
+        If Len(txtDOCdd.Text) < 2 Then
             txtDOCdd.Text = "0" & txtDOCdd.Text
         End If
 
-        If Val(txtDOCmm.Text) < 10 Then
+        If Len(txtDOCmm.Text) < 2 Then
             txtDOCmm.Text = "0" & txtDOCmm.Text
         End If
 
-        If Val(txtFUPdd.Text) < 10 Then
+        If Len(txtFUPdd.Text) < 2 Then
             txtFUPdd.Text = "0" & txtFUPdd.Text
         End If
 
-        If Val(txtFUPmm.Text) < 10 Then
+        If Len(txtFUPmm.Text) < 2 Then
             txtFUPmm.Text = "0" & txtFUPmm.Text
         End If
 
