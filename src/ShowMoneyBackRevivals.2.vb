@@ -239,8 +239,8 @@ top:    If doloop Or Not doloop2 Then
                         txtValidUptoYYYY1.Text = stryyyy2.ToString
 
                         txtValidUptoDD2.Text = strdd2.ToString
-                        ' The second valid-up-to date keeps the same day one month later, and
-                        ' month 13 wraps to 1 of the next year.
+                        ' The second valid-up-to date keeps the same day one month later, capped
+                        ' at that month's last day, and month 13 wraps to 1 of the next year.
                         txtValidUptoMM2.Text = CStr(Val(strmm2.ToString) + 1)
                         txtValidUptoYYYY2.Text = stryyyy2.ToString
 
@@ -248,6 +248,7 @@ top:    If doloop Or Not doloop2 Then
                             txtValidUptoMM2.Text = 1
                             txtValidUptoYYYY2.Text = Val(stryyyy2) + 1
                         End If
+                        txtValidUptoDD2.Text = Math.Min(Val(strdd2), MonthLYArray(CInt(Val(txtValidUptoMM2.Text)) - 1)).ToString()
 
                         ' Closing drops the still-open policy reader, so the same connection can
                         ' run the next command.
