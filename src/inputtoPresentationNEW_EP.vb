@@ -639,6 +639,10 @@ Public Class inputtoPresentationNEW_EP
         ' If no row matches, Read returns False and reading entryage throws. The result is
         ' returned untyped (Object).
         GetEntryAge = rdr("entryage")
+        rdr.Close()
+        cmd.Dispose()
+        conn.Close()
+        conn.Dispose()
 
     End Function
 
