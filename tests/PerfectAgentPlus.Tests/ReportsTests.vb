@@ -309,6 +309,11 @@ Public Class ReportsTests
 
         Assert.Equal("9000", f.txtlatefee.Text)
         Assert.Equal("69000", f.txtTotalDues.Text)
+
+        ' A stored day and month below 10 are shown as read, not padded again.
+        Execute("update NewPolicyMaster set DOC='05/09/2020' where PolicyNumber='H7000052'")
+        Assert.Empty(Answering(Sub() f.btnShowPMdata.PerformClick()))
+        Assert.Equal({"05", "09"}, {f.txtDOCdd.Text, f.txtDOCmm.Text})
     End Sub
 
     <Fact>
