@@ -309,9 +309,9 @@ Module Module5
         cmdSel = New OleDbCommand(str, acp)
         ' A Nothing PSR number is passed as an empty string to the positional parameter.
         cmdSel.Parameters.AddWithValue("?", If(m.PSRNo1, ""))
-        rdr = cmdSel.ExecuteReader
+        If str <> "" Then rdr = cmdSel.ExecuteReader
 
-        Do While rdr.Read
+        Do While rdr IsNot Nothing AndAlso rdr.Read
             If Not rdr.HasRows Then Exit Do
             ' These plan codes take their waiver premium from the CIRPWB columns. Every other plan
             ' uses the chldPWB columns, so moving a code between the two lists changes which rider
