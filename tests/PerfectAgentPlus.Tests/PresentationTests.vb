@@ -15,7 +15,7 @@ Public Class PresentationTests
     Private Shared ReadOnly Tables() As String = {"inputtoPresentation", "bonusrates02", "svtable", "CashFlowSheet",
         "cashflowsheetSUMMARY", "cashflowsheetTOTALS", "cashflowsheetULIP", "CashFlowSheetVARLIFE", "packagecompocombos",
         "graphtable", "singledoublepresentations", "NewImageLocations", "AgencyMaster", "AgentProfile", "customernameandaddress",
-        "TPrates", "AgeExtraRates", "TPrates186", "mortrates805806"}
+        "TPrates", "AgeExtraRates", "TPrates186", "mortrates805806", "arogyacharttablesummary"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedFields As New Dictionary(Of Reflection.FieldInfo, Object)
     Private ReadOnly savedContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
@@ -272,6 +272,31 @@ Public Class PresentationTests
         Assert.Contains("Mr. Ravi Kumar", text)
         Assert.Contains("Age 30", text)
         Assert.Contains("M2 Agency", text)
+    End Sub
+
+    <Fact>
+    Public Sub ArogyaSummaryChart_PdfIsNamedForTheProposerAndHoldsEveryYear()
+        ' Fifty chart years: page 1 of the table holds 45 rows, page 2 the other five.
+        Execute("delete from arogyacharttablesummary")
+        For year As Integer = 1 To 50
+            Execute("insert into arogyacharttablesummary (aryear, arrelation, arnrc, ararc, arhcb, armsb, ardcsb, arosb, artotalsurgerycover) values (?,?,?,?,?,?,?,?,?)",
+                    year, "Self", 300000, 300000, "1000", "250000", "25000", "50000", 500000)
+        Next
+        Execute("insert into AgencyMaster (AgencyCode, AgencyName, AgencySerial) values (?,?,?)", "M2AG", "M2 Agency", -917)
+        Dim folder As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "Perfect Plan Presentation")
+        Using f As New ShowSummaryBenefitsArogya
+            f.Show()
+            f.txtName.Text = "Asha Rao"
+            f.GDComboAgencyCode.Text = "M2AG"
+            Answering(Sub() f.btnSHOW.PerformClick())
+        End Using
+        Dim pdf As String = System.IO.Directory.GetFiles(folder, "Asha Rao*.pdf").Single()
+        Dim text As String = PdfText(pdf)
+        System.IO.File.Delete(pdf)
+        ' Year n of the chart is this year + n - 1; years 44 and 45 end page 1.
+        Assert.Contains(CStr(Today.Year + 43), text)
+        Assert.Contains(CStr(Today.Year + 44), text)
+        Assert.Contains(CStr(Today.Year + 49), text)
     End Sub
 
     <Fact>
