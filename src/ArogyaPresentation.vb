@@ -298,8 +298,15 @@ Public Class ArogyaPresentation
         End Using
         ' The banner is placed at (70, 155) on the cover.
         g.DrawImage(jj, 70, 155, 617, 218)
+        g.Dispose()
+        P.Dispose()
+        P1.Dispose()
+        jjj.Dispose()
+        jj.Dispose()
 
+        Dim oldCover As Image = PicCover.Image
         PicCover.Image = b
+        If oldCover IsNot Nothing Then oldCover.Dispose()
 
     End Sub
 
