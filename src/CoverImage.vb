@@ -244,8 +244,12 @@ Public Class CoverImage
         g.Dispose()
         borderPen.Dispose()
         insidePen.Dispose()
+        imgJPEG.Dispose()
+        imgJPEG1.Dispose()
 
+        Dim oldCover As Image = PictureBox1.Image
         PictureBox1.Image = bm
+        If oldCover IsNot Nothing Then oldCover.Dispose()
     End Sub
     Private Sub CoverImage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any text other than the six known codes leaves countClick at 1. In that case no picture
@@ -571,7 +575,11 @@ Public Class CoverImage
         g.Dispose()
         borderPen.Dispose()
         insidePen.Dispose()
+        imgJPEG.Dispose()
+        imgJPEG1.Dispose()
+        Dim oldCover As Image = PictureBox1.Image
         PictureBox1.Image = bm
+        If oldCover IsNot Nothing Then oldCover.Dispose()
     End Sub
     ''' <summary>
     ''' Cycles backgrounds: three cover pages for Mix, five main pages for the other types.
