@@ -283,6 +283,11 @@ Public Class MixPresentation
         ' The plan picture is pasted at 70,155 over the 735x917 base page, taking its top-left
         ' 617x218 pixels.
         gr.DrawImage(image2, 70, 155, 617, 218)
+        gr.Dispose()
+        blackPen.Dispose()
+        greenPen.Dispose()
+        image1.Dispose()
+        image2.Dispose()
         PicCover.Image = img
     End Sub
 
@@ -464,6 +469,11 @@ Public Class MixPresentation
             g.DrawImage(coverimage, New Rectangle(0, 0, 617, 218), New Rectangle(0, 0, 617, 218), GraphicsUnit.Pixel)
         End Using
         gr.DrawImage(image2, 70, 155, 617, 218)
+        gr.Dispose()
+        blackPen.Dispose()
+        greenPen.Dispose()
+        image1.Dispose()
+        image2.Dispose()
         PicCover.Image = img
     End Sub
 End Class
