@@ -92,6 +92,11 @@ Partial Public Class seltavex189
         End Using
 
         G.DrawImage(c, 70, 155, 617, 218)
+        G.Dispose()
+        Pen1.Dispose()
+        Pen2.Dispose()
+        b.Dispose()
+        c.Dispose()
 
         PicCover.Image = a
 
