@@ -5,7 +5,7 @@ Imports PdfSharp.Pdf.IO
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' The forms written for issue 8 that work on data (sub-agent master, bonus-rate setting, off-line
+''' The forms that work on data (sub-agent master, bonus-rate setting, off-line
 ''' FUP update, existing inputs, presentations made, VPBY 828, the customer list, the loyalty-addition,
 ''' dating-back and risk-cover listings, the logo) and the premium calendar (PolicyCalender), each
 ''' driven through its own handlers on the PerfectNDB.mdb laid beside the program. The tables, files,

@@ -2,10 +2,10 @@ Imports System.Globalization
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' Issue 11, calculators: the premium calculator opened from the policy master, the late fee on a
+''' The calculators: the premium calculator opened from the policy master, the late fee on a
 ''' stored policy, the dating-back interest and the fixed-duration pension, each through its own
-''' handlers; issue 18: the premium calculator on the program's own rates, the EMI interest and the
-''' plan comparison; issue 29: the SV/maturity calculator on NewPolicyMaster's policies. Rows, globals and
+''' handlers; the premium calculator on the program's own rates, the EMI interest and the
+''' plan comparison; the SV/maturity calculator on NewPolicyMaster's policies. Rows, globals and
 ''' default form instances the tests touch are put back afterwards.
 ''' </summary>
 <Collection("Program"), MessageBoxGuard>

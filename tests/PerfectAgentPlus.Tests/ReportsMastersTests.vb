@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' Issue 11, master data and imports: each master saves through its own Save handler and the saved
+''' Master data and imports: each master saves through its own Save handler and the saved
 ''' row is then read by the form that uses it (POLICY_MASTER through olddata into the personal
 ''' reports, AgentMaster into the reports' agency list, BranchMaster into POLICY_MASTER, frmFamily
 ''' into the premium calendar); the password forms SetPass and ReFreshMain; the two imports.

@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' Issue 11: the personal reports (ABC_New_Reports), the reminder intimations (Intemation), the
+''' The personal reports (ABC_New_Reports), the reminder intimations (Intemation), the
 ''' listings (policy register by range, business performance, paid-up, money-back revivals, SB due,
 ''' closed policies) and the EMI calculator, each driven through its own handlers on the
 ''' PerfectNDB.mdb laid beside the program. Rows a test adds are removed again.
