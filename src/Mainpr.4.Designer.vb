@@ -1,4 +1,0 @@
-Partial Class Mainpr
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class PSAGENTMAIN
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class seltavex189
-    Inherits System.Windows.Forms.Form
-
-End Class
