@@ -1555,7 +1555,7 @@ CREATE TABLE WebRro (
 );
 
 -- Rows the program reads and never writes, as the program itself holds them:
--- the status codes and their names (Common.2.vb statusCode/statusType)
+-- the status codes and their names (Common.SettingsAndLookupTables.vb statusCode/statusType)
 INSERT INTO StatusCodes (StatusCode, StatusType) VALUES
     (11, 'Cancelled Policy -FP cheque Dishonoured'),
     (12, 'Cancelled during cooling off period'),
@@ -1593,7 +1593,7 @@ INSERT INTO StatusCodes (StatusCode, StatusType) VALUES
     (91, 'Life Assd Married in Jeevan Sukanya'),
     (92, 'Surgical Claim in Asha Deep'),
     (93, 'Payment of death claim after maturity');
--- the company of the policies (POLICY_MASTER.6.vb ComboCompany.Text = "LIC")
+-- the company of the policies (POLICY_MASTER.LoadSearchAndScanImage.vb ComboCompany.Text = "LIC")
 INSERT INTO CompanyNames (CompanyName) VALUES ('LIC');
 -- the name titles of the forms' title lists
 INSERT INTO titlenames (TitleName) VALUES ('Mr.'), ('Mrs.'), ('Miss.'), ('Mast.'), ('Shri '), ('Smt.'), ('Doc.');

@@ -1,5 +1,5 @@
 ' Stand-in for the insurer's agent portal (AgentBFFService: MPIN and OTP login, MPIN registration, policy search and
-' policy info, which X and NOPU.9 call) and for the download server that FrmDownload fetches e-circulars, forms and
+' policy info, which X and NOPU.BackgroundWorkersAndOtp call) and for the download server that FrmDownload fetches e-circulars, forms and
 ' support files from (PAP/...). A small HTTP server (System.Net.HttpListener) on this machine's loopback address,
 ' at My.Settings.PortalUrl; NOPU and FrmDownload start it. It answers from its own store, the folder Store
 ' (PortalStore beside the program):

@@ -1,4 +1,4 @@
-' Stand-in for WMI (Windows Management Instrumentation), which Common.4.vb (GetMatchCode,
+' Stand-in for WMI (Windows Management Instrumentation), which Common.RegCodeAndDateHelpers.vb (GetMatchCode,
 ' GetUserCodeNew, GetUserCode) reaches through COM with GetObject("winmgmts:\\.\root\cimv2") and
 ' ExecQuery("Select * From Win32_UserAccount Where LocalAccount = TRUE"), reading .SID of each
 ' account. There is no WMI or COM here. SWbemServices carries the moniker's ProgId "winmgmts", so
