@@ -1416,7 +1416,7 @@ Partial Public Class AllCal
             FAB_BONUS = System.Math.Round((basic_sa * FAB) / 1000)
             AGE_INCOME_CREDIT = 0
             Net_Survival_Benefits = 0
-            ANB_DAB = CType(Mode, String)
+            ANB_DAB = Mode
 
 
 

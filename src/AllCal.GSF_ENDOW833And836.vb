@@ -280,12 +280,12 @@ Partial Public Class AllCal
                     ' bonus for the completed years. "/" is floating division, so nothing
                     ' truncates. Example: Term 20, Counter 5, SA 100000, bonus rate 40 gives 20000
                     ' + 16000 = 36000. With a factor of 30 that is 10800.
-                    RestYear = CInt(Counter - 1) / Term * SA_Accured_Bonus
-                    RestYear = RestYear + (BonusRate2013 * SA_Accured_Bonus * CInt(Counter - 1) / 1000)
+                    RestYear = (Counter - 1) / Term * SA_Accured_Bonus
+                    RestYear = RestYear + (BonusRate2013 * SA_Accured_Bonus * (Counter - 1) / 1000)
                     Maturity = RestYear
 
 
-                    BSV = FindSVFactorEND(CInt(Counter - 1), Term)
+                    BSV = FindSVFactorEND(Counter - 1, Term)
 
                     LHTotalPaid = System.Math.Round(RestYear * BSV / 100)
 

@@ -197,7 +197,7 @@ Partial Public Class AllCal
             NetSurrenderValue = CS8
             ' Mode is rewritten at the end of every year, so from year 2 these tests see the
             ' rewritten single letter.
-            CollectModefromModule = Convert.ToString(Mode)
+            CollectModefromModule = Mode
             ModeCode = 0
             '/ Calculating ModeCode
             If CollectModefromModule.Substring(0, 1).Equals("Y") Or CollectModefromModule.Substring(0, 1).Equals("S") Then

@@ -266,7 +266,7 @@ Partial Public Class AllCal
             OtherRider = TR1
             Interest_Prem = Tot_FAB
 
-            Frequen = Convert.ToString(Mode) : mode_freq = 0
+            Frequen = Mode : mode_freq = 0
             ' Only the first letter of Mode counts: Y or S means 1 installment, H 2, Q 4, M or E
             ' 12. Mode must not be empty, or Substring throws. TotTRPrem is the installment rider
             ' premium times installments per year.

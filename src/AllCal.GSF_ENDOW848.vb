@@ -93,7 +93,6 @@ Partial Public Class AllCal
             DBinst = 0
             RiderDB = TermRiderSA
             AnnlMode = PptAnn
-            Mode = Convert.ToString(Mode)
 
             freqq = 0
             ' Mode must be non-empty or Substring throws. freqq is the number of instalments per

@@ -132,7 +132,7 @@ Partial Public Class AllCal
             TabR = TRPremUnit
             Days = BR
 
-            PayMode = Convert.ToString(Mode)
+            PayMode = Mode
             AmonthIn = 0
 
             ' Mode must be non-empty. Y and S both count as one yearly payment.

@@ -96,7 +96,7 @@ Partial Public Class AllCal
             AB_Rate = Inflation : InsureSumBen = Math.Round(InsPremium * Inflation / 1000) : pkr = 0 : haz = 0
             pkr = 0 : haz = 0 : Basic_PaidUp = CancerMortality : SumYear = Annual_Pre
 
-            ModeRate = CStr(Mode) : YearMode = 0
+            ModeRate = Mode : YearMode = 0
             ' Mode must start with Y, S, H, Q, M or E, or YearMode stays 0. An empty Mode throws.
             If ModeRate.Substring(0, 1).Equals("Y") OrElse ModeRate.Substring(0, 1).Equals("S") Then YearMode = 1 : PrimePrem = SumTR_Pre
             If ModeRate.Substring(0, 1).Equals("H") Then YearMode = 2 : PrimePrem = SumPrem * 2

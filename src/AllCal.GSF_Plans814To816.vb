@@ -129,7 +129,7 @@ Partial Public Class AllCal
             FirYear_CBUtilized = 0
             PremiumNAch = TRPremium
             PrevPremium = OpeningPremium
-            ModeText = Convert.ToString(Mode)
+            ModeText = Mode
             Dim Mode1 As Integer = 0
             ' Y and S are both treated as yearly. The rider premium is annualised: a monthly rider
             ' of 50 gives a VPay of 600.

@@ -106,7 +106,7 @@ Partial Public Class AllCal
             bonusRate = 50
 
             DED_BonusVal = 0
-            bonusRate = CDbl(m.Bonus2013(Term, Plan))
+            bonusRate = m.Bonus2013(Term, Plan)
             If BonusChange.Equals("Yes") Then
                 bonusRate = Bonus
             End If
@@ -496,7 +496,7 @@ Partial Public Class AllCal
             SumAssured = SA
             ' Death cover is 1.25 times SA, so SA 100000 gives 125000 before bonus and FAB.
             DeathMultiple = 1.25
-            CurrentBonus = CDbl(m.Bonus2013(Term, Plan))
+            CurrentBonus = m.Bonus2013(Term, Plan)
             If BonusChange.Equals("Yes") Then
                 CurrentBonus = Bonus
             End If

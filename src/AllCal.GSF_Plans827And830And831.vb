@@ -59,7 +59,7 @@ Partial Public Class AllCal
             DeathSuPo = (TotalP)
             CIR = (BasicS)
 
-            Dim BMode As String = Convert.ToString(Mode)
+            Dim BMode As String = Mode
 
             Dim BModeNo As Integer = 0
 
@@ -485,7 +485,7 @@ Partial Public Class AllCal
             DeathSuPo = (TERMRIDER_SINGLE)
             CIR = (CIRider_SINGLE)
 
-            BMode = Convert.ToString(Mode)
+            BMode = Mode
 
             Dim BModeNo As Integer = 0
 

@@ -220,7 +220,7 @@ Partial Public Class AllCal
             ' Fix truncates toward zero. CInt throws OverflowException for values outside the
             ' Int32 range.
             DGV.Rows.Add( _
-                Convert.ToInt32(Endorsement), _
+                Endorsement, _
                 Convert.ToInt32(AcumDivident), _
                 Round(CInt(Fix(I3))), _
                 Round(CInt(Fix(ALI))), _
@@ -247,7 +247,7 @@ Partial Public Class AllCal
             PensionRet = Round(ROP * Common.PensionRet818 / 100)
             PensionCash = Round((ROP - PensionRet) / Common.FirstYear_Tax189)
             DGV.Rows.Add( _
-                Convert.ToInt32(Endorsement), _
+                Endorsement, _
                 Convert.ToInt32(AcumDivident), _
                 Round(0), _
                 Round(0), _
@@ -282,7 +282,7 @@ Partial Public Class AllCal
                     PenBonus = Round((ROP * PercetageBonus) / 1000.0)
 
                     DGV.Rows.Add( _
-                        Convert.ToInt32(Endorsement), _
+                        Endorsement, _
                         Convert.ToInt32(AcumDivident), _
                         Round(CInt(Fix(PenBonus))), _
                         Round(CInt(Fix(PenBonus))), _
@@ -299,7 +299,7 @@ Partial Public Class AllCal
                 Endorsement = Endorsement + 1
                 ROP = I2Rate + I1 + EPU
                 DGV.Rows.Add( _
-                    Convert.ToInt32(Endorsement), _
+                    Endorsement, _
                     Convert.ToInt32(AcumDivident), _
                     Round(0), _
                     Round(0), _
@@ -472,7 +472,7 @@ Partial Public Class AllCal
             ALB = Round(Premium * 10)
             AL = ALB
 
-            DGV.Rows.Add(Convert.ToInt32(Endorsement), _
+            DGV.Rows.Add(Endorsement, _
            Convert.ToInt32(AcumDivident), _
            Round(CInt(Fix(ALB))), _
            Round(CInt(Fix(AL))), _
@@ -494,7 +494,7 @@ Partial Public Class AllCal
             PensionRet = Round(ROP * Common.PensionRet818 / 100)
             PensionCash = Round((ROP - PensionRet) / Common.FirstYear_Tax189)
             DGV.Rows.Add( _
-                Convert.ToInt32(Endorsement), _
+                Endorsement, _
                 Convert.ToInt32(AcumDivident), _
                 Round(0), _
                 Round(0), _
@@ -513,7 +513,7 @@ Partial Public Class AllCal
             Endorsement = Endorsement + 1
 
             DGV.Rows.Add( _
-               Convert.ToInt32(Endorsement), _
+               Endorsement, _
                Convert.ToInt32(AcumDivident), _
                Round(0), _
                Round(0), _

@@ -83,7 +83,7 @@ Partial Public Class AllCal
             Policy_Year = GSP
             PayGP1 = BonusC
 
-            PayMode = Convert.ToString(Mode)
+            PayMode = Mode
 
             Dim n As Integer = 0
             Dim r As Double

@@ -471,7 +471,7 @@ Partial Public Class AllCal
         ' start, e.g. 95000 + 5000 = 100000 for plan 914. The loop ends only once ACB reaches PMT,
         ' or at once for 822, 823, 922 and 923. If PMT is 0 or less the loop never runs and the start value
         ' is kept.
-        While CDbl(ACB) < PMT
+        While ACB < PMT
             ' Plans 822, 823, 922 and 923 are not searched. The sum is fixed at 100000 (822 and 823 are
             ' cleared to 0 after the loop) and every payout component stays 0.
             If PN = 922 OrElse PN = 923 OrElse PN = 822 OrElse PN = 823 Then

@@ -97,7 +97,7 @@ Partial Public Class AllCal
             If FabYes.Equals("N") Then FabRate = 0
             FabAmt = Math.Round(BscSA * FabRate / 1000)
             RiderTot = trTot
-            ModeStr = Convert.ToString(Mode)
+            ModeStr = Mode
             Dim ModeFac As Integer = 0
 
             If ModeStr.Substring(0, 1).Equals("Y") OrElse ModeStr.Substring(0, 1).Equals("S") Then

@@ -621,7 +621,7 @@ Public Class BranchMaster
 
         ' Only backspace and the digits 0-9 pass, so "+", "-" and spaces cannot be typed. For
         ' example, "022-1234" must be entered as "0221234".
-        boolDone = CBool(KeyAscii = xsp Or (KeyAscii >= xs0 And KeyAscii <= xs9))
+        boolDone = (KeyAscii = xsp Or (KeyAscii >= xs0 And KeyAscii <= xs9))
         If Not boolDone Then e.handled = True Else e.handled = False
 
     End Sub

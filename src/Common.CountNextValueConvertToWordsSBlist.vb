@@ -371,7 +371,7 @@ Partial Public Class Common
                 SBDOC = SBYear & Mid(DOC, 4, 2) & Mid(DOC, 1, 2)
                 ' For SA "100000" and rate 0.2 this is "20000".
                 SbAmt = (SumAsure * lngSBAmt)
-                Dim EditDetail() As String = CusDetailsFull(Dt, CType(polcode, String))
+                Dim EditDetail() As String = CusDetailsFull(Dt, polcode)
                 ' The mobile number from the looked-up details replaces the Mobile argument on
                 ' every row added.
                 MobileNo = EditDetail(6)

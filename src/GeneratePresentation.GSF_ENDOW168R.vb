@@ -212,7 +212,7 @@ Partial Public Class GeneratePresentation
                     xSV = Math.Round(xGSV)
 
                     xSBMat = xSA * 0.2
-                    xSV = CDbl(xSV) - (CDbl(xSBMat) * 2)
+                    xSV = xSV - (xSBMat * 2)
                     xLoan = 0
 
                 ElseIf PoltermCtr = Val(rsChild.Item("Policyterm")) Then

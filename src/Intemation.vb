@@ -155,11 +155,11 @@ Partial Public Class Intemation
                 Dim PolicyNumber As String
                 n = n + 1
                 ' The total sums PremiumTax, while the grid shows the Premium column.
-                total = CInt(total) + CInt(PolRead1.Item("PremiumTax"))  'premium
+                total = total + CInt(PolRead1.Item("PremiumTax"))  'premium
                 Dim commi As Integer
                 commi = m.Commissions(Val(PolRead1.Item("PlanCode")), Val(PolRead1.Item("Term")),
                            Val(PolRead1.Item("PPT")), CStr(PolRead1.Item("DOC")), CStr(PolRead1.Item("FUP")), Val(PolRead1.Item("Premium")))
-                totcommi = CInt(totcommi) + commi
+                totcommi = totcommi + commi
                 PolicyNumber = PolRead1.Item("PolicyNumber")
                 Dim CusName As String
                 ' Customer names are cut to 20 characters for the grid.

@@ -286,7 +286,7 @@ Partial Public Class LSMCalculator
             ' Shorter codes are padded to 10 characters so the names line up. For example, code
             ' "123" gets 7 spaces.
             customername = oReader("CustomerCode").ToString + Space(10 - Len(oReader("customerCode").ToString)) + oReader("CustomerName") + ".." + oReader("Customeradd01") + oReader("CustomerStreetCol") & ".." & oReader("CustomerCity")
-            ComboCustomer.Items.Add(CType(customername, String))
+            ComboCustomer.Items.Add(customername)
             If txtFamilyCode.Text <> "" Then
                 ' Customer codes are kept from index 1 only when a family code is given.
                 ' CustomerCount ends as the number kept.
@@ -342,7 +342,7 @@ Partial Public Class LSMCalculator
 
         Do While oReader.Read
             policyno = oReader("PolicyNumber")
-            ComboPolicy.Items.Add(CType(policyno, String))
+            ComboPolicy.Items.Add(policyno)
             count = count + 1
             'the following was added for transfer purposes
             policynumbers(count) = oReader("PolicyNumber")
@@ -378,7 +378,7 @@ Partial Public Class LSMCalculator
 
         Do While oReader.Read
             policyno = oReader("PolicyNumber")
-            ComboPolicy.Items.Add(CType(policyno, String))
+            ComboPolicy.Items.Add(policyno)
             count = count + 1
             'the following was added for transfer purposes
             policynumbers(count) = oReader("PolicyNumber")

@@ -100,11 +100,11 @@ Partial Public Class LSMCalculator
                     ' txttoday is read as dd/mm/yyyy.
                     ToBePaidBonuses = CInt(Val(Mid(txttoday.Text, 4, 2)) + (Val(Mid(txttoday.Text, 7, 4)) * 12))
                     DOCmm = CInt((Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12)))
-                    DURATIONmm = CInt(ToBePaidBonuses - DOCmm)
+                    DURATIONmm = ToBePaidBonuses - DOCmm
                     ' A month counts only once today's day reaches the DOC day, so an incomplete
                     ' last month is dropped.
                     If Val(Mid(txttoday.Text, 1, 2)) < Val(Mid(xDOC, 1, 2)) Then
-                        DURATIONmm = CInt(DURATIONmm - 1)
+                        DURATIONmm = DURATIONmm - 1
                     End If
                     ' A leftover of 0-3 months adds nothing, 4-8 adds half a year and 9-11 adds a
                     ' full year. For example, 43 months gives 3 + 7/12, which becomes 3.5.
@@ -160,7 +160,7 @@ Partial Public Class LSMCalculator
 
                     ' These are whole years paid, floored. For example, 39 months gives 36, which
                     ' gives 3.
-                    ExpDOCinYrs = CInt(FUPmm - DOCmm)
+                    ExpDOCinYrs = FUPmm - DOCmm
                     ExpDOCinYrs = ExpDOCinYrs - (ExpDOCinYrs Mod 12)
                     ExpDOCinYrs = CInt(ExpDOCinYrs / 12)
                     ' UnPaidTerm is the number of premium years still due. It is used to project
@@ -171,7 +171,7 @@ Partial Public Class LSMCalculator
                     ' This is Year*12, which the month arithmetic reads as month 12 of the year
                     ' before. With today in 2024 the limit below is 24288 - 6 = 24282, which is
                     ' 06/2023, so only an FUP before June of last year counts as lapsed here.
-                    ExpectedDateofMaturitymm = CInt((ExpectedDateofMaturity.Year) * 12)
+                    ExpectedDateofMaturitymm = (ExpectedDateofMaturity.Year) * 12
                     ' With 3 or more years paid, a lapsed FUP saves TotalBonus as Period; with
                     ' fewer, it saves Period as 0.
                     If ExpDOCinYrs >= 3 Then 'see CHECK
@@ -306,7 +306,7 @@ Partial Public Class LSMCalculator
                 If (FUPmm - DOCmm) >= 36 Then
                     ' These are whole years paid, floored like ExpDOCinYrs below. 42 months
                     ' gives 3 years, 54 months gives 4, and 66 months gives 5.
-                    YrsPaidBonuses = CInt((FUPmm - DOCmm) \ 12) ' NOT DURATION IN YY_MM STD
+                    YrsPaidBonuses = (FUPmm - DOCmm) \ 12 ' NOT DURATION IN YY_MM STD
                     TotalBonus = CInt((((FUPmm - DOCmm) / ModeMonths) * xSA) / ((xPPT * 12) / ModeMonths))
                     ' The bonus is 70 per thousand of SA for each year paid. For example, SA
                     ' 100000 over 4 years gives 28000.
@@ -319,9 +319,9 @@ Partial Public Class LSMCalculator
                     PaidBonuses2 = 0
                     PaidBonuses2 = CInt(Val(Mid(txttoday.Text, 4, 2)) + (Val(Mid(txttoday.Text, 7, 4)) * 12))
                     DOCmm = CInt((Val(Mid(xDOC, 4, 2)) + (Val(Mid(xDOC, 7, 4)) * 12)))
-                    DURATIONmm = CInt(PaidBonuses2 - DOCmm)
+                    DURATIONmm = PaidBonuses2 - DOCmm
                     If Val(Mid(txttoday.Text, 1, 2)) < Val(Mid(xDOC, 1, 2)) Then
-                        DURATIONmm = CInt(DURATIONmm - 1)
+                        DURATIONmm = DURATIONmm - 1
                     End If
                     DurationInMonths = DURATIONmm Mod 12
                     DurationInYrs = (DURATIONmm - (DURATIONmm Mod 12)) / 12
@@ -368,7 +368,7 @@ Partial Public Class LSMCalculator
                     ' Year.mmdd to avoid - allowance for months not given
                     Dim ExpDOCinYrs As Integer
                     Dim UnPaidTerm As Integer
-                    ExpDOCinYrs = CInt(FUPmm - DOCmm)
+                    ExpDOCinYrs = FUPmm - DOCmm
                     ExpDOCinYrs = ExpDOCinYrs - (ExpDOCinYrs Mod 12)
                     ExpDOCinYrs = CInt(ExpDOCinYrs / 12)
 

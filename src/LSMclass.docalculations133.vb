@@ -66,7 +66,7 @@ Partial Public Class LSMclass
 
             If LMPseen = 0 Then
                 ' No surrender value until 36 months of premiums are paid.
-                If CInt(FUPmm - DOCmm) >= 36 Then
+                If (FUPmm - DOCmm) >= 36 Then
                     ' Paid-up value is premiums paid over premiums payable, times sum assured.
                     ' Quarterly, 60 months paid, PPT 20, SA 100000 gives 20/80 * 100000 = 25000.
                     SurrenderValue = CInt(((FUPmm - DOCmm) / PUinterval) * xSA / (xPPT * 12 / PUinterval))
@@ -138,7 +138,7 @@ Partial Public Class LSMclass
                     FABmaturityValue = 0
 
                     TodayMonth = Today
-                    TodayMonthmm = CInt(TodayMonth.Year * 12 + 0 + 0) + 0
+                    TodayMonthmm = (TodayMonth.Year * 12 + 0 + 0) + 0
 
                     If NumbOfLMPyrs >= 3 Then
                         MVcalcseen = FUPmm < TodayMonthmm - 6

@@ -66,7 +66,7 @@ Partial Public Class LSMclass
             FreqCH = 1
         End If
 
-        NotPaidUpToDatemm = CBool((FUPmm - DOCmm) Mod FreqCH <> 0)
+        NotPaidUpToDatemm = ((FUPmm - DOCmm) Mod FreqCH <> 0)
 
         If NotPaidUpToDatemm = False Then
             ' At least 36 months (three years) of premiums must be paid before any claim,
@@ -131,9 +131,9 @@ Partial Public Class LSMclass
                 todaysdate = Today
                 y3 = todaysdate.Year * 12
                 If PPTnYrs >= 3 Then
-                    afterMaturity = CBool(FUPmm < (y3 - 6))
+                    afterMaturity = (FUPmm < (y3 - 6))
                 Else
-                    ModeFollowsFUP = CBool(FUPmm < (y3 - 6))
+                    ModeFollowsFUP = (FUPmm < (y3 - 6))
 
                 End If
                 If ModeFollowsFUP = False Then
@@ -223,7 +223,7 @@ Partial Public Class LSMclass
             NoCycles = 1
         End If
 
-        ModeFollowsFUP = CBool((FUPmm - DOCmm) Mod NoCycles <> 0)
+        ModeFollowsFUP = ((FUPmm - DOCmm) Mod NoCycles <> 0)
 
         If ModeFollowsFUP = False Then
             If FUPmm - DOCmm >= 36 Then

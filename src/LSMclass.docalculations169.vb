@@ -57,7 +57,6 @@ Partial Public Class LSMclass
         ' Whole years only: 78 months becomes 6.
         k = (k - (k Mod 12))
         k = k / 12
-        k = CInt(k)
         If k < 6 Then
             VestedBonus = ((xSA * 50 * k) / 1000)
             GoTo docalculated1
@@ -158,7 +157,6 @@ nochange:
             FUPmm = FUPmm - DOCmm
             FUPmm = (FUPmm - (FUPmm Mod 12))
             FUPmm = FUPmm / 12
-            FUPmm = CInt(FUPmm)
             PayDivisor = xPolTerm - FUPmm
             FutureBonus = 0.0#
             ' Maturity is SA plus five years at 50 per thousand plus the remaining term years at

@@ -59,7 +59,7 @@ Partial Public Class LSMclass
             End If
 
             ' If the gap is not a whole number of premium periods, MV ends as 0.
-            If ((CInt((FUPmm - DOCmm)) Mod t) = 0) Then
+            If (((FUPmm - DOCmm) Mod t) = 0) Then
 
                 'revn
                 If (FUPmm - DOCmm >= 3 * 12) Then

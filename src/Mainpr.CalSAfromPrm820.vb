@@ -93,7 +93,7 @@ EnterLoop:  SA = SA + 1000000
         ' For example, a rate of 50, a 2% rebate and a discount of 3 on 1,000,000 give (50 - 1
         ' - 3) * 1000 = 46,000 a year. Quarterly, that is 11,500 a payment.
         NewPrm = ((TPrate - (TPrate * PlusPrmFactor / 100) - PrmDiscount) * SA) / 1000
-        NewPrm = Math.Round(CDbl(NewPrm) / CInt(PrmFactor))
+        NewPrm = Math.Round(NewPrm / PrmFactor)
 
 CheckEnter: If NewPrm < RequiredPrm Then
             GoTo EnterLoop
@@ -145,7 +145,7 @@ EndLoop:    SA = SA + 500000
         End If
 
         NewPrm = ((TPrate - (TPrate * PlusPrmFactor / 100) - PrmDiscount) * SA) / 1000
-        NewPrm = Math.Round(CDbl(NewPrm) / CInt(PrmFactor))
+        NewPrm = Math.Round(NewPrm / PrmFactor)
         If NewPrm < RequiredPrm Then
             GoTo EndLoop
         End If
@@ -197,7 +197,7 @@ EndLoop1:   SA = SA + 100000
         End If
 
         NewPrm = ((TPrate - (TPrate * PlusPrmFactor / 100) - PrmDiscount) * SA) / 1000
-        NewPrm = Math.Round(CDbl(NewPrm) / CInt(PrmFactor))
+        NewPrm = Math.Round(NewPrm / PrmFactor)
         If NewPrm < RequiredPrm Then
             GoTo EndLoop1
         End If
@@ -268,7 +268,7 @@ EndLoop3:       SA = SA + 5000
                     End If
 
                     NewPrm = ((TPrate - (TPrate * PlusPrmFactor / 100) - PrmDiscount) * SA) / 1000
-                    NewPrm = Math.Round(CDbl(NewPrm) / CInt(PrmFactor))
+                    NewPrm = Math.Round(NewPrm / PrmFactor)
                     Me.txtSA.Text = SA
                     Me.txtPrm.Text = NewPrm
                     CalMaturityAmount()
@@ -325,7 +325,7 @@ EndLoop3:       SA = SA + 5000
             End If
 
             NewPrm = ((TPrate - (TPrate * PlusPrmFactor / 100) - PrmDiscount) * SA) / 1000
-            NewPrm = Math.Round(CDbl(NewPrm) / CInt(PrmFactor))
+            NewPrm = Math.Round(NewPrm / PrmFactor)
 CheckPrm:       If NewPrm < RequiredPrm Then
                 GoTo EndLoop3
             End If
@@ -395,7 +395,7 @@ EndLoop2:   If WarnReduceAmt = True Then
             End If
 
             NewPrm = ((TPrate - (TPrate * PlusPrmFactor / 100) - PrmDiscount) * SA) / 1000
-            NewPrm = Math.Round(CDbl(NewPrm) / CInt(PrmFactor))
+            NewPrm = Math.Round(NewPrm / PrmFactor)
             Me.txtSA.Text = SA
             Me.txtPrm.Text = NewPrm
             CalMaturityAmount()

@@ -23,7 +23,7 @@ Partial Public Class Mainpr
         Dim NBD As Integer = 0
         Dim SA As Double = 0
         ' Val stops at the first non-numeric character and returns 0 for blank text.
-        Dim ExpPrm As Double = CDbl(Val(txtPrm.Text))
+        Dim ExpPrm As Double = Val(txtPrm.Text)
         Dim PrmDue As Double = 0
         ' Plan 821 starts at 95,000, so every sum it tries is 95,000 plus a multiple of 5,000.
         If (Plancode = "821") Then

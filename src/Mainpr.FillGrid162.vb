@@ -99,7 +99,7 @@ Partial Public Class Mainpr
         End If
         Dim bwa As Double = 0
         'bonus wave 0ff on base annual premium
-        If Val(CType(CType(D1.Item(2, 1).Value, Object), Object)) <= 0.0 Then D1.Item(2, 1).Value = CType(CType(D1.Item(2, 0).Value, Object), Object) : bwa = Val(CType(CType(D1.Item(2, 1).Value, Object), Object)) Else bwa = D1.Item(2, 1).Value
+        If Val(D1.Item(2, 1).Value) <= 0.0 Then D1.Item(2, 1).Value = D1.Item(2, 0).Value : bwa = Val(D1.Item(2, 1).Value) Else bwa = D1.Item(2, 1).Value
         ' Accident benefit is capped at 5,000,000; the capped value is written back to the grid
         ' only when the row is ticked.
         If bwa > 5000000 Then bwa = 5000000
@@ -173,7 +173,7 @@ Partial Public Class Mainpr
             ' The term rider needs age plus term of 60 or less; otherwise the row is unticked and
             ' cleared.
             If Val(txtNBD.Text) + Val(ComboPolTerm.Text) <= 60 Then
-                If Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) <= 0.0 Then D1.Item(2, 2).Value = CType(CType(D1.Item(2, 0).Value, Object), Object) : TRSA = Val(txtSA.Text) Else TRSA = Val(CType(CType(D1.Item(2, 2).Value, Object), Object))
+                If Val(D1.Item(2, 2).Value) <= 0.0 Then D1.Item(2, 2).Value = D1.Item(2, 0).Value : TRSA = Val(txtSA.Text) Else TRSA = Val(D1.Item(2, 2).Value)
                 Call caltermriderRate162()
                 ' The tick is read again after the rate call, so the row is cleared if it is off
                 ' at that point.
@@ -206,21 +206,21 @@ Partial Public Class Mainpr
                                 ' A zero or too-large rider sum assured falls back to the base,
                                 ' capped at 2,500,000 and cut down to a multiple of 25,000, e.g.
                                 ' 1,234,567 becomes 1,225,000.
-                                If Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) = 0.0 Then
+                                If Val(D1.Item(2, 2).Value) = 0.0 Then
                                     TRSA = Val(txtSA.Text)
                                     If TRSA > 2500000 Then TRSA = 2500000
                                     TRSA = TRSA - (TRSA Mod 25000)
                                     D1.Item(2, 2).Value = TRSA
                                     ' Single mode fills only column 8 of this row.
                                     D1.Item(8, 2).Value = Math.Round((TRSA * TRiderRate) / 1000)
-                                ElseIf Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) >= Val(txtSA.Text) Then
+                                ElseIf Val(D1.Item(2, 2).Value) >= Val(txtSA.Text) Then
                                     TRSA = Val(txtSA.Text)
                                     If TRSA > 2500000 Then TRSA = 2500000
                                     TRSA = TRSA - (TRSA Mod 25000)
                                     D1.Item(2, 2).Value = TRSA
                                     D1.Item(8, 2).Value = Math.Round((TRSA * TRiderRate) / 1000)
-                                ElseIf Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) > 0 And Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) < Val(txtSA.Text) Then
-                                    TRSA = (Val(CType(CType(D1.Item(2, 2).Value, Object), Object)))
+                                ElseIf Val(D1.Item(2, 2).Value) > 0 And Val(D1.Item(2, 2).Value) < Val(txtSA.Text) Then
+                                    TRSA = (Val(D1.Item(2, 2).Value))
                                     If TRSA > 2500000 Then TRSA = 2500000
                                     ' Order matters: cap, then the 100,000 minimum, then rounding,
                                     ' so 110,000 becomes 100,000 and 90,000 becomes 0.
@@ -232,7 +232,7 @@ Partial Public Class Mainpr
                             End If
                         ElseIf (D1.Item(0, 2).Value = True And Val(ComboPolTerm.Text) >= 10 And Val(ComboPolTerm.Text) <= 35) Then
                             If IsDBNull(D1.Item(2, 2).Value) Then D1.Item(2, 2).Value = 0
-                            If Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) = 0.0 Then
+                            If Val(D1.Item(2, 2).Value) = 0.0 Then
                                 TRSA = Val(txtSA.Text)
                                 If TRSA > 2500000 Then TRSA = 2500000
                                 TRSA = TRSA - (TRSA Mod 25000)
@@ -246,7 +246,7 @@ Partial Public Class Mainpr
                                 D1.Item(7, 2).Value = 0
                                 dototals()
 
-                            ElseIf Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) >= Val(txtSA.Text) Then
+                            ElseIf Val(D1.Item(2, 2).Value) >= Val(txtSA.Text) Then
                                 TRSA = Val(txtSA.Text)
                                 If TRSA > 2500000 Then TRSA = 2500000
                                 TRSA = TRSA - (TRSA Mod 25000)
@@ -257,8 +257,8 @@ Partial Public Class Mainpr
                                 D1.Item(6, 2).Value = Math.Round((TRSA * TRiderRate) / 12000)
                                 D1.Item(7, 2).Value = 0
                                 dototals()
-                            ElseIf Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) > 0 And Val(CType(CType(D1.Item(2, 2).Value, Object), Object)) < Val(txtSA.Text) Then
-                                TRSA = (Val(CType(CType(D1.Item(2, 2).Value, Object), Object)))
+                            ElseIf Val(D1.Item(2, 2).Value) > 0 And Val(D1.Item(2, 2).Value) < Val(txtSA.Text) Then
+                                TRSA = (Val(D1.Item(2, 2).Value))
                                 If TRSA > 2500000 Then TRSA = 2500000
                                 If TRSA < 100000 Then TRSA = 0
                                 TRSA = TRSA - (TRSA Mod 25000)
@@ -314,7 +314,7 @@ Partial Public Class Mainpr
                 ' Unlike the term rider, the CIR rate is fetched before the sum assured default is
                 ' applied.
                 Call calcirRate162()
-                If Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) <= 0.0 Then D1.Item(2, 3).Value = CType(CType(D1.Item(2, 0).Value, Object), Object) : cirSA = Val(txtSA.Text) Else cirSA = Val(CType(CType(D1.Item(2, 3).Value, Object), Object))
+                If Val(D1.Item(2, 3).Value) <= 0.0 Then D1.Item(2, 3).Value = D1.Item(2, 0).Value : cirSA = Val(txtSA.Text) Else cirSA = Val(D1.Item(2, 3).Value)
                 If (D1.Item(0, 3).Value = False) Then
                     cirSA = 0
                     D1.Item(2, 3).Value = 0
@@ -340,7 +340,7 @@ Partial Public Class Mainpr
                         If (Mid(ComboMode.Text, 1, 1) = "S" And Val(ComboPolTerm.Text) >= 10 And Val(ComboPolTerm.Text) <= 35) Then
                             If D1.Item(0, 3).Value = True Then
                                 If IsDBNull(D1.Item(2, 3).Value) Then D1.Item(2, 3).Value = 0
-                                If Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) = 0.0 Then
+                                If Val(D1.Item(2, 3).Value) = 0.0 Then
                                     cirSA = Val(txtSA.Text)
                                     ' CIR sum assured is capped at 500,000 and cut down to a
                                     ' multiple of 10,000.
@@ -360,7 +360,7 @@ Partial Public Class Mainpr
                                     cirRATE = cirRATE - e
                                     D1.Item(8, 3).Value = Math.Round((cirSA * cirRATE) / 1000)
 
-                                ElseIf Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) >= Val(txtSA.Text) Then
+                                ElseIf Val(D1.Item(2, 3).Value) >= Val(txtSA.Text) Then
                                     cirSA = Val(txtSA.Text)
                                     If cirSA > 500000 Then cirSA = 500000
                                     cirSA = cirSA - (cirSA Mod 10000)
@@ -373,8 +373,8 @@ Partial Public Class Mainpr
                                     cirRATE = cirRATE - e
                                     D1.Item(8, 3).Value = Math.Round((cirSA * cirRATE) / 1000)
 
-                                ElseIf Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) > 0 And Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) < Val(txtSA.Text) Then
-                                    cirSA = (Val(CType(CType(D1.Item(2, 3).Value, Object), Object)))
+                                ElseIf Val(D1.Item(2, 3).Value) > 0 And Val(D1.Item(2, 3).Value) < Val(txtSA.Text) Then
+                                    cirSA = (Val(D1.Item(2, 3).Value))
                                     If cirSA > 500000 Then cirSA = 500000
                                     If cirSA < 100000 Then cirSA = 0
                                     cirSA = cirSA - (cirSA Mod 10000)
@@ -394,7 +394,7 @@ Partial Public Class Mainpr
                             ' Regular modes get no size rebate, only 2% off for divisor 1 and 1%
                             ' off for divisor 2. With cirSA 200,000 and cirRATE 5: 980, 495, 250
                             ' and 83.
-                            If D1.Item(2, 3).Value.ToString = "" Or Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) = 0.0 Then
+                            If D1.Item(2, 3).Value.ToString = "" Or Val(D1.Item(2, 3).Value) = 0.0 Then
                                 cirSA = Val(txtSA.Text)
                                 If cirSA > 500000 Then cirSA = 500000
                                 If cirSA Mod 10000 > 0 Then cirSA = cirSA - (cirSA Mod 10000)
@@ -405,7 +405,7 @@ Partial Public Class Mainpr
                                 D1.Item(6, 3).Value = Math.Round((cirSA * cirRATE) / 12000)
                                 D1.Item(7, 3).Value = 0
                                 dototals()
-                            ElseIf Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) >= Val(txtSA.Text) Then
+                            ElseIf Val(D1.Item(2, 3).Value) >= Val(txtSA.Text) Then
                                 cirSA = Val(txtSA.Text)
                                 If cirSA > 500000 Then cirSA = 500000
                                 If cirSA Mod 10000 > 0 Then cirSA = cirSA - (cirSA Mod 10000)
@@ -416,8 +416,8 @@ Partial Public Class Mainpr
                                 D1.Item(6, 3).Value = Math.Round((cirSA * cirRATE) / 12000)
                                 D1.Item(7, 3).Value = 0
                                 dototals()
-                            ElseIf Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) > 0 And Val(CType(CType(D1.Item(2, 3).Value, Object), Object)) < Val(txtSA.Text) Then
-                                cirSA = (Val(CType(CType(D1.Item(2, 3).Value, Object), Object)))
+                            ElseIf Val(D1.Item(2, 3).Value) > 0 And Val(D1.Item(2, 3).Value) < Val(txtSA.Text) Then
+                                cirSA = (Val(D1.Item(2, 3).Value))
                                 If cirSA > 500000 Then cirSA = 500000
                                 If cirSA Mod 10000 > 0 Then cirSA = cirSA - (cirSA Mod 10000)
                                 ' Here rounding comes before a 50,000 minimum, lower than the

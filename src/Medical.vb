@@ -293,7 +293,7 @@ Public Class Medical
                     valyyyy = CInt(Mid(TodayH.Text, 7, 4))
                     ''now figure out how old one is
                     Dim sumvalue As String = String.Empty
-                    sumvalue = CDbl(Val(valyyyy) - Val(txtqagelbd.Text))
+                    sumvalue = Val(valyyyy) - Val(txtqagelbd.Text)
                     Dim sumvalue2 As String() = {valdd.ToString, "/", valmm.ToString, "/", sumvalue}
                     sumvalue = String.Concat(sumvalue2)
 

@@ -83,7 +83,7 @@ Partial Public Class NOPU
     End Sub
     Private Sub MyWB_NewWindowExtended(ByVal sender As Object, ByVal e As MyWebBrowser.WebBrowserNewWindowExtendedEventArgs) Handles MyWB.NewWindowExtended
         e.Cancel = True
-        Dim newUrl As String = DirectCast(e, MyWebBrowser.WebBrowserNewWindowExtendedEventArgs).Url
+        Dim newUrl As String = e.Url
         If newUrl.Contains("jsessionid") Then
             StatusWB.Navigate(newUrl)
         End If

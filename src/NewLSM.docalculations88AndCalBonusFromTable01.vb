@@ -146,9 +146,9 @@ Partial Public Class NewLSM
                     intTodayMonth = Today.Year * 12
 
                     If xyear >= 3 Then
-                        isFUP88 = CBool(intYrprem < intTodayMonth - 6)
+                        isFUP88 = (intYrprem < intTodayMonth - 6)
                     Else
-                        NoFAB = CBool(intYrprem < intTodayMonth - 6)
+                        NoFAB = (intYrprem < intTodayMonth - 6)
                     End If
 
                     If NoFAB = False Then

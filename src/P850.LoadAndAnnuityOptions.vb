@@ -133,15 +133,15 @@ Partial Public Class P850
             icday = icday + 30
             icmonth = icmonth - 1
         End If
-        dayDiff = CInt(icday - dbirthday)
+        dayDiff = icday - dbirthday
 
         If (icmonth < dbirthmonth) Then
             icmonth = icmonth + 12
             icyear = icyear - 1
         End If
-        MonthDiff = CInt(icmonth - dbirthmonth)
+        MonthDiff = icmonth - dbirthmonth
 
-        YearDiff = CInt(icyear - dbirthyear)
+        YearDiff = icyear - dbirthyear
 
         Dim agetext1 As String = ""
         Dim agetext2 As String = ""

@@ -122,11 +122,11 @@ Partial Public Class Pen815
             values3 = perfectDBnew.ad.calDAB(planid1, iAge, Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(7).Value))
             ' This must run after the GSF_ENDOW815 loop, because that loop reads cell 8 before
             ' these additions and the tax scaling.
-            DataGridView3.Rows(i).Cells(8).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(8).Value) + CDbl(values3(0))) * Common.FirstYear_Tax)
-            DataGridView3.Rows(i).Cells(9).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(9).Value) + CDbl(values3(1))) * Common.FirstYear_Tax)
-            DataGridView3.Rows(i).Cells(10).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(10).Value) + CDbl(values3(2))) * Common.FirstYear_Tax)
-            DataGridView3.Rows(i).Cells(11).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(11).Value) + CDbl(values3(3))) * Common.FirstYear_Tax)
-            DataGridView3.Rows(i).Cells(12).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(12).Value) + CDbl(values3(4))) * Common.FirstYear_Tax)
+            DataGridView3.Rows(i).Cells(8).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(8).Value) + values3(0)) * Common.FirstYear_Tax)
+            DataGridView3.Rows(i).Cells(9).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(9).Value) + values3(1)) * Common.FirstYear_Tax)
+            DataGridView3.Rows(i).Cells(10).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(10).Value) + values3(2)) * Common.FirstYear_Tax)
+            DataGridView3.Rows(i).Cells(11).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(11).Value) + values3(3)) * Common.FirstYear_Tax)
+            DataGridView3.Rows(i).Cells(12).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(12).Value) + values3(4)) * Common.FirstYear_Tax)
             DataGridView3.Rows(i).Cells(13).Value = Math.Round(Val(DataGridView3.Rows(i).Cells(13).Value) * Common.FirstYear_Tax)
         Next i
 

@@ -144,14 +144,14 @@ Partial Public Class PolicyCalender
             ' The plan code goes into PremiumWithTax as a number, so a non-numeric PlanCode fails
             ' here.
             totalcontribution = CInt(Null(dr.Item("PlanCode")))
-            BDatee = CStr(Null(dr.Item("DOC")))
-            duedate = CStr(Null(dr.Item("FUP")))
+            BDatee = Null(dr.Item("DOC"))
+            duedate = Null(dr.Item("FUP"))
 
             moneycode = PremiumWithTax(moneycode, totalcontribution, BDatee, duedate)
             D3.Rows(cnt).Cells(7).Value = Convert.ToString(moneycode)
 
             Dim statcode As String = ""
-            Dim stat As String = CStr(Null(dr.Item("StatusCode")))
+            Dim stat As String = Null(dr.Item("StatusCode"))
 
             ' Status codes other than 1, 2 or 3 leave the status cell blank.
             If stat = "1" Then
@@ -174,7 +174,7 @@ Partial Public Class PolicyCalender
             ' day/month/year. For example, "15/08/2010" gives 8.
             MonthOfBirth = CInt(Mid(CStr(dr.Item("DOC")), 4, 2))
 
-            hmonths = CStr(Null(dr.Item("Mode")))
+            hmonths = Null(dr.Item("Mode"))
             newmodee = 0
             ' "S" matches only as the whole value, while Y, H, Q and M match on the first letter.
             ' Any other mode leaves newmodee at 0 payments a year.

@@ -72,7 +72,7 @@ Partial Public Class ShowMoneyBackRevivals
         txtFUPmm.Text = Mid(myReader.Item("FUP").ToString, 4, 2)
         txtFUPyyyy.Text = Mid(myReader.Item("FUP").ToString, 7, 4)
         txtPlanAndTerms.Text = CType(myReader("PlanCode") & "-" & myReader("Term") & "-" & myReader("PPT"), String)
-        txtSA.Text = CType(myReader.Item("SumAssured").ToString, String)
+        txtSA.Text = myReader.Item("SumAssured").ToString
         txtPremium.Text = CType(myReader.Item("Premium"), String)
         txtMode.Text = CType(myReader.Item("Mode"), String)
 
@@ -206,9 +206,9 @@ top:    If doloop Or Not doloop2 Then
                     If Not doloop1 Then
                         calLateFee(docDD, docMM, docYYYY, modetext, PremiumCount, FUPmm, FUPyyyy, Todaydd, Todaymm, Todayyyyy, r, SA)
 
-                        dd2 = CType(Todaydd, Integer)
-                        mm2 = CType(Todaymm, Integer)
-                        yyyy2 = CType(Todayyyyy, Integer)
+                        dd2 = Todaydd
+                        mm2 = Todaymm
+                        yyyy2 = Todayyyyy
 
                         Dim strdd2 As String = ""
                         Dim strmm2 As String = ""

@@ -182,7 +182,7 @@ Partial Public Class X
     ''' The portal address: the PortalUrl setting (e.g. http://127.0.0.1:8765), without a trailing slash.
     ''' </summary>
     Public Shared Function PortalBase() As String
-        Return CStr(My.Settings.PortalUrl).TrimEnd("/"c)
+        Return My.Settings.PortalUrl.TrimEnd("/"c)
     End Function
 
     Private Shared Function Client() As HttpClient

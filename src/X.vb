@@ -769,7 +769,7 @@ L0:
 
             xAgentName = ""
             xAgentCode = ""
-            Dim xAgent As String = Convert.ToString(GetJsonVal(s, "agentDetails"))
+            Dim xAgent As String = GetJsonVal(s, "agentDetails")
             ' agentDetails is split at the first hyphen into code and name. "A1234 - Agent Name"
             ' gives code "A1234" and name "Agent Name". Every hyphen is removed from the name.
             If xAgent.Contains("-") Then
@@ -780,7 +780,7 @@ L0:
             End If
 
 
-            Dim xAddress As String = Convert.ToString(GetJsonVal(s, "address")).Trim()
+            Dim xAddress As String = GetJsonVal(s, "address").Trim()
 
 
             GetAddress(xAddress)

@@ -124,7 +124,7 @@ Public Class frmFinPlanSheet2
             Case Else
                 ' Digits and backspace only, so years are whole numbers. Text pasted in does not
                 ' pass through here.
-                If CInt(Asc(e.KeyChar)) >= Asc("0") And CInt(Asc(e.KeyChar)) <= Asc("9") Then
+                If Asc(e.KeyChar) >= Asc("0") And Asc(e.KeyChar) <= Asc("9") Then
                     checkValue = True
                 Else
                     checkValue = False
@@ -506,7 +506,7 @@ Public Class frmFinPlanSheet2
                 checkValue = True
             Case Else
                 ' Digits and backspace only, so the pension is a whole amount.
-                If CInt(Asc(e.KeyChar)) >= Asc("0") And CInt(Asc(e.KeyChar)) <= Asc("9") Then
+                If Asc(e.KeyChar) >= Asc("0") And Asc(e.KeyChar) <= Asc("9") Then
                     checkValue = True
                 Else
                     checkValue = False

@@ -91,7 +91,7 @@ Public Class frmFixDurationPension
         ' The pension is inflated with yearly compounding over the years until it starts, then
         ' rounded to whole units. For example, 10,000 at 3.5% for 10 years gives 10,000 × 1.41060
         ' = 14,106. Blank years give a factor of 1.
-        txtMlyAmtAfterInflation.Text = Math.Round(CDbl(Val(txtMlyPenReqd.Text)) * ((1 + CDbl(dbInflation / 100)) ^ iYear), 0)
+        txtMlyAmtAfterInflation.Text = Math.Round(Val(txtMlyPenReqd.Text) * ((1 + (dbInflation / 100)) ^ iYear), 0)
         ' The corpus is computed from the amount just written, and the instalments from the
         ' corpus, so these two must run in this order.
         txtReturnRate_TextChanged(txtReturnRate, New System.EventArgs)
@@ -151,7 +151,7 @@ Public Class frmFixDurationPension
                     ' so the search wants this sum to reach 1. At 9% over 10 years the sum is
                     ' 16.5603·x, giving x ≈ 0.060386.
                     Do
-                        lTotal = lTotal + (xTotal * ((1 + CDbl(iRate / 100)) ^ i))
+                        lTotal = lTotal + (xTotal * ((1 + (iRate / 100)) ^ i))
                         i = i - 1
                     Loop While i > 0
                     If lTotal <> wanted Then
@@ -209,7 +209,7 @@ Public Class frmFixDurationPension
                     ' and /5200 over 4, 12 and 52 periods a year.
                     i = xhPeriods * 2
                     Do
-                        lTotal = lTotal + (xTotal * ((1 + CDbl(iRate / 200)) ^ i))
+                        lTotal = lTotal + (xTotal * ((1 + (iRate / 200)) ^ i))
                         i = i - 1
                     Loop While i > 0
                     If lTotal <> wanted Then
@@ -259,7 +259,7 @@ Public Class frmFixDurationPension
                 If done = 0 Then
                     i = xhPeriods * 4
                     Do
-                        lTotal = lTotal + (xTotal * ((1 + CDbl(iRate / 400)) ^ i))
+                        lTotal = lTotal + (xTotal * ((1 + (iRate / 400)) ^ i))
                         i = i - 1
                     Loop While i > 0
                     If lTotal <> wanted Then
@@ -309,7 +309,7 @@ Public Class frmFixDurationPension
                 If done = 0 Then
                     i = xhPeriods * 12
                     Do
-                        lTotal = lTotal + (xTotal * ((1 + CDbl(iRate / 1200)) ^ i))
+                        lTotal = lTotal + (xTotal * ((1 + (iRate / 1200)) ^ i))
                         i = i - 1
                     Loop While i > 0
                     If lTotal <> wanted Then
@@ -360,7 +360,7 @@ Public Class frmFixDurationPension
                     ' i is Int16, so years × 52 above 32767 (more than 630 years) overflows here.
                     i = xhPeriods * 52
                     Do
-                        lTotal = lTotal + (xTotal * ((1 + CDbl(iRate / 5200)) ^ i))
+                        lTotal = lTotal + (xTotal * ((1 + (iRate / 5200)) ^ i))
                         i = i - 1
                     Loop While i > 0
                     If lTotal <> wanted Then
@@ -411,7 +411,7 @@ Public Class frmFixDurationPension
         End If
         ' Enter fails the digit test and is already suppressed. Here it moves focus to the
         ' duration box.
-        If e.KeyChar = CType(ChrW(Keys.Enter), Char) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             If sender.name = "txtMlyPenReqd" Then
                 txtPensionDuration.Focus()
                 e.Handled = True
@@ -470,7 +470,7 @@ Public Class frmFixDurationPension
             ' Present value of duration × 12 monthly payments made at the end of each month,
             ' discounted at returnRate/1200. For example, 1,000 a month for 1 year at 12% gives
             ' 11,255.08, stored as 11255.
-            xTotal = xTotal + (lTotal * 1 / ((1 + CDbl(iRate / 1200)) ^ i))
+            xTotal = xTotal + (lTotal * 1 / ((1 + (iRate / 1200)) ^ i))
         Next i
         ' Int drops the fraction. A blank or zero duration leaves the loop unrun and the corpus at
         ' 0.

@@ -32,17 +32,17 @@ Partial Public Class inputtoPresentationNEW
             ' Item lookup by name ignores case, so xaccsa and xAccSA name the same column. A NULL
             ' rider sum adds zero.
             If IsDBNull(drebiqueryp.Item("xaccsa")) Then
-                txtTACCSA_P.Text = Val(txtTACCSA_P.Text) + CInt(0)
+                txtTACCSA_P.Text = Val(txtTACCSA_P.Text) + 0
             Else
                 txtTACCSA_P.Text = Val(txtTACCSA_P.Text) + drebiqueryp.Item("xAccSA")
             End If
             If IsDBNull(drebiqueryp.Item("Xtrsa")) Then
-                txtTTRSA_P.Text = Val(txtTTRSA_P.Text) + CInt(0)
+                txtTTRSA_P.Text = Val(txtTTRSA_P.Text) + 0
             Else
                 txtTTRSA_P.Text = Val(txtTTRSA_P.Text) + drebiqueryp.Item("Xtrsa")
             End If
             If IsDBNull(drebiqueryp.Item("xcirsa")) Then
-                txtTCIRSA_P.Text = Val(txtTCIRSA_P.Text) + CInt(0)
+                txtTCIRSA_P.Text = Val(txtTCIRSA_P.Text) + 0
             Else
                 txtTCIRSA_P.Text = Val(txtTCIRSA_P.Text) + drebiqueryp.Item("xCIRSA")
             End If

@@ -210,13 +210,13 @@ Public Class loanInterest
                 ' Dates become month counts, month + year * 12. For example, March 2010 gives 3 +
                 ' 2010 * 12 = 24123, so months can be compared and subtracted directly. Val gives
                 ' 0 for empty or non-numeric text.
-                variableType = CDbl(Val(dr2("LMDOCMM"))) + CDbl(Val(dr2("LMdocyyyy"))) * 12
-                totalYears = CDbl(Val(dr2("LMloandateMM"))) + CDbl(Val(dr2("LMloandateyyyy"))) * 12
+                variableType = Val(dr2("LMDOCMM")) + Val(dr2("LMdocyyyy")) * 12
+                totalYears = Val(dr2("LMloandateMM")) + Val(dr2("LMloandateyyyy")) * 12
 
                 ' A loan taken exactly on the DOC day and month has no broken period.
                 If Not (variableType = totalYears And Val(dr2("LMdocdd")) = Val(dr2("LMloandateDD"))) Then
-                    DocDD = CDbl(Val(dr2("LMdocDD")))
-                    statBPIduedd = CDbl(Val(dr2("LMLoandateDD")))
+                    DocDD = Val(dr2("LMdocDD"))
+                    statBPIduedd = Val(dr2("LMLoandateDD"))
                     ' The loan month must come after the DOC month. Otherwise the record is
                     ' reported as having incorrect dates and PolToUpdate ends the run.
                     If totalYears > variableType Then
@@ -585,11 +585,11 @@ SkipPol:
             Dim dr2 As OleDbDataReader
             dr2 = cmd.ExecuteReader()
             While dr2.Read()
-                variableType = CDbl(Val(dr2("LMDOCMM"))) + CDbl(Val(dr2("LMdocyyyy"))) * 12
+                variableType = Val(dr2("LMDOCMM")) + Val(dr2("LMdocyyyy")) * 12
                 totalYears = dr2("LMloandatemm") + Val(dr2("LMloandateyyyy")) * 12
                 ' CInt throws on empty or non-numeric text, whereas Val elsewhere yields 0.
                 statBPIduedd = CInt(dr2("LMloandatedd"))
-                DocDD = CDbl(Val(dr2("LMdocDD")))
+                DocDD = Val(dr2("LMdocDD"))
 
                 If variableType = totalYears And Val(dr2("LMdocdd")) = Val(dr2("LMloandateDD")) Then
                     BPddEnd = 0
