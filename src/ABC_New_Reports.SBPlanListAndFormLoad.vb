@@ -68,8 +68,7 @@ Partial Public Class ABC_New_Reports
     Private Function SB_PlanList() As String
         ' The whole OR list is wrapped in one bracket so it can be ANDed with other conditions
         ' without the ORs leaking out. A row matches if any plan's fragment matches.
-        Dim PLANLIST As String = "(" & PLan_820_75_125_128_156_160_192() & " OR " & PLan_821_93_126_157_76() & " OR " & PLan_124_155_74_192() & " OR " & PLan_123_154_73() & " OR " & PLan_816_175() & " OR " & PLan_106_107_108() & " OR " & PLan_113() & " OR " & PLan_174() & " OR " & PLan_179() & " OR " & PLan_196() & " OR " & PLan_103() & ")"
-        Return PLANLIST
+        Return "(" & PLan_820_75_125_128_156_160_192() & " OR " & PLan_821_93_126_157_76() & " OR " & PLan_124_155_74_192() & " OR " & PLan_123_154_73() & " OR " & PLan_816_175() & " OR " & PLan_106_107_108() & " OR " & PLan_113() & " OR " & PLan_174() & " OR " & PLan_179() & " OR " & PLan_196() & " OR " & PLan_103() & ")"
     End Function
 #End Region
 #Region "Form load"

@@ -102,8 +102,7 @@ Partial Public Class ABC_New_Reports
     End Function
 
     Private Function DOBDOM(ByVal CD As String) As String
-        Dim temp As String = Mid(CD, 4, 2) & Mid(CD, 1, 2)
-        Return temp
+        Return Mid(CD, 4, 2) & Mid(CD, 1, 2)
     End Function
 
     'SPLAN GENERATION

@@ -58,8 +58,7 @@ Partial Public Class Common
             OleDbConn = Nothing
         End Try
         ' The number is not zero-padded, so codes grow from "CL9" to "CL10".
-        Dim NextCode As String = CusCode & NextCount
-        Return NextCode
+        Return CusCode & NextCount
     End Function
 
     ''' <summary>

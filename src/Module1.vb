@@ -215,8 +215,7 @@ Partial Module m
     ''' This returns the same value as Application.StartupPath.
     ''' </summary>
     Public Function appPath() As String
-        Dim path As String = Application.StartupPath
-        Return path
+        Return Application.StartupPath
     End Function
 
     '29/11/2018

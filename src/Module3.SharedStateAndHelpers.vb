@@ -591,8 +591,7 @@ Partial Module Module3
     ''' This is the same folder the connection strings use to find the database file.
     ''' </summary>
     Public Shared Function appPath() As String
-        Dim path As String = Application.StartupPath
-        Return path
+        Return Application.StartupPath
     End Function
 
     ''' <summary>

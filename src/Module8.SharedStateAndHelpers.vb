@@ -703,8 +703,7 @@ Partial Module Module8
         ''' as the connection strings above do.
         ''' </summary>
         Public Shared Function appPath() As String
-            Dim path As String = Application.StartupPath
-            Return path
+            Return Application.StartupPath
         End Function
 
         ''' <summary>

@@ -236,10 +236,9 @@ Partial Public Class NOPU
     ''' Returns the input unchanged.
     ''' </summary>
     Public Function iPolBranch(SendVal As String) As String
-        Dim finalPart As String = SendVal
 
 
-        Return finalPart
+        Return SendVal
     End Function
     Private Sub Login()
         AP(WebBrowser1, 0)

@@ -256,9 +256,7 @@ Partial Public Class NOPU_O
         Return RetStr
     End Function
     Public Function iPolBranch(ByVal SendVal As String) As String
-        Dim RetStr As String
-        RetStr = SendVal
-        Return RetStr
+        Return SendVal
     End Function
     Private Sub Login()
         AP(WebBrowser1, New String() {0})

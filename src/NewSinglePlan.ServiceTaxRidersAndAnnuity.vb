@@ -481,8 +481,6 @@ Partial Public Class NewSinglePlan
     End Sub
     Function CD(ByVal a As String) As Double
         If a = "" Then a = "0"
-        Dim ii As Double
-        ii = Convert.ToDouble(a)
-        Return ii
+        Return Convert.ToDouble(a)
     End Function
 End Class

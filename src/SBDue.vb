@@ -321,11 +321,9 @@ Public Class SBDue
     End Function
     Private Function PlanList() As String
         'PLan_CODES
-        Dim AllPlanList As String
         ' PlanList holds no "?" placeholders, because the dates are pasted in as numbers. This
         ' keeps AgencyCode as the only positional OLE DB parameter in the final query.
-        AllPlanList = "(" & PLan_820_75_125_128_156_160_192() & " OR " & PLan_821_93_126_157_76() & " OR " & PLan_124_155_74_192() & " OR " & PLan_123_154_73() & " OR " & PLan_816_175() & " OR " & PLan_106_107_108() & " OR " & PLan_113() & " OR " & PLan_174() & " OR " & PLan_179() & " OR " & PLan_196() & " OR " & PLan_103() & ")"
-        Return AllPlanList
+        Return "(" & PLan_820_75_125_128_156_160_192() & " OR " & PLan_821_93_126_157_76() & " OR " & PLan_124_155_74_192() & " OR " & PLan_123_154_73() & " OR " & PLan_816_175() & " OR " & PLan_106_107_108() & " OR " & PLan_113() & " OR " & PLan_174() & " OR " & PLan_179() & " OR " & PLan_196() & " OR " & PLan_103() & ")"
     End Function
 
     Private Sub btnGenerateSB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerateSB.Click

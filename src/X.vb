@@ -784,8 +784,7 @@ L0:
 
 
             GetAddress(xAddress)
-            Dim result As String = RetVal()
-            Return result
+            Return RetVal()
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -875,8 +874,7 @@ L0:
             Catch ex As Exception
 
             End Try
-            Dim result As String = RetVal()
-            Return result
+            Return RetVal()
 
         Catch ex As Exception
             MsgBox(ex.Message)

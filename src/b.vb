@@ -12,21 +12,17 @@ Public Class b
     ''' the lookup changes with it. An age of 35 and a term of 20 become "35" and "20".
     ''' </summary>
     Public Shared Function dgetTBP(xAge As Integer, xTerm As Integer, xPlan As Double) As Double
-        Dim sResult As Double = 0
         ' The arguments go in the order plan, age, term, not in the age, term, plan order of this
         ' method's parameters. All three are strings by this point, so swapping two of them still
         ' compiles and looks up a different cell.
-        sResult = ReadTextFile.TBP(Convert.ToString(xPlan), Convert.ToString(xAge), Convert.ToString(xTerm))
-        Return sResult
+        Return ReadTextFile.TBP(Convert.ToString(xPlan), Convert.ToString(xAge), Convert.ToString(xTerm))
     End Function
     ''' <summary>
     ''' This makes the same call with the same arguments as dgetTBP, so both return the same value
     ''' for equal inputs. A change made to one of them does not carry over to the other.
     ''' </summary>
     Public Shared Function ddgetTBP(xAge As Integer, xTerm As Integer, xPlan As Double) As Double
-        Dim sResult As Double = 0
-        sResult = ReadTextFile.TBP(Convert.ToString(xPlan), Convert.ToString(xAge), Convert.ToString(xTerm))
-        Return sResult
+        Return ReadTextFile.TBP(Convert.ToString(xPlan), Convert.ToString(xAge), Convert.ToString(xTerm))
     End Function
 
     ''' <summary>
@@ -34,10 +30,8 @@ Public Class b
     ''' arguments are in the same order, plan, age, term.
     ''' </summary>
     Public Shared Function dgetSTBP(xAge As Integer, xTerm As Integer, xPlan As Double) As Double
-        Dim sResult As Double = 0
-        sResult = ReadTextFile.xSTBP(Convert.ToString(xPlan), Convert.ToString(xAge), Convert.ToString(xTerm))
 
-        Return sResult
+        Return ReadTextFile.xSTBP(Convert.ToString(xPlan), Convert.ToString(xAge), Convert.ToString(xTerm))
     End Function
 
     '========================================================================

@@ -70,8 +70,7 @@ Module Module12
     End Function
 
     Public Function WebServerAddress() As String
-        Dim strWebServer As String = "123"
-        Return strWebServer
+        Return "123"
     End Function
     ''' <summary>
     ''' No return type is declared, so the count comes back as an Object. Open and query errors are
