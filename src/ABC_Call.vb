@@ -1,6 +1,6 @@
 Public Class ABC_Call
     Shared Function CTP(ByVal PN As Integer, ByVal T As Integer, ByVal P As Integer, ByVal A As Integer, ByVal S As Integer, ByVal N5 As Double) As Double()
-        Dim RateCTP As Double = CTPrate.l.TPratesNew(PN, T, P, A)
+        Dim RateCTP As Double = CTPrate.CTPRateTables.TPratesNew(PN, T, P, A)
         Dim p0 As Double = 0
         Dim p1 As Double = 0
         Dim p2 As Double = 0

@@ -63,7 +63,7 @@ Partial Public Class AllCal
 
             ' CC is the yearly premium per 1000 of cover, so PR / CC × 1000 is the cover whose
             ' yearly premium equals the budget. For example, 20000 / 50 × 1000 = 400000.
-            CC = CTPrate.l.TPratesNew(Convert.ToString(PN), Convert.ToString(T), Convert.ToString(P), Convert.ToString(A))
+            CC = CTPrate.CTPRateTables.TPratesNew(Convert.ToString(PN), Convert.ToString(T), Convert.ToString(P), Convert.ToString(A))
             Dim tempPC = PR / CC * 1000
             ' Cover is rounded down to the plan's step. The loop below then adds steps until the
             ' budget is met.

@@ -57,7 +57,7 @@ Partial Public Class AllCal
         ' bounds. The coarser step wins, and a bound can replace the rounded value.
         S = SA_Range(PN, S, T)
 
-        TTP = CTPrate.l.TPratesNew(Convert.ToString(PN), Convert.ToString(T), Convert.ToString(P), Convert.ToString(A))
+        TTP = CTPrate.CTPRateTables.TPratesNew(Convert.ToString(PN), Convert.ToString(T), Convert.ToString(P), Convert.ToString(A))
         ' For 861, a zero rate returns all premiums as zero with the adjusted sum at index 6, and
         ' N5_Val is not called.
         If PN = 861 Then

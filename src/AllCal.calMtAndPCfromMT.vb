@@ -13,7 +13,7 @@ Partial Public Class AllCal
 
         TB = 0.0 : BB = 0.0 : SB = 0.0 : FB = 0.0 : DB = 0.0 : GB = 0.0 : NETB = 0.0 : RTLB = 0.0 : ACB = 0.0 : PFTB = 0.0
         LB = 0.0 : PERB = 0.0 : TPRATEB = 0.0 : MPREMIUMB = 0.0 : PERCENTAGEB = 0.0
-        TPRATEB = CTPrate.l.TPratesNew(PN, T, P, A)
+        TPRATEB = CTPrate.CTPRateTables.TPratesNew(PN, T, P, A)
         ''=== for FAB
 
         If PN = 914 OrElse PN = 915 OrElse PN = 917 OrElse PN = 918 OrElse PN = 930 OrElse PN = 932 OrElse PN = 933 OrElse PN = 934 OrElse PN = 936 OrElse PN = 938 OrElse PN = 945 Then
@@ -466,7 +466,7 @@ Partial Public Class AllCal
         If PN = 947 Then
             MPREMIUMB = 9500000
         End If
-        TPRATEB = CTPrate.l.TPratesNew(PN, T, P, A)
+        TPRATEB = CTPrate.CTPRateTables.TPratesNew(PN, T, P, A)
         ' MPREMIUMB is raised before each evaluation, so the first sum tried is one step above the
         ' start, e.g. 95000 + 5000 = 100000 for plan 914. The loop ends only once ACB reaches PMT,
         ' or at once for 822, 823, 922 and 923. If PMT is 0 or less the loop never runs and the start value

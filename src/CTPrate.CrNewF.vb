@@ -1,5 +1,5 @@
 Partial Module CTPrate
-	Partial Class l
+	Partial Class CTPRateTables
 
     ''' <summary>
     ''' Returns the premium multiplier for a three-character rate-table key. The key must match

@@ -1,6 +1,6 @@
 Partial Module CTPrate
 
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Turns a three-character rate code into its compulsory third-party premium rate factor.

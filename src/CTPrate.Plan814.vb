@@ -1,5 +1,5 @@
 Partial Friend Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
         ''' <summary>
         ''' Returns the rate for one three-character code. A is compared exactly as given, so
         ''' the code must already be built to this shape. A code with trailing spaces, a

@@ -4,7 +4,7 @@ Imports System.Threading.Thread
 Imports System.Data.SQLite
 Imports System.Drawing.Printing
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
         ''' <summary>
         ''' Looks up the rate for one three-character code and returns it as a Double. The first two
         ''' characters are a repeated letter that picks a row: PP through ZZ, then aa through jj.

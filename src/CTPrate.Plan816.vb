@@ -1,5 +1,5 @@
 Partial Friend Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
         ''' <summary>
         ''' Returns the rate for a code. A code that matches no line, including Nothing or an empty
         ''' string, leaves B unchanged. The result is then the rate from an earlier call, or 0.0 if

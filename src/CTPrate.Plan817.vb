@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
         ''' <summary>
         ''' Returns the tabulated rate for a three-character code. The first character picks a
         ''' block, K through Z. The middle character is always B. The third character picks a row

@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
 
 #Region "850hv Pole Plan"
         ''' <summary>

@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Looks up the tabled rate for a three-character key. The first two characters are a

@@ -4,7 +4,7 @@ Imports System.Security.Cryptography
 
 Partial Module CTPrate
 
-    Partial Class l
+    Partial Class CTPRateTables
         ''' <summary>
         ''' Maps a three-character rating code to a premium multiplier. The first two characters are
         ''' one letter written twice and pick the first band; the third character picks the second

@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
 
         ''' <summary>
         ''' Returns the premium for a rating code. An unknown code, an empty string or Nothing

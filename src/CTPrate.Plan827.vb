@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Maps a three-character code to one tabulated rate for this plan. The first two

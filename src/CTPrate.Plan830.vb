@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
         Public Shared Function Plan830(ByVal A As String) As Double
             ' B is a local that starts at 0, so a code with no entry returns 0. Nothing or an
             ' empty string matches no entry and falls through the same way.

@@ -5,7 +5,7 @@ Imports PdfSharp.Pdf
 
 Partial Module CTPrate
 
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
 
         ''' <summary>
         ''' Returns the Plan 833 rate for a three-character code, matched exactly and

@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Returns the fixed plan rate stored for the three-letter code A. Within each two-letter

@@ -1,6 +1,6 @@
 Partial Module CTPrate
 
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Returns the rate for code A. An unknown, empty or Nothing code matches no line and gets

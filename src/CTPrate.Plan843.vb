@@ -1,6 +1,6 @@
 Partial Module CTPrate
 
-    Partial Friend Class l
+    Partial Friend Class CTPRateTables
         ''' <summary>
         ''' Returns the rate stored for the three-character code A. B is neither declared nor reset
         ''' in this function, so a code that matches no entry returns whatever B held before the

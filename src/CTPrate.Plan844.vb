@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
         Public Shared Function Plan844(ByVal A As String) As Double
             ' Each test is a separate If with no ElseIf or Exit, so every test runs on every call
             ' and the last matching line decides B. All codes are distinct, so the order of these

@@ -1,6 +1,6 @@
 Partial Module CTPrate
 
-    Partial Class l
+    Partial Class CTPRateTables
         ''' <summary>
         ''' Returns the rate for an exact key match. The key is compared as given, with no trimming.
         ''' If nothing matches, including an empty key or Nothing (VB compares Nothing as an empty

@@ -1,6 +1,6 @@
 Partial Module CTPrate
 
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
 
         ''' <summary>
         ''' Returns the tabulated rate for a three-character code. An unknown code, an empty string

@@ -4,7 +4,7 @@ Imports System.Math
 Imports System.Drawing.Bitmap
 Imports System.Threading.Thread
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
         ''' <summary>
         ''' Returns the base rate for plan 860 from a three-character code: a two-letter band (PK,
         ''' QL, RM, SN, TO or UP) followed by one age character. For example, "RMH" gives 101.9. A

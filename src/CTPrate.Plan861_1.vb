@@ -11,7 +11,7 @@ Imports Microsoft.Win32
 
 Partial Module CTPrate
 
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Returns the premium for rate code A, a three-character key. Its first letter and third

@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
 
         ''' <summary>
         ''' Maps a three-character code to a tabulated rate. In every code listed here, the first

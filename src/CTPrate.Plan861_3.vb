@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
         ''' <summary>
         ''' Returns the rate stored for the three-character code A under this plan. Every code in
         ''' the table has "F" as its middle character. The first character picks a row from K to Z,

@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Returns the tabulated rate for one three-character code. The first character, K through

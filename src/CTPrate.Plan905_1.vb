@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
         ''' <summary>
         ''' Returns the rate factor for one three-character code. The table has 21 two-letter
         ''' prefixes, KK through ZZ and then aa through ee, with 26 codes under each, for 546 rows

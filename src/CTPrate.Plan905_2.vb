@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
         ''' <summary>
         ''' Looks up a tabular rate for plan 905 from a three-character code and returns it as a
         ''' Double. For example, Plan905_2("MMp") returns 4.49 and Plan905_2("eeU") returns 1.54.

@@ -10,7 +10,7 @@ Imports System.Object
 Imports Perfect_Agent_Plus.DataGridViewSearch
 
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
         ''' <summary>
         ''' Returns the rate for one exact code, or 0 when the code is not in the table. Each key is
         ''' three characters: a doubled two-character prefix that names a block, then one trailing

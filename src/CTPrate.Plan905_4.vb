@@ -12,7 +12,7 @@ Imports Perfect_Agent_Plus.ServerData
 Imports System.Windows.Forms.VisualStyles
 Imports Microsoft.VisualBasic.FileIO.FileSystem
 Partial Module CTPrate
-Partial Friend NotInheritable Class l
+Partial Friend NotInheritable Class CTPRateTables
   ''' <summary>
   ''' Maps a three-character code to its rate. Every code is two equal letters naming a row, then
   ''' one character naming a step within that row. There are 21 rows, KK through ee, with exactly 26

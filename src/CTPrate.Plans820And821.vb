@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
         ''' <summary>
         ''' Returns the plan 820 rate for a key from "UPN" to "UPy". Every test runs with no early
         ''' exit. Keys are unique, so at most one assignment happens and the order of the tests does

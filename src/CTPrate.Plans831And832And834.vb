@@ -1,5 +1,5 @@
 Module CTPrate
-    Friend NotInheritable Partial Class l
+    Friend NotInheritable Partial Class CTPRateTables
         ''' <summary>
         ''' Every If is tested in turn with no early exit, so if a key were listed twice the later
         ''' rate would win. A Nothing key compares as an empty string, matches none, and returns the

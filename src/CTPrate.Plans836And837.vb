@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 Imports System.IO.Path
 
 Partial Module CTPrate
-    Partial Friend NotInheritable Class l
+    Partial Friend NotInheritable Class CTPRateTables
         ''' <summary>
         ''' Returns the rate for a three-character key. Each two-letter prefix is its own table, and
         ''' within it the rates never fall as the third character moves along the listed order.

@@ -5,7 +5,7 @@ Imports System.Data.SQLite
 
 Partial Module CTPrate
 
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Returns the Plan 847 rate for key A. A key with no match, including Nothing (which VB

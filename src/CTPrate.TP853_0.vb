@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
         ''' <summary>
         ''' Returns the fixed rate for a three-character code, or 0 when the code is not in the
         ''' table. Every listed rate lies between 394.15 and 889.85, so a result of 0 always means

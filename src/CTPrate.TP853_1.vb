@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
         ''' <summary>
         ''' Returns the fixed rate stored for the three-character key A, or 0 when A matches none of
         ''' the listed keys. The first character picks the band (K through S), the second is always

@@ -1,5 +1,5 @@
 Partial Module CTPrate
-    Partial Class l
+    Partial Class CTPRateTables
 
         ''' <summary>
         ''' Looks up one tabular rate by an exact three-character code: a row letter K to S, then F,

@@ -326,7 +326,7 @@ Partial Public Class NewSelfMixPlan
             If ComboFor905.Text = "Option 2 (Limited Premium)" Then TP_Option = 4
         End If
 
-        TP = CTPrate.l.TPratesNew(Convert.ToString(Iplan), Convert.ToString(Iterm), Convert.ToString(IPPT), Convert.ToString(Iage))
+        TP = CTPrate.CTPRateTables.TPratesNew(Convert.ToString(Iplan), Convert.ToString(Iterm), Convert.ToString(IPPT), Convert.ToString(Iage))
         ' Plan 189 always shows N/A, though the rate lookup still runs.
         If Iplan = 189 Then
             txtTP.Text = "N/A"

@@ -362,7 +362,7 @@ Partial Public Class NewSinglePlan
             End If
         End If
 
-        TPRtes = CTPrate.l.TPratesNew(Convert.ToString(PlanCodeF), Convert.ToString(TermF), Convert.ToString(PPTF), Convert.ToString(EntyAge))
+        TPRtes = CTPrate.CTPRateTables.TPratesNew(Convert.ToString(PlanCodeF), Convert.ToString(TermF), Convert.ToString(PPTF), Convert.ToString(EntyAge))
 
         ' The rate is still looked up for 189 but shown as N/A.
         If PlanCodeF = 189 Then
@@ -456,7 +456,7 @@ Partial Public Class NewSinglePlan
 
             ETterm = termsX
             PPT = aPPT(PlnCode, termsX)
-            TPRateF = CTPrate.l.TPratesNew(Convert.ToString(PlnCode), Convert.ToString(ETterm), Convert.ToString(PPT), Convert.ToString(EnAge))
+            TPRateF = CTPrate.CTPRateTables.TPratesNew(Convert.ToString(PlnCode), Convert.ToString(ETterm), Convert.ToString(PPT), Convert.ToString(EnAge))
 
             ExtSA = SA + (Val(cmbSADIFF.Text) * 1)
 

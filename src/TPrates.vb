@@ -39,7 +39,7 @@ Partial Module TPrates
             Y = NumCode(PPT)
             Z = NumCode(Age)
             B = 0
-            CTPrate.l.B = 0
+            CTPrate.CTPRateTables.B = 0
             D = 0
             ' Each check is a separate If, so every line is tested. A plan number not listed here
             ' leaves D at 0.
@@ -84,19 +84,19 @@ Partial Module TPrates
             If (E = 812) Then D = Plan812(X + Y + Z)
             If (E = 807) Then D = Plan807(X + Y + Z)
             If (E = 192) Then D = Plan192(X + Y + Z)
-            ' Plans from 814 upward read their rates from tables in CTPrate.l rather than from
+            ' Plans from 814 upward read their rates from tables in CTPRateTables rather than from
             ' this class.
-            If (E = 814) Then D = CTPrate.l.Plan814(X + Y + Z)
-            If (E = 815) Then D = CTPrate.l.Plan815(X + Y + Z)
-            If (E = 816) Then D = CTPrate.l.Plan816(X + Y + Z)
-            If (E = 817) Then D = CTPrate.l.Plan817(X + Y + Z)
-            If (E = 818) Then D = CTPrate.l.Plan818(X + Y + Z)
-            If (E = 820) Then D = CTPrate.l.Plan820(X + Y + Z)
-            If (E = 821) Then D = CTPrate.l.Plan821(X + Y + Z)
-            If (E = 822) Then D = CTPrate.l.Plan822(X + Y + Z)
-            If (E = 823) Then D = CTPrate.l.Plan823(X + Y + Z)
-            If (E = 826) Then D = CTPrate.l.Plan826(X + Y + Z)
-            If (E = 827) Then D = CTPrate.l.Plan827(X + Y + Z)
+            If (E = 814) Then D = CTPrate.CTPRateTables.Plan814(X + Y + Z)
+            If (E = 815) Then D = CTPrate.CTPRateTables.Plan815(X + Y + Z)
+            If (E = 816) Then D = CTPrate.CTPRateTables.Plan816(X + Y + Z)
+            If (E = 817) Then D = CTPrate.CTPRateTables.Plan817(X + Y + Z)
+            If (E = 818) Then D = CTPrate.CTPRateTables.Plan818(X + Y + Z)
+            If (E = 820) Then D = CTPrate.CTPRateTables.Plan820(X + Y + Z)
+            If (E = 821) Then D = CTPrate.CTPRateTables.Plan821(X + Y + Z)
+            If (E = 822) Then D = CTPrate.CTPRateTables.Plan822(X + Y + Z)
+            If (E = 823) Then D = CTPrate.CTPRateTables.Plan823(X + Y + Z)
+            If (E = 826) Then D = CTPrate.CTPRateTables.Plan826(X + Y + Z)
+            If (E = 827) Then D = CTPrate.CTPRateTables.Plan827(X + Y + Z)
             Return D
         End Function
 

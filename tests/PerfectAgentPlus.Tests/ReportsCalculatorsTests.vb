@@ -138,7 +138,7 @@ Public Class ReportsCalculatorsTests
         Assert.Equal({"914", "915", "917", "920"}, plans)
         ' 914: rate 51.65 a thousand less 2 % for yearly mode and 2 for 2 lakh = 48.617; 200 thousands give
         ' 9723, and 4.5 % first-year tax 10161.
-        Assert.Equal(51.65, CTPrate.l.TPratesNew("914", "20", "20", "30"))
+        Assert.Equal(51.65, CTPrate.CTPRateTables.TPratesNew("914", "20", "20", "30"))
         Assert.Equal(10161.0, CDbl(f.DataGridView2(3, 0).Value))
     End Sub
 
