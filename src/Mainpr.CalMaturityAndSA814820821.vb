@@ -42,7 +42,7 @@ Partial Public Class Mainpr
         Dim nbd As Double
         Prm = Val(txtPrm.Text)
         nbd = CInt(Math.Round(Val(txtNBD.Text)))
-        TPrate = TPrates.ah.TPratesNew(PlanCode, PolTerm, PPT, nbd)
+        TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, PolTerm, PPT, nbd)
         Dim AvgTerm As Integer
         Dim PrmMult As Integer
         AvgTerm = 0
@@ -95,7 +95,7 @@ Partial Public Class Mainpr
         Dim nbd As Double
         nbd = CInt(Math.Round(Val(txtNBD.Text)))
         If txtMatAmt.Text <> "" Then
-            TPrate = TPrates.ah.TPratesNew(PlanCode, PolTerm, PPT, nbd)
+            TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, PolTerm, PPT, nbd)
             Dim TPrate1 As Double
             TPrate1 = TPrate
             ' The first pass adds 5000, so the smallest SA tried is 105000.

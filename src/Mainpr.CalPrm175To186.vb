@@ -138,7 +138,7 @@ Partial Public Class Mainpr
     Private Sub FindTP_rate(ByVal PlanCode As String, ByVal Terms As String, ByVal PPTs As String, ByVal Ages As String)
         ' The result is stored in the TPrate field, which the premium formulas read, so this must
         ' run before any formula that uses TPrate.
-        TPrate = TPrates.ah.TPratesNew(PlanCode, Terms, PPTs, Ages)
+        TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, Terms, PPTs, Ages)
     End Sub
     Private Sub CalPrm178()
         Dim PlanNo As String = txtPlanCode.Text

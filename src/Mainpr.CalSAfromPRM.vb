@@ -56,7 +56,7 @@ Partial Public Class Mainpr
 
             ' The rate is looked up once by term, paying term and age, and reused for every
             ' candidate amount below.
-            TPrate = TPrates.ah.TPratesNew(PlanCode, PolicyTerm, PremiumPayingTerm, Days)
+            TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, PolicyTerm, PremiumPayingTerm, Days)
             ' This is a pre-test loop, so a target of 0 or less takes no step. The back-off after
             ' it then leaves the amount 1,000,000 below the start.
             Do While Prm < TargetPrm

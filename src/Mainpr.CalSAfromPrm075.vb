@@ -35,7 +35,7 @@ Partial Public Class Mainpr
 
         ' Fetched once, since the plan code, terms and NBD don't change during the search. The
         ' formulas below treat it as a rate per 1,000 of sum assured.
-        TPrate = TPrates.ah.TPratesNew((sex), (Polterm), (PPT), (NBD))
+        TPrate = TPrates.TPRateTables.TPratesNew((sex), (Polterm), (PPT), (NBD))
         While PremiumAfterTax < GrossPremium
             SA = SA + 1000000
             NOPP = 0

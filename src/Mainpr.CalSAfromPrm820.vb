@@ -37,7 +37,7 @@ Partial Public Class Mainpr
         End If
         ' The rate is fetched once because none of its inputs change during the search. The
         ' premium is this rate times the sum assured divided by 1,000.
-        TPrate = TPrates.ah.TPratesNew(Product, PolTerm, SinglePrmAge, LifeTobacco)
+        TPrate = TPrates.TPRateTables.TPratesNew(Product, PolTerm, SinglePrmAge, LifeTobacco)
         ' NewPrm is still 0 here, so the first step is taken only when the target premium is
         ' above 0.
         GoTo CheckEnter

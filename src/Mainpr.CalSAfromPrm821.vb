@@ -31,7 +31,7 @@ Partial Public Class Mainpr
             NBD = Math.Round(Val(txtNBD.Text))
         End If
         ' For plans other than 821, NBD is passed as 0.
-        TPrate = TPrates.ah.TPratesNew(Plancode, PolTerm, ppt, NBD)
+        TPrate = TPrates.TPRateTables.TPratesNew(Plancode, PolTerm, ppt, NBD)
 
         While PrmDue < ExpPrm
             SA = SA + 1000000

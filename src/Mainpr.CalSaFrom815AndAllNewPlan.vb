@@ -72,7 +72,7 @@ Partial Public Class Mainpr
         rbRate = 0
         Premr7 = Val(txtPrm.Text)
         inNBD = CInt(Round(Val(Me.txtNBD.Text)))
-        TPrate = TPrates.ah.TPratesNew(PlanCode, polTR, pptYRS, inNBD)
+        TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, polTR, pptYRS, inNBD)
         bk11 = 0
         bk12 = 0
         bk11 = 0
@@ -198,7 +198,7 @@ Partial Public Class Mainpr
         TrgtSvngs3 = 0
         Premr7 = Val(txtPrm.Text)
         inNBD = CInt(Round(Val(Me.txtNBD.Text)))
-        TPrate = TPrates.ah.TPratesNew(PlanCode, polTR, pptYRS, inNBD)
+        TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, polTR, pptYRS, inNBD)
         bk11 = 0
         bk12 = 0
         bk11 = 0
@@ -337,7 +337,7 @@ JUMP:
         BI = 0
 
         ' This is the rate per 1000 sum assured for this plan, term, paying term and NBD.
-        TotalInv1 = TPrates.ah.TPratesNew(PlanCode1, PolTR, PPT, NBD1)
+        TotalInv1 = TPrates.TPRateTables.TPratesNew(PlanCode1, PolTR, PPT, NBD1)
         TrgtMat4 = Prem1 / TotalInv1 * 1000
         ' Plans 822 and 823 move in steps of 100000, the rest in steps of 5000. Rounding down
         ' first keeps every candidate on that grid, which the size bands below assume.
@@ -702,7 +702,7 @@ JUMP:
         inNBD = Round(Val(Me.txtNBD.Text))
         If grp_61 = False Then
 
-            TPrate = TPrates.ah.TPratesNew(PlanCode, polTr, pptYRS, inNBD)
+            TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, polTr, pptYRS, inNBD)
             Prem_Rate = 0
 
 

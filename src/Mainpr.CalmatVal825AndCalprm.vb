@@ -312,7 +312,7 @@ Partial Public Class Mainpr
             isAgeMoreThanFifty = (SXAGE > 50)
         End If
         If Not isAgeMoreThanFifty Then
-            TPrate = TPrates.ah.TPratesNew(SXPLAN, SXPOLTERM, SXPPT, SXAGE)
+            TPrate = TPrates.TPRateTables.TPratesNew(SXPLAN, SXPOLTERM, SXPPT, SXAGE)
 
             AF = 0
             ' Any other first letter leaves AF at 0, and the division below then gives an infinite

@@ -505,7 +505,7 @@ Partial Public Class Mainpr
 
                 ' Unlike the other plans, the rate here is assigned to TPrate directly rather than
                 ' through FindTP_rate.
-                TPrate = TPrates.ah.TPratesNew(txtplancode1, intPolterm1, IntPpt1, intLBD)
+                TPrate = TPrates.TPRateTables.TPratesNew(txtplancode1, intPolterm1, IntPpt1, intLBD)
                 Dim intmode As Integer = 0
 
                 If Mid(ComboMode.Text, 1, 1) = "Y" Then

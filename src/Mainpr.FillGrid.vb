@@ -59,7 +59,7 @@ Partial Public Class Mainpr
         End If
 
 
-        TPrate = TPrates.ah.TPratesNew(PlanCode, PT, PPT, Age)
+        TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, PT, PPT, Age)
 
 
         j = 0

@@ -33,7 +33,7 @@ Partial Public Class Mainpr
             iNBD = Val(txtNBD.Text)
         End If
 
-        TPrate = TPrates.ah.TPratesNew(strPlanCode, intPolTerm, intPPT, iNBD)
+        TPrate = TPrates.TPRateTables.TPratesNew(strPlanCode, intPolTerm, intPPT, iNBD)
 
         Dim opt As Integer, brate As Double, smrate As Double
         opt = 0

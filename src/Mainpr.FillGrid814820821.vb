@@ -34,7 +34,7 @@ Partial Public Class Mainpr
         ' selects the table rate.
         AGE = Math.Round(Val(txtNBD.Text))
 
-        TPrate = TPrates.ah.TPratesNew(Plancode, PolTerm, PPT, AGE)
+        TPrate = TPrates.TPRateTables.TPratesNew(Plancode, PolTerm, PPT, AGE)
         Dim OPRate As Double
 
         Dim EntriesNo As Integer

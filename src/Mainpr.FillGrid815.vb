@@ -44,7 +44,7 @@ Partial Public Class Mainpr
         If PlanCode = "89" Or PlanCode = "089" Then Age = Val(txtEntryAge.Text)
 
 
-        TPrate = TPrates.ah.TPratesNew(PlanCode, Term, PPT, Age)
+        TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, Term, PPT, Age)
         Dim GSTRate As Integer = 0
         Dim TAAdd As Double = 0
         Dim DisRate As Double = 0

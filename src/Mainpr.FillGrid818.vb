@@ -41,7 +41,7 @@ Partial Public Class Mainpr
         ' The rounded value feeds an Integer, so 30.5 becomes 30 and 31.5 becomes 32.
         NBDate = Math.Round(Val(txtNBD.Text))
         ' TPrate is used below as a rate per 1000 of SA.
-        TPrate = TPrates.ah.TPratesNew(PlanCode, Pterm, Ppt, NBDate)
+        TPrate = TPrates.TPRateTables.TPratesNew(PlanCode, Pterm, Ppt, NBDate)
 
         Dim factor As Integer = 0
 

@@ -1,4 +1,4 @@
-Imports CFun = Perfect_Agent_Plus.TPrates.ah
+Imports CFun = Perfect_Agent_Plus.TPrates.TPRateTables
 Imports System.Data.SqlClient
 Imports System.Data.SQLite
 Imports System.Math

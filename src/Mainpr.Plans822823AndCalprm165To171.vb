@@ -43,7 +43,7 @@ Partial Public Class Mainpr
 
         BD = Val(txtNBD.Text)
 
-        TPrate = Ah.TPratesNew(Pterm, InsTerm, Ppt, BD)
+        TPrate = TPRateTables.TPratesNew(Pterm, InsTerm, Ppt, BD)
 
         numOfInst = 0
         trate = 0
@@ -134,7 +134,7 @@ Partial Public Class Mainpr
                 Instamount = 0
                 BD = Val(txtNBD.Text)
                 PLevel = ""
-                TPrate = Ah.TPratesNew(Pterm, InsTerm, Ppt, BD)
+                TPrate = TPRateTables.TPratesNew(Pterm, InsTerm, Ppt, BD)
 
                 numOfInst = 0
                 If Mid(ComboMode.Text, 1, 1) = "Y" Then
@@ -219,7 +219,7 @@ Partial Public Class Mainpr
 
         BD = Val(txtNBD.Text)
 
-        TPrate = Ah.TPratesNew(Pterm, InsTerm, Ppt, BD)
+        TPrate = TPRateTables.TPratesNew(Pterm, InsTerm, Ppt, BD)
 
         numOfInst = 0
         trate = 0

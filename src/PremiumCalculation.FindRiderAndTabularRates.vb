@@ -153,7 +153,7 @@ Partial Public Class PremiumCalculation
         If sqlReader.HasRows Then
             TPrate = CDbl(sqlReader("rate"))
         Else
-            TPrate = TPrates.ah.TPratesNew(plan, policyterm, prmterm, rateAge)
+            TPrate = TPrates.TPRateTables.TPratesNew(plan, policyterm, prmterm, rateAge)
         End If
 
         cmd.Dispose()

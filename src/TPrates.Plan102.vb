@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         Public Shared Function Plan102(ByVal A As String) As Double
             ' B is not declared in this function, so it keeps its value between calls. A code that
             ' matches no line, such as an unlisted code or Nothing, leaves B as it was. The call

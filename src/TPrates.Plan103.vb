@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
 
         ''' <summary>
         ''' Every If is tested and none exits early. Each code is listed once, so at most one line

@@ -4,7 +4,7 @@ Imports System.Math
 
 
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
 
 ''' <summary>
 ''' Maps a three-character key to one rate by testing it against every line below. B is not declared

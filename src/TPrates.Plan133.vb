@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         ''' <summary>
         ''' Returns the premium for a three-character rate code made of two equal band letters and
         ''' one step letter. The match is exact and covers the whole string, with no trimming or

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
 
         ''' <summary>
         ''' Returns the rate for one cell of a triangular table keyed by a three-character code. The

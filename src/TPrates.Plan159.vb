@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
 
         ''' <summary>
         ''' At most one key matches. An unknown key leaves B unchanged, so the previous call's rate

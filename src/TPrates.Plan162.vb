@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         ''' <summary>
         ''' Returns the figure for a three-character code by exact, whole-string comparison. Nothing
         ''' is trimmed or normalised, so " FBS", "FBS " or a two- or four-character string matches

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
         ''' <summary>
         ''' Every test below runs on every call, even after a match, because these are 1,356
         ''' separate If statements rather than ElseIf or Select Case. Each code appears only once,

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend Class ah
+    Partial Friend Class TPRateTables
 
         Public Shared Function Plan166(ByVal A As String) As Double
             If A = "KKA" Then B = 976

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         ''' <summary>
         ''' Returns the fixed amount stored for the three-character code in A, or 0 when no row
         ''' matches. Each code is a group letter (F, K, P, U or Z), a band letter (D, E or F) and

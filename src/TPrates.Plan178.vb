@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
 
         Public Shared Function Plan178(ByVal A As String) As Double
 

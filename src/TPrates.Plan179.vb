@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         ''' <summary>
         ''' Every If below runs on each call, so when a key matches more than one line, the last
         ''' matching line sets B. The result is read from the Shared field B after all the tests.

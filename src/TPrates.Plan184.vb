@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         ''' <summary>
         ''' Returns the rate for a three-letter code. An unmatched code, including Nothing (compared
         ''' as an empty string), leaves B as it was, so the result is the rate from the previous

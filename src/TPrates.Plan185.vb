@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
 
         ''' <summary>
         ''' Returns the rate for key A. A key not in the list returns whatever the previous matching

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
         ''' <summary>
         ''' Returns the rate for code A, or whatever B already held when A matches no entry; before
         ''' any match that is 0.0. Passing Nothing also matches nothing.

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
 
         ''' <summary>
         ''' Returns the amount stored for code A by testing A against every code in a flat table of

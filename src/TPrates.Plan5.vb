@@ -11,7 +11,7 @@ Imports PdfSharp.Pdf
 
 
 Partial Friend Module TPrates
-Partial Friend NotInheritable Class ah
+Partial Friend NotInheritable Class TPRateTables
     ''' <summary>
     ''' Returns the premium for a three-character code. The code is two identical band characters
     ''' followed by one step character. Several inputs give 0: a code not listed here, an empty

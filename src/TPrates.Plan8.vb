@@ -1,6 +1,6 @@
 Module TPrates
 
-    Partial Class ah
+    Partial Class TPRateTables
 
         ''' <summary>
         ''' Every test runs, with no early exit. A null or unknown key leaves B unchanged.

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
 
         ''' <summary>
         ''' Looks up a three-character code and returns its rate. Each code is tested against every

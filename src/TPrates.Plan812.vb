@@ -1,6 +1,6 @@
 Partial Module TPrates
 
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
 
         ''' <summary>
         ''' Looks up the rate for code A by testing it against every key in turn, with no early

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Friend NotInheritable Partial Class ah
+    Friend NotInheritable Partial Class TPRateTables
         ''' <summary>
         ''' Looks up the rate for a three-character code. Every If is tested on every call, because
         ''' there is no ElseIf, Exit or early Return, so the whole table runs even after a match.

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend Class ah
+    Partial Friend Class TPRateTables
 
 
         ''' <summary>

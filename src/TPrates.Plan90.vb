@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
         ''' <summary>
         ''' Returns the rate for one three-character code. Each code is a doubled capital from FF to
         ''' ZZ, followed by one character from the run S to Z, a to z, ž, Ÿ, À, Á, Â, Ã, Ä, Å, Ç.

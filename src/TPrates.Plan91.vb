@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
 
 
         ''' <summary>

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         ''' <summary>
         ''' An unknown, empty or Nothing code leaves B unchanged, so it returns the last matched
         ''' rate from any earlier call, or 0 before any match.

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
 
         ''' <summary>
         ''' Every If runs and nothing stops at the first match, so each key must appear only once. A

@@ -1,5 +1,5 @@
 Partial Friend Module TPrates
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
 #Region "موقت"
         ''' <summary>
         ''' Unknown, empty or Nothing input matches no key and leaves B unchanged. For example,

@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Friend NotInheritable Class ah
+    Partial Friend NotInheritable Class TPRateTables
 
         ''' <summary>
         ''' Returns the Plan41 rate for a three-character code, for example "NNR" gives 69.7.

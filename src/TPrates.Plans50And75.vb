@@ -1,5 +1,5 @@
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         ''' <summary>
         ''' Returns the plan 50 rate for code A. Every test runs and none stops early, so if a code
         ''' were listed twice the later line would win.

@@ -1,26 +1,26 @@
 Imports System.Data.SQLite
 Partial Module TPrates
-    Partial Class ah
+    Partial Class TPRateTables
         ''' <summary>
         ''' B holds the rate the last table lookup found. A table method writes it only when the key
-        ''' matches; TPratesNew sets B and D to 0 first, so a key this class's tables do not list, or
+        ''' matches; TPratesNew sets B and ResultRate to 0 first, so a key this class's tables do not list, or
         ''' a plan TPratesNew does not list, gives 0, as on a fresh start.
         ''' </summary>
         Public Shared B As Double = 0
-        Public Shared D As Double = 0
+        Public Shared ResultRate As Double = 0
         ''' <summary>
-        ''' C is shared the same way. NumCode returns an empty string when its input is not exactly
+        ''' CodeChar is shared the same way. NumCode returns an empty string when its input is not exactly
         ''' one of "0" to "100".
         ''' </summary>
-        Public Shared C As String = ""
-        Public Shared E As Integer = 0
+        Public Shared CodeChar As String = ""
+        Public Shared PlanNo As Integer = 0
         ''' <summary>
-        ''' X, Y and Z hold the term, premium-paying term and age codes of the latest lookup. These
+        ''' TermCode, PPTCode and AgeCode hold the term, premium-paying term and age codes of the latest lookup. These
         ''' fields are shared, so two lookups running at once overwrite each other's key and result.
         ''' </summary>
-        Public Shared X As String = ""
-        Public Shared Y As String = ""
-        Public Shared Z As String = ""
+        Public Shared TermCode As String = ""
+        Public Shared PPTCode As String = ""
+        Public Shared AgeCode As String = ""
         Public Shared O As Double = 0
         Public Shared P As Double = 0
 
@@ -34,70 +34,70 @@ Partial Module TPrates
         Public Shared Function TPratesNew(ByVal Plan As String, ByVal Term As String, ByVal PPT As String, ByVal Age As String) As Double
             ' Val reads only the leading digits, so "2 " or "2x" select plan 2. Non-numeric text
             ' gives 0, which matches no plan.
-            E = Val(Plan)
-            X = NumCode(Term)
-            Y = NumCode(PPT)
-            Z = NumCode(Age)
+            PlanNo = Val(Plan)
+            TermCode = NumCode(Term)
+            PPTCode = NumCode(PPT)
+            AgeCode = NumCode(Age)
             B = 0
             CTPrate.CTPRateTables.B = 0
-            D = 0
+            ResultRate = 0
             ' Each check is a separate If, so every line is tested. A plan number not listed here
-            ' leaves D at 0.
-            If (E = 2) Then D = Plan2(X + Y + Z)
-            If (E = 5) Then D = Plan5(X + Y + Z)
-            If (E = 8) Then D = Plan8(X + Y + Z)
-            If (E = 14) Then D = Plan14(X + Y + Z)
-            If (E = 41) Then D = Plan41(X + Y + Z)
-            If (E = 43) Then D = Plan43(X + Y + Z)
-            If (E = 48) Then D = Plan48(X + Y + Z)
-            If (E = 50) Then D = Plan50(X + Y + Z)
-            If (E = 75) Then D = Plan75(X + Y + Z)
-            If (E = 88) Then D = Plan88(X + Y + Z)
-            If (E = 89) Then D = Plan89(X + Y + Z)
-            If (E = 90) Then D = Plan90(X + Y + Z)
-            If (E = 91) Then D = Plan91(X + Y + Z)
-            If (E = 93) Then D = Plan93(X + Y + Z)
-            If (E = 102) Then D = Plan102(X + Y + Z)
-            If (E = 103) Then D = Plan103(X + Y + Z)
-            If (E = 106) Then D = Plan106(X + Y + Z)
-            If (E = 107) Then D = Plan107(X + Y + Z)
-            If (E = 108) Then D = Plan108(X + Y + Z)
-            If (E = 133) Then D = Plan133(X + Y + Z)
-            If (E = 136) Then D = Plan136(X + Y + Z)
-            If (E = 149) Then D = Plan149(X + Y + Z)
-            If (E = 159) Then D = Plan159(X + Y + Z)
-            If (E = 162) Then D = Plan162(X + Y + Z)
-            If (E = 164) Then D = Plan164(X + Y + Z)
-            If (E = 165) Then D = Plan165(X + Y + Z)
-            If (E = 166) Then D = Plan166(X + Y + Z)
-            If (E = 167) Then D = Plan167(X + Y + Z)
-            If (E = 168) Then D = Plan168(X + Y + Z)
-            If (E = 171) Then D = Plan171(X + Y + Z)
-            If (E = 175) Then D = Plan175(X + Y + Z)
-            If (E = 178) Then D = Plan178(X + Y + Z)
-            If (E = 179) Then D = Plan179(X + Y + Z)
-            If (E = 184) Then D = Plan184(X + Y + Z)
-            If (E = 185) Then D = Plan185(X + Y + Z)
-            If (E = 190) Then D = Plan190(X + Y + Z)
-            If (E = 179) Then D = Plan179(X + Y + Z)
-            If (E = 114) Then D = Plan114(X + Y + Z)
-            If (E = 812) Then D = Plan812(X + Y + Z)
-            If (E = 807) Then D = Plan807(X + Y + Z)
-            If (E = 192) Then D = Plan192(X + Y + Z)
+            ' leaves ResultRate at 0.
+            If (PlanNo = 2) Then ResultRate = Plan2(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 5) Then ResultRate = Plan5(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 8) Then ResultRate = Plan8(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 14) Then ResultRate = Plan14(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 41) Then ResultRate = Plan41(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 43) Then ResultRate = Plan43(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 48) Then ResultRate = Plan48(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 50) Then ResultRate = Plan50(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 75) Then ResultRate = Plan75(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 88) Then ResultRate = Plan88(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 89) Then ResultRate = Plan89(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 90) Then ResultRate = Plan90(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 91) Then ResultRate = Plan91(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 93) Then ResultRate = Plan93(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 102) Then ResultRate = Plan102(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 103) Then ResultRate = Plan103(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 106) Then ResultRate = Plan106(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 107) Then ResultRate = Plan107(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 108) Then ResultRate = Plan108(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 133) Then ResultRate = Plan133(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 136) Then ResultRate = Plan136(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 149) Then ResultRate = Plan149(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 159) Then ResultRate = Plan159(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 162) Then ResultRate = Plan162(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 164) Then ResultRate = Plan164(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 165) Then ResultRate = Plan165(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 166) Then ResultRate = Plan166(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 167) Then ResultRate = Plan167(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 168) Then ResultRate = Plan168(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 171) Then ResultRate = Plan171(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 175) Then ResultRate = Plan175(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 178) Then ResultRate = Plan178(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 179) Then ResultRate = Plan179(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 184) Then ResultRate = Plan184(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 185) Then ResultRate = Plan185(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 190) Then ResultRate = Plan190(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 179) Then ResultRate = Plan179(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 114) Then ResultRate = Plan114(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 812) Then ResultRate = Plan812(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 807) Then ResultRate = Plan807(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 192) Then ResultRate = Plan192(TermCode + PPTCode + AgeCode)
             ' Plans from 814 upward read their rates from tables in CTPRateTables rather than from
             ' this class.
-            If (E = 814) Then D = CTPrate.CTPRateTables.Plan814(X + Y + Z)
-            If (E = 815) Then D = CTPrate.CTPRateTables.Plan815(X + Y + Z)
-            If (E = 816) Then D = CTPrate.CTPRateTables.Plan816(X + Y + Z)
-            If (E = 817) Then D = CTPrate.CTPRateTables.Plan817(X + Y + Z)
-            If (E = 818) Then D = CTPrate.CTPRateTables.Plan818(X + Y + Z)
-            If (E = 820) Then D = CTPrate.CTPRateTables.Plan820(X + Y + Z)
-            If (E = 821) Then D = CTPrate.CTPRateTables.Plan821(X + Y + Z)
-            If (E = 822) Then D = CTPrate.CTPRateTables.Plan822(X + Y + Z)
-            If (E = 823) Then D = CTPrate.CTPRateTables.Plan823(X + Y + Z)
-            If (E = 826) Then D = CTPrate.CTPRateTables.Plan826(X + Y + Z)
-            If (E = 827) Then D = CTPrate.CTPRateTables.Plan827(X + Y + Z)
-            Return D
+            If (PlanNo = 814) Then ResultRate = CTPrate.CTPRateTables.Plan814(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 815) Then ResultRate = CTPrate.CTPRateTables.Plan815(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 816) Then ResultRate = CTPrate.CTPRateTables.Plan816(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 817) Then ResultRate = CTPrate.CTPRateTables.Plan817(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 818) Then ResultRate = CTPrate.CTPRateTables.Plan818(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 820) Then ResultRate = CTPrate.CTPRateTables.Plan820(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 821) Then ResultRate = CTPrate.CTPRateTables.Plan821(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 822) Then ResultRate = CTPrate.CTPRateTables.Plan822(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 823) Then ResultRate = CTPrate.CTPRateTables.Plan823(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 826) Then ResultRate = CTPrate.CTPRateTables.Plan826(TermCode + PPTCode + AgeCode)
+            If (PlanNo = 827) Then ResultRate = CTPrate.CTPRateTables.Plan827(TermCode + PPTCode + AgeCode)
+            Return ResultRate
         End Function
 
         ' The rate rows of plans 14, 136, 165, 168, 186 and 190 are not in the source: their tables are empty
@@ -126,10 +126,10 @@ Partial Module TPrates
         ''' </summary>
         Public Shared Function TPratesNew186(ByVal Term As String, ByVal PPT As String, ByVal Age As String) As String
             Dim A As String = ""
-            X = NumCode(Term)
-            Y = NumCode(PPT)
-            Z = NumCode(Age)
-            A = Plan186(X + Y + Z)
+            TermCode = NumCode(Term)
+            PPTCode = NumCode(PPT)
+            AgeCode = NumCode(Age)
+            A = Plan186(TermCode + PPTCode + AgeCode)
             Return A
         End Function
 
@@ -140,417 +140,417 @@ Partial Module TPrates
         ''' text, so "05", " 5" or "5.0" find no code.
         ''' </summary>
         Public Shared Function NumCode(ByVal A As String) As String
-            C = ""
+            CodeChar = ""
             ' The codes from 26 onward differ from those for 0 to 25 only by case, so lookups
             ' depend on case-sensitive string comparison. "AAa" (age 26) and "AAA" (age 0) must
             ' stay different keys.
             If A = "0" Then
-                C = "A"
+                CodeChar = "A"
 
             End If
             If A = "1" Then
-                C = "B"
+                CodeChar = "B"
 
             End If
             If A = "2" Then
-                C = "C"
+                CodeChar = "C"
 
             End If
             If A = "3" Then
-                C = "D"
+                CodeChar = "D"
 
             End If
             If A = "4" Then
-                C = "E"
+                CodeChar = "E"
 
             End If
             If A = "5" Then
-                C = "F"
+                CodeChar = "F"
 
             End If
             If A = "6" Then
-                C = "G"
+                CodeChar = "G"
 
             End If
             If A = "7" Then
-                C = "H"
+                CodeChar = "H"
 
             End If
             If A = "8" Then
-                C = "I"
+                CodeChar = "I"
 
             End If
             If A = "9" Then
-                C = "J"
+                CodeChar = "J"
 
             End If
             If A = "10" Then
-                C = "K"
+                CodeChar = "K"
 
             End If
             If A = "11" Then
-                C = "L"
+                CodeChar = "L"
 
             End If
             If A = "12" Then
-                C = "M"
+                CodeChar = "M"
 
             End If
             If A = "13" Then
-                C = "N"
+                CodeChar = "N"
 
             End If
             If A = "14" Then
-                C = "O"
+                CodeChar = "O"
 
             End If
             If A = "15" Then
-                C = "P"
+                CodeChar = "P"
 
             End If
             If A = "16" Then
-                C = "Q"
+                CodeChar = "Q"
 
             End If
             If A = "17" Then
-                C = "R"
+                CodeChar = "R"
 
             End If
             If A = "18" Then
-                C = "S"
+                CodeChar = "S"
 
             End If
             If A = "19" Then
-                C = "T"
+                CodeChar = "T"
 
             End If
             If A = "20" Then
-                C = "U"
+                CodeChar = "U"
 
             End If
             If A = "21" Then
-                C = "V"
+                CodeChar = "V"
 
             End If
             If A = "22" Then
-                C = "W"
+                CodeChar = "W"
 
             End If
             If A = "23" Then
-                C = "X"
+                CodeChar = "X"
 
             End If
             If A = "24" Then
-                C = "Y"
+                CodeChar = "Y"
 
             End If
             If A = "25" Then
-                C = "Z"
+                CodeChar = "Z"
 
             End If
             If A = "26" Then
-                C = "a"
+                CodeChar = "a"
 
             End If
             If A = "27" Then
-                C = "b"
+                CodeChar = "b"
 
             End If
             If A = "28" Then
-                C = "c"
+                CodeChar = "c"
 
             End If
             If A = "29" Then
-                C = "d"
+                CodeChar = "d"
 
             End If
             If A = "30" Then
-                C = "e"
+                CodeChar = "e"
 
             End If
             If A = "31" Then
-                C = "f"
+                CodeChar = "f"
 
             End If
             If A = "32" Then
-                C = "g"
+                CodeChar = "g"
 
             End If
             If A = "33" Then
-                C = "h"
+                CodeChar = "h"
 
             End If
             If A = "34" Then
-                C = "i"
+                CodeChar = "i"
 
             End If
             If A = "35" Then
-                C = "j"
+                CodeChar = "j"
 
             End If
             If A = "36" Then
-                C = "k"
+                CodeChar = "k"
 
             End If
             If A = "37" Then
-                C = "l"
+                CodeChar = "l"
 
             End If
             If A = "38" Then
-                C = "m"
+                CodeChar = "m"
 
             End If
             If A = "39" Then
-                C = "n"
+                CodeChar = "n"
 
             End If
             If A = "40" Then
-                C = "o"
+                CodeChar = "o"
 
             End If
             If A = "41" Then
-                C = "p"
+                CodeChar = "p"
 
             End If
             If A = "42" Then
-                C = "q"
+                CodeChar = "q"
 
             End If
             If A = "43" Then
-                C = "r"
+                CodeChar = "r"
 
             End If
             If A = "44" Then
-                C = "s"
+                CodeChar = "s"
 
             End If
             If A = "45" Then
-                C = "t"
+                CodeChar = "t"
 
             End If
             If A = "46" Then
-                C = "u"
+                CodeChar = "u"
 
             End If
             If A = "47" Then
-                C = "v"
+                CodeChar = "v"
 
             End If
             If A = "48" Then
-                C = "w"
+                CodeChar = "w"
 
             End If
             If A = "49" Then
-                C = "x"
+                CodeChar = "x"
 
             End If
             If A = "50" Then
-                C = "y"
+                CodeChar = "y"
 
             End If
             If A = "51" Then
-                C = "z"
+                CodeChar = "z"
 
             End If
             ' Codes from here on are non-ASCII characters. The file must keep an encoding that
             ' preserves them, or keys built here will no longer match the table entries.
             If A = "52" Then
-                C = "ž"
+                CodeChar = "ž"
 
             End If
             If A = "53" Then
-                C = "Ÿ"
+                CodeChar = "Ÿ"
 
             End If
             If A = "54" Then
-                C = "À"
+                CodeChar = "À"
 
             End If
             If A = "55" Then
-                C = "Á"
+                CodeChar = "Á"
 
             End If
             If A = "56" Then
-                C = "Â"
+                CodeChar = "Â"
 
             End If
             If A = "57" Then
-                C = "Ã"
+                CodeChar = "Ã"
 
             End If
             If A = "58" Then
-                C = "Ä"
+                CodeChar = "Ä"
 
             End If
             If A = "59" Then
-                C = "Å"
+                CodeChar = "Å"
 
             End If
             If A = "60" Then
-                C = "Ç"
+                CodeChar = "Ç"
 
             End If
             If A = "61" Then
-                C = "È"
+                CodeChar = "È"
 
             End If
             If A = "62" Then
-                C = "É"
+                CodeChar = "É"
 
             End If
             If A = "63" Then
-                C = "Ê"
+                CodeChar = "Ê"
 
             End If
             If A = "64" Then
-                C = "Ë"
+                CodeChar = "Ë"
 
             End If
             If A = "65" Then
-                C = "Ì"
+                CodeChar = "Ì"
 
             End If
             If A = "66" Then
-                C = "Í"
+                CodeChar = "Í"
 
             End If
             If A = "67" Then
-                C = "Î"
+                CodeChar = "Î"
 
             End If
             If A = "68" Then
-                C = "Ï"
+                CodeChar = "Ï"
 
             End If
             If A = "69" Then
-                C = "Ò"
+                CodeChar = "Ò"
 
             End If
             If A = "70" Then
-                C = "Ó"
+                CodeChar = "Ó"
 
             End If
             If A = "71" Then
-                C = "Ô"
+                CodeChar = "Ô"
 
             End If
             If A = "72" Then
-                C = "Õ"
+                CodeChar = "Õ"
 
             End If
             If A = "73" Then
-                C = "Ö"
+                CodeChar = "Ö"
 
             End If
             If A = "74" Then
-                C = "Ù"
+                CodeChar = "Ù"
 
             End If
             If A = "75" Then
-                C = "Ú"
+                CodeChar = "Ú"
 
             End If
             If A = "76" Then
-                C = "Û"
+                CodeChar = "Û"
 
             End If
             If A = "77" Then
-                C = "Ü"
+                CodeChar = "Ü"
 
             End If
             If A = "78" Then
-                C = "à"
+                CodeChar = "à"
 
             End If
             If A = "79" Then
-                C = "á"
+                CodeChar = "á"
 
             End If
             If A = "80" Then
-                C = "â"
+                CodeChar = "â"
 
             End If
             If A = "81" Then
-                C = "ã"
+                CodeChar = "ã"
 
             End If
             If A = "82" Then
-                C = "ä"
+                CodeChar = "ä"
 
             End If
             If A = "83" Then
-                C = "å"
+                CodeChar = "å"
 
             End If
             If A = "84" Then
-                C = "è"
+                CodeChar = "è"
 
             End If
             If A = "85" Then
-                C = "é"
+                CodeChar = "é"
 
             End If
             If A = "86" Then
-                C = "ê"
+                CodeChar = "ê"
 
             End If
             If A = "87" Then
-                C = "ë"
+                CodeChar = "ë"
 
             End If
             If A = "88" Then
-                C = "ì"
+                CodeChar = "ì"
 
             End If
             If A = "89" Then
-                C = "í"
+                CodeChar = "í"
 
             End If
             If A = "90" Then
-                C = "î"
+                CodeChar = "î"
 
             End If
             If A = "91" Then
-                C = "ï"
+                CodeChar = "ï"
 
             End If
             If A = "92" Then
-                C = "ò"
+                CodeChar = "ò"
 
             End If
             If A = "93" Then
-                C = "ó"
+                CodeChar = "ó"
 
             End If
             If A = "94" Then
-                C = "ô"
+                CodeChar = "ô"
 
             End If
             If A = "95" Then
-                C = "õ"
+                CodeChar = "õ"
 
             End If
             If A = "96" Then
-                C = "ö"
+                CodeChar = "ö"
 
             End If
             If A = "97" Then
-                C = "ù"
+                CodeChar = "ù"
 
             End If
             If A = "98" Then
-                C = "ú"
+                CodeChar = "ú"
 
             End If
             If A = "99" Then
-                C = "û"
+                CodeChar = "û"
 
             End If
             If A = "100" Then
-                C = "ü"
+                CodeChar = "ü"
 
             End If
-            Return C
+            Return CodeChar
         End Function
 
         ''' <summary>

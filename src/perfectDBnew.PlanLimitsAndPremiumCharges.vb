@@ -356,7 +356,7 @@ Partial Module perfectDBnew
             Dim PCharges() As Double
 
             'To get the C/F amount use FAB for the Accirdent plan, added following 2 line 
-            PR = TPrates.ah.TPratesNew(CStr(PN), CStr(T), CStr(P), CStr(A))
+            PR = TPrates.TPRateTables.TPratesNew(CStr(PN), CStr(T), CStr(P), CStr(A))
             If PN = 814 Or PN = 815 Or PN = 817 Or PN = 818 Then            ''to Calculate FAB amount, '813'-Perfect Term existing ' '814'-Perfect 10 Basic-For Existing, '815'-Perfect 15  'Plan 817: Business Cover 
                 bonus = m.Fab2007(S, T)                                     'managing folder \DLL\AgentLibrary.vb
                 DAB = CInt(bonus) * S / 1000
@@ -516,7 +516,7 @@ Partial Module perfectDBnew
 
             ' PR depends only on plan, term, payment term and age, so it is read once before the
             ' loop.
-            PR = TPrates.ah.TPratesNew(CStr(PN), CStr(T), CStr(P), CStr(A))             ' to pick the PReminum Rate for given plan data
+            PR = TPrates.TPRateTables.TPratesNew(CStr(PN), CStr(T), CStr(P), CStr(A))             ' to pick the PReminum Rate for given plan data
 
             ' Finds the smallest sum assured, on 5000 steps above the start value, whose rounded
             ' total reaches PMT. temp starts at 0, so when PMT is zero or negative the loop body

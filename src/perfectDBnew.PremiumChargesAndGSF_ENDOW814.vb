@@ -11,7 +11,7 @@ Partial Module perfectDBnew
             Dim PTbonusS As Double = 0
             Dim Pbonus As Double = 0
             Dim Result() As Double
-            Pbonus = TPrates.ah.TPratesNew(PN, T, P, A)
+            Pbonus = TPrates.TPRateTables.TPratesNew(PN, T, P, A)
             ' The first guess is rounded down to a multiple of the step, and the loop adds one
             ' step before pricing, so the first S priced is one step above the rounded guess.
             Dim S As Double = (PR / Pbonus * 1000)
@@ -129,7 +129,7 @@ Partial Module perfectDBnew
                 If T = 12 And S < 50000 Then S = 50000
                 If T = 15 And S < 70000 Then S = 70000
             End If
-            Pbonus = TPrates.ah.TPratesNew(PN, T, P, A)
+            Pbonus = TPrates.TPRateTables.TPratesNew(PN, T, P, A)
             If PN = 814 Or PN = 820 Or PN = 821 Then
                 If S <= 195000 Then AF = 0
                 If S >= 200000 And S <= 495000 Then AF = 2

@@ -122,7 +122,7 @@ Public Class PresentationTests
     Public Sub Mainpr_Plan103_PremiumIsTabularRateLessModeLoadAndRebate()
         ' Tabular rate per 1000 SA, less 3 % for yearly mode (1.5 % for half-yearly, paid in halves) and the
         ' rebate of 1 per 1000 for SA 55000-100000.
-        Dim rate As Double = TPrates.ah.TPratesNew("103", "20", "20", "30")
+        Dim rate As Double = TPrates.TPRateTables.TPratesNew("103", "20", "20", "30")
         Assert.True(rate > 0)
         Dim f As Mainpr = Plan103Proposal("Yearly")
         Invoke(f, "CalPremium")
@@ -158,7 +158,7 @@ Public Class PresentationTests
         Pick(f.ComboPolTerm, "25")
         Pick(f.ComboPPT, "18")
         f.txtSA.Text = "52000"
-        rate = TPrates.ah.TPratesNew("108", "25", "18", "30")
+        rate = TPrates.TPRateTables.TPratesNew("108", "25", "18", "30")
         Assert.True(rate > 0)
         Invoke(f, "CalPrm108")
         Assert.Equal(Math.Round((rate - rate * 3 / 100 - 0) * 52000 / 1000), Val(f.txtPrm.Text))
@@ -172,7 +172,7 @@ Public Class PresentationTests
         Pick(f.ComboPolTerm, "20")
         Pick(f.ComboPPT, "15")
         f.txtSA.Text = "195000"
-        rate = TPrates.ah.TPratesNew("820", "20", "15", "30")
+        rate = TPrates.TPRateTables.TPratesNew("820", "20", "15", "30")
         Assert.True(rate > 0)
         Invoke(f, "CalPrm820")
         Assert.Equal(Math.Round((rate - rate * 2 / 100 - 0) * 195000 / 1000), Val(f.txtPrm.Text))

@@ -92,7 +92,7 @@ Public Class ReportsCalculatorsTests
 
         ' Plan 75, age 30, term 20: the program's rate 66.8 a thousand, less 3 % for yearly mode and 2 for
         ' a sum assured over 1 lakh = 62.796; 200 thousands give 12559.2.
-        Assert.Equal(66.8, TPrates.ah.TPratesNew("75", "20", "20", "30"))
+        Assert.Equal(66.8, TPrates.TPRateTables.TPratesNew("75", "20", "20", "30"))
         Assert.Equal("30", calc.EntryAge.Text)
         Assert.Equal("12559", calc.txtBasicSAModalPremium.Text)
 
