@@ -224,16 +224,16 @@ Partial Public Class AllCal
             End If
         End If
         If PN = 860 Then
-            R = perfectDBnew.ad.fnDAB860(T, P)
+            R = perfectDBnew.PlanDB.fnDAB860(T, P)
         End If
         If PN = 861 Then
             ' fnDAB861 takes P before T, the reverse of fnDAB860.
-            R = perfectDBnew.ad.fnDAB861(P, T)
+            R = perfectDBnew.PlanDB.fnDAB861(P, T)
 
         End If
         If PN = 945 Then
             ' Plan 945 is rated on age and P rather than on term.
-            R = perfectDBnew.ad.AD_DB845(A, P)
+            R = perfectDBnew.PlanDB.AD_DB845(A, P)
 
         End If
         If PN = 853 Then

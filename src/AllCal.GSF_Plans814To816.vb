@@ -6,10 +6,10 @@ Partial Public Class AllCal
 
     ''' <summary>
     ''' Plan 814 in the call shape of GSF_ENDOW815: the rows come from the 814 generator of
-    ''' perfectDBnew.ad, which takes no term-rider or CIR option.
+    ''' perfectDBnew.PlanDB, which takes no term-rider or CIR option.
     ''' </summary>
     Public Shared Sub GSF_ENDOW814(ByVal Plan As Integer, ByVal Age As Integer, ByVal Term As Integer, ByVal PPT As Integer, ByVal DOC As String, ByVal SO As Integer, ByVal SA As Integer, ByVal Premium As Double, ByVal DAB As Double, ByVal DABYesNo As String, ByVal TAX As Double, ByVal Bonus As Double, ByVal BonusChange As String, ByVal Mode As String, ByVal TRYes As String, ByVal CIRYes As String, ByRef DGV As DataGridView)
-        perfectDBnew.ad.GSF_ENDOW814(Plan, Age, Term, PPT, DOC, SO, SA, Premium, DAB, DABYesNo, TAX, Mode, Bonus, BonusChange, DGV)
+        perfectDBnew.PlanDB.GSF_ENDOW814(Plan, Age, Term, PPT, DOC, SO, SA, Premium, DAB, DABYesNo, TAX, Mode, Bonus, BonusChange, DGV)
     End Sub
 
     ''' <summary>

@@ -199,21 +199,21 @@ Partial Public Class Common
     Public Shared Function CIRPremium(ByVal Plan As Integer, ByVal Term As Integer, ByVal PPT As Integer, ByVal Age As Integer, ByVal SA As Double) As Double()
         Dim PPTCode As Integer = PPT
         If PPT = Term Then PPTCode = 100
-        Return RiderModes(SA, perfectDBnew.ad.CIR_Rate(Age, Term, PPTCode))
+        Return RiderModes(SA, perfectDBnew.PlanDB.CIR_Rate(Age, Term, PPTCode))
     End Function
 
     ' Term rider: same layout as CIRPremium, with the plan's own term rider table where it has one.
     Public Shared Function TermRiderPremium(ByVal Plan As Integer, ByVal Term As Integer, ByVal PPT As Integer, ByVal Age As Integer, ByVal SA As Double) As Double()
         Dim Rate As Double
         Select Case Plan
-            Case 830 : Rate = perfectDBnew.ad.TR_Rate830(Age, Term, PPT)
-            Case 833 : Rate = perfectDBnew.ad.TR_Rate833(Age, Term, PPT)
-            Case 836 : Rate = perfectDBnew.ad.TR_Rate836(Age, Term, PPT)
-            Case 841 : Rate = perfectDBnew.ad.TR_Rate841(Age, Term, PPT)
-            Case 845 : Rate = perfectDBnew.ad.TR_Rate845(Age, PPT)
-            Case 847 : Rate = perfectDBnew.ad.TR_Rate847(Age, Term, PPT)
-            Case 848 : Rate = perfectDBnew.ad.TR_Rate848(Age, Term, PPT)
-            Case Else : Rate = perfectDBnew.ad.TR_RateNew(Age, Term, PPT)
+            Case 830 : Rate = perfectDBnew.PlanDB.TR_Rate830(Age, Term, PPT)
+            Case 833 : Rate = perfectDBnew.PlanDB.TR_Rate833(Age, Term, PPT)
+            Case 836 : Rate = perfectDBnew.PlanDB.TR_Rate836(Age, Term, PPT)
+            Case 841 : Rate = perfectDBnew.PlanDB.TR_Rate841(Age, Term, PPT)
+            Case 845 : Rate = perfectDBnew.PlanDB.TR_Rate845(Age, PPT)
+            Case 847 : Rate = perfectDBnew.PlanDB.TR_Rate847(Age, Term, PPT)
+            Case 848 : Rate = perfectDBnew.PlanDB.TR_Rate848(Age, Term, PPT)
+            Case Else : Rate = perfectDBnew.PlanDB.TR_RateNew(Age, Term, PPT)
         End Select
         Return RiderModes(SA, Rate)
     End Function

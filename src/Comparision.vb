@@ -23,7 +23,7 @@ Public Class Comparision
             DataGridView1.Rows.Clear()
             DataGridView2.Rows.Clear()
             age = Val(txtAge.Text)
-            ad.comboBoxPlansInforceNew112(ComboBox1, age, "M")
+            PlanDB.comboBoxPlansInforceNew112(ComboBox1, age, "M")
             If ComboBox1.Items.Count < 1 Then
                 ComboBox1.Text = ""
             Else

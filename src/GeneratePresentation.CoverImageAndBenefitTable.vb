@@ -388,29 +388,29 @@ Partial Public Class GeneratePresentation
         ' Table rows come only from codes 814 to 818 and 820 to 823. Any other plan code leaves
         ' the table empty. The codes are distinct, so at most one branch runs.
         If ill = 814 Then
-            ad.GSF_ENDOW814(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
+            PlanDB.GSF_ENDOW814(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
         End If
         If ill = 815 Then
-            ad.GSF_ENDOW815(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
+            PlanDB.GSF_ENDOW815(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
         End If
         If ill = 816 Then
-            ad.GSF_SGL816(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
+            PlanDB.GSF_SGL816(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
         End If
         If ill = 817 Then
-            ad.GSF_SGL817(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
+            PlanDB.GSF_SGL817(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
         End If
         If ill = 818 Then
-            ad.GSF_SGL818(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
+            PlanDB.GSF_SGL818(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
         End If
         If ill = 820 Then
-            ad.GSF_MB820(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
+            PlanDB.GSF_MB820(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
         End If
         If ill = 821 Then
-            ad.GSF_MB821(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
+            PlanDB.GSF_MB821(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
         End If
         ' 822 and 823 share one routine, which receives ill so it can tell them apart.
         If ill = 822 Or ill = 823 Then
-            ad.GSF_ENDOW2223(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
+            PlanDB.GSF_ENDOW2223(ill, ill1, ill01, ill2, DOC, Ill4, Sa, Prm, Sa, "Yes", Ill3, 40, "No", Mode, DataGridView1)
         End If
 
     End Sub

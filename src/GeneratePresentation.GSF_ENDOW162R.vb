@@ -13,27 +13,27 @@ Partial Public Class GeneratePresentation
 
     Private Function GetSVofBonus815(ByVal xBonusAmount As Double, ByVal PoltermCtr As Double, ByVal xPolterm As Double) As Object
         Dim bonusSV As Double = 0
-        Dim factor As Double = perfectDBnew.ad.GSVofBonus815(CInt(PoltermCtr), CInt(xPolterm))
+        Dim factor As Double = perfectDBnew.PlanDB.GSVofBonus815(CInt(PoltermCtr), CInt(xPolterm))
         bonusSV = Round(xBonusAmount * factor / 100)
         Return bonusSV
     End Function
 
     Private Function FindSVFactorWL(ByVal xAgePLUSxPolterm As Object) As Object
         Dim factor As Double = 0
-        factor = perfectDBnew.ad.sv2atable(6, CInt(xAgePLUSxPolterm))
+        factor = perfectDBnew.PlanDB.sv2atable(6, CInt(xAgePLUSxPolterm))
         Return factor
     End Function
 
     Private Function GetGSVofPrm815(ByVal xAnnualisedPremiumforSV As Double, ByVal polyear As Integer, ByVal polterm As Integer) As Object
         Dim premiumSV As Double = 0
-        Dim factor As Double = perfectDBnew.ad.GSVofPrms815(polyear, polterm)
+        Dim factor As Double = perfectDBnew.PlanDB.GSVofPrms815(polyear, polterm)
         premiumSV = Round(xAnnualisedPremiumforSV * factor / 100)
         Return premiumSV
     End Function
 
     Private Function FindSVFactorEND(ByVal Duration As Object, ByVal term As Object) As Object
         svfactor = 0
-        svfactor = perfectDBnew.ad.svfactorforendowment(CDbl(Duration), CInt(term))
+        svfactor = perfectDBnew.PlanDB.svfactorforendowment(CDbl(Duration), CInt(term))
         Return svfactor
     End Function
 

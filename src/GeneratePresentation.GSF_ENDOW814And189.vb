@@ -324,14 +324,14 @@ Partial Public Class GeneratePresentation
     Private Function GetSVofPremiums(ByVal GSVterm As Integer, ByVal GSVyear As Integer)
         Dim retVal As Double = 0
         ' The parameters arrive as term then year but are passed on as year then term.
-        retVal = ad.SVofPrms814(GSVyear, GSVterm)
+        retVal = PlanDB.SVofPrms814(GSVyear, GSVterm)
         Return (retVal)
     End Function
 
 
     Private Function Getsvofbonuses(ByVal GSVBonTerm As Integer, ByVal GSVYear As Integer)
         Dim retVal As Double = 0
-        retVal = ad.SVofBonuses814(GSVYear, GSVBonTerm)
+        retVal = PlanDB.SVofBonuses814(GSVYear, GSVBonTerm)
         Return (retVal)
     End Function
 

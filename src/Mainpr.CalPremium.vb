@@ -83,7 +83,7 @@ Partial Public Class Mainpr
         If txtPlanCode.Text = "811" Or txtPlanCode.Text = "902" Or txtPlanCode.Text = "903" Or txtPlanCode.Text = "810" Or txtPlanCode.Text = "805" Or txtPlanCode.Text = "806" Or txtPlanCode.Text = "165" Or txtPlanCode.Text = "825" Or txtPlanCode.Text = "913" Then
             If RadioSA.Checked = True Then
                 Dim bw As Long
-                bw = perfectDBnew.ad.inmultiple(txtPlanCode.Text)
+                bw = perfectDBnew.PlanDB.inmultiple(txtPlanCode.Text)
 
                 ' Rounds SA down to the plan's step. With SA 123456 and a step of 5000, the
                 ' remainder 3456 is removed, giving 120000. The rounded value is what the min/max
@@ -94,12 +94,12 @@ Partial Public Class Mainpr
                 End If
                 ' The maximum is tested only once SA meets the minimum. A value below the minimum
                 ' sets t and leaves DiffSa False, so only one of the two messages is ever shown.
-                If (Val(txtSA.Text) < perfectDBnew.ad.MinimumTSa(txtPlanCode.Text)) = False Then
-                    DiffSa = Val(txtSA.Text) > perfectDBnew.ad.MaximumSa(txtPlanCode.Text)
+                If (Val(txtSA.Text) < perfectDBnew.PlanDB.MinimumTSa(txtPlanCode.Text)) = False Then
+                    DiffSa = Val(txtSA.Text) > perfectDBnew.PlanDB.MaximumSa(txtPlanCode.Text)
                     If DiffSa = False Then
                     End If
                 Else
-                    MsgBox("Sum Assured less than " & perfectDBnew.ad.MinimumTSa(txtPlanCode.Text) & " which is minimum sa for the plan", MsgBoxStyle.Information, m.strCompany)
+                    MsgBox("Sum Assured less than " & perfectDBnew.PlanDB.MinimumTSa(txtPlanCode.Text) & " which is minimum sa for the plan", MsgBoxStyle.Information, m.strCompany)
                     t = True
                 End If
             End If
@@ -599,7 +599,7 @@ Partial Public Class Mainpr
                 DiffSa = False
                 ' The maximum is fetched again for the message, so it reflects the plan code at
                 ' the time of reporting.
-                MsgBox("Sum Assured more than " & perfectDBnew.ad.MaximumSa(txtPlanCode.Text) & " which is maximum sa for the plan", MsgBoxStyle.Information, m.strCompany)
+                MsgBox("Sum Assured more than " & perfectDBnew.PlanDB.MaximumSa(txtPlanCode.Text) & " which is maximum sa for the plan", MsgBoxStyle.Information, m.strCompany)
             Else
                 t = False
             End If

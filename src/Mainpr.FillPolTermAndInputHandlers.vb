@@ -13,9 +13,9 @@ Partial Public Class Mainpr
 
     Private Sub FillPolTerm(ByVal plancode)
 
-        Dim minpolterm = ad.MinimumTerm(plancode)
-        Dim MaxPOlterm = ad.MaximumTerm(plancode)
-        Dim PremiumAge = ad.PremiumAge(plancode)
+        Dim minpolterm = PlanDB.MinimumTerm(plancode)
+        Dim MaxPOlterm = PlanDB.MaximumTerm(plancode)
+        Dim PremiumAge = PlanDB.PremiumAge(plancode)
 
 
         ' Lists are emptied so an earlier plan's terms never linger. ComboMode is rebuilt only for

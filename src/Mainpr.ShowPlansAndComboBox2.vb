@@ -39,9 +39,9 @@ Partial Public Class Mainpr
 
         ' Any status other than "Running Plans" loads closed plans.
         If ComPlanSts.Text = "Running Plans" Then
-            perfectDBnew.ad.comboBoxPlansInforce(ComboBox2, Age, Sex)
+            perfectDBnew.PlanDB.comboBoxPlansInforce(ComboBox2, Age, Sex)
         Else
-            perfectDBnew.ad.comboBoxPlansClose(ComboBox2, Age, Sex)
+            perfectDBnew.PlanDB.comboBoxPlansClose(ComboBox2, Age, Sex)
         End If
         ' The DrawItem handler only runs while the draw mode is owner-drawn.
         ComboBox2.DrawMode = DrawMode.OwnerDrawFixed

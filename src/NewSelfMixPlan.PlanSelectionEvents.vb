@@ -22,7 +22,7 @@ Partial Public Class NewSelfMixPlan
             txtPlan.Text = ""
         Else
             ' The plan list is always built with "M", whatever ComboSex holds.
-            perfectDBnew.ad.comboBoxPlansInforceNew112(CbPlan, Val(txtAge.Text), "M")
+            perfectDBnew.PlanDB.comboBoxPlansInforceNew112(CbPlan, Val(txtAge.Text), "M")
             If CbPlan.Items.Count < 1 Then
                 CbPlan.Text = ""
             Else

@@ -21,7 +21,7 @@ Partial Public Class NewSinglePlan
 
         ' Val reads only the leading number, so "35x" gives 35. This matters because text can
         ' still arrive without a key press, such as through the context menu paste.
-        Call perfectDBnew.ad.comboBoxPlansInforceNew112(CbPlan, CInt(Val(txtAge.Text)), "M")
+        Call perfectDBnew.PlanDB.comboBoxPlansInforceNew112(CbPlan, CInt(Val(txtAge.Text)), "M")
 
         If CbPlan.Items.Count < 1 Then
             CbPlan.Text = ""

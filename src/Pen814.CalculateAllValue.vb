@@ -31,7 +31,7 @@ Partial Public Class Pen814
         Dim total1 As Integer = 0
 
         For index As Integer = 0 To DataGridView3.Rows.Count() - 1
-            Dim rtnVal As Double() = perfectDBnew.ad.PCfromMT(plancode, age, Val(DataGridView3.Rows(index).Cells(1).Value), Val(DataGridView3.Rows(index).Cells(2).Value), Val(DataGridView3.Rows(index).Cells(4).Value), 40, "No")
+            Dim rtnVal As Double() = perfectDBnew.PlanDB.PCfromMT(plancode, age, Val(DataGridView3.Rows(index).Cells(1).Value), Val(DataGridView3.Rows(index).Cells(2).Value), Val(DataGridView3.Rows(index).Cells(4).Value), 40, "No")
             DataGridView3.Rows(index).Cells(5).Value = rtnVal(7)
             DataGridView3.Rows(index).Cells(8).Value = rtnVal(0)
             total1 = total1 + rtnVal(0)
@@ -47,7 +47,7 @@ Partial Public Class Pen814
         ' This second pass uses the raised budgets in column 4 and overwrites the first pass's
         ' column 5 and 8 values.
         For index As Integer = 0 To DataGridView3.Rows.Count() - 1
-            Dim rtnVal As Double() = perfectDBnew.ad.PCfromMT(plancode, age, Val(DataGridView3.Rows(index).Cells(1).Value), Val(DataGridView3.Rows(index).Cells(2).Value), Val(DataGridView3.Rows(index).Cells(4).Value), 40, "No")
+            Dim rtnVal As Double() = perfectDBnew.PlanDB.PCfromMT(plancode, age, Val(DataGridView3.Rows(index).Cells(1).Value), Val(DataGridView3.Rows(index).Cells(2).Value), Val(DataGridView3.Rows(index).Cells(4).Value), 40, "No")
             DataGridView3.Rows(index).Cells(6).Value = rtnVal(6)
             DataGridView3.Rows(index).Cells(5).Value = rtnVal(7)
             DataGridView3.Rows(index).Cells(8).Value = rtnVal(0)
@@ -103,7 +103,7 @@ Partial Public Class Pen814
         For index As Integer = 0 To DataGridView3.Rows.Count() - 1
             ' DAB is based on the capped premium in column 7. Column 13 is taxed but gets no DAB
             ' amount.
-            Dim rtnVal As Double() = perfectDBnew.ad.calDAB(plancode, age, Val(DataGridView3.Rows(index).Cells(2).Value), Val(DataGridView3.Rows(index).Cells(7).Value))
+            Dim rtnVal As Double() = perfectDBnew.PlanDB.calDAB(plancode, age, Val(DataGridView3.Rows(index).Cells(2).Value), Val(DataGridView3.Rows(index).Cells(7).Value))
             DataGridView3.Rows(index).Cells(8).Value = Math.Round((Val(DataGridView3.Rows(index).Cells(8).Value) + rtnVal(0)) * FirstYear_Tax)
             DataGridView3.Rows(index).Cells(9).Value = Math.Round((Val(DataGridView3.Rows(index).Cells(9).Value) + rtnVal(1)) * FirstYear_Tax)
             DataGridView3.Rows(index).Cells(10).Value = Math.Round((Val(DataGridView3.Rows(index).Cells(10).Value) + rtnVal(2)) * FirstYear_Tax)

@@ -39,7 +39,7 @@ Partial Public Class Pen815
         Dim totYearlytamtatendu As Integer = 0
 
         For i = 0 To DataGridView3.Rows.Count - 1
-            results1 = perfectDBnew.ad.PCfromMT(planid1, iAge, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(4).Value), 40, "No")
+            results1 = perfectDBnew.PlanDB.PCfromMT(planid1, iAge, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(4).Value), 40, "No")
             DataGridView3.Rows(i).Cells(5).Value = results1(7)
             DataGridView3.Rows(i).Cells(8).Value = results1(0)
             totYearlytamtatendu = totYearlytamtatendu + results1(0)
@@ -59,7 +59,7 @@ Partial Public Class Pen815
         ' This second pass recomputes every value from the raised premiums.
         For i = 0 To DataGridView3.Rows.Count - 1
 
-            results1 = perfectDBnew.ad.PCfromMT(planid1, iAge, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(4).Value), 40, "No")
+            results1 = perfectDBnew.PlanDB.PCfromMT(planid1, iAge, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(4).Value), 40, "No")
 
             DataGridView3.Rows(i).Cells(6).Value = results1(6)
             DataGridView3.Rows(i).Cells(5).Value = results1(7)
@@ -119,7 +119,7 @@ Partial Public Class Pen815
 
         For i = 0 To DataGridView3.Rows.Count - 1
             Dim values3() As Double
-            values3 = perfectDBnew.ad.calDAB(planid1, iAge, Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(7).Value))
+            values3 = perfectDBnew.PlanDB.calDAB(planid1, iAge, Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(7).Value))
             ' This must run after the GSF_ENDOW815 loop, because that loop reads cell 8 before
             ' these additions and the tax scaling.
             DataGridView3.Rows(i).Cells(8).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(8).Value) + values3(0)) * Common.FirstYear_Tax)

@@ -124,7 +124,7 @@ Partial Public Class SO814815
         Dim Zbasic_PUA_ANN As Integer = 0
         For i = 0 To DataGridView3.Rows.Count - 1
 
-            Dim V() As Double = perfectDBnew.ad.PCfromMT(Plan, Age, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(4).Value), 40, "No")
+            Dim V() As Double = perfectDBnew.PlanDB.PCfromMT(Plan, Age, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(4).Value), 40, "No")
             DataGridView3.Rows(i).Cells(5).Value = V(7)
             DataGridView3.Rows(i).Cells(8).Value = V(0)
             Zbasic_PUA_ANN += V(0)
@@ -150,10 +150,10 @@ Partial Public Class SO814815
             Dim V() As Double
             If i < Val(DataGridView3.Rows.Count - 1) Then
 
-                V = perfectDBnew.ad.PCfromMT(Plan, Age, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(4).Value), 40, "No")
+                V = perfectDBnew.PlanDB.PCfromMT(Plan, Age, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(4).Value), 40, "No")
             Else
 
-                V = perfectDBnew.ad.PCfromMT(Plan, Age, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(txtAmount.Text), 40, "No")
+                V = perfectDBnew.PlanDB.PCfromMT(Plan, Age, Val(DataGridView3.Rows(i).Cells(1).Value), Val(DataGridView3.Rows(i).Cells(2).Value), Val(txtAmount.Text), 40, "No")
 
             End If
             DataGridView3.Rows(i).Cells(6).Value = V(6)
@@ -253,7 +253,7 @@ Partial Public Class SO814815
 
             Dim MT1() As Double
 
-            MT1 = perfectDBnew.ad.calDAB(Plan, Age, Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(7).Value))
+            MT1 = perfectDBnew.PlanDB.calDAB(Plan, Age, Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(7).Value))
 
 
             'MATURITY BONUS AMOUNT************************

@@ -120,11 +120,11 @@ Partial Public Class So814
 
 
         Dim strReturn() As Double
-        strReturn = perfectDBnew.ad.PCfromMT(814, PAge, ToAge, FromAge, projectedAMT, 40, "No")
+        strReturn = perfectDBnew.PlanDB.PCfromMT(814, PAge, ToAge, FromAge, projectedAMT, 40, "No")
         DataGridView3.Rows.Add("814", ToAge, FromAge, PAge, projectedAMT, strReturn(7), strReturn(6), "", strReturn(0), strReturn(1), strReturn(2), strReturn(3), strReturn(4), strReturn(5), strReturn(8), strReturn(9))
 
 
-        strReturn = perfectDBnew.ad.PCfromMT(814, PAge, ToAge + 10, FromAge + 10, projectedAMT, 40, "No")
+        strReturn = perfectDBnew.PlanDB.PCfromMT(814, PAge, ToAge + 10, FromAge + 10, projectedAMT, 40, "No")
         DataGridView3.Rows.Add("814", ToAge + 10, FromAge + 10, PAge, projectedAMT, strReturn(7), strReturn(6), "", strReturn(0), strReturn(1), strReturn(2), strReturn(3), strReturn(4), strReturn(5), strReturn(8), strReturn(9))
 
         ' Rebuilds the first row from the second probe row: that row's cell 8 is reduced by the
@@ -137,11 +137,11 @@ Partial Public Class So814
         ' Only the first row uses the enlarged PremBudget. The second row is added back with the
         ' plain projectedAMT.
         DataGridView3.Rows.Clear()
-        strReturn = perfectDBnew.ad.PCfromMT(814, PAge, ToAge, FromAge, PremBudget, 40, "No")
+        strReturn = perfectDBnew.PlanDB.PCfromMT(814, PAge, ToAge, FromAge, PremBudget, 40, "No")
         DataGridView3.Rows.Add("814", ToAge, FromAge, PAge, PremBudget, strReturn(7), strReturn(6), "", strReturn(0), strReturn(1), strReturn(2), strReturn(3), strReturn(4), strReturn(5), strReturn(8), strReturn(9))
 
 
-        strReturn = perfectDBnew.ad.PCfromMT(814, PAge, ToAge + 10, FromAge + 10, projectedAMT, 40, "No")
+        strReturn = perfectDBnew.PlanDB.PCfromMT(814, PAge, ToAge + 10, FromAge + 10, projectedAMT, 40, "No")
         DataGridView3.Rows.Add("814", ToAge + 10, FromAge + 10, PAge, projectedAMT, strReturn(7), strReturn(6), "", strReturn(0), strReturn(1), strReturn(2), strReturn(3), strReturn(4), strReturn(5), strReturn(8), strReturn(9))
 
 
@@ -150,7 +150,7 @@ Partial Public Class So814
         ' the row was added.
         For i As Integer = 0 To DataGridView3.Rows.Count - 1
 
-            strReturn = perfectDBnew.ad.PCfromMT(PlanCode, (PAge), (Val(DataGridView3.Rows(i).Cells(1).Value)), (Val(DataGridView3.Rows(i).Cells(2).Value)), (Val(DataGridView3.Rows(i).Cells(4).Value)), 40, "No")
+            strReturn = perfectDBnew.PlanDB.PCfromMT(PlanCode, (PAge), (Val(DataGridView3.Rows(i).Cells(1).Value)), (Val(DataGridView3.Rows(i).Cells(2).Value)), (Val(DataGridView3.Rows(i).Cells(4).Value)), 40, "No")
             DataGridView3.Rows(i).Cells(6).Value = strReturn(6)
             DataGridView3.Rows(i).Cells(5).Value = strReturn(7)
             DataGridView3.Rows(i).Cells(8).Value = strReturn(0)
@@ -216,7 +216,7 @@ Partial Public Class So814
         ' cells 14 and 15 are left as they are. Math.Round rounds halves to even.
         For i As Integer = 0 To DataGridView3.Rows.Count - 1
 
-            strReturn = perfectDBnew.ad.CALDAB(PlanCode, PAge, Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(7).Value))
+            strReturn = perfectDBnew.PlanDB.CALDAB(PlanCode, PAge, Val(DataGridView3.Rows(i).Cells(2).Value), Val(DataGridView3.Rows(i).Cells(7).Value))
             DataGridView3.Rows(i).Cells(8).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(8).Value) + (strReturn(0))) * Common.FirstYear_Tax)
             DataGridView3.Rows(i).Cells(9).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(9).Value) + (strReturn(1))) * Common.FirstYear_Tax)
             DataGridView3.Rows(i).Cells(10).Value = Math.Round((Val(DataGridView3.Rows(i).Cells(10).Value) + (strReturn(2))) * Common.FirstYear_Tax)

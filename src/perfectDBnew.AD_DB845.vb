@@ -1,6 +1,6 @@
 Imports System.Data.SQLite
 Partial Module  perfectDBnew
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
 
         ''' <summary>
         ''' Returns the adjustment factor for an entry age and a premium paying term (PPT). The

@@ -5,7 +5,7 @@ Imports System.Drawing.Text
 Partial Module perfectDBnew
 
 
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
 
         ''' <summary>
         ''' Looks up a tabulated rate from three integer keys: A is the entry age, B the policy

@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Returns the factor listed for the pair (term, Duration), or 0.0 for any pair not listed.
         ''' The arguments are Duration first and term second. Every listed pair has a duration below

@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 
 Partial Module perfectDBnew
 
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
         ''' <summary>
         ''' Appends, never clears, one row per policy year to DG, then rows to age 99 and a closing
         ''' row. DG needs at least ten columns in the order passed to Add.

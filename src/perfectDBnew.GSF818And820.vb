@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
 
         ''' <summary>
         ''' Appends one row per policy year, then either one maturity row or SO settlement rows, to

@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
         Public Shared Sub GSF_MB821(ByVal Plan As Integer, ByVal Age As Integer, ByVal Term As Integer, ByVal PPT As Integer, ByVal DOC As String, ByVal SO As Integer, ByVal SA As Integer, ByVal Premium As Double, ByVal DAB As Double, ByVal DABYesNo As String, ByVal TAX As Double, ByVal Mode As String, ByVal Bonus As Double, ByVal BonusChange As String, ByRef DG As DataGridView)
             'ceated on 17072011
             Dim DABAmt As Double

@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 
 Partial Module perfectDBnew
 
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
 
 
         ''' <summary>

@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 Imports System.Security.Cryptography
 
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Returns the guaranteed surrender value percentage for policy year Y of a policy with
         ''' term T. The result is a figure such as 57.5, meaning 57.5 percent, not a fraction. Every

@@ -5,7 +5,7 @@ Partial Module perfectDBnew
 #Region "818 Get Bonus Data"
 
 
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Returns the surrender value percentage for policy year Y of a plan with a term of T
         ''' years. Only T from 21 to 35 with Y from 1 to T gives a non-zero value. Every other pair

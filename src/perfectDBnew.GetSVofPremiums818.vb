@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
 
         ' ########################################
         Public Shared Function GetSVofPremiums818(Y As Integer, D As Integer) As Double

@@ -3,7 +3,7 @@ Imports System.Management
 
 
 Partial Module perfectDBnew
-    Friend NotInheritable Partial Class ad
+    Friend NotInheritable Partial Class PlanDB
 
         ''' <summary>
         ''' Maps the exact text "0" to "100" to one distinct character each, e.g. "26" gives "a" and

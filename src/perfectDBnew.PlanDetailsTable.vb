@@ -3,11 +3,11 @@ Imports System.Runtime.InteropServices
 
 Partial Module perfectDBnew
 
-    Partial Class ad
+    Partial Class PlanDB
 
         ''' <summary>
         ''' Shared constructor: the runtime runs it once, before the first use of any Shared member
-        ''' of ad, even when several threads reach the class at once. The whole plan table is built
+        ''' of PlanDB, even when several threads reach the class at once. The whole plan table is built
         ''' in memory here, and nothing else runs in this Sub.
         ''' </summary>
         Shared Sub New()

@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
         Public Shared Function PCfromPR(ByVal PN As Integer, ByVal A As Integer, ByVal T As Integer, ByVal P As Integer, ByVal PR As Integer, ByVal M As String) As Double()
             Dim PremiumFound As Double
             Dim PTbonusM As Double = 0

@@ -10,7 +10,7 @@ Imports System.Security.Cryptography
 Imports System.Net.Http
 
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Returns the surrender value percentage for duration D, in quarter steps from 0 to 14.75.
         ''' Any other D (0.25 to 0.75, negatives, 15 or more) matches no line and returns 0, the

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Imports System.Data.SQLite
 Partial Module perfectDBnew
 
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Returns the credited bonus rate for policy year Y of a product with a term of T years.
         ''' The rate is a percentage as written, so 35 means 35 percent, not 0.35. Covered inputs

@@ -1,6 +1,6 @@
 Partial Module perfectDBnew
 
-    Partial Class ad
+    Partial Class PlanDB
 
         ''' <summary>
         ''' Looks up the surrender value for policy year Y of a plan with term T. The result is on a

@@ -1,6 +1,6 @@
 Partial Module perfectDBnew
 
-    Partial Class ad
+    Partial Class PlanDB
 
         ''' <summary>
         ''' Returns the settlement option amounts for a term of So_Yrs years at row So_row. Element

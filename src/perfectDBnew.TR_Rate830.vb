@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Returns the rate for one combination of Age, Term and PPT. A combination whose key is
         ''' not listed below returns 0, not an error, so callers must treat 0 as "not found" rather

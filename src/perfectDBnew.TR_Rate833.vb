@@ -1,6 +1,6 @@
 Partial Module perfectDBnew
 
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Looks up one rate for the given Age, Term and PPT by matching a three-part code against
         ''' the fixed rows below. Returns 0 when no row matches. Every stored rate is at least 1.64,

@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
 
         ''' <summary>
         ''' Each age and term pair appears once, so at most one If below matches. The Ifs are not

@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
 
 #Region "Fn-Riders"
         ''' <summary>

@@ -7,7 +7,7 @@ Imports System.Math
 
 Partial Module perfectDBnew
 
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Looks up the rate for one plan from a fixed table keyed by term, premium-paying term and
         ''' age. No database is read here.

@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
         ''' <summary>
         ''' Returns the rate for one term, premium-paying term and age, or 0 when that combination
         ''' has no row. Callers must read 0 as "no rate", not as a free premium.

@@ -3,7 +3,7 @@ Imports Perfect_Agent_Plus.perfectID
 Imports Perfect_Agent_Plus.perfectNewBI
 
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
         ''' <summary>
         ''' Returns the rate for one entry age, policy term and premium-paying term by matching a
         ''' three-character key against the table below. A combination with no row returns 0, so

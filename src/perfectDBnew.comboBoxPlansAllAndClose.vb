@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Friend NotInheritable Partial Class ad
+    Friend NotInheritable Partial Class PlanDB
 
         ''' <summary>
         ''' Rebuilds the list as headings, each followed by its plans, in the fixed order Child,

@@ -6,7 +6,7 @@ Imports PdfSharp.Fonts
 
 Partial Module perfectDBnew
 
-    Partial Class ad
+    Partial Class PlanDB
 
         ''' <summary>
         ''' Rebuilds the list as category headings, each followed by its plans in PlanDetails row

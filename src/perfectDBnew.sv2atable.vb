@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Friend NotInheritable Class ad
+    Partial Friend NotInheritable Class PlanDB
 
 
         Public Shared Function sv2atable(ByVal T As Double, ByVal A As Integer) As Double

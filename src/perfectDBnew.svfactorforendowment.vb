@@ -1,5 +1,5 @@
 Partial Module perfectDBnew
-    Partial Class ad
+    Partial Class PlanDB
 
         ''' <summary>
         ''' Looks up a factor by Y and term T in the literal table below and returns 0 for any pair

@@ -1,6 +1,6 @@
 Partial Module perfectDBnew
 
-    Partial NotInheritable Class ad
+    Partial NotInheritable Class PlanDB
 
         ''' <summary>
         ''' Jagged array, so rows may differ in length; Nothing until assigned.
