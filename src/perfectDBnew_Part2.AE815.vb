@@ -1,5 +1,5 @@
 Partial Module perfectDBnew_Part2
-    Partial Friend NotInheritable Class ag
+    Partial Friend NotInheritable Class AgeExtraTables
 
         ''' <summary>
         ''' Looks up the rate factor for age A (18 to 50) and term T in years (15 to 35) from a grid

@@ -5,7 +5,7 @@ Imports System.Management
 Partial Module perfectDBnew_Part2
 
 #Region " Part 4 Class"
-    Partial Friend Class ag
+    Partial Friend Class AgeExtraTables
         ''' <summary>
         ''' Returns the rate factor for age A and term T by exact match on both values. Only terms
         ''' 9, 12 and 15 and ages 15 to 66 have entries. Any other pair, such as age 14 or term 10,

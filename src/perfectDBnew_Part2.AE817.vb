@@ -1,5 +1,5 @@
 Partial Module perfectDBnew_Part2
-    Partial Friend NotInheritable Class ag
+    Partial Friend NotInheritable Class AgeExtraTables
         ''' <summary>
         ''' Returns the rate stored for the pair (A, T). The table holds one block of 66 rows for
         ''' each T from 10 to 25, with A running from 0 to 65 inside each block. A nonzero rate

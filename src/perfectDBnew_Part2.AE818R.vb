@@ -6,7 +6,7 @@ Imports Microsoft.VisualBasic
 Imports System.Net.Http
 
 Partial Module perfectDBnew_Part2
-    Partial Class ag
+    Partial Class AgeExtraTables
         ''' <summary>
         ''' Looks up one cell of a table indexed by entry age A (20 to 60) and term T (21 to 35),
         ''' arranged as one block of 41 ages per term. Every If runs on every call, because the

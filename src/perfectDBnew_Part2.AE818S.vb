@@ -5,7 +5,7 @@ Imports System.Net.Http
 
 Partial Module perfectDBnew_Part2
 
-    Partial Friend NotInheritable Class ag
+    Partial Friend NotInheritable Class AgeExtraTables
         ''' <summary>
         ''' AE818S returns the factor for entry age A and policy term T in years. Each branch
         ''' tests one exact (A, T) pair, so the result depends only on those two numbers. The

@@ -1,5 +1,5 @@
 Partial Module perfectDBnew_Part2
-    Partial Class ag
+    Partial Class AgeExtraTables
 
 #Region "Arcs and Circles"
         ''' <summary>

@@ -1,7 +1,7 @@
 Imports System.Data.SQLite
 
 Module perfectDBnew_Part2
-    Partial Friend NotInheritable Class ag
+    Partial Friend NotInheritable Class AgeExtraTables
         ''' <summary>
         ''' Only 13 to 45 set the result. Any other value leaves AE821 at its Double default of 0,
         ''' so callers get zero rather than an error.

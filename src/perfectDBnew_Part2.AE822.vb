@@ -1,6 +1,6 @@
 Partial Module perfectDBnew_Part2
 #Region "TARIFE MAGIC DRIVE"
-    Partial Friend NotInheritable Class ag
+    Partial Friend NotInheritable Class AgeExtraTables
         ''' <summary>
         ''' Looks up the rate for entry age A and policy term T, in whole years, from a fixed table
         ''' of 875 rows. A combination is offered only when A is 18 to 64, T is 1 to 25, and A + T

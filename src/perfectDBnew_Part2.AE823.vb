@@ -1,5 +1,5 @@
 Partial Module perfectDBnew_Part2
-    Friend NotInheritable Partial Class ag
+    Friend NotInheritable Partial Class AgeExtraTables
         ''' <summary>
         ''' Looks up a premium factor by entry age A and term T in years. A pair is listed only if
         ''' 18 &lt;= A &lt;= 69, 1 &lt;= T &lt;= 35 and A + T &lt;= 70. So the longest term is 35 up

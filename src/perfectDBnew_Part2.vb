@@ -5,7 +5,7 @@ Imports System.Drawing.Printing
 Partial Module perfectDBnew_Part2
 
 
-    Partial Class ag
+    Partial Class AgeExtraTables
 
 
         ''' <summary>
