@@ -1,4 +1,4 @@
-Imports Perfect_Agent_Plus.b
+Imports Perfect_Agent_Plus.TBPRates
 Imports Perfect_Agent_Plus.X
 Partial Public Class P850
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports tbdata = Perfect_Agent_Plus.b
+Imports tbdata = Perfect_Agent_Plus.TBPRates
 Partial Public Class P850
     Inherits System.Windows.Forms.Form
 

@@ -3,7 +3,7 @@
 ''' integer age, an integer term and a numeric plan as strings and returns the rate ReadTextFile
 ''' gives back.
 ''' </summary>
-Public Class b
+Public Class TBPRates
 
     ''' <summary>
     ''' Converts the inputs to text and returns the rate from ReadTextFile.TBP. xPlan is a Double,
