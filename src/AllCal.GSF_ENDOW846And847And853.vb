@@ -619,7 +619,7 @@ Partial Public Class AllCal
             If Year_Cnt < 5 Then YrLoyalBonusAmt1 = 0
 
             'Get an annualised premium to be used for the rate..
-            Dim AnnyPrem() As Double = Z.AnnualisedPremium(Mode, Plan, Term, PPT, Year_Cnt)
+            Dim AnnyPrem() As Double = PremiumFigures.AnnualisedPremium(Mode, Plan, Term, PPT, Year_Cnt)
             Dim ModeFreq As Double = AnnyPrem(0)
             Dim AnnyRate As Double = AnnyPrem(1)
             Dim AnnyPremium As Double = AnnyPrem(2)
@@ -649,7 +649,7 @@ Partial Public Class AllCal
             If PPT = 1 Then
 
                 Beta = Math.Round(10 * AnnyualisedCTP) + YrLoyalBonusAmt1
-                TotLifeProtRider = Math.Round(Beta + Z.AD_SA)
+                TotLifeProtRider = Math.Round(Beta + PremiumFigures.AD_SA)
 
                 If Year_Cnt = 1 Then
                     YearlyOtherRider = Math.Round((0.7 * AnnyPremium))
@@ -666,13 +666,13 @@ Partial Public Class AllCal
                 If X.TP_Option = 1 Then
                     Beta = Math.Round(10 * AnnyualisedCTP) + YrLoyalBonusAmt1
                     If Beta < SA Then Beta = SA
-                    TotLifeProtRider = Math.Round(Beta + Z.AD_SA)
+                    TotLifeProtRider = Math.Round(Beta + PremiumFigures.AD_SA)
                 End If
 
                 If X.TP_Option = 2 Then
                     Beta = Math.Round(7 * AnnyualisedCTP) + YrLoyalBonusAmt1
                     If Beta < SA Then Beta = SA
-                    TotLifeProtRider = Math.Round(Beta + Z.AD_SA)
+                    TotLifeProtRider = Math.Round(Beta + PremiumFigures.AD_SA)
                 End If
 
                 ' No surrender value in years 1 and 2. After that, premiums count for at most 5

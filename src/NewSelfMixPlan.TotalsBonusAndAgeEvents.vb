@@ -512,9 +512,9 @@ Partial Public Class NewSelfMixPlan
         Dim PPT As Integer
         Dim aDBWP() As Double
         Dim Mode As String
-        ' Cleared first, so a failing calADDB call leaves Z.AD_SA at 0 rather than at a stale
+        ' Cleared first, so a failing calADDB call leaves PremiumFigures.AD_SA at 0 rather than at a stale
         ' amount.
-        Z.AD_SA = 0
+        PremiumFigures.AD_SA = 0
         TCPN = Val(txtPlan.Text)
         AGE = Val(txtAge.Text)
         BT = Val(CbTerm.Text)
@@ -532,11 +532,11 @@ Partial Public Class NewSelfMixPlan
         txtEcsAD.Text = aDBWP(4)
         txtSglAD.Text = aDBWP(6)
 
-        ' Element 5 is the rider sum assured, not a premium, and it is also copied to Z.AD_SA.
+        ' Element 5 is the rider sum assured, not a premium, and it is also copied to PremiumFigures.AD_SA.
         txtSaAD.Text = aDBWP(5)
 
 
-        Z.AD_SA = txtSaAD.Text
+        PremiumFigures.AD_SA = txtSaAD.Text
 
     End Sub
 

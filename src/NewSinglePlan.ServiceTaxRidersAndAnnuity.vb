@@ -320,9 +320,9 @@ Partial Public Class NewSinglePlan
         txtSaASA.Text = arr(5)
     End Sub
     Private Sub AD_DABamount()
-        ' Cleared first so that, if calADDB throws, Z.AD_SA is left at 0 rather than a value from
+        ' Cleared first so that, if calADDB throws, PremiumFigures.AD_SA is left at 0 rather than a value from
         ' an earlier quote.
-        Z.AD_SA = 0
+        PremiumFigures.AD_SA = 0
         Dim PLAN As Integer
         Dim FirstAge As Integer
         Dim TERM As Integer
@@ -346,8 +346,8 @@ Partial Public Class NewSinglePlan
         txtEcsAD.Text = arr(4)
         txtSglAD.Text = arr(6)
         txtSaAD.Text = arr(5)
-        ' Z.AD_SA follows whatever text was just placed in txtSaAD.
-        Z.AD_SA = txtSaAD.Text
+        ' PremiumFigures.AD_SA follows whatever text was just placed in txtSaAD.
+        PremiumFigures.AD_SA = txtSaAD.Text
     End Sub
 #End Region
     Private Sub CheckAccSA_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckAccSA.CheckedChanged

@@ -79,27 +79,27 @@ Partial Public Class NewSinglePlan
 
         ' These assignments run before the blank-field checks below, so they take effect even when
         ' the method returns early.
-        Z.TO_YP = ylyTotal
-        Z.TO_HP = hlyTotal
-        Z.TO_QP = qlyTotal
-        Z.TO_EP = ecsTotal
-        Z.TO_SP = sglTotal
+        PremiumFigures.TO_YP = ylyTotal
+        PremiumFigures.TO_HP = hlyTotal
+        PremiumFigures.TO_QP = qlyTotal
+        PremiumFigures.TO_EP = ecsTotal
+        PremiumFigures.TO_SP = sglTotal
 
         ' Each R_ figure keeps only half of its ST amount: total − ST + ST/2. With a total of
         ' 10500 and ST of 500 that is 10500 − 500 + 250 = 10250. Math.Round rounds halves to the
         ' even number, so 10250.5 becomes 10250.
-        Z.R_TO_YP = Round(ylyTotal - ylyST + ylyHalfST)
-        Z.R_TO_HP = Round(hlyTotal - hlyST + hlyHalfST)
-        Z.R_TO_QP = Round(qlyTotal - qlyST + qlyHalfST)
-        Z.R_TO_EP = Round(ecsTotal - ecsST + ecsHalfST)
-        Z.R_TO_SP = Round(sglTotal - sglST + sglHalfST)
+        PremiumFigures.R_TO_YP = Round(ylyTotal - ylyST + ylyHalfST)
+        PremiumFigures.R_TO_HP = Round(hlyTotal - hlyST + hlyHalfST)
+        PremiumFigures.R_TO_QP = Round(qlyTotal - qlyST + qlyHalfST)
+        PremiumFigures.R_TO_EP = Round(ecsTotal - ecsST + ecsHalfST)
+        PremiumFigures.R_TO_SP = Round(sglTotal - sglST + sglHalfST)
 
-        Z.B_SA = saBSA
-        Z.B_YP = ylyBSA
-        Z.B_HP = hlyBSA
-        Z.B_QP = qlyBSA
-        Z.B_EP = ecsBSA
-        Z.B_SP = sglBSA
+        PremiumFigures.B_SA = saBSA
+        PremiumFigures.B_YP = ylyBSA
+        PremiumFigures.B_HP = hlyBSA
+        PremiumFigures.B_QP = qlyBSA
+        PremiumFigures.B_EP = ecsBSA
+        PremiumFigures.B_SP = sglBSA
 
         If txtNane.Text = "" Then
             MsgBox("Name text blank.", vbCritical, m.strCompany)

@@ -12,7 +12,7 @@ End Class
 ''' Shared premium figures read by AnnualisedPremium. The field suffixes YP, HP, QP, EP and SP are
 ''' read for the modes Y, H, Q, M/E/N and S.
 ''' </summary>
-Public Class Z
+Public Class PremiumFigures
     Public Shared ShortName As String = ""
 
     Public Shared B_SA As Double = 0, B_YP As Double = 0, B_HP As Double = 0, B_QP As Double = 0, B_EP As Double = 0, B_SP As Double = 0

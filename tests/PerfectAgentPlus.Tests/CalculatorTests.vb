@@ -11,7 +11,7 @@ Public Class CalculatorTests
     Implements IDisposable
 
     Private Shared ReadOnly Tables() As String = {"AgencyMaster", "jeevanakshaycashflow", "TPrates", "GScashflowtable", "GScashflowtablesummary", "plansofferedtablewithtermrider", "NewQuotations"}
-    Private Shared ReadOnly Holders() As Type = {GetType(m), GetType(Module3.q), GetType(Module8.u), GetType(X), GetType(Z), GetType(Common), GetType(AllCal)}
+    Private Shared ReadOnly Holders() As Type = {GetType(m), GetType(Module3.q), GetType(Module8.u), GetType(X), GetType(PremiumFigures), GetType(Common), GetType(AllCal)}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedFields As New Dictionary(Of Reflection.FieldInfo, Object)
     Private ReadOnly savedFiles As New Dictionary(Of String, Byte())
