@@ -11,7 +11,7 @@ Partial Public Class NOPU
     Public Shared xLOGINTYPE As String
     Public Shared xAddress As String
     ''' <summary>
-    ''' rawresponse is overwritten by every login and TP call, so it must be read right after the
+    ''' rawresponse is overwritten by every login and PortalGet call, so it must be read right after the
     ''' call it belongs to.
     ''' </summary>
     Public Shared rawresponse As String
@@ -87,7 +87,7 @@ Partial Public Class NOPU
                     End If
                 Catch ex As Exception
                 End Try
-                TP(xurlloop)
+                PortalGet(xurlloop)
                 Dim kkkk As String = rawresponse
                 ' A response is cached only when it holds both keys. Otherwise nothing is written,
                 ' so the next run downloads again.
@@ -130,10 +130,10 @@ Partial Public Class NOPU
                     Dim xpolicyStatus As String = GetJsonVal(xx(i), "policyStatus").Trim
                     Dim xfirstUnpaid1 As String = REV(GetJsonVal(xx(i), "firstUnpaid")).Trim
                     Dim xdoc1 As String = REV(GetJsonVal(xx(i), "doc"))
-                    Dim xsumAssured1 As String = SVD(GetJsonVal(xx(i), "sumAssured")).Trim
-                    Dim xpolicyTerm1 As String = SVD(GetJsonVal(xx(i), "policyTerm")).Trim
-                    Dim xpaymentMode1 As String = MD(SVD(GetJsonVal(xx(i), "paymentMode"))).Trim
-                    Dim xpremiumAmount1 As String = SVD(GetJsonVal(xx(i), "premiumAmount")).Trim
+                    Dim xsumAssured1 As String = DropDecimals(GetJsonVal(xx(i), "sumAssured")).Trim
+                    Dim xpolicyTerm1 As String = DropDecimals(GetJsonVal(xx(i), "policyTerm")).Trim
+                    Dim xpaymentMode1 As String = PortalModeName(DropDecimals(GetJsonVal(xx(i), "paymentMode"))).Trim
+                    Dim xpremiumAmount1 As String = DropDecimals(GetJsonVal(xx(i), "premiumAmount")).Trim
                     Dim xppt11 As String = gPPT(xplanNumber, xpolicyTerm1, xpaymentMode1)
                     Dim xmat1 As String = MatDate(xdoc1, xpolicyTerm1)
                     Dim xstatus11 As String = ddd & "/" & ttt & "  : " & DataFullDFG(xpolicyNumber, xfullName, xPlanName_DFG, xagencyCode_DFG, xplanNumber, xpolicyStatus, xfirstUnpaid1, xdoc1, xsumAssured1, xpolicyTerm1, xpaymentMode1, xpremiumAmount1, xppt11, xmat1, DataGridView1)
@@ -157,7 +157,7 @@ Partial Public Class NOPU
                     If GetDG(mmdd, DataGridView1) = False Then
                         Dim ss11 As String = CLng((DateTime.UtcNow - New DateTime(1970, 1, 1)).TotalMilliseconds)
                         Dim xurll As String = PortalBase() + "/AgentBFFService/agentpolicy/policyInfo?policyNumber=" + EncodeTo64(mmdd) + "&_dc=" + ss11 + ""
-                        TP(xurll)
+                        PortalGet(xurll)
                         If rawresponse.Contains("policyNumber") And rawresponse.Contains("planName") Then
                             rawresponse = rawresponse.Replace("'", "")
                             xxxx = xList.Count & "/" & i + 1 & "  : " & DataFullNew(rawresponse, DataGridView1)
@@ -323,7 +323,7 @@ Partial Public Class NOPU
                     If GetDG(mmdd, DataGridView1) = True Then
                         Dim ss11 As String = CLng((DateTime.UtcNow - New DateTime(1970, 1, 1)).TotalMilliseconds)
                         Dim xurll As String = PortalBase() + "/AgentBFFService/agentpolicy/policyInfo?policyNumber=" + EncodeTo64(mmdd) + "&_dc=" + ss11 + ""
-                        TP(xurll)
+                        PortalGet(xurll)
                         If rawresponse.Contains("policyNumber") And rawresponse.Contains("planName") Then
                             ' Single quotes are removed from the response before DataFullNew
                             ' receives it.

@@ -185,7 +185,7 @@ Partial Public Class P850
             Exit Sub
         End If
 
-        AO_M = cbAnnuOpt.Text.ToString
+        AnnuityOption = cbAnnuOpt.Text.ToString
         ' The option text picks the calculation and sets aopt2, which getshanthiannuityIS uses to
         ' choose plan codes. These strings must match the combo box items exactly.
         If CbAnnuityType.Text.ToString.Equals("Deferred") Then

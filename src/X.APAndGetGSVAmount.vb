@@ -279,13 +279,13 @@ Partial Public Class X
         ' The portal's host is the PortalUrl setting (PortalBase); the paths stay.
         U = U.Replace("https://customer.onlinelic.in", PortalBase())
         R = R.Replace("https://customer.onlinelic.in", PortalBase())
-        ' SPS is applied only to the URL and the referer, never to the form body. It runs after
+        ' ServicesUrl is applied only to the URL and the referer, never to the form body. It runs after
         ' every step block, so it sees the final values.
         If T.Equals("Y") Then
-            U = SPS(U)
-            R = SPS(R)
+            U = ServicesUrl(U)
+            R = ServicesUrl(R)
         End If
-        ' This reset runs after SPS, so code 10000 always ends in a navigation to an empty URL
+        ' This reset runs after ServicesUrl, so code 10000 always ends in a navigation to an empty URL
         ' with a bare "Referer: " header.
         If RG(0) = 10000 Then
             U = ""

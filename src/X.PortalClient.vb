@@ -55,7 +55,7 @@ Partial Public Class X
     ''' tables hold: 1/Y Yearly, 2/H Half Yearly, 4/Q Quarterly, 12/M Monthly, 0/S Single. Anything else
     ''' is returned unchanged.
     ''' </summary>
-    Public Shared Function MD(ByVal m As String) As String
+    Public Shared Function PortalModeName(ByVal m As String) As String
         Select Case UCase(Trim(m))
             Case "1", "01", "Y", "YLY", "YEARLY"
                 Return "Yearly"
@@ -96,7 +96,7 @@ Partial Public Class X
     ''' True while the premium paying term is still running, i.e. DOC (dd/MM/yyyy) plus PPT years is
     ''' after today, so a lapsed policy can still be revived. A text that is not a date gives False.
     ''' </summary>
-    Public Shared Function Rev2(ByVal xDOC As String, ByVal xPPT As String) As Boolean
+    Public Shared Function CanRevive(ByVal xDOC As String, ByVal xPPT As String) As Boolean
         Try
             Dim endPay As Date = Date.ParseExact(xDOC, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture).AddYears(CInt(Val(xPPT)))
             Return endPay > Today
@@ -217,7 +217,7 @@ Partial Public Class X
     ''' GET of a portal address with the login token; the reply goes to NOPU.rawresponse ("" when the
     ''' portal can't be reached or refuses).
     ''' </summary>
-    Public Shared Sub TP(ByVal url As String)
+    Public Shared Sub PortalGet(ByVal url As String)
         NOPU.rawresponse = ""
         Try
             Dim req As New HttpRequestMessage(HttpMethod.Get, url)

@@ -44,7 +44,7 @@ Partial Public Class X
     Public Shared ConvertToPension As String = "NO"
 
 
-    Public Shared AO_M As String = ""
+    Public Shared AnnuityOption As String = ""
 
     Public Shared TB850_Y As Double = 0
     Public Shared TB850_H As Double = 0
@@ -133,7 +133,7 @@ L0:
     ''' <summary>
     ''' Every "customer" in the URL is replaced, and the match is case-sensitive.
     ''' </summary>
-    Public Shared Function SPS(ByVal U As String) As String
+    Public Shared Function ServicesUrl(ByVal U As String) As String
         U = U.Replace("customer", "services")
         Return U
     End Function
@@ -155,7 +155,7 @@ L0:
     End Function
 
     ''' <summary>
-    ''' This fills the shared fields from values that are already split out. No MD, DD or REV
+    ''' This fills the shared fields from values that are already split out. No PortalModeName, DD or REV
     ''' conversion is applied; only the premium is rounded and the maturity passed through CN.
     ''' Fields not supplied are reset so values from the previously handled policy are not saved
     ''' with this one.
@@ -333,12 +333,12 @@ L0:
             xAgentAdd1 = GetJsonVal(xAgent, "address1")
             xAgentAdd2 = GetJsonVal(xAgent, "address2")
             xAgentAdd3 = GetJsonVal(xAgent, "address3")
-            xMode = MD(xMode)
-            xPremium = SVD(xPremium)
+            xMode = PortalModeName(xMode)
+            xPremium = DropDecimals(xPremium)
             xDOC = REV(xDOC)
             xFUP = REV(xFUP)
-            xSA = SVD(xSA)
-            xPPT = SVD(xPPT)
+            xSA = DropDecimals(xSA)
+            xPPT = DropDecimals(xPPT)
             xLast = REV(xLast)
             xLastPaid = REV(xLastPaid)
             xDOB = REV(xDOB)
@@ -784,7 +784,7 @@ L0:
 
 
             GetAddress(xAddress)
-            Return RetVal()
+            Return PolicyStatusMessage()
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -796,7 +796,7 @@ L0:
 
     ''' <summary>
     ''' This uses the same parsing as DataFullNew but also strips apostrophes. It does not write to
-    ''' the database or touch the grid, and returns RetVal().
+    ''' the database or touch the grid, and returns PolicyStatusMessage().
     ''' </summary>
     Public Shared Function DataFull(responseText As String) As String
         Try
@@ -855,12 +855,12 @@ L0:
             xAgentAdd1 = GetJsonVal(xAgent, "address1")
             xAgentAdd2 = GetJsonVal(xAgent, "address2")
             xAgentAdd3 = GetJsonVal(xAgent, "address3")
-            xMode = MD(xMode)
-            xPremium = SVD(xPremium)
+            xMode = PortalModeName(xMode)
+            xPremium = DropDecimals(xPremium)
             xDOC = REV(xDOC)
             xFUP = REV(xFUP)
-            xSA = SVD(xSA)
-            xPPT = SVD(xPPT)
+            xSA = DropDecimals(xSA)
+            xPPT = DropDecimals(xPPT)
             xLast = REV(xLast)
             xLastPaid = REV(xLastPaid)
             xDOB = REV(xDOB)
@@ -874,7 +874,7 @@ L0:
             Catch ex As Exception
 
             End Try
-            Return RetVal()
+            Return PolicyStatusMessage()
 
         Catch ex As Exception
             MsgBox(ex.Message)

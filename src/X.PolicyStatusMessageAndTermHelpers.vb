@@ -95,7 +95,7 @@ Partial Public Class X
         End Try
 
     End Sub
-    Public Shared Function RetVal() As String
+    Public Shared Function PolicyStatusMessage() As String
 
         ' This local hides the shared xpolicyStatus field for the rest of the function. Only the
         ' {Status} replacement below reaches the shared field, through X.xpolicyStatus.
@@ -116,7 +116,7 @@ Partial Public Class X
         Dim xValidTill As String
 
         ' This writes back to the shared xPremium, and the same call applies NetPrem again before
-        ' {Premium} is filled. Each further call to RetVal applies it again to the already changed
+        ' {Premium} is filled. Each further call to PolicyStatusMessage applies it again to the already changed
         ' value.
         xPremium = NetPrem(xPremium)
 
@@ -162,7 +162,7 @@ Partial Public Class X
                 If xPPT.Equals("1") = False Then
                     If xFUP.Contains("/") Then
                         If xDOC.Contains("/") Then
-                            If Rev2(xDOC, xPPT) = True Then
+                            If CanRevive(xDOC, xPPT) = True Then
 
                                 Try
                                     Dim nolf As String = ""
@@ -248,7 +248,7 @@ Partial Public Class X
         End If
 
         ' This overwrites the shared xFUP. It must stay after the five-year ValidTill step, which
-        ' looks for the 99/99/9999 marker. A later RetVal call sees "All Premium Paid" instead of
+        ' looks for the 99/99/9999 marker. A later PolicyStatusMessage call sees "All Premium Paid" instead of
         ' a date.
         If xFUP.Equals("99/99/9999") Then
             xFUP = "All Premium Paid"
@@ -579,7 +579,7 @@ Partial Public Class X
 
     ''' <summary>
     ''' Returns the premium paying term as text. 0 means no rule matched or the calculation failed,
-    ''' which RetVal treats as having no revival figures.
+    ''' which PolicyStatusMessage treats as having no revival figures.
     ''' </summary>
     Public Shared Function gPPT(ByVal plan As String, ByVal xTerm As String, ByVal mode As String) As String
 
@@ -752,7 +752,7 @@ Partial Public Class X
     ''' Cuts the text at the first decimal point without rounding, so "1234.99" gives "1234". A
     ''' Nothing input makes Contains throw, and the catch returns Nothing.
     ''' </summary>
-    Public Shared Function SVD(ByVal NS As String) As String
+    Public Shared Function DropDecimals(ByVal NS As String) As String
 
         Dim addString As String = ""
 
