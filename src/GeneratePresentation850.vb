@@ -95,7 +95,7 @@ Public Class GeneratePresentation850
 
         ' This is a plain array, so position is its only key and the order must not change.
         Dim strPlanDetails() As String = {linePlan, lineTerm, lineSoC, lineBaseAP, linePPD, lineCommDate, lineNatural, lineNatural1, lineNaturalX, lineAccidental, lineNaturalA, lineNaturalA1, lineNaturalAX}
-        NewPDFReport.ac.AddPageCover(GDComboAgencyCode.Text, strPlanDetails, PdfDoc)
+        NewPDFReport.ReportPages.AddPageCover(GDComboAgencyCode.Text, strPlanDetails, PdfDoc)
         ' Plans 189 and 850 get no cash-flow page. Only other plans reach the SurVal choice.
         If linePlan = "189" Then
 
@@ -107,16 +107,16 @@ Public Class GeneratePresentation850
                 If SurVal.Checked = True Then
                     ' The two calls differ only by the letter S in the layout string, which SurVal
                     ' toggles.
-                    NewPDFReport.ac.AddPageCashFlow(lineCommDate, linePPD, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1, PdfDoc)
+                    NewPDFReport.ReportPages.AddPageCashFlow(lineCommDate, linePPD, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1, PdfDoc)
                 Else
-                    NewPDFReport.ac.AddPageCashFlow(lineCommDate, linePPD, GDComboAgencyCode.Text, "YARIPTNLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1, PdfDoc)
+                    NewPDFReport.ReportPages.AddPageCashFlow(lineCommDate, linePPD, GDComboAgencyCode.Text, "YARIPTNLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1, PdfDoc)
                 End If
             End If
         End If
         If P850.DataGridView1Pen.RowCount > 0 Then
             ' The pension page always uses the string with S, whatever SurVal says. The row count
             ' is taken from P850's grid, which this form copied on load.
-            NewPDFReport.ac.AddPageCashFlowPen(lineCommDate, linePPD, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1Pen, PdfDoc)
+            NewPDFReport.ReportPages.AddPageCashFlowPen(lineCommDate, linePPD, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1Pen, PdfDoc)
         End If
 
         ' Plans other than 189, 818 and 850 pass an empty array. Each branch reads strAnuOp(0) and
@@ -134,9 +134,9 @@ Public Class GeneratePresentation850
         If Acopy.Checked = True Then
             If Bns.Checked = True Then
                 ' These strings differ only by H and I, which Bns toggles.
-                NewPDFReport.ac.AddPageAgentCopy(lineCommDate, linePPD, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, strAnnuity, DVPlan, PdfDoc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(lineCommDate, linePPD, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, strAnnuity, DVPlan, PdfDoc)
             Else
-                NewPDFReport.ac.AddPageAgentCopy(lineCommDate, linePPD, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, strAnnuity, DVPlan, PdfDoc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(lineCommDate, linePPD, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, strAnnuity, DVPlan, PdfDoc)
             End If
         End If
         ' Both branches save to the same path. The ECircular folder must already exist under the

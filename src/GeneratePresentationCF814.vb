@@ -64,14 +64,14 @@ Public Class GeneratePresentationCF814
         ' The cover page reads these 13 values by position. Reordering or inserting entries shifts
         ' every field after that point.
         Dim CP814Data() As String = New String() {"914", PPT, NorMatury, "Yly", Sex, Age, PenMatury1, PenMatury2, PenMatury3, AccMatury, PenMatury4, PenMatury5, PenMatury6}
-        NewPDFReport.ac.AddPageCoverCP814(GDComboAgencyCode.Text, CP814Data, doc)
+        NewPDFReport.ReportPages.AddPageCoverCP814(GDComboAgencyCode.Text, CP814Data, doc)
         ' The index array selects all 12 DataGridView2 columns, 0 to 11, in order.
-        NewPDFReport.ac.AddPageCashFlow(Age, Sex, GDComboAgencyCode.Text, "YACRIPTNSLM", New Integer() {0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11}, DataGridView2, doc)
+        NewPDFReport.ReportPages.AddPageCashFlow(Age, Sex, GDComboAgencyCode.Text, "YACRIPTNSLM", New Integer() {0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11}, DataGridView2, doc)
         If Acopy.Checked Then
             If Bns.Checked Then
-                NewPDFReport.ac.AddPageAgentCopy(Age, Sex, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", New Integer() {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, DVPlan, doc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(Age, Sex, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", New Integer() {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, DVPlan, doc)
             Else
-                NewPDFReport.ac.AddPageAgentCopy(Age, Sex, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", New Integer() {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, DVPlan, doc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(Age, Sex, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", New Integer() {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, DVPlan, doc)
             End If
         End If
         ' The ECircular folder under the startup path must already exist, because nothing here

@@ -88,17 +88,17 @@ Public Class GeneratePresentationCF815
         tPaidUpto = DataGridView2.Item(10, DataGridView2.RowCount - 1).Value.ToString
         ' The array is passed by position, so inserting an entry shifts every entry after it.
         Covers = {"915", pTerm, pAge, "Yly", ctitle, cPlanName, tAge, tdtPatFrom, tdtPaidUpto, pdtPaidUpto, crds, pdtPatFrom, tPaidUpto}
-        NewPDFReport.ac.AddPageCoverCP815(GDComboAgencyCode.Text, Covers, d)
-        NewPDFReport.ac.AddPageCashFlow(cPlanName, ctitle, GDComboAgencyCode.Text, "YACRIPTNSLM", {0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11}, DataGridView2, d)
+        NewPDFReport.ReportPages.AddPageCoverCP815(GDComboAgencyCode.Text, Covers, d)
+        NewPDFReport.ReportPages.AddPageCashFlow(cPlanName, ctitle, GDComboAgencyCode.Text, "YACRIPTNSLM", {0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11}, DataGridView2, d)
 
         If Acopy.Checked Then
             If Bns.Checked Then
                 ' The two branches pass the same column indexes and differ only in the letter
                 ' string. The one without bonus leaves out H and I.
-                NewPDFReport.ac.AddPageAgentCopy(cPlanName, ctitle, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19},
+                NewPDFReport.ReportPages.AddPageAgentCopy(cPlanName, ctitle, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19},
                                             New String() {}, DVPlan, d)
             Else
-                NewPDFReport.ac.AddPageAgentCopy(cPlanName, ctitle, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19},
+                NewPDFReport.ReportPages.AddPageAgentCopy(cPlanName, ctitle, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19},
                                            New String() {}, DVPlan, d)
             End If
         End If

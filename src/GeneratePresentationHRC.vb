@@ -73,8 +73,8 @@ Public Class GeneratePresentationHRC
         ' the values apart.
         Dim totalDivident As String() = New String() {planNo, SumAssured, yearlyPremium, "Yly", Age, Ptrem, naturalM, naturalF, naturalT, accidental, rateMale, rateFemale, rateComn}
 
-        NewPDFReport.ac.AddPageCoverHRC(GDComboAgencyCode.Text, totalDivident, document)
-        NewPDFReport.ac.AddPageCashFlow(Ptrem, Age, GDComboAgencyCode.Text, "YARIPTNSLM", New Integer() {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView2, document)
+        NewPDFReport.ReportPages.AddPageCoverHRC(GDComboAgencyCode.Text, totalDivident, document)
+        NewPDFReport.ReportPages.AddPageCashFlow(Ptrem, Age, GDComboAgencyCode.Text, "YARIPTNSLM", New Integer() {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView2, document)
 
 
         ' Bonus only matters when Agent Copy is ticked. Toggling Bonus alone still rebuilds the
@@ -83,9 +83,9 @@ Public Class GeneratePresentationHRC
             If Bns.Checked = True Then
                 ' The column list is the same in both branches. Only the letter string differs:
                 ' this one keeps H and I, the one below drops them.
-                NewPDFReport.ac.AddPageAgentCopy(Ptrem, Age, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", New Integer() {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, DVPlan, document)
+                NewPDFReport.ReportPages.AddPageAgentCopy(Ptrem, Age, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", New Integer() {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, DVPlan, document)
             Else
-                NewPDFReport.ac.AddPageAgentCopy(Ptrem, Age, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", New Integer() {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, DVPlan, document)
+                NewPDFReport.ReportPages.AddPageAgentCopy(Ptrem, Age, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", New Integer() {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, DVPlan, document)
             End If
         End If
 

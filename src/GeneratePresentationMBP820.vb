@@ -1,4 +1,4 @@
-Imports Perfect_Agent_Plus.NewPDFReport.ac
+Imports Perfect_Agent_Plus.NewPDFReport.ReportPages
 
 Public Class GeneratePresentationMBP820
     Private Sub GeneratePresentationMBP820_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

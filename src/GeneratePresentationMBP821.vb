@@ -67,21 +67,21 @@ Public Class GeneratePresentationMBP821
         Dim nbn As String = DataGridView2(9, DataGridView2.RowCount - 1).Value.ToString
         ' The first and fourth entries are fixed text. The rest are the values read above.
         Dim Covers() As String = {"1921", sum, totnap, "Yly", term, plan, snt1, snt2, snt3, maxbn, Bn1, Bn2, nbn}
-        NewPDFReport.ac.AddPageCoverCP821(GDComboAgencyCode.Text, Covers, doc)
+        NewPDFReport.ReportPages.AddPageCoverCP821(GDComboAgencyCode.Text, Covers, doc)
 
         ' The index array has one more entry than the letter string has characters, and index 0
         ' appears twice. Keep both lists in step with what AddPageCashFlow expects.
-        NewPDFReport.ac.AddPageCashFlow(plan, term, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView2, doc)
+        NewPDFReport.ReportPages.AddPageCashFlow(plan, term, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView2, doc)
         ' The pension cash-flow page is added only when the pension grid has rows.
         If DataGridView1Pen.RowCount > 0 Then
-            NewPDFReport.ac.AddPageCashFlowPen(plan, term, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1Pen, doc)
+            NewPDFReport.ReportPages.AddPageCashFlowPen(plan, term, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1Pen, doc)
         End If
         ' The two branches differ only in the letter string: the shorter one leaves out H and I.
         If Acopy.Checked Then
             If Bns.Checked Then
-                NewPDFReport.ac.AddPageAgentCopy(plan, term, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, {}, DVPlan, doc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(plan, term, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, {}, DVPlan, doc)
             Else
-                NewPDFReport.ac.AddPageAgentCopy(plan, term, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, {}, DVPlan, doc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(plan, term, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, {}, DVPlan, doc)
 
             End If
 

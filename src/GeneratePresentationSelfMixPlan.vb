@@ -164,14 +164,14 @@ Public Class GeneratePresentationSelfMixPlan
         ' Keep this order. The array carries no names, only positions.
         PlanData = {strProd, strTerm, strPPT, strMode, HOLDER, PAN, strSA, strSA2, strSAX, strPRem, strBnsRW, strBnsRN, strParBSL, myP}
 
-        NewPDFReport.ac.AddPageCoverMix(GDComboAgencyCode.Text, PlanData, Doc)
+        NewPDFReport.ReportPages.AddPageCoverMix(GDComboAgencyCode.Text, PlanData, Doc)
 
         If SurVal.Checked = True Then
             ' The two letter strings differ only by "S". The index array is the same in both
             ' calls.
-            NewPDFReport.ac.AddPageCashFlow(PAN, HOLDER, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView2, Doc)
+            NewPDFReport.ReportPages.AddPageCashFlow(PAN, HOLDER, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView2, Doc)
         Else
-            NewPDFReport.ac.AddPageCashFlow(PAN, HOLDER, GDComboAgencyCode.Text, "YARIPTNLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView2, Doc)
+            NewPDFReport.ReportPages.AddPageCashFlow(PAN, HOLDER, GDComboAgencyCode.Text, "YARIPTNLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView2, Doc)
         End If
         Dim ImpNotes As String() = New String() {}
         If strProd = "189" Then
@@ -184,9 +184,9 @@ Public Class GeneratePresentationSelfMixPlan
             If Bns.Checked = True Then
                 ' The two letter strings differ only by "HI". The column list is the same in both
                 ' calls.
-                NewPDFReport.ac.AddPageAgentCopy(PAN, HOLDER, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, ImpNotes, DVPlan, Doc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(PAN, HOLDER, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, ImpNotes, DVPlan, Doc)
             Else
-                NewPDFReport.ac.AddPageAgentCopy(PAN, HOLDER, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, ImpNotes, DVPlan, Doc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(PAN, HOLDER, GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, ImpNotes, DVPlan, Doc)
             End If
         End If
         ' Any earlier MixPlan.pdf is deleted before the new one is written to the same path. The

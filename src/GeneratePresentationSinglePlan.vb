@@ -242,21 +242,21 @@ Public Class GeneratePresentationSinglePlan
         Ann = RetAnnuityOp(Me.DVPlan(25, 0).Value)
         ' AddPageCover receives these values by position, so keep this order.
         merged_word = {Pno, PT, PPT, Mode, SAv, FD, sur, sur2, sur6, SA, Loan, Loan2, MV}
-        NewPDFReport.ac.AddPageCover(Me.GDComboAgencyCode.Text, merged_word, pdfDoc)
+        NewPDFReport.ReportPages.AddPageCover(Me.GDComboAgencyCode.Text, merged_word, pdfDoc)
         ' Plan 189 gets no main cash flow page. The two layout strings differ only by the S, which
         ' follows the Surrender Value box.
         If Pno <> "189" Then
             If Me.SurVal.Checked = True Then
-                NewPDFReport.ac.AddPageCashFlow(FD, SAv, Me.GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, Me.DataGridView1, pdfDoc)
+                NewPDFReport.ReportPages.AddPageCashFlow(FD, SAv, Me.GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, Me.DataGridView1, pdfDoc)
             Else
-                NewPDFReport.ac.AddPageCashFlow(FD, SAv, Me.GDComboAgencyCode.Text, "YARIPTNLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, Me.DataGridView1, pdfDoc)
+                NewPDFReport.ReportPages.AddPageCashFlow(FD, SAv, Me.GDComboAgencyCode.Text, "YARIPTNLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, Me.DataGridView1, pdfDoc)
             End If
         End If
 
         ' The test reads NewSinglePlan's pension grid, but the page is drawn from this form's copy
         ' made at Load.
         If NewSinglePlan.DataGridView1Pen.RowCount > 0 Then
-            NewPDFReport.ac.AddPageCashFlowPen(FD, SAv, Me.GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, Me.DataGridView1Pen, pdfDoc)
+            NewPDFReport.ReportPages.AddPageCashFlowPen(FD, SAv, Me.GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, Me.DataGridView1Pen, pdfDoc)
         End If
 
         ' NA stays empty, giving no annuity note, unless the plan is 189 or 818.
@@ -271,9 +271,9 @@ Public Class GeneratePresentationSinglePlan
         End If
         If Me.Acopy.Checked = True Then
             If Me.Bns.Checked = True Then
-                NewPDFReport.ac.AddPageAgentCopy(FD, SAv, Me.GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, NA, Me.DVPlan, pdfDoc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(FD, SAv, Me.GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, NA, Me.DVPlan, pdfDoc)
             Else
-                NewPDFReport.ac.AddPageAgentCopy(FD, SAv, Me.GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, NA, Me.DVPlan, pdfDoc)
+                NewPDFReport.ReportPages.AddPageAgentCopy(FD, SAv, Me.GDComboAgencyCode.Text, "ABCDEFGJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, NA, Me.DVPlan, pdfDoc)
             End If
         End If
         ' Every rebuild replaces the same file under the startup folder. The ECircular folder must

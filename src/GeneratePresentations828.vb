@@ -124,15 +124,15 @@ Public Class GeneratePresentations828
         Dim arrPlan() As String
         ' arrPlan points to the same array as arrdisplay; the array is not copied.
         arrPlan = arrdisplay
-        NewPDFReport.ac.AddPageCover828(GDComboAgencyCode.Text, arrPlan, pdfdoc)
+        NewPDFReport.ReportPages.AddPageCover828(GDComboAgencyCode.Text, arrPlan, pdfdoc)
 
         ' The two calls differ only in the code string: the surrender-value one has the extra S.
         ' The index list is the same in both.
         If SurVal.Checked = True Then
 
-            NewPDFReport.ac.AddPageCashFlow(age, name, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1, pdfdoc)
+            NewPDFReport.ReportPages.AddPageCashFlow(age, name, GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1, pdfdoc)
         Else
-            NewPDFReport.ac.AddPageCashFlow(age, name, GDComboAgencyCode.Text, "YARIPTNLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1, pdfdoc)
+            NewPDFReport.ReportPages.AddPageCashFlow(age, name, GDComboAgencyCode.Text, "YARIPTNLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, DataGridView1, pdfdoc)
         End If
 
         Dim arrRiderPlan0() As String = {}
@@ -145,13 +145,13 @@ Public Class GeneratePresentations828
 
             If Bns.Checked = True Then
 
-                NewPDFReport.ac.AddPageAgentCopy828(age, name, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO",
+                NewPDFReport.ReportPages.AddPageAgentCopy828(age, name, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO",
                                      {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19},
                                               arrRiderPlan0, DVPlan, pdfdoc)
 
             Else
 
-                NewPDFReport.ac.AddPageAgentCopy828(age, name, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO",
+                NewPDFReport.ReportPages.AddPageAgentCopy828(age, name, GDComboAgencyCode.Text, "ABCDEFGHIJKLMNO",
                                     {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, arrRiderPlan0, DVPlan, pdfdoc)
 
             End If

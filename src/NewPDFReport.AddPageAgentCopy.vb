@@ -9,7 +9,7 @@ Imports Perfect_Agent_Plus.Common
 Partial Module NewPDFReport
 
 
-    Partial Friend NotInheritable Class ac
+    Partial Friend NotInheritable Class ReportPages
 
         ''' <summary>
         ''' Draws the agent-copy premium illustration into document, adding one A4 page per

@@ -3,7 +3,7 @@ Imports PdfSharp.Drawing
 Imports Perfect_Agent_Plus.Common
 Partial Module NewPDFReport
 
-    Partial Class ac
+    Partial Class ReportPages
         ''' <summary>
         ''' Appends one A4 page to document for every block of up to 20 grid rows. Each page carries
         ''' the agency header, the client's name and age, the column headings, its share of the

@@ -4,7 +4,7 @@ Imports PdfSharp.Pdf
 
 Partial Module NewPDFReport
 
-    Partial Class ac
+    Partial Class ReportPages
         ''' <summary>
         ''' Draws one or more A4 pages of the cash-flow table onto document, thirty grid rows per
         ''' page. The letters in ListStg pick the columns. Each letter has a fixed slot in both

@@ -6,7 +6,7 @@ Imports System.Data.SQLite
 Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
-    Partial Friend NotInheritable Class ac
+    Partial Friend NotInheritable Class ReportPages
         ''' <summary>
         ''' Appends one A4 page to document for every 30 grid rows. ListStg picks the columns by
         ''' letter, and each letter keeps a fixed slot: Y0 A1 C2 R3 I4 P5 T6 N7 S8 L9 M10 Z11.

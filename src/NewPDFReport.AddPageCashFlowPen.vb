@@ -5,7 +5,7 @@ Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
 
 Partial Module NewPDFReport
-    Partial Class ac
+    Partial Class ReportPages
         ''' <summary>
         ''' Adds one A4 page per 30 grid rows to document. Each letter in ListStg turns on one
         ''' column, and its index in the fixed order Y,A,C,R,I,P,T,N,S,L,M,Z picks the entry in both

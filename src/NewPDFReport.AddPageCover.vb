@@ -14,7 +14,7 @@ Imports Perfect_Agent_Plus.Common
 Partial Module NewPDFReport
 
 
-    Partial Friend NotInheritable Class ac
+    Partial Friend NotInheritable Class ReportPages
 
         ''' <summary>
         ''' Appends one A4 cover page to document. PlanInfo needs at least 13 entries: 0 is the plan

@@ -4,7 +4,7 @@ Imports PdfSharp.Pdf
 Imports System.Drawing
 Imports System.Drawing.Imaging
 Partial Module NewPDFReport
-    Partial Class ac
+    Partial Class ReportPages
 
         ''' <summary>
         ''' Adds one A4 cover page to the end of document. PlanInfo must hold at least 12 entries
@@ -40,79 +40,79 @@ Partial Module NewPDFReport
 
             ' The white copy sits 1 point up and left of the black copy drawn next, which gives
             ' the title a light edge; the black copy must stay second.
-            gfx.DrawString(Plan(0), ac.Arial20B, XBrushes.White, New XRect(35, 50, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(0), ac.Arial20B, XBrushes.Black, New XRect(36, 51, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(0), ReportPages.Arial20B, XBrushes.White, New XRect(35, 50, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(0), ReportPages.Arial20B, XBrushes.Black, New XRect(36, 51, 0, 0), XStringFormats.TopLeft)
 
             ' Coordinates are points from the top-left corner. An empty XRect with TopLeft only
             ' anchors the text, so long values are neither wrapped nor clipped.
-            gfx.DrawString("Presented by", ac.Arial10B, XBrushes.Black, New XRect(22, 700, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Agency(0), ac.Arial11B, XBrushes.Black, New XRect(30, 715, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Agency(1), ac.Arial11R, XBrushes.DarkBlue, New XRect(30, 727, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Agency(2), ac.Arial8R, XBrushes.Black, New XRect(30, 747, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Agency(3), ac.Arial8R, XBrushes.Black, New XRect(30, 759, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Agency(4), ac.Arial8R, XBrushes.Black, New XRect(30, 771, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Agency(5), ac.Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Agency(6), ac.Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Presented by", ReportPages.Arial10B, XBrushes.Black, New XRect(22, 700, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(0), ReportPages.Arial11B, XBrushes.Black, New XRect(30, 715, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(1), ReportPages.Arial11R, XBrushes.DarkBlue, New XRect(30, 727, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(2), ReportPages.Arial8R, XBrushes.Black, New XRect(30, 747, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(3), ReportPages.Arial8R, XBrushes.Black, New XRect(30, 759, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(4), ReportPages.Arial8R, XBrushes.Black, New XRect(30, 771, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(5), ReportPages.Arial8R, XBrushes.Black, New XRect(30, 783, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Agency(6), ReportPages.Arial8R, XBrushes.Black, New XRect(30, 795, 0, 0), XStringFormats.TopLeft)
             gfx.DrawImage(ToXImage(Main.PiclicLogo.Image), 410, 713, 150, 80)
 
-            gfx.DrawString("This Presentation Specially Prepared For : " + PlanInfo(5), ac.Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("This Presentation Specially Prepared For : " + PlanInfo(5), ReportPages.Arial12B, XBrushes.Black, New XRect(30, 293, 0, 0), XStringFormats.TopLeft)
 
 
             ' These headings sit above their columns: Min/Max at 110/160, inputs at 280, and
             ' summary lines from 370.
-            gfx.DrawString("Plan Parameters", ac.Arial11B, XBrushes.Black, New XRect(82, 333, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Input", ac.Arial11B, XBrushes.Black, New XRect(280, 333, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Summary", ac.Arial11B, XBrushes.Black, New XRect(440, 333, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Plan Parameters", ReportPages.Arial11B, XBrushes.Black, New XRect(82, 333, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Input", ReportPages.Arial11B, XBrushes.Black, New XRect(280, 333, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Summary", ReportPages.Arial11B, XBrushes.Black, New XRect(440, 333, 0, 0), XStringFormats.TopLeft)
 
-            gfx.DrawString("Parameter", ac.Arial10B, XBrushes.Black, New XRect(35, 360, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Min", ac.Arial10B, XBrushes.Black, New XRect(110, 360, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Max", ac.Arial10B, XBrushes.Black, New XRect(160, 360, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Age", ac.Arial10B, XBrushes.Black, New XRect(35, 390, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(15), ac.Arial10B, XBrushes.Black, New XRect(110, 390, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(16), ac.Arial10B, XBrushes.Black, New XRect(160, 390, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Parameter", ReportPages.Arial10B, XBrushes.Black, New XRect(35, 360, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Min", ReportPages.Arial10B, XBrushes.Black, New XRect(110, 360, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Max", ReportPages.Arial10B, XBrushes.Black, New XRect(160, 360, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Age", ReportPages.Arial10B, XBrushes.Black, New XRect(35, 390, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(15), ReportPages.Arial10B, XBrushes.Black, New XRect(110, 390, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(16), ReportPages.Arial10B, XBrushes.Black, New XRect(160, 390, 0, 0), XStringFormats.TopLeft)
 
-            gfx.DrawString("Term", ac.Arial10B, XBrushes.Black, New XRect(35, 420, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(17), ac.Arial10B, XBrushes.Black, New XRect(110, 420, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(18), ac.Arial10B, XBrushes.Black, New XRect(160, 420, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Term", ReportPages.Arial10B, XBrushes.Black, New XRect(35, 420, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(17), ReportPages.Arial10B, XBrushes.Black, New XRect(110, 420, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(18), ReportPages.Arial10B, XBrushes.Black, New XRect(160, 420, 0, 0), XStringFormats.TopLeft)
 
-            gfx.DrawString("Sum Assured", ac.Arial10B, XBrushes.Black, New XRect(35, 450, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(19), ac.Arial10B, XBrushes.Black, New XRect(110, 450, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(20), ac.Arial10B, XBrushes.Black, New XRect(160, 450, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Pension Modes", ac.Arial10B, XBrushes.Black, New XRect(35, 480, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(21), ac.Arial10B, XBrushes.Black, New XRect(110, 480, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Sum Assured", ReportPages.Arial10B, XBrushes.Black, New XRect(35, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(19), ReportPages.Arial10B, XBrushes.Black, New XRect(110, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(20), ReportPages.Arial10B, XBrushes.Black, New XRect(160, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Pension Modes", ReportPages.Arial10B, XBrushes.Black, New XRect(35, 480, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(21), ReportPages.Arial10B, XBrushes.Black, New XRect(110, 480, 0, 0), XStringFormats.TopLeft)
 
             ' PlanInfo indices are not in row order: 4 is age, 1 term, 2 sum assured and 3 pension
             ' mode, matching the label rows at y 390, 420, 450 and 480.
-            gfx.DrawString(PlanInfo(4), ac.Arial10R, XBrushes.Black, New XRect(280, 390, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(PlanInfo(1), ac.Arial10R, XBrushes.Black, New XRect(280, 420, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(PlanInfo(2), ac.Arial10R, XBrushes.Black, New XRect(280, 450, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(PlanInfo(3), ac.Arial10R, XBrushes.Black, New XRect(280, 480, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(PlanInfo(4), ReportPages.Arial10R, XBrushes.Black, New XRect(280, 390, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(PlanInfo(1), ReportPages.Arial10R, XBrushes.Black, New XRect(280, 420, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(PlanInfo(2), ReportPages.Arial10R, XBrushes.Black, New XRect(280, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(PlanInfo(3), ReportPages.Arial10R, XBrushes.Black, New XRect(280, 480, 0, 0), XStringFormats.TopLeft)
 
 
             ' Summary lines step 18 points, from y 360 to 468, staying above the notes block.
-            gfx.DrawString("First Year Premium : " & IC(PlanInfo(6)), ac.Arial9B, XBrushes.Black, New XRect(370, 360, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Rest of Year Premium : " & IC(PlanInfo(7)), ac.Arial9B, XBrushes.Black, New XRect(370, 378, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Total Term Premium Paid : " & IC(PlanInfo(6)), ac.Arial9B, XBrushes.Black, New XRect(370, 396, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Acc. Sum Asssured : 0", ac.Arial9B, XBrushes.Black, New XRect(370, 414, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Tax Saved First Year : " & IC(PlanInfo(10)), ac.Arial9B, XBrushes.Black, New XRect(370, 432, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Tax Saved Rest of Year : " & IC(PlanInfo(11)), ac.Arial9B, XBrushes.Black, New XRect(370, 450, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString("Total Amount Received : ***", ac.Arial9B, XBrushes.Black, New XRect(370, 468, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("First Year Premium : " & IC(PlanInfo(6)), ReportPages.Arial9B, XBrushes.Black, New XRect(370, 360, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Rest of Year Premium : " & IC(PlanInfo(7)), ReportPages.Arial9B, XBrushes.Black, New XRect(370, 378, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Total Term Premium Paid : " & IC(PlanInfo(6)), ReportPages.Arial9B, XBrushes.Black, New XRect(370, 396, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Acc. Sum Asssured : 0", ReportPages.Arial9B, XBrushes.Black, New XRect(370, 414, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Tax Saved First Year : " & IC(PlanInfo(10)), ReportPages.Arial9B, XBrushes.Black, New XRect(370, 432, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Tax Saved Rest of Year : " & IC(PlanInfo(11)), ReportPages.Arial9B, XBrushes.Black, New XRect(370, 450, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString("Total Amount Received : ***", ReportPages.Arial9B, XBrushes.Black, New XRect(370, 468, 0, 0), XStringFormats.TopLeft)
 
             ' Notes Plan(3) to Plan(14) step 10 points, from y 550 to 660, which ends before
             ' "Presented by" at 700.
-            gfx.DrawString(Plan(2), ac.Arial11B, XBrushes.Black, New XRect(220, 530, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(3), ac.Arial8R, XBrushes.Black, New XRect(50, 550, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(4), ac.Arial8R, XBrushes.Black, New XRect(50, 560, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(5), ac.Arial8R, XBrushes.Black, New XRect(50, 570, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(6), ac.Arial8R, XBrushes.Black, New XRect(50, 580, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(7), ac.Arial8R, XBrushes.Black, New XRect(50, 590, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(8), ac.Arial8R, XBrushes.Black, New XRect(50, 600, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(9), ac.Arial8R, XBrushes.Black, New XRect(50, 610, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(10), ac.Arial8R, XBrushes.Black, New XRect(50, 620, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(11), ac.Arial8R, XBrushes.Black, New XRect(50, 630, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(12), ac.Arial8R, XBrushes.Black, New XRect(50, 640, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(13), ac.Arial8R, XBrushes.Black, New XRect(50, 650, 0, 0), XStringFormats.TopLeft)
-            gfx.DrawString(Plan(14), ac.Arial8R, XBrushes.Black, New XRect(50, 660, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(2), ReportPages.Arial11B, XBrushes.Black, New XRect(220, 530, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(3), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 550, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(4), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 560, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(5), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 570, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(6), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 580, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(7), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 590, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(8), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 600, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(9), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 610, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(10), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 620, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(11), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 630, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(12), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 640, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(13), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 650, 0, 0), XStringFormats.TopLeft)
+            gfx.DrawString(Plan(14), ReportPages.Arial8R, XBrushes.Black, New XRect(50, 660, 0, 0), XStringFormats.TopLeft)
 
         End Sub
 

@@ -3,7 +3,7 @@ Imports PdfSharp.Pdf
 Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
-    Partial Class ac
+    Partial Class ReportPages
         ''' <summary>
         ''' Draws the cover page and appends it to the document. The shared fonts must be set before
         ''' this runs. It reads PlanInfo(0) to PlanInfo(12), Agency(0) to Agency(6), and plan

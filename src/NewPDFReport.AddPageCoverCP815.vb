@@ -6,7 +6,7 @@ Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
 
-    Partial Class ac
+    Partial Class ReportPages
 
 
         ''' <summary>

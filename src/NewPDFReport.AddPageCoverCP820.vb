@@ -5,7 +5,7 @@ Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf
 
 Partial Module NewPDFReport
-    Partial Friend NotInheritable Class ac
+    Partial Friend NotInheritable Class ReportPages
 
         ''' <summary>
         ''' PlanInfo needs at least 13 entries. Entry 0 is the plan key, 1 to 4 are term, sum

@@ -2,7 +2,7 @@ Imports PdfSharp.Drawing
 Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
-    Partial Friend NotInheritable Class ac
+    Partial Friend NotInheritable Class ReportPages
 
         ''' <summary>
         ''' Appends one A4 cover page to the document. The shared fonts must be assigned before the

@@ -6,7 +6,7 @@ Imports PdfSharp.Drawing
 Imports PdfSharp.Fonts
 Imports System.Data.SQLite
 Imports System.Math
-Imports Perfect_Agent_Plus.NewPDFReport.ac
+Imports Perfect_Agent_Plus.NewPDFReport.ReportPages
 Imports Perfect_Agent_Plus.Common
 
 
@@ -14,7 +14,7 @@ Imports Perfect_Agent_Plus.Common
 
 Partial Module NewPDFReport
 
-    Friend NotInheritable Partial Class ac
+    Friend NotInheritable Partial Class ReportPages
         'Declare Font
 
         ''' <summary>

@@ -1,5 +1,5 @@
 Partial Module NewPDFReport
-    Partial Class ac
+    Partial Class ReportPages
         ''' <summary>
         ''' Returns the cover for name a as a .jpg from the selected language folder. If the folder
         ''' or file is missing, a blank white 800x800 image is returned instead, so callers always

@@ -6,7 +6,7 @@ Imports Microsoft.VisualBasic
 
 Partial Module NewPDFReport
 
-    Partial Class ac
+    Partial Class ReportPages
 
         ''' <summary>
         ''' Every font here is built once, when the class is first used, and shared by all

@@ -104,7 +104,7 @@ Partial Module Pdfpages
         MoneyBackWithPension820.DataGridView1.Columns.Clear()
         MoneyBackWithPension820.DataGridView1.DataSource = dtInsured
 
-        NewPDFReport.ac.AddPageCashFlow(Mainpr.txtNameTitle1.Text & " " & Mainpr.txtLA.Text, Mainpr.txtEntryAge.Text, GeneratePresentation.GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, MoneyBackWithPension820.DataGridView1, document)
+        NewPDFReport.ReportPages.AddPageCashFlow(Mainpr.txtNameTitle1.Text & " " & Mainpr.txtLA.Text, Mainpr.txtEntryAge.Text, GeneratePresentation.GDComboAgencyCode.Text, "YARIPTNSLM", {0, 1, 0, 2, 3, 4, 5, 6, 7, 8, 9}, MoneyBackWithPension820.DataGridView1, document)
 
 
         Return document 'Finally, Show off a work of art.

@@ -403,11 +403,11 @@ Public Class PresentationTests
         Next
         Dim code As String = Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentations828.GDComboAgencyCode.Text
         Using doc As New PdfDocument()
-            NewPDFReport.ac.AddPageAgentCopy828("62", "Ravi Kumar", code, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, grid, doc)
+            NewPDFReport.ReportPages.AddPageAgentCopy828("62", "Ravi Kumar", code, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, grid, doc)
             Assert.Equal(1, doc.PageCount)
         End Using
         Using doc As New PdfDocument()
-            NewPDFReport.ac.AddPageAgentCopy("Ravi Kumar", "62", code, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, grid, doc)
+            NewPDFReport.ReportPages.AddPageAgentCopy("Ravi Kumar", "62", code, "ABCDEFGHIJKLMNO", {4, 0, 2, 3, 6, 8, 20, 21, 14, 15, 16, 17, 18, 19}, New String() {}, grid, doc)
             Assert.Equal(1, doc.PageCount)
         End Using
     End Sub
