@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Public Class XXXXX
+Public Class ShowMasterTableRows
 
     ''' <summary>
     ''' Loads the customer and policy tables into one DataSet, then shows the first two columns of
