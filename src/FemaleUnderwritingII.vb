@@ -1,4 +1,4 @@
-Imports w = Perfect_Agent_Plus.Module3.q
+Imports gbl = Perfect_Agent_Plus.Module3.q
 Public Class FemaleUnderwritingII
 
     Private Sub FemaleUnderwritingII_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -9,14 +9,14 @@ Public Class FemaleUnderwritingII
         ' Load runs after the designer's start position has been applied, so the form appears at
         ' this fixed position.
         Me.Top = 257 : Me.Left = 105
-        ' These fields are read-only and filled from w. btnFinalise_Click still checks them, since
+        ' These fields are read-only and filled from gbl. btnFinalise_Click still checks them, since
         ' any of them can arrive blank or non-numeric.
-        txtEntryAge.Text = w.SelectedFemaleAge
-        txtSumAtRisk.Text = w.SelecgtedFemaleSumAtRisk
-        txtPlanCode.Text = w.SelectedPlanCode
-        txtPPT.Text = w.SelectedPPTerm
+        txtEntryAge.Text = gbl.SelectedFemaleAge
+        txtSumAtRisk.Text = gbl.SelecgtedFemaleSumAtRisk
+        txtPlanCode.Text = gbl.SelectedPlanCode
+        txtPPT.Text = gbl.SelectedPPTerm
         ' The plan name box shows the plan code, the same value held in the hidden txtPlanCode.
-        txtPlanName.Text = w.SelectedPlanCode
+        txtPlanName.Text = gbl.SelectedPlanCode
         ' Item order matters here. ComboAgeProofType_SelectedIndexChanged maps the selected index
         ' to an age proof class by position, so a new entry must go into the index range of its
         ' class.
@@ -46,7 +46,7 @@ Public Class FemaleUnderwritingII
         ComboMF.Items.Add("Male")
         ComboMF.Items.Add("Female")
         ' ComboMF is disabled below, so the sex shown is always the value passed in.
-        ComboMF.Text = w.SelectedSex
+        ComboMF.Text = gbl.SelectedSex
         ' From here to ResumeLayout, the layout from InitializeComponent is rebuilt. Several
         ' controls move into Panel1, Panel5 and the tab pages, and adding a control to a new
         ' parent removes it from its old one. These lines run after the designer's, so they decide
@@ -439,17 +439,17 @@ Public Class FemaleUnderwritingII
         ' Each check rejects blank and non-numeric text alike, although the message names only the
         ' blank case.
         If txtPlanCode.Text = "" Or IsNumeric(txtPlanCode.Text) = False Then
-            MsgBox("Plan Code Blank", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Plan Code Blank", MsgBoxStyle.Information, gbl.strCompany)
             txtPlanCode.Focus()
             Exit Sub
         End If
         If txtEntryAge.Text = "" Or IsNumeric(txtEntryAge.Text) = False Then
-            MsgBox("Entry Age Blank", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Entry Age Blank", MsgBoxStyle.Information, gbl.strCompany)
             txtEntryAge.Focus()
             Exit Sub
         End If
         If txtSumAtRisk.Text = "" Or IsNumeric(txtSumAtRisk.Text) = False Then
-            MsgBox("Sum at Risk Blank", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Sum at Risk Blank", MsgBoxStyle.Information, gbl.strCompany)
             txtSumAtRisk.Focus()
             Exit Sub
         End If
@@ -457,19 +457,19 @@ Public Class FemaleUnderwritingII
         ' ComboQual is a drop-down list, so non-empty text is always one of the six ranked items.
         ' The code below relies on its first character being a digit.
         If ComboQual.Text = "" Then
-            MsgBox("Pl. select qualification", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Pl. select qualification", MsgBoxStyle.Information, gbl.strCompany)
             ComboQual.Focus()
             Exit Sub
         End If
         ' This field is filled by a tab click or by typing. Focus moves to the text on the Special
         ' tab to point the user there.
         If txtMedNonMed.Text = "" Then
-            MsgBox("Pl. select the Non Medical Category", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Pl. select the Non Medical Category", MsgBoxStyle.Information, gbl.strCompany)
             RichTextBox1.Focus()
             Exit Sub
         End If
         If ComboAgeProofType.Text = "" Then
-            MsgBox("Please age proof", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Please age proof", MsgBoxStyle.Information, gbl.strCompany)
             ComboAgeProofType.Focus()
             Exit Sub
         End If
@@ -494,7 +494,7 @@ Public Class FemaleUnderwritingII
                     txtMedNonMedAvailable.Text = "Medical"
                     labelreason.Text = "Plan not allowed."
                     txtClassAvailable.Text = "Medical"
-                ElseIf w.SelectedCISA > 0.0 Then
+                ElseIf gbl.SelectedCISA > 0.0 Then
                     txtMedNonMedAvailable.Text = "Medical"
                     labelreason.Text = "Critical Rider Taken"
                     txtClassAvailable.Text = "Medical"
@@ -557,7 +557,7 @@ Public Class FemaleUnderwritingII
                     txtMedNonMedAvailable.Text = "Medical"
                     labelreason.Text = "Plan not allowed."
                     txtClassAvailable.Text = "Medical"
-                ElseIf w.SelectedCISA > 0.0 Then
+                ElseIf gbl.SelectedCISA > 0.0 Then
                     txtMedNonMedAvailable.Text = "Medical"
                     labelreason.Text = "Critical Rider Taken"
                     txtClassAvailable.Text = "Medical"
@@ -618,11 +618,11 @@ Public Class FemaleUnderwritingII
                     txtMedNonMedAvailable.Text = "Medical"
                     labelreason.Text = "Plan not allowed."
                     txtClassAvailable.Text = "Medical"
-                ElseIf w.SelectedCISA > 0.0 Then
+                ElseIf gbl.SelectedCISA > 0.0 Then
                     txtMedNonMedAvailable.Text = "Medical"
                     labelreason.Text = "Critical Rider Taken"
                     txtClassAvailable.Text = "Medical"
-                ElseIf w.SelectedTermRiderSA > 0.0 Then
+                ElseIf gbl.SelectedTermRiderSA > 0.0 Then
                     txtMedNonMedAvailable.Text = "Medical"
                     labelreason.Text = "Term Rider Taken."
                     txtClassAvailable.Text = "Medical"
@@ -672,12 +672,12 @@ Public Class FemaleUnderwritingII
                             labelreason.Text = "Plan not allowed."
                             txtClassAvailable.Text = "Medical"
 
-                        ElseIf w.SelectedCISA > 0.0 Then
+                        ElseIf gbl.SelectedCISA > 0.0 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Critical Rider Taken"
                             txtClassAvailable.Text = "Medical"
 
-                        ElseIf w.SelectedTermRiderSA > 0.0 Then
+                        ElseIf gbl.SelectedTermRiderSA > 0.0 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Term Rider Taken."
                             txtClassAvailable.Text = "Medical"
@@ -743,7 +743,7 @@ Public Class FemaleUnderwritingII
                     If ComboAgeProofClassification.Text = "Non standard -I" Then
                         ' For Non standard -I, a policy term over 25 sends every plan to Medical
                         ' before any plan-specific rule is looked at.
-                        If w.SelectedPolTerm > 25 Then
+                        If gbl.SelectedPolTerm > 25 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Pol term More than 25"
                             txtClassAvailable.Text = "Medical"
@@ -767,12 +767,12 @@ Public Class FemaleUnderwritingII
                             labelreason.Text = "Plan not allowed."
                             txtClassAvailable.Text = "Medical"
 
-                        ElseIf w.SelectedCISA > 0.0 Then
+                        ElseIf gbl.SelectedCISA > 0.0 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Critical Rider Taken"
                             txtClassAvailable.Text = "Medical"
 
-                        ElseIf w.SelectedTermRiderSA > 0.0 Then
+                        ElseIf gbl.SelectedTermRiderSA > 0.0 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Term Rider not allowed."
                             txtClassAvailable.Text = "Medical"
@@ -837,12 +837,12 @@ Public Class FemaleUnderwritingII
                     ' Only the lower-case "standard" spellings written by
                     ' ComboAgeProofType_SelectedIndexChanged match here and at the -I test above.
                     If ComboAgeProofClassification.Text = "Non standard -II" Or ComboAgeProofClassification.Text = "Non standard -III" Then
-                        If w.SelectedPolTerm > 25 Then
+                        If gbl.SelectedPolTerm > 25 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Pol term More than 25"
                             txtClassAvailable.Text = "Medical"
 
-                        ElseIf w.SelectedPolTerm + Val(txtEntryAge.Text) > 65 Then
+                        ElseIf gbl.SelectedPolTerm + Val(txtEntryAge.Text) > 65 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Maturty age more than 65."
                             txtClassAvailable.Text = "Medical"
@@ -871,12 +871,12 @@ Public Class FemaleUnderwritingII
                             labelreason.Text = "Plan not allowed."
                             txtClassAvailable.Text = "Medical"
 
-                        ElseIf w.SelectedCISA > 0.0 Then
+                        ElseIf gbl.SelectedCISA > 0.0 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Critical Rider Taken"
                             txtClassAvailable.Text = "Medical"
 
-                        ElseIf w.SelectedTermRiderSA > 0.0 Then
+                        ElseIf gbl.SelectedTermRiderSA > 0.0 Then
                             txtMedNonMedAvailable.Text = "Medical"
                             labelreason.Text = "Term Rider Taken."
                             txtClassAvailable.Text = "Medical"
@@ -946,30 +946,30 @@ Public Class FemaleUnderwritingII
                     ' outcome, so a Non Medical result never shows an old report list.
                     TxtQReports.Text = "" : If txtMedNonMedAvailable.Text = "Medical" Then Reports()
                 Else
-                    MsgBox("Pl. Make appropriate choices", MsgBoxStyle.Information, w.strCompany)
+                    MsgBox("Pl. Make appropriate choices", MsgBoxStyle.Information, gbl.strCompany)
                 End If
             Else
                 MsgBox("Classification of age proof blank")
             End If
         Else
-            MsgBox("Non Medical Underwriting class not chosen from below here", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Non Medical Underwriting class not chosen from below here", MsgBoxStyle.Information, gbl.strCompany)
             RichTextBox1.Focus()
         End If
     End Sub
     ''' <summary>
-    ''' Copies the current inputs and results into the w fields. The result fields hold what the
+    ''' Copies the current inputs and results into the gbl fields. The result fields hold what the
     ''' last Get Decision click wrote, or empty text if there was none.
     ''' </summary>
     Private Sub btnReport_Click(sender As Object, e As EventArgs) Handles btnReport.Click
         Try
-            w.SelectedQualification = ComboQual.Text
-            w.SelectedAgeType = ComboAgeProofType.Text
-            w.SelectedAgeStandard = ComboAgeProofClassification.Text
-            w.SelectedClaimUnderwriting = txtMedNonMed.Text
-            w.SelectedClaimClass = txtClass.Text
-            w.SelectedAvailCat = txtMedNonMedAvailable.Text
-            w.SelectedAvailClass = txtClassAvailable.Text
-            w.SelectedSpecialReport = TxtQReports.Text
+            gbl.SelectedQualification = ComboQual.Text
+            gbl.SelectedAgeType = ComboAgeProofType.Text
+            gbl.SelectedAgeStandard = ComboAgeProofClassification.Text
+            gbl.SelectedClaimUnderwriting = txtMedNonMed.Text
+            gbl.SelectedClaimClass = txtClass.Text
+            gbl.SelectedAvailCat = txtMedNonMedAvailable.Text
+            gbl.SelectedAvailClass = txtClassAvailable.Text
+            gbl.SelectedSpecialReport = TxtQReports.Text
         Catch ex As Exception
         End Try
     End Sub
@@ -1062,23 +1062,23 @@ Public Class FemaleUnderwritingII
             ' A nested panel shows only when every panel around it is visible. Panel3 sits inside
             ' Panel2, Panel4 inside Panel3, and Panel6 inside Panel4.
             Panel3.Hide() : Panel2.Show()
-            w.SelectedReportType = "Non Medical Special"
+            gbl.SelectedReportType = "Non Medical Special"
         ElseIf tcMedical.SelectedIndex = 1 Then
             Panel3.Show()
             txtMedNonMed.Text = "Non Medical"
             txtClass.Text = "General"
-            w.SelectedReportType = "Non Medical General"
+            gbl.SelectedReportType = "Non Medical General"
         ElseIf tcMedical.SelectedIndex = 2 Then
             txtMedNonMed.Text = "Non Medical"
             txtClass.Text = "Major Students"
             Panel4.Show() : Panel6.Hide()
-            w.SelectedReportType = "Non Medical Major Students"
+            gbl.SelectedReportType = "Non Medical Major Students"
         ElseIf tcMedical.SelectedIndex = 3 Then
             ' Panel6 lies behind RichTextBox8 inside Panel4, so it is brought to the front.
             Panel4.Show() : Panel6.Show() : Panel6.BringToFront()
             txtMedNonMed.Text = "Non Medical"
             txtClass.Text = "Others"
-            w.SelectedReportType = "Non Medical Others"
+            gbl.SelectedReportType = "Non Medical Others"
         End If
     End Sub
     Private Sub ComboAgeProofType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboAgeProofType.SelectedIndexChanged

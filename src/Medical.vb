@@ -1,4 +1,4 @@
-Imports w = Perfect_Agent_Plus.Module3.q
+Imports gbl = Perfect_Agent_Plus.Module3.q
 Public Class Medical
     Dim indexnumber As Integer
     Dim dobLength As Integer
@@ -43,30 +43,30 @@ Public Class Medical
     Private Sub btnWhetherMedOrNonMed_Click(sender As Object, e As EventArgs) Handles btnWhetherMedOrNonMed.Click
         Dim skipStep4 As Boolean = False
         'Clear previous entries 
-        w.SelectedFemaleCategory = ""
+        gbl.SelectedFemaleCategory = ""
         ' These are reset before any check, so a failed validation leaves them cleared rather than
         ' holding the last run's values.
-        w.SelectedFemaleAge = 0
-        w.SelecgtedFemaleSumAtRisk = 0
-        w.SelectedPlanCode = ""
-        w.SelectedCISA = 0
-        w.SelectedTermRiderSA = 0
-        w.SelectedPWBsa = 0
-        w.SelectedSex = ""
-        w.SelectedPPTerm = 0
+        gbl.SelectedFemaleAge = 0
+        gbl.SelecgtedFemaleSumAtRisk = 0
+        gbl.SelectedPlanCode = ""
+        gbl.SelectedCISA = 0
+        gbl.SelectedTermRiderSA = 0
+        gbl.SelectedPWBsa = 0
+        gbl.SelectedSex = ""
+        gbl.SelectedPPTerm = 0
 
         Dim currentplansa As Double
 
         If txtqagelbd.Text = "" Or IsNumeric(txtqagelbd.Text) = False Then
-            MsgBox("Entry Age Blank/invalid", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Entry Age Blank/invalid", MsgBoxStyle.Information, gbl.strCompany)
             txtqagelbd.Focus()
         Else
             If txtPlan.Text = "" Or IsNumeric(txtPlan.Text) = False Then
-                MsgBox("Plan Code Blank/invalid", MsgBoxStyle.Information, w.strCompany)
+                MsgBox("Plan Code Blank/invalid", MsgBoxStyle.Information, gbl.strCompany)
                 txtPlan.Focus()
             Else
                 If txtPolTerm.Text = "" Or IsNumeric(txtPolTerm.Text) = False Then
-                    MsgBox("Pol Term Blank/invalid", MsgBoxStyle.Information, w.strCompany)
+                    MsgBox("Pol Term Blank/invalid", MsgBoxStyle.Information, gbl.strCompany)
                     txtPolTerm.Focus()
                 Else
                     If txtSA.Text <> "" And IsNumeric(txtSA.Text) Then
@@ -107,23 +107,23 @@ Public Class Medical
 
                                         currentplansa = currentplansa + Val(txtTRsa.Text) + Val(txtPPSA.Text)
                                         txtSumAtRisk.Text = currentplansa
-                                        w.SelectedFemaleAge = Val(txtqagelbd.Text)
-                                        w.SelecgtedFemaleSumAtRisk = Val(txtSumAtRisk.Text)
-                                        w.SelectedPlanCode = txtPlan.Text
-                                        w.SelectedPlanName = txtPlanNamex.Text
-                                        w.SelectedCISA = txtCIRsa.Text
-                                        w.SelectedTermRiderSA = txtTRsa.Text
-                                        w.SelectedSex = ComboMF.Text
-                                        w.SelectedPolTerm = Val(txtPolTerm.Text)
-                                        w.SelectedPPTerm = Val(txtPPT.Text)
+                                        gbl.SelectedFemaleAge = Val(txtqagelbd.Text)
+                                        gbl.SelecgtedFemaleSumAtRisk = Val(txtSumAtRisk.Text)
+                                        gbl.SelectedPlanCode = txtPlan.Text
+                                        gbl.SelectedPlanName = txtPlanNamex.Text
+                                        gbl.SelectedCISA = txtCIRsa.Text
+                                        gbl.SelectedTermRiderSA = txtTRsa.Text
+                                        gbl.SelectedSex = ComboMF.Text
+                                        gbl.SelectedPolTerm = Val(txtPolTerm.Text)
+                                        gbl.SelectedPPTerm = Val(txtPPT.Text)
 
-                                        w.SelectedTittle = txttitle.Text
-                                        w.SelectedSA = txtSA.Text
-                                        w.SelectedPreviousSA = txtPPSA.Text
+                                        gbl.SelectedTittle = txttitle.Text
+                                        gbl.SelectedSA = txtSA.Text
+                                        gbl.SelectedPreviousSA = txtPPSA.Text
                                         ' Both dates are passed as their dd/MM/yyyy display text.
-                                        w.SelectedDOB = txtDOB.Text
-                                        w.SelectedToday = TodayH.Text
-                                        w.SelectedName = txtQName.Text
+                                        gbl.SelectedDOB = txtDOB.Text
+                                        gbl.SelectedToday = TodayH.Text
+                                        gbl.SelectedName = txtQName.Text
 
                                         ' An age of 18 or more opens the adult screen 177 pixels
                                         ' below this one and closes this form. A younger age opens
@@ -148,22 +148,22 @@ Public Class Medical
 
                                     End If
                                 Else
-                                    MsgBox("Previous SA invalid", MsgBoxStyle.Information, w.strCompany)
+                                    MsgBox("Previous SA invalid", MsgBoxStyle.Information, gbl.strCompany)
                                     txtPPSA.Focus()
 
                                 End If
                             Else
-                                MsgBox("CIR SA invalid", MsgBoxStyle.Information, w.strCompany)
+                                MsgBox("CIR SA invalid", MsgBoxStyle.Information, gbl.strCompany)
                                 txtCIRsa.Focus()
 
                             End If
                         Else
-                            MsgBox("Term Rider SA invalid", MsgBoxStyle.Information, w.strCompany)
+                            MsgBox("Term Rider SA invalid", MsgBoxStyle.Information, gbl.strCompany)
                             txtTRsa.Focus()
 
                         End If
                     Else
-                        MsgBox("SA Blank/invalid", MsgBoxStyle.Information, w.strCompany)
+                        MsgBox("SA Blank/invalid", MsgBoxStyle.Information, gbl.strCompany)
                         txtSA.Focus()
 
                     End If
@@ -172,7 +172,7 @@ Public Class Medical
         End If
         While skipStep4
             skipStep4 = False
-            MsgBox("Plan 171 (without Term Rider) - No Medical Report Required.", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Plan 171 (without Term Rider) - No Medical Report Required.", MsgBoxStyle.Information, gbl.strCompany)
         End While
     End Sub
     ''' <summary>

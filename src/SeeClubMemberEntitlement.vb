@@ -1,4 +1,4 @@
-Imports w = Perfect_Agent_Plus.Module3.q
+Imports gbl = Perfect_Agent_Plus.Module3.q
 Imports System.Data.OleDb
 
 Public Class SeeClubMemberEntitlement
@@ -147,7 +147,7 @@ Public Class SeeClubMemberEntitlement
         ' Ordering by calyear makes the row index the year position, so row 3 is always the fourth
         ' year read.
         S = "select * from Futurecommsummary order by calyear"
-        Dim CN As New OleDb.OleDbConnection(w.strConnAgent)
+        Dim CN As New OleDb.OleDbConnection(gbl.strConnAgent)
         Try
         If CN.State = ConnectionState.Open Then CN.Close()
         CN.Open()

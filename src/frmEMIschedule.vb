@@ -1,4 +1,4 @@
-Imports w = Perfect_Agent_Plus.Module3.q
+Imports gbl = Perfect_Agent_Plus.Module3.q
 Public Class frmEMIschedule
     Dim txtLoanDateDD As String = ""
     Dim txtLoanDateMM As String = ""
@@ -29,32 +29,32 @@ Public Class frmEMIschedule
             dgvemi.Rows.Clear()
         End If
 
-        w.LoanDateMM = Val(txtLoanDateMM)
+        gbl.LoanDateMM = Val(txtLoanDateMM)
         ' The value must match one of these four strings exactly after trimming. Any other value
         ' leaves duration and yy at 0, so no rows are inserted.
-        If Trim(w.jpsRP) = "Yearly" Then
-            duration = w.jpsRT
+        If Trim(gbl.jpsRP) = "Yearly" Then
+            duration = gbl.jpsRT
             yy = 1
-        ElseIf Trim(w.jpsRP) = "Half Yearly" Then
-            duration = w.jpsRT * 2
+        ElseIf Trim(gbl.jpsRP) = "Half Yearly" Then
+            duration = gbl.jpsRT * 2
             yy = 2
-        ElseIf Trim(w.jpsRP) = "Quarterly" Then
-            duration = w.jpsRT * 4
+        ElseIf Trim(gbl.jpsRP) = "Quarterly" Then
+            duration = gbl.jpsRT * 4
             yy = 4
-        ElseIf Trim(w.jpsRP) = "Monthly" Then
-            duration = w.jpsRT * 12
+        ElseIf Trim(gbl.jpsRP) = "Monthly" Then
+            duration = gbl.jpsRT * 12
             yy = 12
         End If
 
         'For the Loan Repayment Table insert row
         For i = 0 To duration - 1
-            ' One row per instalment: w.jpsRT times yy, e.g. 5 with Monthly gives 60 rows.
+            ' One row per instalment: gbl.jpsRT times yy, e.g. 5 with Monthly gives 60 rows.
             dgvemi.Rows.Insert(i, New Object() {Nothing})
         Next
 
         ' set the 'EMI INSTALLMENT' Column on the Payment Data Grid
         For i = 0 To dgvemi.RowCount - 1
-            dgvemi.Item(2, i).Value = CStr(Math.Round(w.jpsRinst, 0))
+            dgvemi.Item(2, i).Value = CStr(Math.Round(gbl.jpsRinst, 0))
         Next
 
 
@@ -89,7 +89,7 @@ Public Class frmEMIschedule
         LoanDateYYYY = txtLoanDateYYYY
         ' Starts at the loan month, so the first instalment falls one period after the loan date.
         emidate = Val(txtLoanDateMM)
-        Do While rusty < Val(CStr(w.jpsRT))
+        Do While rusty < Val(CStr(gbl.jpsRT))
             rusty = rusty + 1
             ' Enters at the d2 test, so d1 to d2 runs yy times per year. rust holds the rows
             ' already written, so the row index is rust + rustiy - 1, e.g. Quarterly, year 2,
@@ -142,14 +142,14 @@ d2:
 
         ' Total instalment count. It is decremented before each balance, so it holds the
         ' instalments still unpaid after the current one.
-        rustix = Val(CStr(w.jpsRT)) * yy
+        rustix = Val(CStr(gbl.jpsRT)) * yy
 
         ' Rate per period, e.g. 12 with yy = 12 gives 0.01.
-        interestrate = w.jpsi / (100 * yy)
+        interestrate = gbl.jpsi / (100 * yy)
 
         ' rustix = number of months. to determine the present value
 
-        Do While rustx < Val(CStr(w.jpsRT))
+        Do While rustx < Val(CStr(gbl.jpsRT))
             rustx = rustx + 1
             GoTo d4
 
@@ -169,7 +169,7 @@ d5:
             Dim temp3 As Double = (1 - temp1) / interestrate
             ' Balance is the instalment times the annuity factor (1 - (1+r)^-n)/r. On the last row
             ' n is 0, so the factor and the balance are 0.
-            Dim temp4 As Double = w.jpsRinst * temp3
+            Dim temp4 As Double = gbl.jpsRinst * temp3
 
             dgvemi.Item(6, rusty + rustiz - 1).Value = Math.Round(temp4, 0)
 

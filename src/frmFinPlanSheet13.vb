@@ -1,4 +1,4 @@
-Imports w = Perfect_Agent_Plus.Module3.q
+Imports gbl = Perfect_Agent_Plus.Module3.q
 Public Class frmFinPlanSheet13
 
     Private Sub frmFinPlanSheet13_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -101,48 +101,48 @@ Public Class frmFinPlanSheet13
 
 
         If txtInstalment.Text = "" Then
-            MsgBox("Pension Amount cannot be blank", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Pension Amount cannot be blank", MsgBoxStyle.Information, gbl.strCompany)
             txtInstalment.Focus()
             Exit Sub
         End If
 
         If ComboMonths.Text = "" Then
-            MsgBox("Months cannot be blank", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Months cannot be blank", MsgBoxStyle.Information, gbl.strCompany)
             ComboMonths.Focus()
             Exit Sub
         End If
 
         If txtInterestRate.Text = "" Then
-            MsgBox("Interest Rate cannot be blank", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Interest Rate cannot be blank", MsgBoxStyle.Information, gbl.strCompany)
             txtInterestRate.Focus()
             Exit Sub
         End If
 
         If ComboDuration.Text = "" Then
-            MsgBox("Year cannot be blank", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Year cannot be blank", MsgBoxStyle.Information, gbl.strCompany)
             ComboDuration.Focus()
             Exit Sub
         End If
 
         If Not IsNumeric(ComboDuration.Text) Then
-            MsgBox("Year has to be numeric only", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Year has to be numeric only", MsgBoxStyle.Information, gbl.strCompany)
             ComboDuration.Focus()
             Exit Sub
         End If
 
         If CDbl(ComboDuration.Text) > 60 Then
-            MsgBox("Working for provided for Pension for over 60 years", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Working for provided for Pension for over 60 years", MsgBoxStyle.Information, gbl.strCompany)
             Exit Sub
         End If
 
         If Not IsNumeric(txtInterestRate.Text) Then
-            MsgBox("Interest Rate has to be numeric only", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Interest Rate has to be numeric only", MsgBoxStyle.Information, gbl.strCompany)
             txtInterestRate.Focus()
             Exit Sub
         End If
 
         If Not IsNumeric(txtInstalment.Text) Then
-            MsgBox("Instalment has to be numeric only", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Instalment has to be numeric only", MsgBoxStyle.Information, gbl.strCompany)
             txtInstalment.Focus()
             Exit Sub
         End If
@@ -190,10 +190,10 @@ Public Class frmFinPlanSheet13
                 ' Str puts a leading space before a positive number.
                 txtDepositAmount.Text = Str(FutureValue)
             Else
-                MsgBox("Total Pension Period not completely divisble by Pension Periodicity.", MsgBoxStyle.Information, w.strCompany)
+                MsgBox("Total Pension Period not completely divisble by Pension Periodicity.", MsgBoxStyle.Information, gbl.strCompany)
             End If
         Else
-            MsgBox("Interest rate to be within 0 - 25 range", MsgBoxStyle.Information, w.strCompany)
+            MsgBox("Interest rate to be within 0 - 25 range", MsgBoxStyle.Information, gbl.strCompany)
             txtInterestRate.Focus()
             Exit Sub
         End If
