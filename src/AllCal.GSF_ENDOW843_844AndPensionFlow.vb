@@ -47,7 +47,7 @@ Partial Public Class AllCal
             GA = 0.0#
             GATD = Guaranteed
             CV1 = CV
-            PayMode = System.Convert.ToString(Mode)
+            PayMode = Mode
             Dim f As Integer = 0
             If (PayMode.Substring(0, 1).Equals("Y") OrElse PayMode.Substring(0, 1).Equals("S")) Then
                 f = 1

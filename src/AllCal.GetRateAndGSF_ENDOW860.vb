@@ -258,7 +258,7 @@ Partial Public Class AllCal
             CashLoanBalance = 0
             Accrued = TRYt
             PremiumAtCalculationOfBV = TotalREVPremium
-            ModeOf = System.Convert.ToString(Mode)
+            ModeOf = Mode
             Dim GttZero As Integer = 0
             ' The first letter sets payments per year: Y or S gives 1, H gives 2, Q gives 4, and M
             ' or E gives 12. An empty Mode throws here.
