@@ -548,11 +548,11 @@ Public Class NewFormMain2017
         Dim dayd As Integer = 0
         Try
             Dim dat1 As Date = Convert.ToDateTime(RD("SD"))
-            Dim dat2 As Date = Today
+            Dim dat2 As Date = Convert.ToDateTime(Today)
 
             Dim dateDiff As TimeSpan = dat2.Subtract(dat1)
-            If dateDiff.Days >= 0 Then
-                dayd = dateDiff.Days
+            If Convert.ToInt32(dateDiff.Days) >= 0 Then
+                dayd = Convert.ToInt32(dateDiff.Days)
             End If
         Catch ex As Exception
 
