@@ -144,7 +144,7 @@ Public Class CustomerMaster2
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim strsql As String = "select *  from CustomerMaster order by customername"
         Dim txtCustCode As String
-        If (DataGridView1.RowCount > 0) Then
+        If DataGridView1.RowCount > 0 Then
             ' The record comes from the current row, not the tick boxes. Column 2 is the customer
             ' code because column 0 is the tick box.
             txtCustCode = Trim(Me.DataGridView1(2, DataGridView1.CurrentRow.Index).Value.ToString)

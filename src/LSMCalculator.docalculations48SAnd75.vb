@@ -183,7 +183,7 @@ Partial Public Class LSMCalculator
             ' True when the months from commencement to FUP are not a whole number of
             ' installments. For example, quarterly with 14 months gives 14 Mod 3 = 2. All further
             ' calculation is then skipped.
-            xSurrender = (Not ((FUPmm - DOCmm) Mod xMode4MBear = 0))
+            xSurrender = Not ((FUPmm - DOCmm) Mod xMode4MBear = 0)
 
             If Not xSurrender Then
 
