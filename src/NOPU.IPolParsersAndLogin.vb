@@ -192,7 +192,7 @@ Partial Public Class NOPU
         If retStr = "POLICY CANCELLED DUE TO SUPPRESSION OF MATERIAL F" Or retStr = "POLICY CANCELLED DUE TO SUPPRESSION OF MATERIAL F1’" Or retStr = "POLICY CANCELLED DUE TO SUPPRESSION OF MATERIAL Fi" Or retStr = "POLICY CANCELLED DUE TO SUPPRESSION OF MATERIAL Fi" Then finalPart = "4"
         If retStr = "DEATH CLAIM PAID" Then finalPart = "5"
         If retStr = "DEATH CLAJM REPORTED" Or retStr = "DEATH CLAIM REPORTED" Then finalPart = "6"
-        If retStr = "DEATH CLAJM REPORTED UNDER PURE LAPSE POLICIES" Then finalPart = "7"
+        If retStr = "DEATH CLAIM REPORTED UNDER PURE LAPSE POLICIES" Then finalPart = "7"
         If retStr = "DISCOUNTED CLAIM PAID" Then finalPart = "8"
         If retStr = "FIRST PREMIUM CHEQUE DISHONOURED" Or retStr = "FIRST PREMIUM CHEQUE DISHONOURED" Then finalPart = "9"
         If retStr = "FULLY PAID-UP" Then finalPart = "10"

@@ -156,7 +156,7 @@ Partial Public Class NOPU_O
         If RetStr = "DEATH CLAJM REPORTED" Or RetStr = "DEATH CLAIM REPORTED" Then
             RetStr2 = "6"
         End If
-        If RetStr = "DEATH CLAJM REPORTED UNDER PURE LAPSE POLICIES" Then
+        If RetStr = "DEATH CLAIM REPORTED UNDER PURE LAPSE POLICIES" Then
             RetStr2 = "7"
         End If
         If RetStr = "DISCOUNTED CLAIM PAID" Then

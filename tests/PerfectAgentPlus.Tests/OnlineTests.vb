@@ -249,6 +249,16 @@ Public Class OnlineTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub StatusText_GivesTheDeathUnderLapseCode()
+        Using f As New NOPU, o As New NOPU_O
+            For Each read As Func(Of String, String) In {New Func(Of String, String)(AddressOf f.iPolStatus), AddressOf o.iPolStatus}
+                Assert.Equal("7", read("Death Claim Reported Under Pure Lapse Policies"))
+                Assert.Equal("7", read("DEATH CLAJM REPORTED UNDER PURE LAPSE POLICIES"))
+            Next
+        End Using
+    End Sub
+
     ' ---------------------------------------------------------------- helpers
 
     ''' <summary>Opens NOPU as Main does; it picks the first agency, the test's one.</summary>
