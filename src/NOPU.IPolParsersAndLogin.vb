@@ -201,7 +201,7 @@ Partial Public Class NOPU
         If retStr = "REDUCED PAID UP" Or retStr = "REDUCED PAJD UP" Then finalPart = "13"
         If retStr = "SINGLE PREMIUM" Then finalPart = "14"
         If retStr = "POLICY MATURED BY EXPIRY OF ENDOWMENT TERM /TERI’" Then finalPart = "15"
-        If retStr = "MULTIPURPOSE CLAiM ADMITTED (PLAN 89,103,109,117:" Then finalPart = "16"
+        If retStr = "MULTIPURPOSE CLAIM ADMITTED (PLAN 89,103,109,117:" Then finalPart = "16"
         If retStr = "CANCELLATION OF POLICY DURING THE COOLING PERIOD" Then finalPart = "17"
 
         Return finalPart

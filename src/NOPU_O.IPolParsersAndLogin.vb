@@ -184,7 +184,7 @@ Partial Public Class NOPU_O
         If RetStr = "POLICY MATURED BY EXPIRY OF ENDOWMENT TERM /TERI’" Then
             RetStr2 = "15"
         End If
-        If RetStr = "MULTIPURPOSE CLAiM ADMITTED (PLAN 89,103,109,117:" Then
+        If RetStr = "MULTIPURPOSE CLAIM ADMITTED (PLAN 89,103,109,117:" Then
             RetStr2 = "16"
         End If
         If RetStr = "CANCELLATION OF POLICY DURING THE COOLING PERIOD" Then

@@ -250,11 +250,12 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
-    Public Sub StatusText_GivesTheDeathUnderLapseCode()
+    Public Sub StatusText_GivesTheDeathUnderLapseAndMultipurposeClaimCodes()
         Using f As New NOPU, o As New NOPU_O
             For Each read As Func(Of String, String) In {New Func(Of String, String)(AddressOf f.iPolStatus), AddressOf o.iPolStatus}
                 Assert.Equal("7", read("Death Claim Reported Under Pure Lapse Policies"))
                 Assert.Equal("7", read("DEATH CLAJM REPORTED UNDER PURE LAPSE POLICIES"))
+                Assert.Equal("16", read("Multipurpose Claim Admitted (Plan 89,103,109,117:"))
             Next
         End Using
     End Sub
