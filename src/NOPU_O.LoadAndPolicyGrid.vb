@@ -371,9 +371,8 @@ Partial Public Class NOPU_O
             Dim Premiums As String = DataGridView1.Rows(i).Cells(9).Value
             Dim FUPs As String = DataGridView1.Rows(i).Cells(11).Value
             Dim PolStatus As String = DataGridView1.Rows(i).Cells(12).Value
-            Dim BranchCode As String = ""
-            ' An empty BranchCode is not "XXXXX", so this overwrites every row's branch with an
-            ' empty string.
+            ' The grid holds no branch, so "XXXXX" keeps each row's stored branch.
+            Dim BranchCode As String = "XXXXX"
             DataUpdateInDataBase(PolicyNumber, CusName, DOMDATE, Term, PPT, Premiums, FUPs, PolStatus, BranchCode)
         Next i
         PB01.Visible = False

@@ -260,6 +260,18 @@ Public Class OnlineTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OldFormBulkSave_KeepsTheStoredBranchCode()
+        Execute("update NewPolicyMaster set BranchCode='B01' where PolicyNumber=?", "H3000002")
+        Using o As New NOPU_O
+            o.Show()
+            CType(Member(o, "txtAgency"), TextBox).Text = Agency
+            Click(o, "Button3")
+            Assert.Equal({"Process Completed...!"}, Answering(Sub() Invoke(o, "Button4_Click", o, EventArgs.Empty)))
+        End Using
+        Assert.Equal("B01", Query("select BranchCode from NewPolicyMaster where PolicyNumber=?", "H3000002").Rows(0)(0))
+    End Sub
+
     ' ---------------------------------------------------------------- helpers
 
     ''' <summary>Opens NOPU as Main does; it picks the first agency, the test's one.</summary>
