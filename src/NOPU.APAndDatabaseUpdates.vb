@@ -111,7 +111,7 @@ Partial Public Class NOPU
             chd = "https://customer.onlinelic.in/LICEPS/Login/begin.do?agent"
         End If
         If RG(0) = 1 Then
-            re = "https://customer.onlinelic.in/LICEPS/Login/begin.do?agent" & vbNewLine
+            re = "Referer: https://customer.onlinelic.in/LICEPS/Login/begin.do?agent" & vbNewLine
         End If
         If RG(0) = 1 Then
             chd = " https://customer.onlinelic.in/LICEPS/Login/secureLogin.do?&%7BactionForm.userName%7D=" & Uri.EscapeDataString("" & RG(1)) & "&%7BactionForm.password%7D=" & Uri.EscapeDataString("" & RG(2)) & "&%7BactionForm.qreply%7D=" & Uri.EscapeDataString("" & RG(3))
