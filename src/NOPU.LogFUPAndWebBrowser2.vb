@@ -26,7 +26,6 @@ Partial Public Class NOPU
         CaptchaPanel.Visible = False
 
         Dim dg As DataGridView
-        Dim AgentPwd As String = ""
         Dim strData As String = ""
         dg = DataGridView2
 
@@ -36,17 +35,10 @@ Partial Public Class NOPU
             Exit Sub
         End If
 
-        If AgentPass.Text = "" Then
-            AgentPwd = "00000000"
-        Else
-            AgentPwd = AgentPass.Text
-        End If
-
         Dim Apath As String
-        ' The file name joins the agency text with the password, or with "00000000" when the
-        ' password box is empty. Any earlier file with that name is deleted, so each run writes a
-        ' fresh file instead of appending.
-        Apath = Application.StartupPath & "\" & txtAgency.Text & AgentPwd & ".txt"
+        ' The file name is the agency text; the password stays out of it. Any earlier file with
+        ' that name is deleted, so each run writes a fresh file instead of appending.
+        Apath = Application.StartupPath & "\" & txtAgency.Text & ".txt"
         If File.Exists(Apath) Then
             File.Delete(Apath)
         End If

@@ -49,26 +49,19 @@ Partial Public Class NOPU_O
         End If
 
         Dim Path As String = ""
-        Dim poststring As String = ""
 
         Dim DGVTwo As DataGridView = DataGridView2
-        If AgentPass.Text = "" Then
-            poststring = "00000000"
-        Else
-            poststring = AgentPass.Text
-        End If
-        ' The file name is the agency text plus the password, or eight zeros when the password is
-        ' blank, in the program folder. Any earlier export with that name is deleted first, so
-        ' each run replaces it.
-        Dim locat = System.Windows.Forms.Application.StartupPath + "\" + txtAgency.Text + poststring + ".txt"
+        ' The file name is the agency text, in the program folder; the password stays out of it.
+        ' Any earlier export with that name is deleted first, so each run replaces it.
+        Dim locat = System.Windows.Forms.Application.StartupPath + "\" + txtAgency.Text + ".txt"
         If System.IO.File.Exists(locat) = True Then
             System.IO.File.Delete(locat)
         End If
         Dim oWrite As System.IO.StreamWriter
 
-        If (Not System.IO.File.Exists(System.Windows.Forms.Application.StartupPath + "\" + txtAgency.Text + poststring + ".txt") = True) Then
+        If (Not System.IO.File.Exists(System.Windows.Forms.Application.StartupPath + "\" + txtAgency.Text + ".txt") = True) Then
 
-            oWrite = System.IO.File.CreateText(System.Windows.Forms.Application.StartupPath + "\" + txtAgency.Text + poststring + ".txt")
+            oWrite = System.IO.File.CreateText(System.Windows.Forms.Application.StartupPath + "\" + txtAgency.Text + ".txt")
             Try
 
 

@@ -261,6 +261,28 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
+    Public Sub Export_KeepsThePasswordOutOfTheFileName()
+        Using f As NOPU = OpenPolicyUpdate(), o As New NOPU_O
+            o.Show()
+            CType(Member(o, "txtAgency"), TextBox).Text = Agency
+            Click(o, "Button3")
+            For Each form As Form In {CType(f, Form), o}
+                CType(Member(form, "AgentPass"), TextBox).Text = "Pw4321"
+                Dim name As String = CType(Member(form, "txtAgency"), TextBox).Text
+                Try
+                    Assert.Equal({"Complete"}, Answering(Sub() Invoke(form, "Button5_Click", form, EventArgs.Empty)))
+                    Assert.Empty(Directory.GetFiles(Application.StartupPath, "*Pw4321*"))
+                    Assert.True(File.Exists(Path.Combine(Application.StartupPath, name & ".txt")))
+                Finally
+                    For Each file As String In Directory.GetFiles(Application.StartupPath, name & "*.txt")
+                        IO.File.Delete(file)
+                    Next
+                End Try
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OldFormBulkSave_KeepsTheStoredBranchCode()
         Execute("update NewPolicyMaster set BranchCode='B01' where PolicyNumber=?", "H3000002")
         Using o As New NOPU_O
