@@ -242,9 +242,9 @@ Partial Public Class AllCal
     ''' same Y a smaller T gives a higher value, for example 37.27 for T = 15 against 13.63 for T =
     ''' 30 at Y = 2.
     ''' </summary>
-    Public Shared Function GSVofSpecial845(Y As Integer, T As Integer) As Double '枕狀吊桿型號與支數
-        ' The result stays 0 when T is not one of the four listed counts or Y falls outside 1 to
-        ' T.
+    Public Shared Function GSVofSpecial845(Y As Double, T As Integer) As Double '枕狀吊桿型號與支數
+        ' The result stays 0 when T is not one of the four listed counts, when Y falls outside 1
+        ' to T, or when Y is off the 0.5 grid.
         GSVofSpecial845 = 0
         ' The values for each column start at Y = 2; Y = 1 maps to 0, the same as the default.
         If Y = 1 And T = 15 Then GSVofSpecial845 = 0

@@ -198,6 +198,13 @@ Public Class CalculatorTests
         Assert.Equal({"0", "0"}, AllCal.GetGSVF_G("1", "Y", "814", "14"))
     End Sub
 
+    <Fact>
+    Public Sub GSVofSpecial845_HalfStepsReadTheirOwnRows()
+        Assert.Equal(38.72, AllCal.GSVofSpecial845(2.5, 15))
+        Assert.Equal(86.29, AllCal.GSVofSpecial845(14.5, 15))
+        Assert.Equal(82.57, AllCal.GSVofSpecial845(14, 15))
+    End Sub
+
 
     ''' <summary>The strings drawn on a PDF page, in drawing order.</summary>
     Private Shared Function TextOf(ByVal obj As PdfSharp.Pdf.Content.Objects.CObject) As String
