@@ -195,8 +195,8 @@ Public Class Accountran
         datagridv2()
     End Sub
     Private Sub SaveOrUpdateClient()
-        ' An empty Acno skips the update silently, with no message.
-        If Acno.Text <> "" Then
+        ' An empty Acno, or an empty grid, skips the update silently, with no message.
+        If Acno.Text <> "" AndAlso DataGridView1.CurrentRow IsNot Nothing Then
             Dim strSql As String = ""
             strSql = "update Bank_Transaction set Acno=?" _
             & ", Cname=?" _
@@ -207,7 +207,7 @@ Public Class Accountran
             & ", Cheqparty=?" _
             & ", Cheqdetail=?" _
             & ",Tremark=?" _
-            & " Where Acno=? "
+            & " Where Acno=? and Cname=? and Bname=? and Ttype=? and Datet=? and cheqno=? and Cheqparty=? and Cheqdetail=? and Tremark=?"
             Dim cnSql As New OleDbConnection(u.strConnAgent)
             If cnSql.State = ConnectionState.Closed Then cnSql.Open()
             Dim PiCmdI As OleDbCommand = New OleDbCommand(strSql, cnSql)
@@ -220,10 +220,11 @@ Public Class Accountran
             PiCmdI.Parameters.AddWithValue("@Cheqparty", Cheqparty.Text)
             PiCmdI.Parameters.AddWithValue("@Cheqdetail", Cheqdetail.Text)
             PiCmdI.Parameters.AddWithValue("@Tremark", remark.Text)
-            ' This tenth parameter fills the WHERE Acno=? marker. Because it uses the same
-            ' Acno.Text as the first, Acno is set to its current value. Every row with that
-            ' account number is overwritten with the form's values.
-            PiCmdI.Parameters.AddWithValue("@WhereAcno", Acno.Text)
+            ' The WHERE markers take the grid row that was clicked, as it stands in the table, so
+            ' only that transaction is overwritten and the account's other transactions stay.
+            For i As Integer = 0 To 8
+                PiCmdI.Parameters.AddWithValue("@Where" & i, DataGridView1.CurrentRow.Cells(i).Value)
+            Next
             PiCmdI.ExecuteNonQuery()
             cnSql.Close()
             cnSql.Dispose()
@@ -232,15 +233,16 @@ Public Class Accountran
         End If
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        If Acno.Text <> "" Then
+        If Acno.Text <> "" AndAlso DataGridView1.CurrentRow IsNot Nothing Then
             Dim yy As MsgBoxResult = MsgBox("Do you want to delete record ?", CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), u.strCompany)
             If yy = MsgBoxResult.Yes Then
                 Dim Cnsql As New OleDbConnection(u.strConnAgent)
                 Cnsql.Open()
-                ' This removes every transaction row for the account, not just the one selected in
-                ' the grid.
-                Dim PiCmd As New OleDbCommand("delete from Bank_Transaction where Acno=?", Cnsql)
-                PiCmd.Parameters.AddWithValue("@Acno", Acno.Text)
+                ' This removes the transaction row selected in the grid, not the account's others.
+                Dim PiCmd As New OleDbCommand("delete from Bank_Transaction where Acno=? and Cname=? and Bname=? and Ttype=? and Datet=? and cheqno=? and Cheqparty=? and Cheqdetail=? and Tremark=?", Cnsql)
+                For i As Integer = 0 To 8
+                    PiCmd.Parameters.AddWithValue("@Where" & i, DataGridView1.CurrentRow.Cells(i).Value)
+                Next
                 PiCmd.ExecuteNonQuery()
                 PiCmd.Dispose()
                 Cnsql.Close()

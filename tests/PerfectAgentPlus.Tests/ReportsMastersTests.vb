@@ -14,7 +14,7 @@ Public Class ReportsMastersTests
 
     Private Shared ReadOnly Tables() As String = {"AgencyMaster", "WebRro", "BranchMaster", "CompanyNames", "NewFamilyMaster",
         "CustomerMaster", "PolicyMaster", "PolicymasterCOPY", "FamilyMaster", "NewPolicyMaster", "NewCustomarMaster", "NewPerfectClient", "TempPolMaster",
-        "NewCompanyMaster", "LoanMaster", "Partpayment"}
+        "NewCompanyMaster", "LoanMaster", "Partpayment", "Bank_Transaction"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedCulture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private ReadOnly forms As New List(Of Form)
@@ -437,6 +437,30 @@ Public Class ReportsMastersTests
         Assert.Equal(0, Query("select * from NewPolicyMaster where PolicyNumber='R2DEL001'").Rows.Count)
         Assert.Equal(0, Query("select * from NewCustomarMaster where CusCode='CUR2001'").Rows.Count)
         Assert.Equal(1, Query("select * from NewPolicyMaster where PolicyNumber='R2KEEP01'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AccountTransaction_UpdateAndDeleteTouchOnlyTheClickedTransaction()
+        Execute("delete from Bank_Transaction")
+        For Each r As String In {"first", "second", "third"}
+            Execute("insert into Bank_Transaction (Acno, Cname, Bname, Ttype, Datet, cheqno, Cheqparty, Cheqdetail, Tremark) values (?,?,?,?,?,?,?,?,?)",
+                    "SB-100", "9800000001", "STATE BANK", "Deposit", "01/04/2024", "C-" & r, "P " & r, "D " & r, r)
+        Next
+        Dim f = Shown(New Accountran())
+        Dim click = Sub(i As Integer)
+                        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(i).Cells(0)
+                        Invoke(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(0, i))
+                    End Sub
+        Dim remarks = Function() Query("select Tremark from Bank_Transaction order by cheqno").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+
+        click(1)
+        f.remark.Text = "second edited"
+        Assert.Equal({"Record Update Successfully"}, Answering(Sub() f.Button4.PerformClick()))
+        Assert.Equal({"first", "second edited", "third"}, remarks())
+
+        click(2)
+        Assert.Equal({"Do you want to delete record ?", "Delete Record Successfully......."}, AnsweringYes(Sub() f.Button6.PerformClick()))
+        Assert.Equal({"first", "second edited"}, remarks())
     End Sub
 
     <Fact>
