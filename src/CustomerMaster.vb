@@ -108,7 +108,7 @@ Public Class CustomerMaster
         If Not rs.HasRows Then
             MsgBox("Customer Master does not exist for code=" & Me.txtCustomerCode.Text, MsgBoxStyle.Information, m.strCompany)
         Else
-            Me.ComboNameTitle.Text = rs("CustomerNameTitle")
+            Me.ComboNameTitle.Text = "" & rs("CustomerNameTitle")
             If Not IsDBNull(rs("customername")) Then Me.txtName.Text = rs("customername")
 
         End If

@@ -464,6 +464,18 @@ Public Class ReportsMastersTests
     End Sub
 
     <Fact>
+    Public Sub CustomerMaster_ClickingACustomerWithoutATitleBringsTheCustomerToForm1()
+        Execute("insert into CustomerMaster (CustomerName, CustomerNameTitle) values (?, ?)", "R2 NOTITLE", Nothing)
+        Dim code As String = CStr(Query("select CustomerCode from CustomerMaster where CustomerName='R2 NOTITLE'").Rows(0)(0))
+        Dim f = Shown(Perfect_Agent_Plus.My.MyProject.Forms.CustomerMaster)
+        Dim row As Integer = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = code).Index
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(row).Cells(1)
+        Assert.Equal({"Please click 'Save As Prospect'"}, Answering(Sub() Invoke(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(1, row))))
+        Assert.Equal(code, Perfect_Agent_Plus.My.MyProject.Forms.Form1.txtCustomerCode.Text)
+        Assert.Equal("R2 NOTITLE", Perfect_Agent_Plus.My.MyProject.Forms.Form1.txtName.Text)
+    End Sub
+
+    <Fact>
     Public Sub ImportExcel_AddsTheSheetsPoliciesOnceAndTheInForceReportListsThem()
         Dim workbook As String = System.IO.Path.Combine(Application.StartupPath, "Other", "ExcelPolicy.xls")
         Keep(workbook)
