@@ -9,9 +9,9 @@ Public Class ReFreshMain
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         Dim LPass As String = ""
         If LOGINPASS = "" Then
-            LPass = "perfect"
+            LPass = My.Settings.DeleteAllPassword
         Else
-            LPass = "perfect"
+            LPass = My.Settings.DeleteAllPassword
         End If
         ' On any mismatch, including an empty box, only a message is shown and nothing is deleted.
         If txtPass.Text = LPass Then

@@ -5,7 +5,8 @@
 ' stubs/PaymentServerStandIn.vb); the internet checks ask RegistrationServer too. MailServer is the mail server the presentations' Send Email
 ' button uses; it points at stubs/MailServerStandIn.vb.
 ' PortalUrl is the insurer's agent portal (NOPU's policy update) and DownloadUrl the download
-' server of FrmDownload; both point at stubs/PortalStandIn.vb.
+' server of FrmDownload; both point at stubs/PortalStandIn.vb. DeleteAllPassword is the password
+' that Delete All Data (ReFreshMain) asks for before it deletes an agency's policies.
 '------------------------------------------------------------------------------
 
 Option Strict On
@@ -65,6 +66,14 @@ Namespace My
         Public ReadOnly Property DownloadUrl() As String
             Get
                 Return CType(Me("DownloadUrl"), String)
+            End Get
+        End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("perfect")> _
+        Public ReadOnly Property DeleteAllPassword() As String
+            Get
+                Return CType(Me("DeleteAllPassword"), String)
             End Get
         End Property
     End Class
