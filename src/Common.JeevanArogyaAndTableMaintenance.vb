@@ -106,9 +106,9 @@ Partial Public Class Common
 
         End Select
         ' Each member block is one caption row, rows for policy years 0 to 10, one arrow row at
-        ' year 11 standing for the skipped years, and the row for year fAge - 1. TA30, Dis, proce,
-        ' RoomRet, OPDD and Pmf change only while Y < 11, so the last row shows year-10 amounts
-        ' next to a later year and age.
+        ' year 11 standing for the skipped years, and the row for year fAge - 1 when that year is
+        ' past 10. TA30, Dis, proce, RoomRet, OPDD and Pmf change only while Y < 11, so the last
+        ' row shows year-10 amounts next to a later year and age.
         While Y < fAge
             YR = nStr + Y
             A30 = AGE + Y
@@ -168,7 +168,7 @@ Partial Public Class Common
                 GV1.Rows.Add(ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195), ChrW(&H2195))
             End If
 
-            If Y = fAge - 1 Then
+            If Y = fAge - 1 And Y >= 11 Then
                 GV1.Rows.Add(YR, A30, T180, A180, Me90, T30, TA30, Dis, proce, RoomRet, OPDD, Pmf)
             End If
 

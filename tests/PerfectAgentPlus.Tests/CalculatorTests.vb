@@ -665,8 +665,16 @@ Public Class CalculatorTests
         ' The principal insured, then the total row.
         Assert.Equal(2, f.DV_Add.Rows.Count)
         Assert.Equal("Principal Insured", f.DV_Add.Rows(0).Cells(1).Value)
+        f.ComboFamilyDesig.SelectedItem = "Son"
+        f.txtName_PI.Text = "ANU"
+        f.txtAGE_PI.Text = "17"
+        f.btnAdd.PerformClick()
 
         f.btnReport.PerformClick()
+
+        ' A son of 17 is covered to 25: each of his nine years is listed once.
+        Dim son = f.D1.Rows.Cast(Of DataGridViewRow)().SkipWhile(Function(r) CStr(r.Cells(5).Value) <> "Son").Skip(1)
+        Assert.Equal(Enumerable.Range(17, 9), son.TakeWhile(Function(r) CStr(r.Cells(0).Value) <> "").Select(Function(r) CInt(r.Cells(1).Value)))
 
         ' The cash flow of the member from age 35 and from this year, year by year.
         Assert.True(f.D1.Rows.Count > 10)
