@@ -2,15 +2,15 @@ Partial Module Module8
     Partial Friend NotInheritable Class u
 
         ''' <summary>
-        ''' Returns every nested control, not only combo boxes. The list has the same contents and
-        ''' order as GetChildControls(parent).
+        ''' Returns the combo boxes nested under parent, at any depth, in the same order as
+        ''' GetChildControls(parent) lists them.
         ''' </summary>
         Public Shared Function GetChildComboControls(ByVal parent As Control) As ArrayList
             Dim result As New ArrayList()
             For Each ctrl As Control In parent.Controls
-                result.Add(ctrl)
+                If TypeOf ctrl Is ComboBox Then result.Add(ctrl)
 
-                result.AddRange(GetChildControls(ctrl))
+                result.AddRange(GetChildComboControls(ctrl))
             Next
             Return result
         End Function

@@ -205,6 +205,16 @@ Public Class CalculatorTests
         Assert.Equal(82.57, AllCal.GSVofSpecial845(14, 15))
     End Sub
 
+    <Fact>
+    Public Sub GetChildComboControls_ListsOnlyTheComboBoxesAtAnyDepth()
+        Using f As New Form()
+            Dim outer As New ComboBox, inner As New ComboBox, panel As New Panel
+            panel.Controls.Add(inner)
+            f.Controls.AddRange(New Control() {New Label, outer, New Button, panel})
+            Assert.Equal(New Object() {outer, inner}, Module8.u.GetChildComboControls(f).ToArray())
+        End Using
+    End Sub
+
 
     ''' <summary>The strings drawn on a PDF page, in drawing order.</summary>
     Private Shared Function TextOf(ByVal obj As PdfSharp.Pdf.Content.Objects.CObject) As String
