@@ -4,13 +4,13 @@ Partial Public Class GS06
 
     Sub CalAge(ByVal DD, ByVal MM, ByVal YYYY)
         Dim ErrorDob As Boolean = False
-        ' A typed numeric age only sets ErrorDob when txtDOB differs from today's date in unpadded
-        ' day/month/year form. Then the typed age is kept, no age is computed, and txtDOB is
-        ' back-dated below.
+        ' A typed numeric age only sets ErrorDob while txtDOB still shows today's date, as the
+        ' picker shows it (dd/MM/yyyy). Then the typed age is kept, no age is computed, and txtDOB
+        ' is back-dated below.
         If Module3.q.ageEnteredBit = True Then
             If txtAge.Text <> "" Then
                 If IsNumeric(txtAge.Text) Then
-                    If txtDOB.Text = Now.Day & "/" & Now.Month & "/" & Now.Year Then
+                    If txtDOB.Text <> Now.ToString("dd/MM/yyyy") Then
                         ErrorDob = False
                     Else
                         ErrorDob = True

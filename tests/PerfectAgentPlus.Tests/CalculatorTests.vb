@@ -663,6 +663,25 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub ChildEducationNeeds_CalAgeWorksFromABirthDateAndBackDatesTodayForATypedAge()
+        Dim f As GS06 = Perfect_Agent_Plus.My.MyProject.Forms.GS06
+        f.Show()
+        f.ComboDD.Text = "10" : f.ComboMM.Text = "10" : f.ComboYYYY.Text = "2024"
+        ' An age typed over a real birth date: the date stays and the age is worked out from it.
+        Module3.q.ageEnteredBit = True
+        f.txtAge.Text = "30"
+        f.txtDOB.Value = New Date(1980, 3, 15)
+        f.btnCalAge.PerformClick()
+        Assert.Equal({"15/03/1980", "45"}, {f.txtDOB.Text, f.txtAge.Text})
+        ' The age typed while the date still shows today: the age stays and the date goes back by it.
+        Module3.q.ageEnteredBit = True
+        f.txtAge.Text = "30"
+        f.txtDOB.Value = Today
+        f.btnCalAge.PerformClick()
+        Assert.Equal({Today.ToString("dd/MM/") & (Today.Year - 30), "30"}, {f.txtDOB.Text, f.txtAge.Text})
+    End Sub
+
+    <Fact>
     Public Sub JeevanArogya_AddsTheFamilyAndComposesThePresentation()
         Dim pdf As String = Output(IO.Path.Combine(IO.Path.GetTempPath(), "C2_Arogya.pdf"))
         Dim f As Jeevan_Aarogya = Perfect_Agent_Plus.My.MyProject.Forms.Jeevan_Aarogya
