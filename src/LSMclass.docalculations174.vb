@@ -125,7 +125,7 @@ Partial Public Class LSMclass
 
 
                     FindSVrate(xPolTerm, DurationInYrs)
-                    SV = VestB * SVrate / 100
+                    SV = ModalFactor * SVrate / 100
 
                     LV = (SV * 0.9)
                     ' Rounded down to a multiple of 250, so an SV of 10100 gives 9090, then 9000.

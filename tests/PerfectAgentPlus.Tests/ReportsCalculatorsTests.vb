@@ -314,6 +314,16 @@ Public Class ReportsCalculatorsTests
     End Sub
 
     <Fact>
+    Public Sub PolicyValues_Plan174InForce_SurrenderIsPremiumsPaidLessMoneyBackAtTheSurrenderRate()
+        Execute("insert into svtable (term, duration, svvalue) values (16, 5, 30)")
+        ' In force, 5 of 16 yearly premiums of 8000 paid, 5 years from its DOC: 40000 paid less the 15 %
+        ' of 100000 paid back (15000) is 25000; at the row's 30 % the S.V. is 7500, the loan 90 % of it.
+        LSMclass.CalCulateSLV("174", 16, 16, 100000, 8000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
+                              Today.ToString("01/MM/yyyy"), "10/05/1980")
+        Assert.Equal({7500.0, 6750}, {LSMclass.SV, LSMclass.LV})
+    End Sub
+
+    <Fact>
     Public Sub PresentValue_AtAZeroDiscountRate_IsTheUndiscountedSum()
         Dim f As frmFinPlanSheet8 = Shown(New frmFinPlanSheet8)
         f.txtInstalment.Text = "1000"
