@@ -131,7 +131,7 @@ Partial Public Class LSMCalculator
                     AMR = Fix(AMR - BonusDue)
                     '========================== SV =================================
                     FindSVrate(xPolTerm, DurationInYrs)
-                    SV = AVGTD * SVrate / 100
+                    SV = AMR * SVrate / 100
                     LV = SV * 0.9
                     ' LV is rounded down to a multiple of 250. SV 10100 gives 9090, which becomes
                     ' 9000.

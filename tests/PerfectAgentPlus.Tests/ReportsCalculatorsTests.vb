@@ -260,12 +260,13 @@ Public Class ReportsCalculatorsTests
         Assert.Equal({0.0, 25000, 0, 0, 25000}, Values(f, "I29A02"))
 
         ' Plan 174, lapsed after 5 of 20 yearly premiums of 5000, 10 years from its DOC: its value is the
-        ' premiums paid (25000) less the 20 % of the cover paid back by its tenth year (20000).
+        ' premiums paid (25000) less the 20 % of the cover paid back by its tenth year (20000); its S.V. that
+        ' at the surrender row's 40 %, the loan 90 % of it down to a multiple of 250.
         Execute("insert into NewPolicyMaster (PolicyNumber, StatusCode, PlanCode, Mode, SumAssured, Term, PPT, DOC, FUP, DOB, Premium, PolCode, AccTerm) values ('I29A05','2','174','Yearly',100000,20,20,?,?,'10/05/1980',5000,'PCI29A05',20)",
                 Today.AddYears(-10).ToString("01/MM/yyyy"), Today.AddYears(-5).ToString("01/MM/yyyy"))
         f.ComboPolicy.Text = "I29A05"
         f.btnCalculateSelect.PerformClick()
-        Assert.Equal(5000.0, Values(f, "I29A05")(4))
+        Assert.Equal({2000.0, 1750, 5000}, Values(f, "I29A05").Skip(2))
 
         ' Lapsed with its FUP in 2011, before the 2012 bonus change, and no bonus row for that year: no
         ' crash, 3 of 25 paid on 100000 stand paid up (12000).
