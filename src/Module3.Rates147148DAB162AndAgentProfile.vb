@@ -209,14 +209,14 @@ Partial Module Module3
         End Sub
 
         ''' <summary>
-        ''' This returns every descendant of parent, not only combo boxes, in the same order as
-        ''' GetChildControls.
+        ''' This returns the combo boxes among the descendants of parent, in the same order as
+        ''' GetChildControls lists them.
         ''' </summary>
         Public Shared Function GetChildComboControls(ByVal parent As Control) As ArrayList
             Dim result As New ArrayList()
             For Each ctrl As Control In parent.Controls
-                result.Add(ctrl)
-                result.AddRange(GetChildControls(ctrl))
+                If TypeOf ctrl Is ComboBox Then result.Add(ctrl)
+                result.AddRange(GetChildComboControls(ctrl))
             Next
             Return result
         End Function

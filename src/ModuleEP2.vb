@@ -7,14 +7,14 @@ Module ModuleEP2
         Public Shared IndexNode1 As Integer = 0
 
         ''' <summary>
-        ''' Depth first, each control is listed before its own children; the parent itself is left
+        ''' Depth first, each combo box is listed before its own children; the parent itself is left
         ''' out.
         ''' </summary>
         Public Shared Function GetChildComboControls(ByVal parent As Control) As ArrayList
             Dim childControls As New ArrayList()
             For Each childControl As Control In parent.Controls
-                childControls.Add(childControl)
-                childControls.AddRange(GetChildControls(childControl))
+                If TypeOf childControl Is ComboBox Then childControls.Add(childControl)
+                childControls.AddRange(GetChildComboControls(childControl))
             Next
             Return childControls
         End Function

@@ -212,6 +212,8 @@ Public Class CalculatorTests
             panel.Controls.Add(inner)
             f.Controls.AddRange(New Control() {New Label, outer, New Button, panel})
             Assert.Equal(New Object() {outer, inner}, Module8.u.GetChildComboControls(f).ToArray())
+            Assert.Equal(New Object() {outer, inner}, Module3.q.GetChildComboControls(f).ToArray())
+            Assert.Equal(New Object() {outer, inner}, ModuleEP2.z.GetChildComboControls(f).ToArray())
         End Using
     End Sub
 
