@@ -83,8 +83,8 @@ Public Class otherClass
         ' OleDb binds ? placeholders by position, not by name. The If swaps Nothing for an empty
         ' string so that a value is always bound.
         cmd.Parameters.AddWithValue("psrno1", If(m.PSRNo1, ""))
-        dr = cmd.ExecuteReader
-        Do While dr.Read
+        If strSQL <> "" Then dr = cmd.ExecuteReader
+        Do While dr IsNot Nothing AndAlso dr.Read
             If dr.HasRows = False Then Exit Do
             ' Rows with these plan codes add the CIRPWB rider premium to their totals. All other
             ' plans add the chldPWB rider premium instead.

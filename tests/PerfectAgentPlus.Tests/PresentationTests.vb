@@ -15,7 +15,7 @@ Public Class PresentationTests
     Private Shared ReadOnly Tables() As String = {"inputtoPresentation", "bonusrates02", "svtable", "CashFlowSheet",
         "cashflowsheetSUMMARY", "cashflowsheetTOTALS", "cashflowsheetULIP", "CashFlowSheetVARLIFE", "packagecompocombos",
         "graphtable", "singledoublepresentations", "NewImageLocations", "AgencyMaster", "AgentProfile", "customernameandaddress",
-        "TPrates", "AgeExtraRates", "TPrates186", "mortrates805806", "arogyacharttablesummary"}
+        "TPrates", "AgeExtraRates", "TPrates186", "mortrates805806", "arogyacharttablesummary", "EarlierPolicies"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedFields As New Dictionary(Of Reflection.FieldInfo, Object)
     Private ReadOnly savedContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
@@ -503,6 +503,18 @@ Public Class PresentationTests
             Assert.Contains("Policy has matured", said)
             Assert.Equal({"0", "0", "0", "0"}, {f.txtVB.Text, f.txtSV.Text, f.txtLV.Text, f.txtMatValue.Text})
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProposalGridLoads_BeforeAnySave_ShowTheEarlierPoliciesTotals()
+        ' Until SaveCot sets it to "T" the today/old/all flag is empty: no proposal rows are read.
+        m.TodayOldAll = ""
+        m.CSRNO = 917
+        Execute("insert into EarlierPolicies (xname, xBaseSA, xAccSA, Xtrsa, xCIRSA, Xcsrno) values ('Ravi Kumar', 200000, 0, 0, 0, 917)")
+        Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim other As New otherClass
+        GetType(otherClass).GetMethod("loads", Hidden).Invoke(other, Nothing)
+        Assert.Equal("200000", CType(GetType(otherClass).GetField("txtTSA_T", Hidden).GetValue(other), TextBox).Text)
     End Sub
 
 End Class
