@@ -79,8 +79,8 @@ Partial Public Class seltavex189
             MyCommandIN.Parameters.AddWithValue("@psrno1", m.PSRNo1)
             MyCommandIN.Parameters.AddWithValue("@csrno", m.CSRNO)
         End If
-        MyDataReaderIN = MyCommandIN.ExecuteReader
-        While MyDataReaderIN.Read()
+        If strSQLIN <> "" Then MyDataReaderIN = MyCommandIN.ExecuteReader
+        While MyDataReaderIN IsNot Nothing AndAlso MyDataReaderIN.Read()
             If Not MyDataReaderIN.HasRows Then
                 Exit While
             End If

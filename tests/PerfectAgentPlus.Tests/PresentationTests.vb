@@ -515,6 +515,10 @@ Public Class PresentationTests
         Dim other As New otherClass
         GetType(otherClass).GetMethod("loads", Hidden).Invoke(other, Nothing)
         Assert.Equal("200000", CType(GetType(otherClass).GetField("txtTSA_T", Hidden).GetValue(other), TextBox).Text)
+        Using f As New seltavex189
+            GetType(seltavex189).GetMethod("inputtoPresentationNEW", Hidden).Invoke(f, Nothing)
+            Assert.Equal("200000", f.txtTSA_T.Text)
+        End Using
     End Sub
 
 End Class
