@@ -265,7 +265,7 @@ Partial Public Class Common
     Public Shared Function Null2(ByVal aa As String)
 
         Dim VV As String = ""
-        If Not IsDBNull(aa) Then
+        If Not IsDBNull(aa) AndAlso aa IsNot Nothing Then
             VV = aa.ToString()
         Else
 

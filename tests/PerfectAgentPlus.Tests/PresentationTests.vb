@@ -521,4 +521,10 @@ Public Class PresentationTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Null2_GivesEmptyTextForNothing()
+        Assert.Equal("", Common.Null2(Nothing))
+        Assert.Equal("Ravi", Common.Null2("Ravi"))
+    End Sub
+
 End Class
