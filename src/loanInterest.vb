@@ -499,6 +499,7 @@ SkipPol:
         Dim TotUnits As Integer
         Dim provinterest As Double
         Dim Id(0) As String
+        Dim LoanId(0) As String
         Dim CalDD(0) As String
         Dim CalMM(0) As String
         Dim CalYYYY(0) As String
@@ -560,6 +561,7 @@ SkipPol:
 
             End While
             ReDim Id(0 To t + 1)
+            ReDim LoanId(0 To t + 1)
             ReDim CalDD(0 To t + 1)
             ReDim CalMM(0 To t + 1)
             ReDim CalYYYY(0 To t + 1)
@@ -766,8 +768,9 @@ SkipPol:
                 ' Rounded to whole units before it is stored.
                 txtLIDinterestAMOUNT.Text = Math.Round(TotalIntUpto + provinterest, 0)
 
-                ' Id holds the policy number, which is also the key of the UPDATE below.
+                ' Id holds the policy number and LoanId the loan's own id, the keys of the UPDATE below.
                 Id(p) = dr2("LMPolicyNumber")
+                LoanId(p) = dr2("LMid")
                 tempNum = Today.Day
                 Dim tempDDDD As String = tempNum.ToString
                 tempNum = Today.Month
@@ -861,9 +864,8 @@ SkipPol:
                     sql = sql + "LMcalYYYY=?,"
                     sql = sql + "LMdueUptoDDMMYYYY=?"
 
-                    ' Every open loan row with this policy number gets the same values. With
-                    ' several loans on one policy, the last row processed decides what is stored.
-                    sql = sql + " where LMPolicyNumber=? and"
+                    ' Each loan row gets its own values: the loan id tells the loans of one policy apart.
+                    sql = sql + " where LMPolicyNumber=? and LMid=? and"
                     sql = sql + " LMLoanAmount > 0 "
 
                     ' The Add calls must follow the order of the "?" marks in the SQL, because OLE
@@ -875,6 +877,7 @@ SkipPol:
                     cmd2.Parameters.AddWithValue("@LMcalYYYY", CalYYYY(x))
                     cmd2.Parameters.AddWithValue("@LMdueUptoDDMMYYYY", NewDueUpto(x))
                     cmd2.Parameters.AddWithValue("@LMPolicyNumber", Id(x))
+                    cmd2.Parameters.AddWithValue("@LMid", LoanId(x))
                     cmd2.ExecuteNonQuery()
                     x = x + 1
                 End While

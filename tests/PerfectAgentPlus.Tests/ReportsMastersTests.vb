@@ -335,6 +335,16 @@ Public Class ReportsMastersTests
         interest.ComboLIDpolicyNo.Text = "R2LN0003"
         Answering(Sub() interest.btnCALCULATE.PerformClick())
         Assert.Equal("7038.24", interest.txtLIDinterestAMOUNT.Text)
+
+        ' A second loan of 20000 on the same policy: Update Loan Interest stores each loan's own interest.
+        f.ComboPolicyNo.SelectedItem = "R2LN0003"
+        f.txtLoanAmount.Text = "20000"
+        f.txtRate.Text = "10"
+        f.DTPLoanDate.Value = New Date(due.AddMonths(-4).Year, due.AddMonths(-4).Month, 10)
+        f.DTPBPIDue.Value = due
+        Answering(Sub() f.btnSave.PerformClick())
+        Answering(Sub() interest.btnUpdateLoanInt.PerformClick())
+        Assert.Equal({2815.0, 7038.0}, Query("select LMtotalIntDue from LoanMaster where LMPolicyNumber='R2LN0003' order by LMLoanAmount").Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))))
     End Sub
 
     <Fact>
