@@ -263,6 +263,7 @@ Public Class frmFamily
                 strInsertStr = strInsertStr & " FamilyTel=?,"
 
                 strInsertStr = strInsertStr & " FamilyFax=?,"
+                strInsertStr = strInsertStr & " FamilyEmail=?,"
 
                 strInsertStr = strInsertStr & " FamilyMarital=?,"
                 strInsertStr = strInsertStr & " FamilyGender=?,"
@@ -284,6 +285,7 @@ Public Class frmFamily
                 cmd.Parameters.AddWithValue("?", txtMobileNo.Text)
                 cmd.Parameters.AddWithValue("?", txtTelNo.Text)
                 cmd.Parameters.AddWithValue("?", txtFaxNo.Text)
+                cmd.Parameters.AddWithValue("?", txtEmailId.Text)
                 cmd.Parameters.AddWithValue("?", ComboMUM.Text)
                 cmd.Parameters.AddWithValue("?", ComboMF.Text)
                 cmd.Parameters.AddWithValue("?", ComboReligion.Text)

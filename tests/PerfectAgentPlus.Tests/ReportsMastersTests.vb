@@ -270,6 +270,10 @@ Public Class ReportsMastersTests
         f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
         Invoke(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal({"R2 FAMILY", "Female", "Unmarried", "Jain"}, {f.txtName.Text, f.ComboMF.Text, f.ComboMUM.Text, f.ComboReligion.Text})
+        ' Saving the clicked family keeps a changed e-mail.
+        f.txtEmailId.Text = "r2family@mail.example"
+        Assert.Equal({"Record has been Updated Successfully..."}, Answering(Sub() f.btnSave.PerformClick()))
+        Assert.Equal("r2family@mail.example", Query("select FamilyEmail from NewFamilyMaster").Rows(0)(0))
     End Sub
 
     <Fact>
