@@ -60,7 +60,7 @@ Class utility
 
             ' Fees apply only once the grace period has passed: 15 days for monthly modes, 30 days
             ' otherwise. Plans 153, 164 and 177 are charged without grace.
-            If (Not (Mode = "M") And Not (Mode = "E") And CalDate1 > FUPDate1.AddDays(30)) OrElse (Mode = "M") Or (Mode = "E") And CalDate1 > FUPDate1.AddDays(15) OrElse Plan = "153" Or Plan = "164" Or Plan = "177" Or (Plan = "190" And CalDate1 > FUPDate1.AddDays(15)) Then
+            If (Not (Mode = "M") And Not (Mode = "E") And CalDate1 > FUPDate1.AddDays(30)) OrElse ((Mode = "M") Or (Mode = "E")) And CalDate1 > FUPDate1.AddDays(15) OrElse Plan = "153" Or Plan = "164" Or Plan = "177" Or (Plan = "190" And CalDate1 > FUPDate1.AddDays(15)) Then
                 While FUPDate1 <= CalDate1
                     ' Each unpaid instalment adds "1" if it falls before the first anniversary of
                     ' docdt and "2" after. This picks its tax rate below.

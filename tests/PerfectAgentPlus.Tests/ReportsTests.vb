@@ -200,6 +200,12 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub LateFee_MonthlyPremiumPaidWithinItsFifteenGraceDaysCarriesNoFeeUntilTheGraceEnds()
+        ' Due 10 January, paid on the 20th: one premium with its tax, no fee, valid to the 25th (15 days' grace).
+        Assert.Equal({"1", "0", "1022.5", "25/01/2025"}, utility.NEWLATEFEE("814", "Monthly", "20/01/2025", "10/01/2025", 1000, 1022.5, "10/01/2015"))
+    End Sub
+
+    <Fact>
     Public Sub PolicyRegisterByRange_ListsThisMonthsPoliciesInDocOrderAndSavesThePdf()
         AddAgency()
         AddPolicy("H7000021", Today, 20, Today.AddYears(1), "814", 30000)
