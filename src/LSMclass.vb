@@ -125,7 +125,9 @@ Partial Public Class LSMclass
         xdob = ""
 
         ' Status 43 skips all calculation. Nothing here resets SV, LV or MV, so they keep their
-        ' previous values.
+        ' previous values. Plan 113 comes back here once its entry age is worked out (IsChecked
+        ' True), and every check below then lets it through to the dispatch.
+DispatchAgain:
         If IsChecked = False And StatusCode = "43" Then
         Else
 
@@ -156,10 +158,9 @@ Partial Public Class LSMclass
 
                     If plan = "113" Then
 
-                        ' Mid returns a String, and IsDBNull is never True for a String, so for
-                        ' plan 113 this flag is always True. Plan 113 skips the dispatch and goes
-                        ' to the entry-age step at the end.
-                        checkisdbnullfotdob = Not (IsDBNull((Mid(DOB, 1, 2))))
+                        ' With a birth date plan 113 goes to the entry-age step at the end and
+                        ' then back to the dispatch; without one it gets no calculation.
+                        checkisdbnullfotdob = Not (Mid(DOB, 1, 2) = "")
 
                         If checkisdbnullfotdob = False Then
                             varIsLaterCode = True
@@ -473,8 +474,8 @@ Partial Public Class LSMclass
                                             Else
                                                 varIsLaterCode = False
                                                 ' The call ends here when nothing was dispatched:
-                                                ' status 43, or a plan 805 to 809 birth date with a
-                                                ' zero part.
+                                                ' status 43, a plan 805 to 809 birth date with a
+                                                ' zero part, or plan 113 without a birth date.
                                                 Return
                                             End If
                                         End If
@@ -485,8 +486,8 @@ Partial Public Class LSMclass
                                 varIsLaterCode = True
                             Loop While varIsLaterCode
                         End If
-                        ' Plan 113 arrives here. Only the birth and commencement parts and the
-                        ' entry age are stored; no value routine is called for it.
+                        ' Plan 113 arrives here. The birth and commencement parts and the entry
+                        ' age are stored, then it goes back for the dispatch.
                         checkisdbnullfotdob = False
                         DOBdd113 = Mid(DOB, 1, 2)
                         DOBmm113 = Mid(DOB, 4, 2)
@@ -498,6 +499,7 @@ Partial Public Class LSMclass
                         ' second.
                         EntryAge113 = getentryage113(docDD113, docMM113, docYYYY113, DOBdd113, DOBmm113, DOByyyy113)
                         IsChecked = True
+                        GoTo DispatchAgain
                     End If
                     If IsChecked = True Then
                         Exit Do
