@@ -150,7 +150,7 @@ Partial Public Class Mainpr
             Dim dv As Double
             dv = 0
 
-            If PlanCode = "75" Then
+            If PlanCode = "93" Then
                 If Mid(ComboMode.Text, 1, 1) = "Y" Then
                     dv = 3
                 Else

@@ -35,6 +35,7 @@ Public Class ReportsCalculatorsTests
             If .PremiumCalculation IsNot Nothing AndAlso Not .PremiumCalculation.IsDisposed Then .PremiumCalculation.Close()
             .PremiumCalculation = Nothing
             .POLICY_MASTER = Nothing
+            .Mainpr = Nothing
         End With
         For Each t As String In Tables
             Restore(t, saved(t))
@@ -329,6 +330,27 @@ Public Class ReportsCalculatorsTests
         LSMclass.CalCulateSLV("113", 20, 20, 100000, 5000, "Yearly", "3", Today.AddYears(-5).ToString("01/MM/yyyy"),
                               Today.ToString("01/MM/yyyy"), "10/05/1980")
         Assert.Equal({26000.0, 0, 160000}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
+    End Sub
+
+    <Fact>
+    Public Sub DiscontinuedPlans_Plan93PremiumGiven_FindsTheFirstSumAssuredWhoseMonthlyPremiumReachesIt()
+        ' Age 30, term 20 at 50 a thousand; monthly adds 5 % and a sum assured over 1 lakh takes 2 off: 50.5 a
+        ' thousand a year, paid in twelfths. On the 5000 steps 530000 costs 2230 a month and 535000 costs 2251.
+        Execute("insert into TPrates (Age, PlanNo, PremTerm, Rate, Term) values (30, 93, 20, 50, 20)")
+        Dim f As Mainpr = Perfect_Agent_Plus.My.MyProject.Forms.Mainpr
+        f.Show()
+        f.txtPlanCode.Text = "93"
+        For Each pick In {Tuple.Create(f.ComboPolTerm, "20"), Tuple.Create(f.ComboPPT, "20"), Tuple.Create(f.ComboMode, "Monthly")}
+            If Not pick.Item1.Items.Contains(pick.Item2) Then pick.Item1.Items.Add(pick.Item2)
+            pick.Item1.SelectedItem = pick.Item2
+        Next
+        f.txtNBD.Text = "30"
+        f.RadioPrm.Checked = True
+        f.txtPrm.Text = "2250"
+
+        f.btnCalculate.PerformClick()
+
+        Assert.Equal({"535000", "2251"}, {f.txtSA.Text, f.txtPrm.Text})
     End Sub
 
     <Fact>
