@@ -250,12 +250,14 @@ Partial Public Class Mainpr
 
                 FabRate = Val(txtFABrate.Text)
                 BonusRate1 = Val(txtBonusRate.Text)
+                ' With no FAB rate typed, each sum assured tried takes its own band's FAB,
+                ' and the one found is shown after the search.
                 If CStr(PlanCode) = "820" Or CStr(PlanCode) = "821" Then
                     FAB = m.FabMoneyBack(SA, PolTerm)
-                    txtFABrate.Text = FabRate
+                    If txtFABrate.Text = "" Then FabRate = FAB
                 Else
                     FAB = m.Fab2007(SA, PolTerm)
-                    txtFABrate.Text = FabRate
+                    If txtFABrate.Text = "" Then FabRate = FAB
                 End If
                 ' The bonus rate is looked up when blank or "0" and written back. Later passes
                 ' then reuse it.
@@ -296,6 +298,7 @@ Partial Public Class Mainpr
                 If Mode = "S" Then TotSI = Round(((Prate) - ((Prate * 0) / 100) - k) * SA / 1000 / 1)
             Loop
 
+            If txtFABrate.Text = "" Then txtFABrate.Text = FabRate
             txtSA.Text = SA
             txtPrm.Text = TotSI
         Else

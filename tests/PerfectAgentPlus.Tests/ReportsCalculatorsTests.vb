@@ -354,6 +354,28 @@ Public Class ReportsCalculatorsTests
     End Sub
 
     <Fact>
+    Public Sub DiscontinuedPlans_Plan818MaturityGiven_CountsTheFinalAdditionalBonusOfEachSumAssured()
+        ' Term 20, bonus 40 a thousand, no FAB rate typed: a maturity of 1.85 times the sum assured, and the
+        ' program's FAB of 70 a thousand from 2 lakh on. 210000 reaches 400000 (403200); without it 220000 would.
+        Dim f As Mainpr = Perfect_Agent_Plus.My.MyProject.Forms.Mainpr
+        f.Show()
+        f.txtPlanCode.Text = "818"
+        f.txtNBD.Text = "40"
+        For Each pick In {Tuple.Create(f.ComboPolTerm, "20"), Tuple.Create(f.ComboPPT, "20"), Tuple.Create(f.ComboMode, "Yearly")}
+            If Not pick.Item1.Items.Contains(pick.Item2) Then pick.Item1.Items.Add(pick.Item2)
+            pick.Item1.SelectedItem = pick.Item2
+        Next
+        f.txtBonusRate.Text = "40"
+        f.txtFABrate.Text = ""
+        f.RadioMat.Checked = True
+        f.txtMatAmt.Text = "400000"
+
+        f.btnCalculate.PerformClick()
+
+        Assert.Equal({"210000", "70", "403200"}, {f.txtSA.Text, f.txtFABrate.Text, f.txtMatAmt.Text})
+    End Sub
+
+    <Fact>
     Public Sub PresentValue_AtAZeroDiscountRate_IsTheUndiscountedSum()
         Dim f As frmFinPlanSheet8 = Shown(New frmFinPlanSheet8)
         f.txtInstalment.Text = "1000"
