@@ -104,12 +104,14 @@ Partial Public Class Mainpr
                 SA += 5000
                 fab = Val(txtFABrate.Text)
                 PolBonusRate = Val(txtBonusRate.Text)
+                ' With no FAB rate typed, each sum assured tried takes its own band's FAB,
+                ' and the one found is shown after the search.
                 If CStr(PlanCode) = "820" Or CStr(PlanCode) = "821" Then
                     fabMoneyBack = m.FabMoneyBack(SA, PolTerm)
-                    txtFABrate.Text = fab
+                    If txtFABrate.Text = "" Then fab = fabMoneyBack
                 Else
                     fabMoneyBack = m.Fab2007(SA, PolTerm)
-                    txtFABrate.Text = fab
+                    If txtFABrate.Text = "" Then fab = fabMoneyBack
                 End If
                 ' The bonus rate is filled only when the box is 0 or blank. Once filled, later
                 ' passes reuse it.
@@ -137,6 +139,7 @@ Partial Public Class Mainpr
                 If mode = "E" Then AvgTerm = Math.Round(((TPrate1 - TPrate1 * 0.0 / 100 - k) * SA / 1000) / 12)
                 If mode = "S" Then AvgTerm = Math.Round(((TPrate1 - TPrate1 * k / 100) * SA / 1000))
             Loop
+            If txtFABrate.Text = "" Then txtFABrate.Text = fab
             txtSA.Text = SA
             txtPrm.Text = AvgTerm
         Else

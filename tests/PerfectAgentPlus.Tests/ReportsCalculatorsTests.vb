@@ -373,6 +373,14 @@ Public Class ReportsCalculatorsTests
         f.btnCalculate.PerformClick()
 
         Assert.Equal({"210000", "70", "403200"}, {f.txtSA.Text, f.txtFABrate.Text, f.txtMatAmt.Text})
+
+        ' The 814/820/821 twin of the search (no button runs it) alike: 814 pays 1.87 times, 215000 gives 402050.
+        f.txtPlanCode.Text = "814"
+        f.txtBonusRate.Text = "40"
+        f.txtFABrate.Text = ""
+        f.txtMatAmt.Text = "400000"
+        Invoke(f, "CalSAfromMatVal814820821")
+        Assert.Equal({"215000", "70"}, {f.txtSA.Text, f.txtFABrate.Text})
     End Sub
 
     <Fact>
