@@ -100,7 +100,7 @@ Partial Public Class NewSelfMixPlan
                 If code = 921 Then
                     Call GSF_MB821(code, sex, ag, spn, RB, cl, NPR, TDept, rate, Bon, HB1, pay, oc, WOP, DataGridView1)
                 End If
-                If code = 822 Then
+                If code = 922 Then
                     Call GSF_ENDOW822(code, sex, ag, spn, RB, cl, NPR, TDept, rate, Bon, HB1, pay, oc, WOP, DataGridView1)
                 End If
                 If code = 823 Then

@@ -19,9 +19,9 @@ Partial Public Class NewSelfMixPlan
 
         txtSt = Val(txtPlan.Text)
 
-        ' The tax rate depends on the plan code: 822, 823 and 905 share one rate, 189 has its own,
+        ' The tax rate depends on the plan code: 922, 823 and 905 share one rate, 189 has its own,
         ' and every other plan uses the general first-year rate.
-        If txtSt = 822 Or txtSt = 823 Or txtSt = 905 Then
+        If txtSt = 922 Or txtSt = 823 Or txtSt = 905 Then
             ST = Only_FiserYear_Tax822
         ElseIf txtSt = 189 Then
             ST = Only_FirstYear_Tax189

@@ -90,7 +90,7 @@ Partial Public Class NewSelfMixPlan
             If getPln = 818 Then Term818(PolAge)
             If getPln = 920 Then Term(20, 20, 70)
             If getPln = 921 Then Term(25, 25, 70)
-            If getPln = 822 Then Term(5, 25, 65)
+            If getPln = 922 Then Term(5, 25, 65)
             If getPln = 823 Then Term(5, 35, 70)
             If getPln = 826 Then Term(12, 12, 57)
             If getPln = 827 Then Term(10, 20, 70)
@@ -472,7 +472,7 @@ Partial Public Class NewSelfMixPlan
 
         If getPln = 914 Then CbPPT.Items.Add(CbTerm.Text)
         If getPln = 915 Then CbPPT.Items.Add(CbTerm.Text)
-        If getPln = 822 Then CbPPT.Items.Add(CbTerm.Text)
+        If getPln = 922 Then CbPPT.Items.Add(CbTerm.Text)
         If getPln = 823 Then CbPPT.Items.Add(CbTerm.Text)
         If getPln = 827 Then CbPPT.Items.Add(CbTerm.Text)
         If getPln = 932 Then CbPPT.Items.Add(CbTerm.Text)
@@ -622,7 +622,7 @@ Partial Public Class NewSelfMixPlan
             CbMode.Items.Add("ECS/SSS")
         End If
 
-        If getPln = 822 Or getPln = 823 Or getPln = 905 Then
+        If getPln = 922 Or getPln = 823 Or getPln = 905 Then
             CbMode.Items.Add("Yearly")
             CbMode.Items.Add("Half-Yearly")
 

@@ -307,6 +307,11 @@ Public Class CalculatorTests
         f.txtPrm.Text = "12000"
         f.txtSA.Text = "100000"
         Assert.Equal("127783", Invoke(f, "MatCal835", "10.5", "5", 2))
+
+        ' Plan 922, which the list offers, gets its terms, premium term and premium.
+        Pick(f.CbPlan, "922") : Pick(f.CbTerm, "25")
+        f.txtSA.Text = "1000000" : f.Button4.PerformClick()
+        Assert.Equal({"25", "3540"}, {f.CbPPT.Text, f.txtPrm.Text})
     End Sub
 
     <Fact>
