@@ -96,15 +96,17 @@ Partial Public Class Pen815
                                         gfx.DrawLine(pen1, New XPoint(590 - 10, tx - 58), New XPoint(15, tx - 58))
 
 
-                                        ' Every page reads the first row, so at least one
-                                        ' AgencyMaster row must match the agency code. Columns 0
-                                        ' to 4 follow the SELECT order: name, religion, joined
-                                        ' address, mobile and email.
+                                        ' Every page reads the first row; an unknown agency code
+                                        ' leaves the agency lines blank. Columns 0 to 4 follow the
+                                        ' SELECT order: name, religion, joined address, mobile and
+                                        ' email.
+                                        If dtAgency.Rows.Count > 0 Then
                                         gfx.DrawString(dtAgency.Rows(0).Item(0).ToString, font2, XBrushes.Black, New XRect(90, 44, 0, 0), XStringFormats.TopLeft)
                                         gfx.DrawString(dtAgency.Rows(0).Item(1).ToString, font2, XBrushes.Black, New XRect(90, 54, 0, 0), XStringFormats.TopLeft)
                                         gfx.DrawString(dtAgency.Rows(0).Item(2).ToString, font25, XBrushes.Black, New XRect(90, 64, 0, 0), XStringFormats.TopLeft)
                                         gfx.DrawString(dtAgency.Rows(0).Item(3).ToString, font25, XBrushes.Black, New XRect(90, 74, 0, 0), XStringFormats.TopLeft)
                                         gfx.DrawString(dtAgency.Rows(0).Item(4).ToString, font25, XBrushes.Black, New XRect(90, 84, 0, 0), XStringFormats.TopLeft)
+                                        End If
 
                                         gfx.DrawString("Proposer’s Name", font2, XBrushes.Black, New XRect(90, 115, 0, 0), XStringFormats.TopLeft)
                                         gfx.DrawString(sss(11), font25, XBrushes.Black, New XRect(200, 115, 0, 0), XStringFormats.TopLeft)

@@ -72,12 +72,14 @@ Partial Public Class Pen815
             ' and 134.
             gfx.DrawLine(myPenCut, New XPoint(580, MainY - 85), New XPoint(15, MainY - 85))
 
-            ' At least one AgencyMaster row must match, or Rows(0) throws.
+            ' An unknown agency code leaves the agency lines blank.
+            If dt.Rows.Count > 0 Then
             gfx.DrawString(dt.Rows(0).Item(0).ToString(), assFont, XBrushes.Black, New XRect(90, 44 + 0, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(dt.Rows(0).Item(1).ToString(), assFont, XBrushes.Black, New XRect(90, 44 + 10, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(dt.Rows(0).Item(2).ToString(), sub_regularFont, XBrushes.Black, New XRect(90, 44 + 20, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(dt.Rows(0).Item(3).ToString(), sub_regularFont, XBrushes.Black, New XRect(90, 44 + 30, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(dt.Rows(0).Item(4).ToString(), sub_regularFont, XBrushes.Black, New XRect(90, 44 + 40, 0, 0), XStringFormats.TopLeft)
+            End If
 
             gfx.DrawString("Proposer’s Name", tremFont1, XBrushes.Black, New XRect(90, 44 + 70 + 1, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(sss(11), regularFont, XBrushes.Black, New XRect(90 + 110, 44 + 70 + 1, 0, 0), XStringFormats.TopLeft)

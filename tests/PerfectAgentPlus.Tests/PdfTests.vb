@@ -2,10 +2,12 @@ Imports PdfSharp.Pdf
 Imports PdfSharp.Pdf.IO
 Imports PdfSharp.Pdf.Content
 Imports PdfSharp.Pdf.Content.Objects
+Imports System.Text.RegularExpressions
 Imports Perfect_Agent_Plus
 
 ''' <summary>
-''' PDF output (H6): a report list written by Pdfpages and read back with PDFsharp's reader.
+''' PDF output (H6): a report list written by Pdfpages and read back with PDFsharp's reader; the Retirement-II (815)
+''' presentation read back with pdftotext.
 ''' </summary>
 <Collection("Program"), MessageBoxGuard>
 Public Class PdfTests
@@ -62,6 +64,45 @@ Public Class PdfTests
         dg.Columns.Add("PolicyNo", "Policy No.") : dg.Columns.Add("Mobile", "Mobile No.")
         dg.Rows.Add("POL-031", DBNull.Value)
         Assert.Equal(1, Perfect_Agent_Plus.Pdfpages.TestNew(dg, 1, 2, {0, 1}, {50, 110}, 70, 25, {"Policy No.", "Mobile No."}, "Closed Policies", "", {"", ""}).PageCount)
+    End Sub
+
+    ''' <summary>The text of a written PDF, as pdftotext -layout reads it.</summary>
+    Private Shared Function PdfText(ByVal path As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & path & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Retirement815_PdfHasOneSummaryPageAndItsRowPagesTakeAnUnknownAgency()
+        Dim pdf As String = System.IO.Path.Combine(Application.StartupPath, "ECircular", "PN815.pdf")
+        Dim kept As Byte() = If(System.IO.File.Exists(pdf), System.IO.File.ReadAllBytes(pdf), Nothing)
+        Execute("insert into AgencyMaster (AgencyCode, AgencyName) values (?,?)", "PDF-815", "Agent Seven")
+        Dim f As New Pen815()
+        Try
+            f.Show()
+            f.GDComboAgencyCode.SelectedItem = "PDF-815"
+            f.txtName.Text = "RAVI" : f.txtAge.Text = "30" : f.txtYlyPrmBudget.Text = "100000"
+            Invoke(f, "txtAge_Leave", f, EventArgs.Empty)
+            f.txtToAge.Text = "48"
+            f.Button2.PerformClick()
+
+            ' Ages 45 to 100 and the total: 57 rows, drawn on two pages, then one summary page.
+            Assert.Equal(57, f.DataGridView6.Rows.Count)
+            Dim text As String = PdfText(pdf)
+            Assert.Equal(2, Regex.Matches(text, "Benefits during the Retirement Period").Count)
+
+            ' An agency code with no AgencyMaster row leaves the agency lines blank; the pages are still drawn.
+            CType(Member(f, "sss"), String())(17) = "NO-SUCH"
+            Dim doc As New PdfDocument()
+            Invoke(f, "NewPages4", doc)
+            Invoke(f, "NewPages4B", doc)
+            Assert.Equal(2 + Regex.Matches(text, "Summary Of Presentation").Count, doc.PageCount)
+        Finally
+            f.Close()
+            Execute("delete from AgencyMaster where AgencyCode='PDF-815'")
+            If kept Is Nothing Then System.IO.File.Delete(pdf) Else System.IO.File.WriteAllBytes(pdf, kept)
+        End Try
     End Sub
 
 End Class
