@@ -271,7 +271,7 @@ Partial Public Class Pen815
         ' as "".
         oleaddapter.SelectCommand.Parameters.AddWithValue("@AgencyCode", If(sss(17), ""))
         tablename = "AgencyMaster"
-        ' If no AgencyMaster row matches, the Rows(0) reads below throw.
+        ' If no AgencyMaster row matches, the agency lines below stay blank.
         oleaddapter.Fill(DataSet, tablename)
         DataTable = DataSet.Tables(tablename)
 
@@ -301,11 +301,13 @@ Partial Public Class Pen815
         gfx.DrawString("from age " & sss(12) & " to " & sss(13) & "", font, XBrushes.Black, New XRect(241, 490, 0, 0), XStringFormats.TopLeft)
 
 
+        If DataTable.Rows.Count > 0 Then
         gfx.DrawString(DataTable.Rows(0).Item(0).ToString, fonta, XBrushes.Black, New XRect(140, 680, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(DataTable.Rows(0).Item(1).ToString, fonta, XBrushes.Black, New XRect(140, 690, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(DataTable.Rows(0).Item(2).ToString, font, XBrushes.Black, New XRect(140, 700, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(DataTable.Rows(0).Item(3).ToString, font, XBrushes.Black, New XRect(140, 710, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(DataTable.Rows(0).Item(4).ToString, font, XBrushes.Black, New XRect(140, 720, 0, 0), XStringFormats.TopLeft)
+        End If
 
     End Sub
 

@@ -46,13 +46,14 @@ Partial Public Class Pen815
         ' points it stays within the A4 width of about 595.
         gfx.DrawImage(ImageFind("R4A"), 10, 50, 571, 718)
 
-        ' Rows(0) throws if no agency matches the code, so the page needs exactly one matching
-        ' AgencyMaster row.
+        ' An unknown agency code leaves the agency lines blank.
+        If dtAgent.Rows.Count > 0 Then
         gfx.DrawString(dtAgent.Rows(0).Item(0).ToString, myfont815, XBrushes.Black, New XRect(140, 90, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dtAgent.Rows(0).Item(1).ToString, myfont815, XBrushes.Black, New XRect(140, 100, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dtAgent.Rows(0).Item(2).ToString, smallBoldFont, XBrushes.Black, New XRect(140, 110, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dtAgent.Rows(0).Item(3).ToString, smallBoldFont, XBrushes.Black, New XRect(140, 120, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString(dtAgent.Rows(0).Item(4).ToString, smallBoldFont, XBrushes.Black, New XRect(140, 130, 0, 0), XStringFormats.TopLeft)
+        End If
 
         gfx.DrawString("Perfect Plan Happy Retirement-II", myfont815, XBrushes.Teal, New XRect(240, 160, 0, 0), XStringFormats.TopLeft)
         gfx.DrawString("This Proposal Provides financial security to your family during your productive span", smallBoldFont, XBrushes.Black, New XRect(190, 200, 0, 0), XStringFormats.TopLeft)

@@ -98,12 +98,14 @@ Partial Public Class Pen815
 
             gfx.DrawLine(penb, New XPoint(580, nnn1 - 113), New XPoint(15, nnn1 - 113))
             gfx.DrawLine(penb, New XPoint(580, nnn1 - 58), New XPoint(15, nnn1 - 58))
-            ' At least one matching AgencyMaster row is needed, or Rows(0) fails on every page.
+            ' An unknown agency code leaves the agency lines blank.
+            If Z1.Rows.Count > 0 Then
             gfx.DrawString(Z1.Rows(0)(0).ToString, bb11fontcust, XBrushes.Black, New XRect(90, 44, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Z1.Rows(0)(1).ToString, bb11fontcust, XBrushes.Black, New XRect(90, 54, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Z1.Rows(0)(2).ToString, bb11font, XBrushes.Black, New XRect(90, 64, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Z1.Rows(0)(3).ToString, bb11font, XBrushes.Black, New XRect(90, 74, 0, 0), XStringFormats.TopLeft)
             gfx.DrawString(Z1.Rows(0)(4).ToString, bb11font, XBrushes.Black, New XRect(90, 84, 0, 0), XStringFormats.TopLeft)
+            End If
 
             gfx.DrawString("Proposer’s Name", bb11fontcust, XBrushes.Black, New XRect(90, 115, 0, 0), XStringFormats.TopLeft)
             ' sss holds the proposer fields by position: 11 name, 3 age, 15 premium, 16 rebate, 17

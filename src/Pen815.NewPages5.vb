@@ -30,8 +30,7 @@ Partial Public Class Pen815
         ' OLE DB binds "?" placeholders by position, so the parameter name is ignored. A Nothing
         ' agency code is sent as an empty string.
         da.SelectCommand.Parameters.AddWithValue("AgencyCode", If(sss(17), ""))
-        ' The page code reads dt.Rows(0), so the code must match an agency row. With no match,
-        ' drawing the first page throws.
+        ' With no matching agency row, the agency lines of each page stay blank.
         da.Fill(ds, "AgencyMaster")
         dt = ds.Tables("AgencyMaster")
 
@@ -107,6 +106,7 @@ Partial Public Class Pen815
             gfx.DrawLine(myPen1, New XPoint(580, rowno - 58), New XPoint(15, rowno - 58))
 
             ' Item indexes follow the SELECT order: name, religion, joined address, mobile, email.
+            If dt.Rows.Count > 0 Then
             gfx.DrawString(dt.Rows(0).Item(0).ToString, font9, XBrushes.Black,
                         New XRect(90, 44, 0, 0),
                         XStringFormats.TopLeft)
@@ -124,6 +124,7 @@ Partial Public Class Pen815
             gfx.DrawString(dt.Rows(0).Item(4).ToString, font10, XBrushes.Black,
                         New XRect(90, 84, 0, 0),
                        XStringFormats.TopLeft)
+            End If
 
 
             gfx.DrawString("Proposer’s Name", font9, XBrushes.Black,

@@ -98,6 +98,11 @@ Public Class PdfTests
             Invoke(f, "NewPages4", doc)
             Invoke(f, "NewPages4B", doc)
             Assert.Equal(2 + Regex.Matches(text, "Summary Of Presentation").Count, doc.PageCount)
+            ' Shown for such a code, the whole presentation is written.
+            f.GDComboAgencyCode.Items.Add("NO-SUCH") : f.GDComboAgencyCode.SelectedItem = "NO-SUCH"
+            System.IO.File.Delete(pdf)
+            f.Button2.PerformClick()
+            Assert.Contains("RAVI", PdfText(pdf))
         Finally
             f.Close()
             Execute("delete from AgencyMaster where AgencyCode='PDF-815'")
