@@ -9,9 +9,8 @@ Partial Public Class Pen815
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Adds one A4 page for every block of up to 45 rows in DataGridView6, and each page repeats
-    ''' the same header, summary and notes. For example, 100 rows gives 100 \ 45 = 2 with 10 left
-    ''' over, so 3 pages. With no rows, no page is added.
+    ''' Adds the one A4 summary page: header, summary and notes. NewPages4 draws the rows of
+    ''' DataGridView6, 45 to a page. With no rows, no page is added.
     ''' </summary>
     Private Sub NewPages4B(ByVal document As PdfDocument)
         Dim page As PdfPage
@@ -41,7 +40,7 @@ Partial Public Class Pen815
         ' num1 is the index of the last row in the current block, starting at 44.
         num1 = j - 1
         show = DataGridView6.Rows.Count
-        For i = 1 To num
+        For i = 1 To Math.Min(num, 1)
             ' On the last page the block end is clamped to the final row index.
             If i = num Then : num1 = DataGridView6.Rows.Count - 1 : Else : num1 = num1 : End If
             page = document.AddPage()

@@ -91,6 +91,7 @@ Public Class PdfTests
             Assert.Equal(57, f.DataGridView6.Rows.Count)
             Dim text As String = PdfText(pdf)
             Assert.Equal(2, Regex.Matches(text, "Benefits during the Retirement Period").Count)
+            Assert.Equal(1, Regex.Matches(text, "Summary Of Presentation").Count)
 
             ' An agency code with no AgencyMaster row leaves the agency lines blank; the pages are still drawn.
             CType(Member(f, "sss"), String())(17) = "NO-SUCH"
