@@ -7,7 +7,8 @@ Partial Public Class images
 #End Region
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        sss(17) = "004752006"
+        ' The agency chosen where the cash-flow sheet read below was made.
+        sss(17) = GeneratePresentation.GDComboAgencyCode.Text
         Dim conn3 As New OleDbConnection(u.strConnAgent)
         Dim ds As New DataSet
         Dim dt As New DataTable
@@ -115,12 +116,14 @@ Partial Public Class images
         grfxImg.DrawString(Lines(14), New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 685))
 
         grfxImg.DrawString("PREPARED BY :", New Font("Arial", 11, FontStyle.Bold), Brushes.Black, New PointF(290, 805))
-        ' The agency query must return at least one row, because only Rows(0) is read.
+        ' An unknown agency code leaves the agency lines blank.
+        If dt.Rows.Count > 0 Then
         grfxImg.DrawString(dt.Rows(0).Item(0).ToString, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, New PointF(75, 820))
         grfxImg.DrawString(dt.Rows(0).Item(1).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, New PointF(75, 835))
         grfxImg.DrawString(dt.Rows(0).Item(2).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 855))
         grfxImg.DrawString(dt.Rows(0).Item(3).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 870))
         grfxImg.DrawString(dt.Rows(0).Item(4).ToString, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, New PointF(75, 885))
+        End If
 
         ' The HTML below uses this file as a table background, so it has to be written before
         ' DocumentText is set.

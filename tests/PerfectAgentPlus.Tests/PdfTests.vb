@@ -7,7 +7,7 @@ Imports Perfect_Agent_Plus
 
 ''' <summary>
 ''' PDF output (H6): a report list written by Pdfpages and read back with PDFsharp's reader; the Retirement-II (815)
-''' presentation read back with pdftotext.
+''' presentation read back with pdftotext; the agency-details cover read back with tesseract.
 ''' </summary>
 <Collection("Program"), MessageBoxGuard>
 Public Class PdfTests
@@ -108,6 +108,35 @@ Public Class PdfTests
             f.Close()
             Execute("delete from AgencyMaster where AgencyCode='PDF-815'")
             If kept Is Nothing Then System.IO.File.Delete(pdf) Else System.IO.File.WriteAllBytes(pdf, kept)
+        End Try
+    End Sub
+
+    ''' <summary>The text tesseract reads on an image; the path goes to it as written (libgdiplus saves a "\" path so).</summary>
+    Private Shared Function Ocr(ByVal image As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo("tesseract", """" & image & """ - --psm 6") With {.RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False})
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub AgencyDetailsCover_IsPreparedByTheAgencyChosenInThePresentation()
+        Dim jpg As String = Application.StartupPath & "\ImageName.jpg"
+        Dim forms As Object = Perfect_Agent_Plus.My.MyProject.Forms
+        Dim hadForm As Boolean = Member(forms, "m_GeneratePresentation") IsNot Nothing
+        Execute("insert into AgencyMaster (AgencyCode, AgencyName) values (?,?)", "PDF-IMG", "Agent Seven")
+        Dim f As New images()
+        Try
+            Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.GDComboAgencyCode.Text = "PDF-IMG"
+            Invoke(f, "Button1_Click", f, EventArgs.Empty)
+            Assert.Contains("Agent Seven", Ocr(jpg))
+            ' With no agency chosen the cover is still made, without the agency lines.
+            Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.GDComboAgencyCode.Text = ""
+            Invoke(f, "Button1_Click", f, EventArgs.Empty)
+        Finally
+            f.Dispose()
+            If Not hadForm Then Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation = Nothing
+            Execute("delete from AgencyMaster where AgencyCode='PDF-IMG'")
+            Process.Start("rm", "-f """ & jpg & """").WaitForExit()
         End Try
     End Sub
 
