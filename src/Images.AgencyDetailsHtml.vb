@@ -94,7 +94,8 @@ Partial Public Class images
         grfxImg.DrawString(Lines(1), New Font("Arial", 17, FontStyle.Bold), Brushes.DarkRed, New PointF(102, 62))
 
 
-        grfxImg.DrawString("Exclusively Prepared For :    Mr. John Sample", New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(120, 440))
+        ' The client of the presentation, as GeneratePresentation takes it from Mainpr.
+        grfxImg.DrawString("Exclusively Prepared For :    " & Mainpr.txtNameTitle1.Text & " " & Mainpr.txtLA.Text, New Font("Arial", 12, FontStyle.Bold), Brushes.Black, New PointF(120, 440))
 
 
         grfxImg.DrawString(Lines(2), New Font("Arial", 18, FontStyle.Bold), Brushes.LightGray, New PointF(290, 490))

@@ -119,22 +119,25 @@ Public Class PdfTests
     End Function
 
     <Fact>
-    Public Sub AgencyDetailsCover_IsPreparedByTheAgencyChosenInThePresentation()
+    Public Sub AgencyDetailsCover_IsPreparedForTheClientByTheAgencyChosenInThePresentation()
         Dim jpg As String = Application.StartupPath & "\ImageName.jpg"
-        Dim forms As Object = Perfect_Agent_Plus.My.MyProject.Forms
-        Dim hadForm As Boolean = Member(forms, "m_GeneratePresentation") IsNot Nothing
         Execute("insert into AgencyMaster (AgencyCode, AgencyName) values (?,?)", "PDF-IMG", "Agent Seven")
         Dim f As New images()
         Try
             Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.GDComboAgencyCode.Text = "PDF-IMG"
+            Perfect_Agent_Plus.My.MyProject.Forms.Mainpr.txtNameTitle1.Text = "Mrs."
+            Perfect_Agent_Plus.My.MyProject.Forms.Mainpr.txtLA.Text = "SUNITA"
             Invoke(f, "Button1_Click", f, EventArgs.Empty)
-            Assert.Contains("Agent Seven", Ocr(jpg))
+            Dim cover As String = Ocr(jpg)
+            Assert.Contains("Agent Seven", cover)
+            Assert.Contains("SUNITA", cover)
             ' With no agency chosen the cover is still made, without the agency lines.
             Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.GDComboAgencyCode.Text = ""
             Invoke(f, "Button1_Click", f, EventArgs.Empty)
         Finally
             f.Dispose()
-            If Not hadForm Then Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation = Nothing
+            Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation = Nothing
+            Perfect_Agent_Plus.My.MyProject.Forms.Mainpr = Nothing
             Execute("delete from AgencyMaster where AgencyCode='PDF-IMG'")
             Process.Start("rm", "-f """ & jpg & """").WaitForExit()
         End Try
