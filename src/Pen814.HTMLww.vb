@@ -64,13 +64,15 @@ Partial Public Class Pen814
         gg.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, fntTitle, Brushes.Black, New PointF(240, 590))
 
 
-        ' Rows(0) needs the agency code to match at least one row; with no match this line throws.
+        ' An unknown agency code leaves the agency lines blank.
         ' Items 0 to 4 follow the SELECT order: name, religion, joined address, mobile, email.
+        If dbAgencydata.Rows.Count > 0 Then
         gg.DrawString(dbAgencydata.Rows(0).Item(0).ToString, fntAgency, Brushes.Black, New PointF(140, 820))
         gg.DrawString(dbAgencydata.Rows(0).Item(1).ToString, fntBold9, Brushes.Black, New PointF(140, 835))
         gg.DrawString(dbAgencydata.Rows(0).Item(2).ToString, fntRegular9, Brushes.Black, New PointF(140, 855))
         gg.DrawString(dbAgencydata.Rows(0).Item(3).ToString, fntRegular9, Brushes.Black, New PointF(140, 870))
         gg.DrawString(dbAgencydata.Rows(0).Item(4).ToString, fntRegular9, Brushes.Black, New PointF(140, 885))
+        End If
         gg.Dispose()
         pcX.Dispose()
         pcX1.Dispose()

@@ -21,8 +21,7 @@ Partial Public Class Pen814
         ' When sss(17) is Nothing, an empty code is bound instead.
         ddd1.SelectCommand.Parameters.AddWithValue("@AgencyCode", If(sss(17), String.Empty))
         ddd1.Fill(dddds, "AgencyMaster")
-        ' Later drawing reads Rows(0), so at least one matching agency row must exist or every
-        ' page fails.
+        ' With no matching agency row, the agency lines of each page stay blank.
         ddds = dddds.Tables("AgencyMaster")
 
         Dim count32, data_row, row_ps, rows_left As Integer

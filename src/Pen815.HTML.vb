@@ -67,14 +67,15 @@ Partial Public Class Pen815
         g2234.DrawString("for Annual Income of Rs. " & txtYlyPrmBudget.Text & "/- ", fntArial12B, Brushes.Black, New PointF(230, 570))
         g2234.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, fntArial12B, Brushes.Black, New PointF(240, 590))
 
-        ' If no AgencyMaster row matches the chosen agency code, Rows(0) throws before anything is
-        ' drawn or shown.
+        ' An unknown agency code leaves the agency lines blank.
+        If dt.Rows.Count > 0 Then
         g2234.DrawString(dt.Rows(0)(0).ToString, fntArial10B, Brushes.Black, New PointF(140, 820))
         g2234.DrawString(dt.Rows(0)(1).ToString, fntArial9B, Brushes.Black, New PointF(140, 835))
         g2234.DrawString(dt.Rows(0)(2).ToString, fntArial9R, Brushes.Black, New PointF(140, 855))
         g2234.DrawString(dt.Rows(0)(3).ToString, fntArial9R, Brushes.Black, New PointF(140, 870))
 
         g2234.DrawString(dt.Rows(0)(4).ToString, fntArial9R, Brushes.Black, New PointF(140, 885))
+        End If
 
         fntArial12B.Dispose()
         fntArial10B.Dispose()

@@ -6,8 +6,8 @@ Partial Public Class SO814815
 
     ''' <summary>
     ''' Builds the cover image and the whole illustration page, then shows the page in WebBrowser1.
-    ''' It needs one AgencyMaster row for the selected agency code and values in PicCover.Image and
-    ''' both grids.
+    ''' It needs values in PicCover.Image and both grids; the agency lines stay blank when no
+    ''' AgencyMaster row matches the selected agency code.
     ''' </summary>
     Private Sub HTMLww()
 
@@ -64,13 +64,15 @@ Partial Public Class SO814815
         G.DrawString("from age " & txtFromAge.Text & " to " & txtToAge.Text, fnt12B, Brushes.Black, New PointF(240, 590))
 
 
-        ' Row 0 is always used, so a code with no AgencyMaster row throws here. Columns 0 to 4
+        ' A code with no AgencyMaster row leaves the agency lines blank. Columns 0 to 4
         ' follow the SELECT order: name, religion, address, mobile and email.
+        If myDataTable3.Rows.Count > 0 Then
         G.DrawString(myDataTable3.Rows(0)(0).ToString(), fnt10B, Brushes.Black, New PointF(140, 820))
         G.DrawString(myDataTable3.Rows(0)(1).ToString(), fnt9B, Brushes.Black, New PointF(140, 835))
         G.DrawString(myDataTable3.Rows(0)(2).ToString(), fnt9R, Brushes.Black, New PointF(140, 855))
         G.DrawString(myDataTable3.Rows(0)(3).ToString(), fnt9R, Brushes.Black, New PointF(140, 870))
         G.DrawString(myDataTable3.Rows(0)(4).ToString(), fnt9R, Brushes.Black, New PointF(140, 885))
+        End If
         fnt12B.Dispose()
         fnt10B.Dispose()
         fnt9B.Dispose()

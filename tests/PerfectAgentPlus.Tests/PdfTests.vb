@@ -7,7 +7,7 @@ Imports Perfect_Agent_Plus
 
 ''' <summary>
 ''' PDF output (H6): a report list written by Pdfpages and read back with PDFsharp's reader; the Retirement-II (815)
-''' presentation read back with pdftotext; the agency-details cover read back with tesseract.
+''' presentation and its twins (814, 814815) read back with pdftotext; the agency-details cover read back with tesseract.
 ''' </summary>
 <Collection("Program"), MessageBoxGuard>
 Public Class PdfTests
@@ -104,10 +104,42 @@ Public Class PdfTests
             System.IO.File.Delete(pdf)
             f.Button2.PerformClick()
             Assert.Contains("RAVI", PdfText(pdf))
+            ' So is its HTML cover.
+            Invoke(f, "HTML")
         Finally
             f.Close()
             Execute("delete from AgencyMaster where AgencyCode='PDF-815'")
             If kept Is Nothing Then System.IO.File.Delete(pdf) Else System.IO.File.WriteAllBytes(pdf, kept)
+            Process.Start("rm", "-f """ & Application.StartupPath & "\ImageName.jpg""").WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Retirement814And814815_HtmlCoversTakeAnUnknownAgency()
+        Dim pdf As String = System.IO.Path.Combine(Application.StartupPath, "ECircular", "PN814815.pdf")
+        Dim kept As Byte() = If(System.IO.File.Exists(pdf), System.IO.File.ReadAllBytes(pdf), Nothing)
+        Dim f As New SO814815()
+        Dim p As New Pen814()
+        Try
+            f.Show()
+            f.txtPlan.SelectedItem = "815"
+            f.txtName.Text = "RAVI" : f.txtAge.Text = "18" : f.txtYlyPrmBudget.Text = "100000"
+            Invoke(f, "txtAge_Leave", f, EventArgs.Empty)
+            f.txtToAge.SelectedIndex = f.txtToAge.Items.Count - 1
+            f.GDComboAgencyCode.Items.Add("NO-SUCH") : f.GDComboAgencyCode.SelectedItem = "NO-SUCH"
+            f.Button2.PerformClick()
+            ' The HTML covers are drawn for an agency code with no AgencyMaster row.
+            Invoke(f, "HTMLww")
+            p.Show()
+            p.txtName.Text = "RAVI" : p.txtAge.Text = "30" : p.txtYlyPrmBudget.Text = "100000"
+            Invoke(p, "txtAge_Leave", p, EventArgs.Empty)
+            p.GDComboAgencyCode.Items.Add("NO-SUCH") : p.GDComboAgencyCode.SelectedItem = "NO-SUCH"
+            p.Button2.PerformClick()
+            Invoke(p, "HTMLww")
+        Finally
+            f.Close() : p.Close()
+            If kept Is Nothing Then System.IO.File.Delete(pdf) Else System.IO.File.WriteAllBytes(pdf, kept)
+            Process.Start("rm", "-f """ & Application.StartupPath & "\ImageName.jpg""").WaitForExit()
         End Try
     End Sub
 
