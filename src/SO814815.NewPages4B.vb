@@ -3,8 +3,8 @@ Partial Public Class SO814815
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Adds one A4 page per 45 rows of DataGridView6. Every page carries the same agent header,
-    ''' proposer details, summary and disclaimers.
+    ''' Adds the one A4 summary page: agent header, proposer details, summary and disclaimers.
+    ''' NewPages4 draws the rows of DataGridView6, 45 to a page. With no rows, no page is added.
     ''' </summary>
     Private Sub NewPages4B(ByVal document As PdfSharp.Pdf.PdfDocument)
         Dim conn As New OleDbConnection(u.strConnAgent)
@@ -18,7 +18,7 @@ Partial Public Class SO814815
         End If
         Dim mm As Integer
         Dim ROWPERPAGE As Integer = 45
-        ' DivRem rounds the page count up: 100 rows give 2 remainder 10, so 3 pages. With zero
+        ' DivRem rounds the count of row pages up: 100 rows give 2 remainder 10, so 3. With zero
         ' rows no page is added at all.
         Dim pages As Integer = Math.DivRem(DataGridView6.Rows.Count, ROWPERPAGE, mm)
         If mm > 0 Then
@@ -31,9 +31,8 @@ Partial Public Class SO814815
         Dim begin As Integer = 0
         Dim ending As Integer = ROWPERPAGE - 1
         Dim reminder As Integer = DataGridView6.Rows.Count
-        For pg As Integer = 1 To pages
-            ' The last page's range is cut to the final row index. With 100 rows the third page
-            ' spans 90 to 99, not 90 to 134.
+        For pg As Integer = 1 To Math.Min(pages, 1)
+            ' The last row page's range is cut to the final row index.
             If pg = pages Then
                 ending = DataGridView6.Rows.Count - 1
             End If
@@ -106,8 +105,7 @@ Partial Public Class SO814815
             gfx.DrawString(DataGridView5.Rows(DataGridView5.Rows.Count - 2).Cells(3).Value, font8R, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(400, ssTop + 100, 0, 0), PdfSharp.Drawing.XStringFormats.TopLeft)
 
 
-            ' The totals are reset and summed over all of DataGridView2 on every page, so each
-            ' page repeats the same figures.
+            ' The totals are summed over all of DataGridView2.
             Dim DGV2DeposittotalValue, DGV2TaxsavedtotalValue, DGV2NetdeposittotalValue, DGV2ReceivedtotalValue, DGV2NetReceivablestotalValue As Integer
             DGV2DeposittotalValue = 0
             DGV2TaxsavedtotalValue = 0

@@ -115,7 +115,7 @@ Public Class PdfTests
     End Sub
 
     <Fact>
-    Public Sub Retirement814And814815_HtmlCoversTakeAnUnknownAgency()
+    Public Sub Retirement814815_PdfHasOneSummaryPageAndHtmlCoversTakeAnUnknownAgency()
         Dim pdf As String = System.IO.Path.Combine(Application.StartupPath, "ECircular", "PN814815.pdf")
         Dim kept As Byte() = If(System.IO.File.Exists(pdf), System.IO.File.ReadAllBytes(pdf), Nothing)
         Dim f As New SO814815()
@@ -128,6 +128,9 @@ Public Class PdfTests
             f.txtToAge.SelectedIndex = f.txtToAge.Items.Count - 1
             f.GDComboAgencyCode.Items.Add("NO-SUCH") : f.GDComboAgencyCode.SelectedItem = "NO-SUCH"
             f.Button2.PerformClick()
+            ' Plan 815 at age 18, to the last To age: 69 rows, drawn on two pages, then one summary page.
+            Assert.Equal(69, f.DataGridView6.Rows.Count)
+            Assert.Equal(1, Regex.Matches(PdfText(pdf), "Summary Of Presentation").Count)
             ' The HTML covers are drawn for an agency code with no AgencyMaster row.
             Invoke(f, "HTMLww")
             p.Show()
