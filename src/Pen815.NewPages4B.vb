@@ -34,7 +34,7 @@ Partial Public Class Pen815
         k = DataGridView6.Rows.Count
         num = k \ j
         num1 = k Mod j
-        ' Rounds up so that a partial last block still gets its own page.
+        ' Rounds up to the number of 45-row blocks; the loop below adds the one summary page.
         If num1 > 0 Then : num = num + 1 : Else : num = num : End If
         x = 0
         ' num1 is the index of the last row in the current block, starting at 44.
