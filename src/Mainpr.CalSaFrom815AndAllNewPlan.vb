@@ -662,7 +662,7 @@ JUMP:
         ' The SA is derived from the maturity, then the premium and maturity are recomputed from
         ' that SA so they match the rounded value.
         If RadioMat.Checked = True Then
-            CalSaFromMatAllNewPlan()
+            CalSAfromMatVal814820821()
             Calprm814820821()
             CalMaturity814820821()
 

@@ -374,13 +374,14 @@ Public Class ReportsCalculatorsTests
 
         Assert.Equal({"210000", "70", "403200"}, {f.txtSA.Text, f.txtFABrate.Text, f.txtMatAmt.Text})
 
-        ' The 814/820/821 twin of the search (no button runs it) alike: 814 pays 1.87 times, 215000 gives 402050.
+        ' Plan 814 alike through Calculate, which used to search with the 9xx plans' routine and never
+        ' return: 1.87 times the sum assured, 215000 gives 402050.
         f.txtPlanCode.Text = "814"
         f.txtBonusRate.Text = "40"
         f.txtFABrate.Text = ""
         f.txtMatAmt.Text = "400000"
-        Invoke(f, "CalSAfromMatVal814820821")
-        Assert.Equal({"215000", "70"}, {f.txtSA.Text, f.txtFABrate.Text})
+        f.btnCalculate.PerformClick()
+        Assert.Equal({"215000", "70", "402050"}, {f.txtSA.Text, f.txtFABrate.Text, f.txtMatAmt.Text})
     End Sub
 
     <Fact>
