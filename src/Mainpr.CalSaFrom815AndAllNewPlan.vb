@@ -21,7 +21,7 @@ Partial Public Class Mainpr
             CalMaturityAmount()
         End If
         If RadioMat.Checked = True Then
-            CalSaFromMatAllNewPlan()
+            CalSaFromMat815()
             Calprm815()
             CalMaturityAmount()
 

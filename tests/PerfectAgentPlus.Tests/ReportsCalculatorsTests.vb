@@ -382,6 +382,12 @@ Public Class ReportsCalculatorsTests
         f.txtMatAmt.Text = "400000"
         f.btnCalculate.PerformClick()
         Assert.Equal({"215000", "70", "402050"}, {f.txtSA.Text, f.txtFABrate.Text, f.txtMatAmt.Text})
+
+        ' Plan 815 alike, through its own search: the program has no bonus for it.
+        f.txtPlanCode.Text = "815"
+        f.txtMatAmt.Text = "400000"
+        f.btnCalculate.PerformClick()
+        Assert.Equal({"400000", "0", "400000"}, {f.txtSA.Text, f.txtBonusRate.Text, f.txtMatAmt.Text})
     End Sub
 
     <Fact>
