@@ -170,17 +170,18 @@ Public Class ClosedPolicy
     End Sub
 
     Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+        ' Column 0 here is Policy No., a text column, so only a tick cell takes the True or False.
         If CheckBox1.Checked = True Then
 
             Label1.Text = DataGridView1.RowCount
             For i As Integer = 0 To DataGridView1.RowCount - 1
-                DataGridView1.Item(0, i).Value = True
+                If TypeOf DataGridView1.Item(0, i) Is DataGridViewCheckBoxCell Then DataGridView1.Item(0, i).Value = True
             Next
         Else
 
             Label1.Text = DataGridView1.RowCount
             For i As Integer = 0 To DataGridView1.RowCount - 1
-                DataGridView1.Item(0, i).Value = False
+                If TypeOf DataGridView1.Item(0, i) Is DataGridViewCheckBoxCell Then DataGridView1.Item(0, i).Value = False
             Next
         End If
     End Sub

@@ -378,6 +378,11 @@ Public Class ReportsTests
         Assert.Equal({"H7000070", "H7000071"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
         Assert.Equal("2", f.txtNoOfPolicies.Text)
 
+        ' "Checked All" (reached with Tab and Space, behind the grid) leaves the policy numbers shown.
+        f.CheckBox1.Checked = False
+        f.CheckBox1.Checked = True
+        Assert.Equal({"H7000070", "H7000071"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
+
         ' With no policy of status 1 left, the closed ones are still listed.
         Execute("delete from NewPolicyMaster where PolicyNumber='H7000071'")
         Assert.Empty(Answering(Sub() f.Button1.PerformClick()))
