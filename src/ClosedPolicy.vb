@@ -134,8 +134,8 @@ Public Class ClosedPolicy
 
 
 
-            ' closedPol runs for every policy of the agency, whatever its StatusCode.
-            If closedPol(cmd.Item("PolicyNumber"), cmd.Item("DOC"), cmd.Item("DOM"), cmd.Item("FUP")) = True Then
+            ' closedPol runs for every policy of the agency not already listed by StatusCode "1".
+            If mGrDateStatus <> "1" AndAlso closedPol(cmd.Item("PolicyNumber"), cmd.Item("DOC"), cmd.Item("DOM"), cmd.Item("FUP")) = True Then
                 SrNo = SrNo + 1
 
 

@@ -388,6 +388,12 @@ Public Class ReportsTests
         Assert.Empty(Answering(Sub() f.Button1.PerformClick()))
         Assert.Equal({"H7000070"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
         Assert.Equal("1", f.txtNoOfPolicies.Text)
+
+        ' A policy of status 1 that is also lapsed beyond revival is listed and counted once.
+        Execute("update NewPolicyMaster set StatusCode='1' where PolicyNumber='H7000070'")
+        Assert.Empty(Answering(Sub() f.Button1.PerformClick()))
+        Assert.Equal({"H7000070"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.Equal("1", f.txtNoOfPolicies.Text)
     End Sub
 
     ' ---- helpers ----
