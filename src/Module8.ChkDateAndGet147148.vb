@@ -74,11 +74,11 @@ Partial Module Module8
                 End If
 
             Catch ex As Exception
+                bReturn = False
                 flag2 = True
             End Try
             ' Every path returns bReturn. If an exception came before any message, the first pass
-            ' sets flag1 and the second pass returns bReturn as it stood when the exception was
-            ' thrown.
+            ' sets flag1 and the second pass returns bReturn, which the Catch set to False.
             Do
                 If Not (flag1 = False And flag2 = True) Then
                     flag1 = False
