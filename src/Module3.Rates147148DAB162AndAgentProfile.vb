@@ -111,9 +111,9 @@ Partial Module Module3
             agentconnection.Open()
             cmd = New OleDb.OleDbCommand(selectSQL, agentconnection)
             Ragent = cmd.ExecuteReader
-            ' Only the first row is read. If the table is empty, Read returns False and the first
-            ' field access below throws.
-            Ragent.Read()
+            ' Only the first row is read. If the table is empty, Read returns False and the shared
+            ' fields keep what they held.
+            If Ragent.Read() Then
             ' A DBNull column leaves the shared field holding whatever value it had before, which
             ' is Nothing if this has never run.
             If Not IsDBNull(Ragent("AgntFirstName")) Then
@@ -187,6 +187,7 @@ Partial Module Module3
             End If
             If Not IsDBNull(Ragent("ZonalManager")) Then
                 m_zonM = Convert.ToString(Ragent("ZonalManager"))
+            End If
             End If
             ' The reader, command and connection are closed and disposed whether or not the steps above succeed.
             Finally

@@ -113,6 +113,20 @@ Public Class DatabaseTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AgentProfile_WithNoRowKeepsTheAgentFields()
+        ' select * from agentprofile on an empty table: Read is False, nothing is read and the fields stay.
+        Dim saved As DataTable = Query("select * from agentprofile")
+        Try
+            Execute("delete from agentprofile")
+            Module3.q.AgentFName = "Ram"
+            Module3.q.GetAgentProfile()
+            Assert.Equal("Ram", Module3.q.AgentFName)
+        Finally
+            Restore("agentprofile", saved)
+        End Try
+    End Sub
+
     ''' <summary>The values of one column in the rows a search put in a grid.</summary>
     Private Shared Function Found(ByVal grid As DataGridView, ByVal column As String) As String()
         Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToArray()
