@@ -4,8 +4,8 @@ Imports Perfect_Agent_Plus.X
 Partial Module CTPrate
     Partial Friend NotInheritable Class CTPRateTables
         ''' <summary>
-        ''' Shared fields are overwritten by each call. CriRateNew keeps the last ResultRate, so a call
-        ''' whose gender matches no branch returns the previous call's value.
+        ''' Shared fields are overwritten by each call. CriRateNew and TPratesNew zero B and ResultRate
+        ''' first, so a gender or key that matches nothing gives 0, not the previous call's value.
         ''' </summary>
         Public Shared B As Double = 0
         Public Shared ResultRate As Double = 0
@@ -23,6 +23,8 @@ Partial Module CTPrate
         ''' ArgumentOutOfRangeException.
         ''' </summary>
         Public Shared Function CriRateNew(ByVal Plan As String, ByVal Term As String, ByVal PPT As String, ByVal Age As String, ByVal Gen As String) As Double
+            B = 0
+            ResultRate = 0
             ' PlanNo is not read by the gender branches.
             PlanNo = Val(Plan)
             TermCode = NumCode(Term)

@@ -127,6 +127,13 @@ Public Class DatabaseTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CriRateNew_GivesZeroAfterAListedRateWhenTheAgeHasNoRow()
+        ' Term 20, PPT 15: male ages 18 to 50 have rates (35 is 5.2); age 60 has no row, so 0.
+        Assert.Equal(5.2, CTPrate.CTPRateTables.CriRateNew("0", "20", "15", "35", "Male"))
+        Assert.Equal(0.0, CTPrate.CTPRateTables.CriRateNew("0", "20", "15", "60", "Male"))
+    End Sub
+
     ''' <summary>The values of one column in the rows a search put in a grid.</summary>
     Private Shared Function Found(ByVal grid As DataGridView, ByVal column As String) As String()
         Return grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToArray()
