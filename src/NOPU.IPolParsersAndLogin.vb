@@ -66,9 +66,8 @@ Partial Public Class NOPU
         Dim finalPart As String = " "
 
         SendVal = SendVal.TrimEnd(" "c)
-        ' Keeps the last four characters. Input shorter than four characters after trimming makes
-        ' Substring throw.
-        SendVal = SendVal.Substring(SendVal.Length - 4)
+        ' Keeps the last four characters, or all of a shorter value.
+        SendVal = Strings.Right(SendVal, 4)
         SendVal = Replace(SendVal, "Ô", "0")
         SendVal = Replace(SendVal, "Ô", "0")
         SendVal = Replace(SendVal, "?", "3")

@@ -12,9 +12,9 @@ Partial Public Class NOPU_O
         RetStr2 = " "
         SendVal = SendVal.TrimStart()
         SendVal = SendVal.TrimEnd(" ")
-        ' Keeps only the last four characters, so a trimmed value shorter than four characters
-        ' throws ArgumentOutOfRangeException. For example, "Term 25" becomes "m 25" and then "25".
-        SendVal = SendVal.Substring(SendVal.Length - 4)
+        ' Keeps only the last four characters, or all of a shorter value. For example, "Term 25"
+        ' becomes "m 25" and then "25".
+        SendVal = Strings.Right(SendVal, 4)
         SendVal = Replace(SendVal, "Ô", "0")
         SendVal = Replace(SendVal, "Ô", "0")
         SendVal = Replace(SendVal, "?", "3")

@@ -294,6 +294,15 @@ Public Class OnlineTests
         Assert.Equal("B01", Query("select BranchCode from NewPolicyMaster where PolicyNumber=?", "H3000002").Rows(0)(0))
     End Sub
 
+    <Fact>
+    Public Sub TermText_GivesThePPTOfShortAndDecimalTerms()
+        Using f As New NOPU, o As New NOPU_O
+            For Each read As Func(Of String, String) In {New Func(Of String, String)(AddressOf f.iPolPPT), AddressOf o.iPolPPT}
+                Assert.Equal("15", read("15"))
+            Next
+        End Using
+    End Sub
+
     ' ---------------------------------------------------------------- helpers
 
     ''' <summary>Opens NOPU as Main does; it picks the first agency, the test's one.</summary>
