@@ -66,8 +66,8 @@ Partial Public Class NOPU
         Dim finalPart As String = " "
 
         SendVal = SendVal.TrimEnd(" "c)
-        ' Keeps the last four characters, or all of a shorter value.
-        SendVal = Strings.Right(SendVal, 4)
+        ' Drops ".00", then keeps the last four characters, or all of a shorter value.
+        SendVal = Strings.Right(Replace(SendVal, ".00", ""), 4)
         SendVal = Replace(SendVal, "Ô", "0")
         SendVal = Replace(SendVal, "Ô", "0")
         SendVal = Replace(SendVal, "?", "3")

@@ -12,17 +12,16 @@ Partial Public Class NOPU_O
         RetStr2 = " "
         SendVal = SendVal.TrimStart()
         SendVal = SendVal.TrimEnd(" ")
-        ' Keeps only the last four characters, or all of a shorter value. For example, "Term 25"
-        ' becomes "m 25" and then "25".
-        SendVal = Strings.Right(SendVal, 4)
+        ' Drops ".00", then keeps only the last four characters, or all of a shorter value. For
+        ' example, "Term 25" becomes "m 25" and then "25", and "15.00" becomes "15".
+        SendVal = Strings.Right(Replace(SendVal, ".00", ""), 4)
         SendVal = Replace(SendVal, "Ô", "0")
         SendVal = Replace(SendVal, "Ô", "0")
         SendVal = Replace(SendVal, "?", "3")
         SendVal = Replace(SendVal, "S", "5")
         SendVal = Replace(SendVal, "i", "1")
         SendVal = Replace(SendVal, "Q", "0")
-        ' This runs after the cut to four characters, so ".00" is removed only when it falls
-        ' inside them. For example, "15.00" becomes "5.00" and then "5".
+        ' A ".00" here comes from the look-alike replacements above, e.g. ".QQ".
         SendVal = Replace(SendVal, ".00", "")
         SendVal = Replace(SendVal, " ", "")
         RetStr = System.Text.RegularExpressions.Regex.Replace(SendVal, "[^0-9]", "")

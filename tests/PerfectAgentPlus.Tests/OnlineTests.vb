@@ -299,6 +299,7 @@ Public Class OnlineTests
         Using f As New NOPU, o As New NOPU_O
             For Each read As Func(Of String, String) In {New Func(Of String, String)(AddressOf f.iPolPPT), AddressOf o.iPolPPT}
                 Assert.Equal("15", read("15"))
+                Assert.Equal("15", read("15.00"))
             Next
         End Using
     End Sub
