@@ -97,11 +97,13 @@ Partial Public Class LSMclass
                         FindSVrate(xPPT, DurationInYrs)
                         ' SVrate, set by FindSVrate, is a percentage of AVnum.
                         SV = (AVnum * SVrate) / 100
-                        Dim maturityDate As Date
+                        ' The deduction goes by the age reached today: the entry age and the whole
+                        ' years since the start.
+                        Dim maturityDate As Date = Now
                         Dim mATURITYyy As Integer = maturityDate.Year * 12 + Today.Month - DOCmm
                         mATURITYyy = (mATURITYyy - mATURITYyy Mod 12) / 12
                         Dim thatant As Integer = 0
-                        Dim xDurYrs As Integer
+                        Dim xDurYrs As Integer = EntryAge113
                         If mATURITYyy <= 0 Then
                             thatant = 0
                         Else
