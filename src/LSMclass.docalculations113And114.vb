@@ -22,8 +22,8 @@ Partial Public Class LSMclass
         Dim MB As Double = 0, Isinforce As Boolean = False, MISGenerated As Boolean = False, xMaturing As Boolean = False, AVnum As Double = 0.0
         ' "A" when the start month is April or later, otherwise "J".
         AorJ = IIf(Val(Mid(xDOC, 4, 2)) >= 4, "A", "J")
-        ' These status codes get all values zeroed and no further calculation.
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        ' Statuses other than these get all values zeroed and no further calculation.
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             VestedBonus = 0.0
             AVnum = 0.0
             SV = 0.0
@@ -200,7 +200,7 @@ GPFINALL:
     Public Shared Sub docalculations114(ByVal StatusCode, ByVal xPlanCode, ByVal xPolTerm, ByVal xPPT, ByVal xSA, ByVal xMode, ByVal xDOC, ByVal xFUP)
         Dim MB As Double = 0, Isinforce As Boolean = False, MISGenerated As Boolean = False, xMaturing As Boolean = False, AVnum As Double = 0.0
         AorJ = IIf(Val(Mid(xDOC, 4, 2)) >= 4, "A", "J")
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             VestedBonus = 0.0
             AVnum = 0.0
             SV = 0.0

@@ -324,11 +324,11 @@ Public Class ReportsCalculatorsTests
                               Today.ToString("01/MM/yyyy"), "10/05/1980")
         Assert.Equal({7500.0, 6750}, {LSMclass.SV, LSMclass.LV})
 
-        ' Plan 113 reaches its own routine: 5 of 20 yearly paid on 100000 is 25000 and 5 years at 80 a
-        ' thousand 40000, at the row's 40 % 26000, less 100 for an age today over 22: an S.V. of 25900, no
-        ' loan; maturity 20 years at 80 a thousand.
+        ' Plan 113, in force (21), reaches its own routine: 5 of 20 yearly paid on 100000 is 25000 and 5 years
+        ' at 80 a thousand 40000, at the row's 40 % 26000, less 100 for an age today over 22: an S.V. of
+        ' 25900, no loan; maturity 20 years at 80 a thousand.
         Execute("insert into svtable (term, duration, svvalue) values (20, 5, 40)")
-        LSMclass.CalCulateSLV("113", 20, 20, 100000, 5000, "Yearly", "3", Today.AddYears(-5).ToString("01/MM/yyyy"),
+        LSMclass.CalCulateSLV("113", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
                               Today.ToString("01/MM/yyyy"), "10/05/1980")
         Assert.Equal({25900.0, 0, 160000}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
     End Sub
