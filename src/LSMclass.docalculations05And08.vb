@@ -26,9 +26,9 @@ Partial Public Class LSMclass
         ' passed on to the bonus table lookup.
         If Val(Mid(xDOC, 4, 2)) < 4 Then AorJ = "J" Else AorJ = "A"
 
-        ' These status codes leave every value at zero.
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or
-            CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        ' Statuses other than these leave every value at zero.
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or
+            CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
 
             VestedBonus = 0
             Bonus_Yrs_PremPaid = 0
@@ -206,8 +206,8 @@ KeepBalanceUnavailableFUND:
 
         If Val(Mid(xDOC, 4, 2)) < 4 Then AorJ = "J" Else AorJ = "A"
 
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or
-            CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or
+            CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             VestedBonus = 0
             Bonus_Yrs_PremPaid = 0
             SV = 0

@@ -24,8 +24,8 @@ Partial Public Class LSMclass
             AorJ = "J"
         End If
 
-        ' These status codes skip the calculation and report zero for every value.
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        ' Statuses other than these skip the calculation and report zero for every value.
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             VestedBonus = 0
             SV = 0
             LV = 0
@@ -238,7 +238,7 @@ retstep:
             AorJ = "J"
         End If
 
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             VestedBonus = 0
             SurrValueSaved = 0
             SV = 0

@@ -30,7 +30,7 @@ Partial Public Class LSMclass
         Else
             AorJ = "J"
         End If
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             SAOfEG = 0.0
             SAOfEG = 0.0
             SV = 0.0

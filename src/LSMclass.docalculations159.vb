@@ -29,8 +29,8 @@ Partial Public Class LSMclass
             AorJ = "J"
         End If
 
-        ' These status codes get zero values and skip the calculation.
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        ' Statuses other than these get zero values and skip the calculation.
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             VestedBonuses = 0
             Paid_up_BONUSES = 0
             SV = 0

@@ -35,8 +35,8 @@ Partial Public Class LSMclass
             AorJ = "J"
         End If
 
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or _
-       CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or _
+       CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             VestedBonus = 0.0
             result1 = 0.0#
             SV = 0.0#

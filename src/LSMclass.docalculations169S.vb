@@ -24,7 +24,7 @@ Partial Public Class LSMclass
 
         ' Shared fields are left as they are, so VBsavedForMaturity and the duration fields keep
         ' their values from the previous call.
-        If CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33" Then
+        If Not (CStr(StatusCode) = "21" Or CStr(StatusCode) = "31" Or CStr(StatusCode) = "41" Or CStr(StatusCode) = "42" Or CStr(StatusCode) = "32" Or CStr(StatusCode) = "33") Then
             LeadingTo4PercentSV = 0
             LeadingTo8PercentSV = 0
             SV = 0 : LV = 0 : MV = 0

@@ -331,6 +331,12 @@ Public Class ReportsCalculatorsTests
         LSMclass.CalCulateSLV("113", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
                               Today.ToString("01/MM/yyyy"), "10/05/1980")
         Assert.Equal({25900.0, 0, 160000}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
+
+        ' Plan 154 in force alike: 5 years at 65 a thousand is 32500, at 40 % an S.V. of 13000, the loan 90 %
+        ' of it down to a multiple of 250; maturity 40 % of 100000, 120 a thousand, 32500 and 15 years more.
+        LSMclass.CalCulateSLV("154", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
+                              Today.ToString("01/MM/yyyy"), "10/05/1980")
+        Assert.Equal({13000.0, 11500, 182000}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
     End Sub
 
     <Fact>
