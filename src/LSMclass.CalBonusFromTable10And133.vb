@@ -35,14 +35,14 @@ Partial Public Class LSMclass
         firstCmd.Parameters.AddWithValue("?", Val(xppt))
         myReader = firstCmd.ExecuteReader
         myReader.Read()
-        ' When no row is found it exits without setting VestedBonus, so the shared fields keep
-        ' their earlier values.
+        ' When no row is found the start-year rate is taken as 0, as in the other bonus tables,
+        ' so no earlier policy's bonus is left in the shared fields.
         If Not myReader.HasRows Then
             Dim compArray() As String = {"No Vested Bonus in Table Endowment Year =", Mid(xDOC, 7, 4), "", "",
                                          "-", xpolterm, "-", xppt, "", ""}
             myReader.Close()
             xCon.Close()
-            Exit Sub
+            VBonDOC = 0
         Else
             VBonDOC = myReader("bonusAmount")
         End If
@@ -72,7 +72,7 @@ Partial Public Class LSMclass
                                          "-", xpolterm, "-", xppt, "", ""}
                 myReader.Close()
                 xCon.Close()
-                Exit Sub
+                VBonFUP = 0
 
             Else
                 VBonFUP = myReader("bonusamount")
@@ -119,7 +119,7 @@ Partial Public Class LSMclass
                                          "-", xpolterm, "-", xppt, "", ""}
             myReader.Close()
             xCon.Close()
-            Exit Sub
+            VBonDOC = 0
         Else
             VBonDOC = myReader("bonusAmount")
         End If
@@ -143,13 +143,13 @@ Partial Public Class LSMclass
             myCmd.Parameters.AddWithValue("?", Val(xpolterm))
             myReader = myCmd.ExecuteReader
             myReader.Read()
-            ' A DBNull value gives "" here, so an empty rate also exits.
+            ' A DBNull value gives "" here, so an empty rate also counts as 0.
             If Not myReader.HasRows OrElse myReader("BONUSaMOUNT").ToString = "" Then
                 Dim compArray() As String = {"No Vested Bonus in Table Endowment Year =", Mid(xfup, 4, 4), "", "",
                                          "-", xpolterm, "-", xppt, "", ""}
                 myReader.Close()
                 xCon.Close()
-                Exit Sub
+                VBonFUP = 0
 
             Else
                 VBonFUP = myReader("bonusamount")

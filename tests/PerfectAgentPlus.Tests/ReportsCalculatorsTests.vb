@@ -332,6 +332,13 @@ Public Class ReportsCalculatorsTests
                               Today.ToString("01/MM/yyyy"), "10/05/1980")
         Assert.Equal({25900.0, 0, 160000}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
 
+        ' Plan 133 next, with no bonus row for its year: none of plan 113's bonus of 40000 in it; 5 of 20 paid
+        ' on 100000 is 25000, at 40 % an S.V. of 10000; maturity 100000 and 15 years more at the program's
+        ' rate (67500).
+        LSMclass.CalCulateSLV("133", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
+                              Today.ToString("01/MM/yyyy"), "10/05/1980")
+        Assert.Equal({10000.0, 9000, 167500}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
+
         ' Plan 154 in force alike: 5 years at 65 a thousand is 32500, at 40 % an S.V. of 13000, the loan 90 %
         ' of it down to a multiple of 250; maturity 40 % of 100000, 120 a thousand, 32500 and 15 years more.
         LSMclass.CalCulateSLV("154", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
