@@ -114,7 +114,7 @@ Partial Public Class LSMclass
                     FindFAB(xSA, xPolTerm)
                     ' The FAB rate is per 1000 of sum assured.
                     FABamount = (xSA * FABrate) / 1000
-                    BonusTillPaidUp = xSA + FABamount + TotalOfAllYearlyBonus + CurrentBonusRate
+                    BonusTillPaidUp = xSA + FABamount + VBsavedForMaturity + CurrentBonusRate
                 Else
                     BonusTillPaidUp = 0.0
                 End If

@@ -339,6 +339,12 @@ Public Class ReportsCalculatorsTests
                               Today.ToString("01/MM/yyyy"), "10/05/1980")
         Assert.Equal({10000.0, 9000, 167500}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
 
+        ' Plan 48, single premium (33), 5 years into a term of 10, no bonus row: its maturity counts the sum
+        ' assured once, 100000 and the 4 years from the next anniversary at plan 88's 40 a thousand (16000).
+        LSMclass.CalCulateSLV("048", 10, 1, 100000, 50000, "Single", "33", Today.AddYears(-5).ToString("01/MM/yyyy"),
+                              Today.AddYears(-5).ToString("01/MM/yyyy"), "10/05/1980")
+        Assert.Equal(116000.0, LSMclass.MV)
+
         ' Plan 154 in force alike: 5 years at 65 a thousand is 32500, at 40 % an S.V. of 13000, the loan 90 %
         ' of it down to a multiple of 250; maturity 40 % of 100000, 120 a thousand, 32500 and 15 years more.
         LSMclass.CalCulateSLV("154", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
