@@ -398,8 +398,8 @@ Partial Public Class Mainpr
             txtSubsPrm.Visible = True
             LblPaymentOnDeath.Visible = True
             txtPaymentOnDeath.Visible = True
-            ' When cbLA is unchecked, a blank loyalty rate counts as 0 in the death payment.
-            txtPaymentOnDeath.Text = Val(txtSA.Text) + (Val(txtLArate.Text) * Val(txtSA.Text) / 1000)
+            ' The loyalty addition counts in the death payment only when cbLA is ticked.
+            txtPaymentOnDeath.Text = Val(txtSA.Text) + (LA * Val(txtSA.Text) / 1000)
 
         End If
 

@@ -721,4 +721,29 @@ Public Class CalculatorTests
         Assert.True(Pages(pdf) >= 2)
     End Sub
 
+    <Fact>
+    Public Sub DiscontinuedPlan178_LoyaltyUnticked_LeavesTheLoyaltyOutOfTheDeathPayment()
+        Dim f As Mainpr = Perfect_Agent_Plus.My.MyProject.Forms.Mainpr
+        f.Show()
+        f.txtPlanCode.Text = "178"
+        f.txtNBD.Text = "30"
+        For Each c In {Tuple.Create(f.ComboPolTerm, "10"), Tuple.Create(f.ComboPPT, "10"), Tuple.Create(f.ComboMode, "Yearly")}
+            If Not c.Item1.Items.Contains(c.Item2) Then c.Item1.Items.Add(c.Item2)
+            c.Item1.SelectedItem = c.Item2
+        Next
+        f.RadioSA.Checked = True
+        f.txtSA.Text = "100000"
+        ' A loyalty rate of 50 a thousand is typed, but the Loyalty box is left unticked.
+        f.txtLArate.Text = "50"
+        f.cbLA.Checked = False
+
+        f.btnCalculate.PerformClick()
+
+        Assert.Equal("100000", f.txtPaymentOnDeath.Text)
+        ' Ticked, the 5000 loyalty on 100000 is paid on death too.
+        f.cbLA.Checked = True
+        f.btnCalculate.PerformClick()
+        Assert.Equal("105000", f.txtPaymentOnDeath.Text)
+    End Sub
+
 End Class
