@@ -634,6 +634,13 @@ SkipPol:
                                     BPddEnd = DocDD + 30 - statBPIduedd
                                     BPmmEnd = 5
                                     vType = 0
+                                    ' This BPI runs to the next anniversary, six months on, so the
+                                    ' due date moves there from the anniversary already passed.
+                                    BPIdueMM = BPIdueMM + 6
+                                    If BPIdueMM > 12 Then
+                                        BPIdueMM = BPIdueMM - 12
+                                        BPIdueYYYY = BPIdueYYYY + 1
+                                    End If
                                 Else
                                     BPddEnd = DocDD - statBPIduedd
                                     BPmmEnd = 0

@@ -306,6 +306,9 @@ Public Class ReportsMastersTests
         Dim due As Date = Today.AddMonths(-15)
         due = New Date(due.Year, due.Month, 28)
         Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0003", "R2 HOLDER", D(due.AddYears(-5)))
+        ' A third policy whose DOC, on the 5th, falls in the month nine months ago.
+        Dim anniversary As Date = Today.AddMonths(-9)
+        Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0004", "R2 HOLDER", D(New Date(anniversary.Year - 5, anniversary.Month, 5)))
         Dim f = Shown(New Loan())
         f.ComboPolicyNo.SelectedItem = "R2LN0001"
         Assert.Equal("R2 HOLDER", f.txtName.Text)
@@ -349,6 +352,16 @@ Public Class ReportsMastersTests
         Answering(Sub() f.btnSave.PerformClick())
         Answering(Sub() interest.btnUpdateLoanInt.PerformClick())
         Assert.Equal({2815.0, 7038.0}, Query("select LMtotalIntDue from LoanMaster where LMPolicyNumber='R2LN0003' order by LMLoanAmount").Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))))
+
+        ' A loan of 50000 at 10 % taken on the 20th of that anniversary month: its BPI of 5 months and
+        ' 15 days runs to the next anniversary, three months ago, so no half-year is compounded yet.
+        f.ComboPolicyNo.SelectedItem = "R2LN0004"
+        f.txtLoanAmount.Text = "50000"
+        f.txtRate.Text = "10"
+        f.DTPLoanDate.Value = New Date(anniversary.Year, anniversary.Month, 20)
+        Answering(Sub() f.btnSave.PerformClick())
+        Answering(Sub() interest.btnUpdateLoanInt.PerformClick())
+        Assert.Equal(2289.0, CDbl(Query("select LMtotalIntDue from LoanMaster where LMPolicyNumber='R2LN0004'").Rows(0)(0)))
     End Sub
 
     <Fact>
