@@ -466,9 +466,11 @@ SkipPol:
                 caltotalmonths = ((NonBPIunits * 6) + Val(oldMM) + ((Val(oldyyyy) - 1) * 12))
                 MsgBox("workYYYY=" & caltotalmonths, MsgBoxStyle.Information, u.strCompany)
 
-                calMonth = caltotalmonths Mod 12
+                ' The count is 1 for January of year 1, so one is taken off before Mod and \ and
+                ' added back after: December stays month 12 of its own year.
+                calMonth = (caltotalmonths - 1) Mod 12 + 1
                 ComboLIDcalMM.Text = calMonth
-                caltotalmonths = ((NonBPIunits * 6) + Val(oldMM) + ((Val(oldyyyy) - 1) * 12)) / 12
+                caltotalmonths = ((NonBPIunits * 6) + Val(oldMM) + ((Val(oldyyyy) - 1) * 12) - 1) \ 12 + 1
                 Me.ComboLIDcalYYYY.Text = caltotalmonths
                 dr2.Close()
                 con.Close()

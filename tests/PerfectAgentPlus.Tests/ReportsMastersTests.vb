@@ -329,6 +329,12 @@ Public Class ReportsMastersTests
         interest.ComboLIDpolicyNo.Text = "R2LN0001"
         Answering(Sub() interest.btnCALCULATE.PerformClick())
         Assert.Equal("1561.64", interest.txtLIDinterestAMOUNT.Text)
+        ' It is worked up to that BPI due date: one in December, or in the first half of a year, keeps its month and year.
+        For Each dueMonth As Integer In {12, 3}
+            Execute("update LoanMaster set LMBPIdueMM=?, LMBPIdueYYYY=? where LMPolicyNumber='R2LN0001'", dueMonth, Today.Year + 1)
+            Answering(Sub() interest.btnCALCULATE.PerformClick())
+            Assert.Equal({CStr(dueMonth), CStr(Today.Year + 1)}, {interest.ComboLIDcalMM.Text, interest.ComboLIDcalYYYY.Text})
+        Next
 
         ' A loan of 50000 at 10 % taken on the 10th four months before that BPI due date: two whole
         ' half-years have passed since, so the interest is the BPI plus 50000 * (1.05 ^ 2 - 1), once.
