@@ -466,8 +466,9 @@ Public Class frmFamily
                 End If
             End If
         Catch ex As Exception
-            ' An exception also sets FailStatus, so the count is refreshed even when the save
-            ' failed.
+            ' The user is told why the family was not saved. An exception also sets FailStatus,
+            ' so the count is refreshed even when the save failed.
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strCompany)
             FailStatus = True
         End Try
 

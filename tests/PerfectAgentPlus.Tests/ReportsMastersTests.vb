@@ -416,6 +416,13 @@ Public Class ReportsMastersTests
         f.txtColonyName.Text = "KOTHRUD"
         f.txtCity.Text = "PUNE"
         f.txtMobileNo.Text = "9800000002"
+        ' A save the database refuses tells the user why; the form keeps the family for the next try.
+        Execute("create trigger r2_refuse before insert on NewFamilyMaster begin select raise(abort, 'R2 disk full'); end")
+        Try
+            Assert.Contains("R2 disk full", String.Join("", Answering(Sub() f.btnSave.PerformClick())))
+        Finally
+            Execute("drop trigger r2_refuse")
+        End Try
         Assert.Equal({"Record has been Saved Successfully.. "}, Answering(Sub() f.btnSave.PerformClick()))
         Assert.Equal("R2 FAMILY", Query("select FamilyName from NewFamilyMaster where FamilyCode=?", code).Rows(0)(0))
 
