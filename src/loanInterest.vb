@@ -362,6 +362,10 @@ Public Class loanInterest
                             oldMM = dr2("LMDOCMM")
                             oldyyyy = dr2("LMdocyyyy")
                             oldCurr = dr2("LMdocdd") & "/" & dr2("LMDOCMM") & "/" & dr2("LMdocyyyy")
+                            ' A loan taken on an anniversary day has no BPI; its own amount and rate are
+                            ' still what the half-yearly interest below is worked on.
+                            txtLIDLoanAmount.Text = dr2("LMloanamount")
+                            txtLIDintRATE.Text = dr2("LMLIrate")
 
                         End If
                     Else
@@ -379,6 +383,8 @@ Public Class loanInterest
                     oldMM = dr2("LMDOCMM")
                     oldyyyy = dr2("LMdocyyyy")
                     oldCurr = dr2("LMdocdd") & "/" & dr2("LMDOCMM") & "/" & dr2("LMdocyyyy")
+                    txtLIDLoanAmount.Text = dr2("LMloanamount")
+                    txtLIDintRATE.Text = dr2("LMLIrate")
                 End If
 
                 ' Once a record is flagged, the jump leaves the loop and the block after SkipPol
@@ -606,6 +612,9 @@ SkipPol:
                     oldMM = dr2("LMDOCMM")
                     oldyyyy = dr2("LMdocyyyy")
                     oldCurr = dr2("LMdocdd") & "/" & dr2("LMDOCMM") & "/" & dr2("LMdocyyyy")
+                    TotalIntUpto = 0
+                    txtLIDLoanAmount.Text = dr2("LMloanamount")
+                    txtLIDintRATE.Text = dr2("LMLIrate")
                 Else
                     If totalYears > variableType Then
                         Do Until variableType >= totalYears
@@ -716,6 +725,11 @@ SkipPol:
                             End If
 
                             oldCurr = dr2("LMdocdd") & "/" & oldMM & "/" & oldyyyy
+                            ' A loan taken on an anniversary day has no BPI; its own amount and rate are
+                            ' still what the half-yearly interest below is worked on.
+                            TotalIntUpto = 0
+                            txtLIDLoanAmount.Text = dr2("LMloanamount")
+                            txtLIDintRATE.Text = dr2("LMLIrate")
 
 
                         End If

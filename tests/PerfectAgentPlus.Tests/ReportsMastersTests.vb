@@ -309,6 +309,7 @@ Public Class ReportsMastersTests
         ' A third policy whose DOC, on the 5th, falls in the month nine months ago.
         Dim anniversary As Date = Today.AddMonths(-9)
         Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0004", "R2 HOLDER", D(New Date(anniversary.Year - 5, anniversary.Month, 5)))
+        Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0005", "R2 HOLDER", D(New Date(anniversary.Year - 5, anniversary.Month, 5)))
         Dim f = Shown(New Loan())
         f.ComboPolicyNo.SelectedItem = "R2LN0001"
         Assert.Equal("R2 HOLDER", f.txtName.Text)
@@ -368,6 +369,21 @@ Public Class ReportsMastersTests
         Answering(Sub() f.btnSave.PerformClick())
         Answering(Sub() interest.btnUpdateLoanInt.PerformClick())
         Assert.Equal(2289.0, CDbl(Query("select LMtotalIntDue from LoanMaster where LMPolicyNumber='R2LN0004'").Rows(0)(0)))
+
+        ' A loan of 20000 at 9 % taken on that anniversary day itself has no BPI: both Calculate and the
+        ' update work its one whole half-year on its own amount, 20000 * 4.5 %.
+        f.ComboPolicyNo.SelectedItem = "R2LN0005"
+        f.txtLoanAmount.Text = "20000"
+        f.txtRate.Text = "9"
+        f.DTPLoanDate.Value = New Date(anniversary.Year, anniversary.Month, 5)
+        f.DTPBPIDue.Value = f.DTPLoanDate.Value
+        f.txtBPIAmount.Text = "0"
+        Answering(Sub() f.btnSave.PerformClick())
+        interest.ComboLIDpolicyNo.Text = "R2LN0005"
+        Answering(Sub() interest.btnCALCULATE.PerformClick())
+        Assert.Equal("900", interest.txtLIDinterestAMOUNT.Text)
+        Answering(Sub() interest.btnUpdateLoanInt.PerformClick())
+        Assert.Equal(900.0, CDbl(Query("select LMtotalIntDue from LoanMaster where LMPolicyNumber='R2LN0005'").Rows(0)(0)))
     End Sub
 
     <Fact>
