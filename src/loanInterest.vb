@@ -417,9 +417,9 @@ Public Class loanInterest
                 ProvDDcal8 = Now()
                 todayMMMM = CInt(myMM + Val(ProvDDcal8.Year()) * 12)
                 MsgBox("todayMMMM=" + todayMMMM.ToString, MsgBoxStyle.Information, u.strCompany)
-                ' When the loan day is after the DOC day, the current month is not counted as
+                ' Until today's day reaches the BPI due day, the current month is not counted as
                 ' complete.
-                If statBPIduedd > DocDD Then
+                If nowDD < Val(olddd) Then
                     todayMMMM = todayMMMM - 1
                 End If
                 '=======GET TODAY'S MMMM==========================================================================
@@ -760,7 +760,7 @@ SkipPol:
                 ProvDDcal8 = Now()
                 todayMMMM = CInt(myMM + Val(ProvDDcal8.Year()) * 12)
                 NonBPIunits = 0
-                If statBPIduedd > DocDD Then
+                If nowDD < Val(olddd) Then
                     todayMMMM = todayMMMM - 1
                 End If
 

@@ -310,6 +310,9 @@ Public Class ReportsMastersTests
         Dim anniversary As Date = Today.AddMonths(-9)
         Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0004", "R2 HOLDER", D(New Date(anniversary.Year - 5, anniversary.Month, 5)))
         Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0005", "R2 HOLDER", D(New Date(anniversary.Year - 5, anniversary.Month, 5)))
+        ' A fourth whose DOC, on the 1st, falls in the month a year ago.
+        Dim firstDay As Date = Today.AddMonths(-12)
+        Execute("insert into NewPolicyMaster (PolicyNumber, CusName, DOC) values (?,?,?)", "R2LN0006", "R2 HOLDER", D(New Date(firstDay.Year - 5, firstDay.Month, 1)))
         Dim f = Shown(New Loan())
         f.ComboPolicyNo.SelectedItem = "R2LN0001"
         Assert.Equal("R2 HOLDER", f.txtName.Text)
@@ -384,6 +387,21 @@ Public Class ReportsMastersTests
         Assert.Equal("900", interest.txtLIDinterestAMOUNT.Text)
         Answering(Sub() interest.btnUpdateLoanInt.PerformClick())
         Assert.Equal(900.0, CDbl(Query("select LMtotalIntDue from LoanMaster where LMPolicyNumber='R2LN0005'").Rows(0)(0)))
+
+        ' A loan of 50000 at 10 % taken on the 20th the month before that DOC month: its BPI of 11 days
+        ' fell due on the 1st a year ago, so two whole half-years have passed since, whatever the loan day.
+        f.ComboPolicyNo.SelectedItem = "R2LN0006"
+        f.txtLoanAmount.Text = "50000"
+        f.txtRate.Text = "10"
+        f.DTPLoanDate.Value = New Date(firstDay.AddMonths(-1).Year, firstDay.AddMonths(-1).Month, 20)
+        f.DTPBPIDue.Value = New Date(firstDay.Year, firstDay.Month, 1)
+        f.txtBPIAmount.Text = "150.68"
+        Answering(Sub() f.btnSave.PerformClick())
+        interest.ComboLIDpolicyNo.Text = "R2LN0006"
+        Answering(Sub() interest.btnCALCULATE.PerformClick())
+        Assert.Equal("5275.68", interest.txtLIDinterestAMOUNT.Text)
+        Answering(Sub() interest.btnUpdateLoanInt.PerformClick())
+        Assert.Equal(5276.0, CDbl(Query("select LMtotalIntDue from LoanMaster where LMPolicyNumber='R2LN0006'").Rows(0)(0)))
     End Sub
 
     <Fact>
