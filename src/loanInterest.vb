@@ -203,6 +203,7 @@ Public Class loanInterest
             Dim statBPIduedd As Integer = 0
             Dim statBPIduemm As Integer = 0
             Dim NonBPIunits As Integer = 0
+            Dim BPIdueSum As Double = 0
 
             Dim dr2 As OleDbDataReader
             dr2 = cmd.ExecuteReader()
@@ -391,11 +392,13 @@ Public Class loanInterest
                 ' is skipped, so no later rows are processed.
                 If PolToUpdate Then GoTo SkipPol
                 ' From here the BPI end date and amount come from the stored LMBPIdue* and
-                ' LMbpiAmtDue columns, replacing the values worked out above.
+                ' LMbpiAmtDue columns, replacing the values worked out above. The stored BPI of
+                ' each open loan under the policy number is added, as its half-yearly interest is.
                 olddd = dr2("LMBPIdueDD")
                 oldMM = dr2("LMBPIdueMM")
                 oldyyyy = dr2("LMBPIdueYYYY")
-                TotalIntUpto = CDbl(dr2("LMbpiAmtDue"))
+                BPIdueSum = BPIdueSum + CDbl(dr2("LMbpiAmtDue"))
+                TotalIntUpto = BPIdueSum
                 Me.ComboLIDdd.Text = olddd
                 Me.ComboLIDmm.Text = oldMM
                 Me.ComboLIDyyyy.Text = oldyyyy

@@ -353,13 +353,17 @@ Public Class ReportsMastersTests
         Answering(Sub() interest.btnCALCULATE.PerformClick())
         Assert.Equal("7038.24", interest.txtLIDinterestAMOUNT.Text)
 
-        ' A second loan of 20000 on the same policy: Update Loan Interest stores each loan's own interest.
+        ' A second loan of 20000 on the same policy: Calculate shows the two loans' BPI and interest
+        ' together, and Update Loan Interest stores each loan's own interest.
         f.ComboPolicyNo.SelectedItem = "R2LN0003"
         f.txtLoanAmount.Text = "20000"
         f.txtRate.Text = "10"
         f.DTPLoanDate.Value = New Date(due.AddMonths(-4).Year, due.AddMonths(-4).Month, 10)
         f.DTPBPIDue.Value = due
+        f.txtBPIAmount.Text = "765.30"
         Answering(Sub() f.btnSave.PerformClick())
+        Answering(Sub() interest.btnCALCULATE.PerformClick())
+        Assert.Equal("9853.54", interest.txtLIDinterestAMOUNT.Text)
         Answering(Sub() interest.btnUpdateLoanInt.PerformClick())
         Assert.Equal({2815.0, 7038.0}, Query("select LMtotalIntDue from LoanMaster where LMPolicyNumber='R2LN0003' order by LMLoanAmount").Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))))
 
