@@ -77,8 +77,8 @@ Public Class frmFamily
     End Sub
 
     ''' <summary>
-    ''' Deletes the grid's current row and re-points its policies, then reloads the grid. Any error
-    ''' is swallowed by the empty Catch, and clear() below runs in every case.
+    ''' Deletes the grid's current row and re-points its policies, then reloads the grid. An error
+    ''' is shown in a message box, and clear() below runs in every case.
     ''' </summary>
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
@@ -129,6 +129,7 @@ Public Class frmFamily
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strCompany)
         End Try
         Call clear()
 

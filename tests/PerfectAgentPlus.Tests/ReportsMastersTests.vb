@@ -274,6 +274,14 @@ Public Class ReportsMastersTests
         f.txtEmailId.Text = "r2family@mail.example"
         Assert.Equal({"Record has been Updated Successfully..."}, Answering(Sub() f.btnSave.PerformClick()))
         Assert.Equal("r2family@mail.example", Query("select FamilyEmail from NewFamilyMaster").Rows(0)(0))
+        ' A delete the database refuses tells the user why, and the family stays.
+        Execute("create trigger r2_refuse before delete on NewFamilyMaster begin select raise(abort, 'R2 disk full'); end")
+        Try
+            Assert.Contains("R2 disk full", String.Join("", AnsweringYes(Sub() f.btnDelete.PerformClick())))
+        Finally
+            Execute("drop trigger r2_refuse")
+        End Try
+        Assert.Equal(1, Query("select * from NewFamilyMaster").Rows.Count)
     End Sub
 
     <Fact>
