@@ -414,9 +414,9 @@ Public Class inputtoPresentationNEW_EP
         Dim Del As String
         Dim Con As OleDb.OleDbConnection
         Dim Cmd As OleDb.OleDbCommand
-        ' 7 is vbNo, so both Yes and Cancel go ahead with the modification.
+        ' 6 is vbYes, the only answer that goes ahead; No and Cancel leave the policy as it is.
         Ans1 = MsgBox("You have chosen to modify policy in row number " & RowNum + 1, vbYesNoCancel, m.strCompany)
-        If Ans1 <> 7 Then
+        If Ans1 = 6 Then
             ' The key is copied into m before the transfer call and the delete, and both use these
             ' three values.
             m.CSRNO = D1.Item(9, RowNum).Value

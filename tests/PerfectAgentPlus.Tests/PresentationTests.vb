@@ -521,6 +521,63 @@ Public Class PresentationTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Four saved proposals of one customer (CSR 501), PSR A1 to A4, as Mainpr's Save stores them: a yearly
+    ''' plan 14, a monthly-ordinary plan 14, a monthly-ECS plan 75 and a quarterly plan 14.
+    ''' </summary>
+    Private Shared Sub SaveFamilyProposals()
+        Execute("delete from inputtoPresentation")
+        For Each p As Object() In {New Object() {"A1", "014", "Yearly", "BaseYlyPremium", 5000},
+                                   New Object() {"A2", "014", "M-ORD", "BaseMlyORDPremium", 450},
+                                   New Object() {"A3", "075", "M-ECS", "BaseMlyECSPremium", 300},
+                                   New Object() {"A4", "014", "Quarterly", "BaseQlyPremium", 1300}}
+            Execute("insert into inputtoPresentation (CSRNo, PSRNo1, PSRNo2, NameTitle, Name, EntryAge, Plancode, PolicyTerm, PremiumTerm, BaseSumAssured, PremiumMode, " & p(3) & ") values (501, ?, '0', 'Mr.', 'Ravi Kumar', 30, ?, 20, 20, 100000, ?, ?)", p(0), p(1), p(2), p(4))
+        Next
+        ' The monthly plans' other monthly premium: 430 by ECS for A2, 320 ordinary for A3.
+        Execute("update inputtoPresentation set BaseMlyECSPremium = 430 where PSRNo1 = 'A2'")
+        Execute("update inputtoPresentation set BaseMlyORDPremium = 320 where PSRNo1 = 'A3'")
+        For Each part As String In {"Base", "Acc", "TR", "CIR", "CIRPWB", "CHLDPWB"}
+            For Each mode As String In {"Yly", "Hly", "Qly", "MlyECS", "MlyORD", "Single"}
+                If Not (part.EndsWith("PWB") AndAlso mode = "Single") Then Execute("update inputtoPresentation set " & part & mode & "Premium = 0 where " & part & mode & "Premium is null")
+            Next
+        Next
+        Execute("update inputtoPresentation set AccSumAssured = 0, TermSumAssured = 0, CIRSumAssured = 0")
+    End Sub
+
+    ''' <summary>Runs action and answers each message box it shows with the button of that caption; returns the boxes' texts.</summary>
+    Private Shared Function AnsweringWith(ByVal caption As String, ByVal action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                    texts.Add(MessageBoxGuardAttribute.TextOf(box))
+                    box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
+                Next
+            End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Dispose()
+        End Try
+        Return texts
+    End Function
+
+    <Fact>
+    Public Sub FamilyPresentationModify_Cancelled_KeepsTheProposalAndTheList()
+        SaveFamilyProposals()
+        Using f As New inputtoPresentationNEW_EP
+            f.Show()
+            f.D1.CurrentCell = f.D1(0, 1)
+            Invoke(f, "D1_Click", f.D1, EventArgs.Empty)
+            Dim said As List(Of String) = AnsweringWith("Cancel", Sub() f.btnDoModification.PerformClick())
+            Assert.Equal({"You have chosen to modify policy in row number 2"}, said)
+            Assert.Equal(4, Query("select * from inputtoPresentation where CSRNo = 501").Rows.Count)
+            Assert.True(f.Visible)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Null2_GivesEmptyTextForNothing()
         Assert.Equal("", Common.Null2(Nothing))
