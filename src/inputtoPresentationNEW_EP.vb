@@ -294,7 +294,7 @@ Public Class inputtoPresentationNEW_EP
                         b2 = Not IsNumeric(ComboTaxRate.Text)
                     End If
                 End If
-                If b2 = True Then
+                If b2 = True OrElse HighestCSRNO >= D1.RowCount - 1 Then
                     b1 = True
                 End If
             End While
@@ -304,7 +304,7 @@ Public Class inputtoPresentationNEW_EP
                 Dim Mm As Integer = 0
                 b1 = False
                 While True
-                    If GeneratePresentation.Visible = False Then
+                    If m.PFP >= D1.RowCount - 1 Then
                         Exit While
                     End If
                     If z1 = 1 Then

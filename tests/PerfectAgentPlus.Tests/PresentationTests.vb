@@ -579,6 +579,22 @@ Public Class PresentationTests
     End Sub
 
     <Fact>
+    Public Sub FamilyPresentationGenerate_OpensThePresentationOfTheTickedProposals()
+        SaveFamilyProposals()
+        Using f As New inputtoPresentationNEW_EP
+            f.Show()
+            f.ComboTaxRate.Text = "20.60"
+
+            ' Nothing ticked: the list asks for a plan, also while a presentation is open.
+            Assert.Equal({"Please select a plan in the right most column"}, Answering(Sub() f.btnGenerationPresentation.PerformClick()))
+            Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.Show()
+            ' Its logo, loading in the background, would then build a whole presentation: here only its being open counts.
+            Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.logos = New PictureBox()
+            Assert.Equal({"Please select a plan in the right most column"}, Answering(Sub() f.btnGenerationPresentation.PerformClick()))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Null2_GivesEmptyTextForNothing()
         Assert.Equal("", Common.Null2(Nothing))
         Assert.Equal("Ravi", Common.Null2("Ravi"))
