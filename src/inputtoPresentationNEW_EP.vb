@@ -307,7 +307,7 @@ Public Class inputtoPresentationNEW_EP
                     If m.PFP >= D1.RowCount - 1 Then
                         Exit While
                     End If
-                    If z1 = 1 Then
+                    If Not IsNothing(D1.Item(7, m.PFP).Value) Then
 
 
                         If D1.Item(11, m.PFP).Value = True Then
@@ -321,7 +321,7 @@ Public Class inputtoPresentationNEW_EP
                     m.PFP = m.PFP + 1
                 End While
                 m.PFP = Mm
-                If IsNothing(D1.Item(7, q).Value) Then
+                If b1 = True Then
                     q = -1
                     z1 = 0
                     Dim LastMulti As Integer = 0
@@ -329,7 +329,7 @@ Public Class inputtoPresentationNEW_EP
                         If q >= D1.RowCount - 1 Then Exit While
                         q = q + 1
                         If Not IsNothing(D1.Item(7, m.PFP).Value) Then
-                            If D1.Item(11, HighestCSRNO).Value = True Then
+                            If D1.Item(11, q).Value = True Then
                                 LastMulti = q
                                 z1 = z1 + 1
                             End If
@@ -343,7 +343,7 @@ Public Class inputtoPresentationNEW_EP
                         EnterSingle(LastMulti)
                     End If
 
-                    If LowestCSRNO = Val(D1.Item(9, HighestCSRNO).Value) Then ' single
+                    If IsNumeric(ComboTaxRate.Text) = True Then
 
                         If LowestCSRNO = 99999999 Then
                             GeneratePresentation.Close()
@@ -353,7 +353,7 @@ Public Class inputtoPresentationNEW_EP
                         ' The slab is stored as the text shown in the combo, for example "20.60",
                         ' not as a number.
                         m.TaxSlabSaved = ComboTaxRate.Text
-                        If HighestCSRNO >= D1.RowCount - 1 Then
+                        If z1 <> 1 Then
                             m.MultiBit = "Y"
                             ' In the multi case, a combo serial number is reserved and linked
                             ' before the presentation opens.

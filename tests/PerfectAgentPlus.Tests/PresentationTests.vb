@@ -591,6 +591,16 @@ Public Class PresentationTests
             ' Its logo, loading in the background, would then build a whole presentation: here only its being open counts.
             Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.logos = New PictureBox()
             Assert.Equal({"Please select a plan in the right most column"}, Answering(Sub() f.btnGenerationPresentation.PerformClick()))
+
+            ' One proposal ticked: the presentation of that plan alone opens, at the slab chosen.
+            f.D1(11, 0).Value = True
+            Assert.Empty(Answering(Sub() f.btnGenerationPresentation.PerformClick()))
+            Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.logos = New PictureBox()
+            Assert.True(Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.Visible)
+            Assert.Equal("N", m.MultiBit)
+            Assert.Equal(20.6, m.TaxSlabSaved, 6)
+            Dim chosen As DataTable = Query("select xpsrno1, xcsrno, xplancode, xpolterm, xppt, xsa, xentryAge from singledoublepresentations")
+            Assert.Equal({"A1|501|014|20|20|100000|30"}, chosen.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
         End Using
     End Sub
 
