@@ -337,7 +337,7 @@ Public Class inputtoPresentationNEW_EP
                     End While
                     ' EnterMulti handles the multi case. EnterSingle takes the single row index
                     ' left in LastMulti.
-                    If m.PFP >= D1.RowCount - 1 Then
+                    If z1 <> 1 Then
                         EnterMulti()
                     Else
                         EnterSingle(LastMulti)
@@ -453,7 +453,7 @@ Public Class inputtoPresentationNEW_EP
     End Sub
 
     ''' <summary>
-    ''' Empties singledoublepresentations, then inserts one row per filled grid row. The entry age
+    ''' Empties singledoublepresentations, then inserts one row per ticked grid row. The entry age
     ''' for each row comes from GetEntryAge.
     ''' </summary>
     Private Sub EnterMulti()
@@ -488,12 +488,12 @@ Public Class inputtoPresentationNEW_EP
         Dim I As Integer = (-1)
 
         While True
-            If con.State <> ConnectionState.Closed Then
+            If I >= D1.RowCount - 1 Then
                 Exit While
             End If
             I = I + 1
             If IsNothing(D1.Item(7, I).Value) = False Then
-                If Not IsNumeric(plancode) Then
+                If D1.Item(11, I).Value = True Then
 
                     Xpsrno1 = D1.Item(7, I).Value
                     Xpsrno2 = D1.Item(8, I).Value
@@ -512,7 +512,7 @@ Public Class inputtoPresentationNEW_EP
 
 
                     xentryAge = GetEntryAge(Xpsrno1, Xpsrno2, Xcsrno)
-                    If D1.Item(11, I).Value <> True Then
+                    If IsNumeric(plancode) Then
 
 
                         ' Numbers are joined into the SQL text, while the text fields go in as OLE

@@ -14,7 +14,7 @@ Public Class PresentationTests
 
     Private Shared ReadOnly Tables() As String = {"inputtoPresentation", "bonusrates02", "svtable", "CashFlowSheet",
         "cashflowsheetSUMMARY", "cashflowsheetTOTALS", "cashflowsheetULIP", "CashFlowSheetVARLIFE", "packagecompocombos",
-        "graphtable", "singledoublepresentations", "NewImageLocations", "AgencyMaster", "AgentProfile", "customernameandaddress",
+        "graphtable", "singledoublepresentations", "Combocontrolserialnumbertable", "combocontrolandPresentationLinker", "NewImageLocations", "AgencyMaster", "AgentProfile", "customernameandaddress",
         "TPrates", "AgeExtraRates", "TPrates186", "mortrates805806", "arogyacharttablesummary", "EarlierPolicies"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedFields As New Dictionary(Of Reflection.FieldInfo, Object)
@@ -601,6 +601,16 @@ Public Class PresentationTests
             Assert.Equal(20.6, m.TaxSlabSaved, 6)
             Dim chosen As DataTable = Query("select xpsrno1, xcsrno, xplancode, xpolterm, xppt, xsa, xentryAge from singledoublepresentations")
             Assert.Equal({"A1|501|014|20|20|100000|30"}, chosen.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+
+            ' Two ticked, with that presentation still open: one combined presentation of both plans, linked under one serial.
+            f.D1(11, 1).Value = True
+            Assert.Empty(Answering(Sub() f.btnGenerationPresentation.PerformClick()))
+            Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.logos = New PictureBox()
+            Assert.Equal("Y", m.MultiBit)
+            chosen = Query("select xpsrno1, xcsrno, xplancode, xpolterm, xppt, xsa, xentryAge, controlserialnumber from singledoublepresentations order by xpsrno1")
+            Dim serial As Object = chosen.Rows(0)("controlserialnumber")
+            Assert.Equal({"A1|501|014|20|20|100000|30|" & serial, "A2|501|014|20|20|100000|30|" & serial}, chosen.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+            Assert.Equal({"A1", "A2"}, Query("select PSRNo1 from combocontrolandPresentationLinker where ComboSerialNumber = ? order by PSRNo1", serial).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
         End Using
     End Sub
 
