@@ -807,7 +807,7 @@ Public Class inputtoPresentationNEW_EP
         ' This is the same read and mapping as the load handler. A change to columns or premium
         ' fields must be made in both places.
         While True
-            If Rdr1("premiummode") = "M-ORD" Then
+            If Rdr1.Read Then
                 If Rdr1.HasRows Then
                     If Rdr1("premiummode") <> "M-ECS" Then
                         D1.Item(0, i).Value = Rdr1("Plancode") & "-" & Rdr1("PolicyTerm") & "-" & Rdr1("PremiumTerm")

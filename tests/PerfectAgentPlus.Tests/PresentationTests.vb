@@ -579,6 +579,19 @@ Public Class PresentationTests
     End Sub
 
     <Fact>
+    Public Sub FamilyPresentationDelete_RemovesTheTickedProposalsAndListsTheRest()
+        SaveFamilyProposals()
+        Using f As New inputtoPresentationNEW_EP
+            f.Show()
+            f.D1(11, 0).Value = True
+            Assert.Equal({"You have chosen to delete records which are marked checked"}, AnsweringWith("Yes", Sub() f.btnDELETE.PerformClick()))
+            Assert.Equal({"A2", "A3", "A4"}, Query("select PSRNo1 from inputtoPresentation order by PSRNo1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            ' The list is read again: the first proposal left heads it.
+            Assert.Equal("A2", f.D1(7, 0).Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FamilyPresentationGenerate_OpensThePresentationOfTheTickedProposals()
         SaveFamilyProposals()
         Using f As New inputtoPresentationNEW_EP
