@@ -220,9 +220,9 @@ Public Class inputtoPresentationNEW_EP
         ' 7 is vbNo, the only answer that stops the delete.
         If Ans1 = 7 Then Exit Sub
         While True
-            If D1.Item(11, I).Value <> True Then Exit While
+            If I >= J Then Exit While
             ' The last index, J, is never passed to DelFromIPP.
-            If I < J Then
+            If D1.Item(11, I).Value = True Then
                 Xcsrno = D1.Item(9, I).Value
                 Xpsrno1 = D1.Item(7, I).Value
                 Xpsrno2 = D1.Item(8, I).Value

@@ -589,6 +589,15 @@ Public Class PresentationTests
             ' The list is read again: the first proposal left heads it.
             Assert.Equal("A2", f.D1(7, 0).Value)
         End Using
+
+        ' A proposal ticked below one left unticked goes too.
+        SaveFamilyProposals()
+        Using f As New inputtoPresentationNEW_EP
+            f.Show()
+            f.D1(11, 1).Value = True
+            AnsweringWith("Yes", Sub() f.btnDELETE.PerformClick())
+            Assert.Equal({"A1", "A3", "A4"}, Query("select PSRNo1 from inputtoPresentation order by PSRNo1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        End Using
     End Sub
 
     <Fact>
