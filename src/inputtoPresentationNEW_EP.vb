@@ -60,7 +60,10 @@ Public Class inputtoPresentationNEW_EP
         While True
             If rdr1.Read Then
                 If rdr1.HasRows Then
-                    If rdr1("premiummode") <> "M-ECS" Then
+                    ' The plans listed take their payor-benefit premium from the chldPWB columns, the
+                    ' others from the CIRPWB ones. Plan codes are compared as text, so both "41" and
+                    ' "041" are listed. "50" and "051" are listed in exactly those forms.
+                    If Not (rdr1("PlanCode") = "41" Or rdr1("PlanCode") = "041" Or rdr1("PlanCode") = "50" Or rdr1("PlanCode") = "051" Or rdr1("PlanCode") = "102" Or rdr1("PlanCode") = "184" Or rdr1("PlanCode") = "185" Or rdr1("PlanCode") = "159") Then
                         D1.Item(0, i).Value = rdr1("Plancode") & "-" & rdr1("PolicyTerm") & "-" & rdr1("PremiumTerm")
                         D1.Item(1, i).Value = rdr1("basesumassured")
                         D1.Item(2, i).Value = rdr1("AccSumAssured")
@@ -70,12 +73,12 @@ Public Class inputtoPresentationNEW_EP
                         ' The premium column is chosen by the first letter of the mode. Q uses the
                         ' quarterly fields, H half-yearly, Y yearly and S single; anything else
                         ' falls to the monthly fields.
-                        If Mid(rdr1("premiummode"), 1, 1) <> "Q" Then
-                            If Mid(rdr1("premiummode"), 1, 1) <> "H" Then
-                                If Mid(rdr1("premiummode"), 1, 1) <> "Y" Then
-                                    If Mid(rdr1("premiummode"), 1, 1) <> "S" Then
-                                        If rdr1("premiummode") <> "M-ORD" Then
-                                            If rdr1("premiummode") = "M-ECS" Then
+                        If Mid(rdr1("premiummode"), 1, 1) <> "S" Then
+                            If Mid(rdr1("premiummode"), 1, 1) <> "Y" Then
+                                If Mid(rdr1("premiummode"), 1, 1) <> "H" Then
+                                    If Mid(rdr1("premiummode"), 1, 1) <> "Q" Then
+                                        If rdr1("premiummode") <> "M-ECS" Then
+                                            If rdr1("premiummode") = "M-ORD" Then
                                                 D1.Item(6, i).Value = (rdr1("BaseMlyORDPremium") + rdr1("AccMlyORDPremium") + rdr1("TrMlyORDPremium") + rdr1("CIRMlyORDPremium") + rdr1("CIRPWBMlyORDPremium")) * 1
                                                 iTotal = iTotal + ((rdr1("BaseMlyORDPremium") + rdr1("AccMlyORDPremium") + rdr1("TrMlyORDPremium") + rdr1("CIRMlyORDPremium") + rdr1("CIRPWBMlyORDPremium")) * 12)
 
@@ -119,15 +122,12 @@ Public Class inputtoPresentationNEW_EP
                         D1.Item(3, i).Value = rdr1("TermSumAssured")
                         D1.Item(4, i).Value = rdr1("CIRsumassured")
                         D1.Item(5, i).Value = rdr1("premiummode")
-                        If Mid(rdr1("premiummode"), 1, 1) <> "Q" Then
-                            If Mid(rdr1("premiummode"), 1, 1) <> "H" Then
-                                If Mid(rdr1("premiummode"), 1, 1) <> "Y" Then
-                                    If Mid(rdr1("premiummode"), 1, 1) <> "S" Then
-                                        ' Plan codes are compared as text, so both "41" and "041"
-                                        ' are listed. "50" and "051" are listed in exactly those
-                                        ' forms.
-                                        If Not (rdr1("PlanCode") = "41" Or rdr1("PlanCode") = "041" Or rdr1("PlanCode") = "50" Or rdr1("PlanCode") = "051" Or rdr1("PlanCode") = "102" Or rdr1("PlanCode") = "184" Or rdr1("PlanCode") = "185" Or rdr1("PlanCode") = "159") Then
-                                            If rdr1.Read Then
+                        If Mid(rdr1("premiummode"), 1, 1) <> "S" Then
+                            If Mid(rdr1("premiummode"), 1, 1) <> "Y" Then
+                                If Mid(rdr1("premiummode"), 1, 1) <> "H" Then
+                                    If Mid(rdr1("premiummode"), 1, 1) <> "Q" Then
+                                        If rdr1("premiummode") <> "M-ECS" Then
+                                            If rdr1("premiummode") = "M-ORD" Then
                                                 D1.Item(6, i).Value = (rdr1("BaseMlyORDPremium") + rdr1("AccMlyORDPremium") + rdr1("TrMlyORDPremium") + rdr1("CIRMlyORDPremium") + rdr1("chldPWBMlyORDPremium")) * 1
                                                 iTotal = iTotal + ((rdr1("AccMlyORDPremium") + rdr1("TrMlyORDPremium") + rdr1("CIRMlyORDPremium") + rdr1("chldPWBMlyORDPremium")) * 12)
                                             End If
@@ -809,19 +809,20 @@ Public Class inputtoPresentationNEW_EP
         While True
             If Rdr1.Read Then
                 If Rdr1.HasRows Then
-                    If Rdr1("premiummode") <> "M-ECS" Then
+                    ' The same plan code list is used as in the load handler.
+                    If Not (Rdr1("PlanCode") = "41" Or Rdr1("PlanCode") = "041" Or Rdr1("PlanCode") = "50" Or Rdr1("PlanCode") = "051" Or Rdr1("PlanCode") = "102" Or Rdr1("PlanCode") = "184" Or Rdr1("PlanCode") = "185" Or Rdr1("PlanCode") = "159") Then
                         D1.Item(0, i).Value = Rdr1("Plancode") & "-" & Rdr1("PolicyTerm") & "-" & Rdr1("PremiumTerm")
                         D1.Item(1, i).Value = Rdr1("basesumassured")
                         D1.Item(2, i).Value = Rdr1("AccSumAssured")
                         D1.Item(3, i).Value = Rdr1("TermSumAssured")
                         D1.Item(4, i).Value = Rdr1("CIRsumassured")
                         D1.Item(5, i).Value = Rdr1("premiummode")
-                        If Mid(Rdr1("premiummode"), 1, 1) <> "Q" Then
-                            If Mid(Rdr1("premiummode"), 1, 1) <> "H" Then
-                                If Mid(Rdr1("premiummode"), 1, 1) <> "Y" Then
-                                    If Mid(Rdr1("premiummode"), 1, 1) <> "S" Then
-                                        If Rdr1("premiummode") <> "M-ORD" Then
-                                            If Rdr1("premiummode") = "M-ECS" Then
+                        If Mid(Rdr1("premiummode"), 1, 1) <> "S" Then
+                            If Mid(Rdr1("premiummode"), 1, 1) <> "Y" Then
+                                If Mid(Rdr1("premiummode"), 1, 1) <> "H" Then
+                                    If Mid(Rdr1("premiummode"), 1, 1) <> "Q" Then
+                                        If Rdr1("premiummode") <> "M-ECS" Then
+                                            If Rdr1("premiummode") = "M-ORD" Then
                                                 D1.Item(6, i).Value = (Rdr1("BaseMlyORDPremium") + Rdr1("AccMlyORDPremium") + Rdr1("TrMlyORDPremium") + Rdr1("CIRMlyORDPremium") + Rdr1("CIRPWBMlyORDPremium")) * 1
                                                 iTotal = iTotal + ((Rdr1("BaseMlyORDPremium") + Rdr1("AccMlyORDPremium") + Rdr1("TrMlyORDPremium") + Rdr1("CIRMlyORDPremium") + Rdr1("CIRPWBMlyORDPremium")) * 12)
 
@@ -857,13 +858,12 @@ Public Class inputtoPresentationNEW_EP
                         D1.Item(3, i).Value = Rdr1("TermSumAssured")
                         D1.Item(4, i).Value = Rdr1("CIRsumassured")
                         D1.Item(5, i).Value = Rdr1("premiummode")
-                        If Mid(Rdr1("premiummode"), 1, 1) <> "Q" Then
-                            If Mid(Rdr1("premiummode"), 1, 1) <> "H" Then
-                                If Mid(Rdr1("premiummode"), 1, 1) <> "Y" Then
-                                    If Mid(Rdr1("premiummode"), 1, 1) <> "S" Then
-                                        ' The same plan code list is used as in the load handler.
-                                        If Not (Rdr1("PlanCode") = "41" Or Rdr1("PlanCode") = "041" Or Rdr1("PlanCode") = "50" Or Rdr1("PlanCode") = "051" Or Rdr1("PlanCode") = "102" Or Rdr1("PlanCode") = "184" Or Rdr1("PlanCode") = "185" Or Rdr1("PlanCode") = "159") Then
-                                            If Rdr1.Read Then
+                        If Mid(Rdr1("premiummode"), 1, 1) <> "S" Then
+                            If Mid(Rdr1("premiummode"), 1, 1) <> "Y" Then
+                                If Mid(Rdr1("premiummode"), 1, 1) <> "H" Then
+                                    If Mid(Rdr1("premiummode"), 1, 1) <> "Q" Then
+                                        If Rdr1("premiummode") <> "M-ECS" Then
+                                            If Rdr1("premiummode") = "M-ORD" Then
                                                 D1.Item(6, i).Value = (Rdr1("BaseMlyORDPremium") + Rdr1("AccMlyORDPremium") + Rdr1("TrMlyORDPremium") + Rdr1("CIRMlyORDPremium") + Rdr1("chldPWBMlyORDPremium")) * 1
                                                 iTotal = iTotal + ((Rdr1("AccMlyORDPremium") + Rdr1("TrMlyORDPremium") + Rdr1("CIRMlyORDPremium") + Rdr1("chldPWBMlyORDPremium")) * 12)
                                             End If

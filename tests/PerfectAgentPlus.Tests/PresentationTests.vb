@@ -523,19 +523,21 @@ Public Class PresentationTests
 
     ''' <summary>
     ''' Four saved proposals of one customer (CSR 501), PSR A1 to A4, as Mainpr's Save stores them: a yearly
-    ''' plan 14, a monthly-ordinary plan 14, a monthly-ECS plan 75 and a quarterly plan 14.
+    ''' plan 14, a monthly-ordinary plan 14, a monthly-ECS plan 75 and a quarterly child plan 102 with its
+    ''' premium waiver benefit.
     ''' </summary>
     Private Shared Sub SaveFamilyProposals()
         Execute("delete from inputtoPresentation")
         For Each p As Object() In {New Object() {"A1", "014", "Yearly", "BaseYlyPremium", 5000},
                                    New Object() {"A2", "014", "M-ORD", "BaseMlyORDPremium", 450},
                                    New Object() {"A3", "075", "M-ECS", "BaseMlyECSPremium", 300},
-                                   New Object() {"A4", "014", "Quarterly", "BaseQlyPremium", 1300}}
+                                   New Object() {"A4", "102", "Quarterly", "BaseQlyPremium", 1300}}
             Execute("insert into inputtoPresentation (CSRNo, PSRNo1, PSRNo2, NameTitle, Name, EntryAge, Plancode, PolicyTerm, PremiumTerm, BaseSumAssured, PremiumMode, " & p(3) & ") values (501, ?, '0', 'Mr.', 'Ravi Kumar', 30, ?, 20, 20, 100000, ?, ?)", p(0), p(1), p(2), p(4))
         Next
         ' The monthly plans' other monthly premium: 430 by ECS for A2, 320 ordinary for A3.
         Execute("update inputtoPresentation set BaseMlyECSPremium = 430 where PSRNo1 = 'A2'")
         Execute("update inputtoPresentation set BaseMlyORDPremium = 320 where PSRNo1 = 'A3'")
+        Execute("update inputtoPresentation set CHLDPWBQlyPremium = 40 where PSRNo1 = 'A4'")
         For Each part As String In {"Base", "Acc", "TR", "CIR", "CIRPWB", "CHLDPWB"}
             For Each mode As String In {"Yly", "Hly", "Qly", "MlyECS", "MlyORD", "Single"}
                 If Not (part.EndsWith("PWB") AndAlso mode = "Single") Then Execute("update inputtoPresentation set " & part & mode & "Premium = 0 where " & part & mode & "Premium is null")
@@ -583,11 +585,15 @@ Public Class PresentationTests
         SaveFamilyProposals()
         Using f As New inputtoPresentationNEW_EP
             f.Show()
+            ' Each proposal is listed once with the premium of its own mode, a child plan's with its waiver benefit.
+            Dim listed As Func(Of String()) = Function() Enumerable.Range(0, f.D1.RowCount).Where(Function(r) CStr(f.D1(7, r).Value) <> "").Select(Function(r) CStr(f.D1(7, r).Value & " " & f.D1(6, r).Value)).ToArray()
+            Assert.Equal({"A1 5000", "A2 450", "A3 300", "A4 1340"}, listed())
             f.D1(11, 0).Value = True
             Assert.Equal({"You have chosen to delete records which are marked checked"}, AnsweringWith("Yes", Sub() f.btnDELETE.PerformClick()))
             Assert.Equal({"A2", "A3", "A4"}, Query("select PSRNo1 from inputtoPresentation order by PSRNo1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
-            ' The list is read again: the first proposal left heads it.
+            ' The list is read again: the proposals left, the first one heading it.
             Assert.Equal("A2", f.D1(7, 0).Value)
+            Assert.Equal({"A2 450", "A3 300", "A4 1340"}, listed())
         End Using
 
         ' A proposal ticked below one left unticked goes too.
