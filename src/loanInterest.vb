@@ -208,6 +208,10 @@ Public Class loanInterest
             Dim dr2 As OleDbDataReader
             dr2 = cmd.ExecuteReader()
             While dr2.Read()
+                ' Each loan's half-yearly interest is worked on its own amount and rate, whether or
+                ' not it has a BPI.
+                txtLIDLoanAmount.Text = dr2("LMloanamount")
+                txtLIDintRATE.Text = dr2("LMLIrate")
                 ' Dates become month counts, month + year * 12. For example, March 2010 gives 3 +
                 ' 2010 * 12 = 24123, so months can be compared and subtracted directly. Val gives
                 ' 0 for empty or non-numeric text.
@@ -363,10 +367,6 @@ Public Class loanInterest
                             oldMM = dr2("LMDOCMM")
                             oldyyyy = dr2("LMdocyyyy")
                             oldCurr = dr2("LMdocdd") & "/" & dr2("LMDOCMM") & "/" & dr2("LMdocyyyy")
-                            ' A loan taken on an anniversary day has no BPI; its own amount and rate are
-                            ' still what the half-yearly interest below is worked on.
-                            txtLIDLoanAmount.Text = dr2("LMloanamount")
-                            txtLIDintRATE.Text = dr2("LMLIrate")
 
                         End If
                     Else
@@ -384,8 +384,6 @@ Public Class loanInterest
                     oldMM = dr2("LMDOCMM")
                     oldyyyy = dr2("LMdocyyyy")
                     oldCurr = dr2("LMdocdd") & "/" & dr2("LMDOCMM") & "/" & dr2("LMdocyyyy")
-                    txtLIDLoanAmount.Text = dr2("LMloanamount")
-                    txtLIDintRATE.Text = dr2("LMLIrate")
                 End If
 
                 ' Once a record is flagged, the jump leaves the loop and the block after SkipPol
@@ -598,6 +596,11 @@ SkipPol:
             Dim dr2 As OleDbDataReader
             dr2 = cmd.ExecuteReader()
             While dr2.Read()
+                ' Each loan starts with no BPI and its own amount and rate; a loan with a BPI
+                ' works its BPI out below.
+                TotalIntUpto = 0
+                txtLIDLoanAmount.Text = dr2("LMloanamount")
+                txtLIDintRATE.Text = dr2("LMLIrate")
                 variableType = Val(dr2("LMDOCMM")) + Val(dr2("LMdocyyyy")) * 12
                 totalYears = dr2("LMloandatemm") + Val(dr2("LMloandateyyyy")) * 12
                 ' CInt throws on empty or non-numeric text, whereas Val elsewhere yields 0.
@@ -615,9 +618,6 @@ SkipPol:
                     oldMM = dr2("LMDOCMM")
                     oldyyyy = dr2("LMdocyyyy")
                     oldCurr = dr2("LMdocdd") & "/" & dr2("LMDOCMM") & "/" & dr2("LMdocyyyy")
-                    TotalIntUpto = 0
-                    txtLIDLoanAmount.Text = dr2("LMloanamount")
-                    txtLIDintRATE.Text = dr2("LMLIrate")
                 Else
                     If totalYears > variableType Then
                         Do Until variableType >= totalYears
@@ -728,11 +728,6 @@ SkipPol:
                             End If
 
                             oldCurr = dr2("LMdocdd") & "/" & oldMM & "/" & oldyyyy
-                            ' A loan taken on an anniversary day has no BPI; its own amount and rate are
-                            ' still what the half-yearly interest below is worked on.
-                            TotalIntUpto = 0
-                            txtLIDLoanAmount.Text = dr2("LMloanamount")
-                            txtLIDintRATE.Text = dr2("LMLIrate")
 
 
                         End If
