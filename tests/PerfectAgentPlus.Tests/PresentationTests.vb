@@ -546,26 +546,6 @@ Public Class PresentationTests
         Execute("update inputtoPresentation set AccSumAssured = 0, TermSumAssured = 0, CIRSumAssured = 0")
     End Sub
 
-    ''' <summary>Runs action and answers each message box it shows with the button of that caption; returns the boxes' texts.</summary>
-    Private Shared Function AnsweringWith(ByVal caption As String, ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                    texts.Add(MessageBoxGuardAttribute.TextOf(box))
-                    box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
-                Next
-            End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Dispose()
-        End Try
-        Return texts
-    End Function
-
     <Fact>
     Public Sub FamilyPresentationModify_Cancelled_KeepsTheProposalAndTheList()
         SaveFamilyProposals()
@@ -573,7 +553,7 @@ Public Class PresentationTests
             f.Show()
             f.D1.CurrentCell = f.D1(0, 1)
             Invoke(f, "D1_Click", f.D1, EventArgs.Empty)
-            Dim said As List(Of String) = AnsweringWith("Cancel", Sub() f.btnDoModification.PerformClick())
+            Dim said As List(Of String) = Answering(Sub() f.btnDoModification.PerformClick(), "Cancel")
             Assert.Equal({"You have chosen to modify policy in row number 2"}, said)
             Assert.Equal(4, Query("select * from inputtoPresentation where CSRNo = 501").Rows.Count)
             Assert.True(f.Visible)
@@ -589,7 +569,7 @@ Public Class PresentationTests
             Dim listed As Func(Of String()) = Function() Enumerable.Range(0, f.D1.RowCount).Where(Function(r) CStr(f.D1(7, r).Value) <> "").Select(Function(r) CStr(f.D1(7, r).Value & " " & f.D1(6, r).Value)).ToArray()
             Assert.Equal({"A1 5000", "A2 450", "A3 300", "A4 1340"}, listed())
             f.D1(11, 0).Value = True
-            Assert.Equal({"You have chosen to delete records which are marked checked"}, AnsweringWith("Yes", Sub() f.btnDELETE.PerformClick()))
+            Assert.Equal({"You have chosen to delete records which are marked checked"}, Answering(Sub() f.btnDELETE.PerformClick(), "Yes"))
             Assert.Equal({"A2", "A3", "A4"}, Query("select PSRNo1 from inputtoPresentation order by PSRNo1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
             ' The list is read again: the proposals left, the first one heading it.
             Assert.Equal("A2", f.D1(7, 0).Value)
@@ -601,7 +581,7 @@ Public Class PresentationTests
         Using f As New inputtoPresentationNEW_EP
             f.Show()
             f.D1(11, 1).Value = True
-            AnsweringWith("Yes", Sub() f.btnDELETE.PerformClick())
+            Answering(Sub() f.btnDELETE.PerformClick(), "Yes")
             Assert.Equal({"A1", "A3", "A4"}, Query("select PSRNo1 from inputtoPresentation order by PSRNo1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
         End Using
     End Sub

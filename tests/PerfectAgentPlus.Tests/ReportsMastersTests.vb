@@ -251,7 +251,7 @@ Public Class ReportsMastersTests
         Invoke(f, "DataGridView1_CellClick1", f.DataGridView1, New DataGridViewCellEventArgs(1, 0))
         Assert.Equal({"201", "PUNE CITY", "Mr.", "SHAH", "PUNE", "411004"}, {f.txtBranchCode.Text, f.txtBranchName.Text, f.ComboNameTitle.Text, f.txtName.Text, f.txtCity.Text, f.txtPinCode.Text})
 
-        Assert.Equal({"Do you want to Delete this Record ?", "Record Deleted Successfully......"}, AnsweringYes(Sub() f.btnDelete.PerformClick()))
+        Assert.Equal({"Do you want to Delete this Record ?", "Record Deleted Successfully......"}, Answering(Sub() f.btnDelete.PerformClick(), "Yes"))
         Assert.Equal(0, Query("select * from BranchMaster").Rows.Count)
     End Sub
 
@@ -277,7 +277,7 @@ Public Class ReportsMastersTests
         ' A delete the database refuses tells the user why, and the family stays.
         Execute("create trigger r2_refuse before delete on NewFamilyMaster begin select raise(abort, 'R2 disk full'); end")
         Try
-            Assert.Contains("R2 disk full", String.Join("", AnsweringYes(Sub() f.btnDelete.PerformClick())))
+            Assert.Contains("R2 disk full", String.Join("", Answering(Sub() f.btnDelete.PerformClick(), "Yes")))
         Finally
             Execute("drop trigger r2_refuse")
         End Try
@@ -431,7 +431,7 @@ Public Class ReportsMastersTests
 
         f.DataGridView1.CurrentCell = f.DataGridView1(0, 0)
         Invoke(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(0, 0))
-        AnsweringYes(Sub() f.btnDelete.PerformClick())
+        Answering(Sub() f.btnDelete.PerformClick(), "Yes")
         Assert.Equal(0, Query("select * from LoanMaster").Rows.Count)
         Assert.Equal(0, f.DataGridView1.Rows.Count)
     End Sub
@@ -447,7 +447,7 @@ Public Class ReportsMastersTests
         f.DataGridView2.CurrentCell = f.DataGridView2(0, 0)
         Invoke(f, "DataGridView2_CellClick", f.DataGridView2, New DataGridViewCellEventArgs(0, 0))
         Assert.Equal({"CC1", "100"}, {f.CCode.Text, f.PAmtDeposit.Text})
-        AnsweringYes(Sub() f.Button4.PerformClick())
+        Answering(Sub() f.Button4.PerformClick(), "Yes")
         Assert.Equal({"CC2"}, Query("select Cid from Partpayment").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
     End Sub
 
@@ -545,7 +545,7 @@ Public Class ReportsMastersTests
         Assert.Equal({"first", "second edited", "third"}, remarks())
 
         click(2)
-        Assert.Equal({"Do you want to delete record ?", "Delete Record Successfully......."}, AnsweringYes(Sub() f.Button6.PerformClick()))
+        Assert.Equal({"Do you want to delete record ?", "Delete Record Successfully......."}, Answering(Sub() f.Button6.PerformClick(), "Yes"))
         Assert.Equal({"first", "second edited"}, remarks())
     End Sub
 
@@ -668,24 +668,6 @@ Public Class ReportsMastersTests
         f.Show()
         Application.DoEvents()
         Return f
-    End Function
-
-    ''' <summary>Runs action and presses Yes on every message box it shows; returns their texts.</summary>
-    Private Shared Function AnsweringYes(ByVal action As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
-                    texts.Add(MessageBoxGuardAttribute.TextOf(box))
-                    Dim yes = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                    If yes IsNot Nothing Then yes.PerformClick() Else box.Close()
-                Next
-            End Sub
-        answer.Start()
-        action()
-        answer.Dispose()
-        Return texts
     End Function
 
     ''' <summary>Notes a file's contents (Nothing when absent) so that Dispose puts it back.</summary>

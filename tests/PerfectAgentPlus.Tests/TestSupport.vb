@@ -132,15 +132,19 @@ Public Module TestSupport
         Return o.GetType().GetField(name, Members).GetValue(o)
     End Function
 
-    ''' <summary>Runs action and answers every message box it shows; returns the texts of those boxes.</summary>
-    Public Function Answering(ByVal action As Action) As List(Of String)
+    ''' <summary>
+    ''' Runs action and answers every message box it shows, with the button captioned caption where the box has
+    ''' one and else by closing it; returns the texts of those boxes.
+    ''' </summary>
+    Public Function Answering(ByVal action As Action, Optional ByVal caption As String = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         Dim answer As New System.Windows.Forms.Timer() With {.Interval = 100}
         AddHandler answer.Tick,
             Sub()
                 For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
                     texts.Add(MessageBoxGuardAttribute.TextOf(box))
-                    box.Close()
+                    Dim button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = caption)
+                    If button IsNot Nothing Then button.PerformClick() Else box.Close()
                 Next
             End Sub
         answer.Start()
