@@ -75,14 +75,6 @@ Public Class CalculatorTests
         Return PdfSharp.Pdf.IO.PdfReader.Open(path, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).PageCount
     End Function
 
-    ''' <summary>The text of a written PDF, as pdftotext -layout reads it.</summary>
-    Private Shared Function PdfText(ByVal path As String) As String
-        Assert.True(IO.File.Exists(path), path)
-        Using p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & path & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
-            Return p.StandardOutput.ReadToEnd()
-        End Using
-    End Function
-
     ''' <summary>
     ''' Runs action and answers the Save As dialog it opens with path, as the user types a name and presses Save;
     ''' closes its message boxes and returns their texts.

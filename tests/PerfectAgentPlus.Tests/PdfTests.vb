@@ -66,13 +66,6 @@ Public Class PdfTests
         Assert.Equal(1, Perfect_Agent_Plus.Pdfpages.TestNew(dg, 1, 2, {0, 1}, {50, 110}, 70, 25, {"Policy No.", "Mobile No."}, "Closed Policies", "", {"", ""}).PageCount)
     End Sub
 
-    ''' <summary>The text of a written PDF, as pdftotext -layout reads it.</summary>
-    Private Shared Function PdfText(ByVal path As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & path & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
-            Return p.StandardOutput.ReadToEnd()
-        End Using
-    End Function
-
     <Fact>
     Public Sub Retirement815_PdfHasOneSummaryPageAndItsRowPagesTakeAnUnknownAgency()
         Dim pdf As String = System.IO.Path.Combine(Application.StartupPath, "ECircular", "PN815.pdf")

@@ -80,14 +80,6 @@ Public Class PresentationTests
         Return path
     End Function
 
-    ''' <summary>The text of a PDF, as pdftotext reads it.</summary>
-    Private Shared Function PdfText(ByVal pdf As String) As String
-        Dim start As New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using p As Process = Process.Start(start)
-            Return p.StandardOutput.ReadToEnd()
-        End Using
-    End Function
-
     ''' <summary>Chooses value in a drop-down list, as the user picks it.</summary>
     Private Shared Sub Pick(ByVal combo As ComboBox, ByVal value As String)
         If Not combo.Items.Contains(value) Then combo.Items.Add(value)

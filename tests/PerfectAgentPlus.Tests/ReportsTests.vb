@@ -459,9 +459,7 @@ Public Class ReportsTests
         Dim pdf As String = IO.Path.Combine(IO.Path.GetTempPath(), "H7Intimation.pdf")
         If IO.File.Exists(pdf) Then IO.File.Delete(pdf)
         Assert.Equal({"File Has Been Successfully Saved..."}, SavingTo(pdf, Sub() form.Button1.PerformClick()))
-        Dim pdftotext As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim text As String = pdftotext.StandardOutput.ReadToEnd()
-        pdftotext.WaitForExit()
+        Dim text As String = PdfText(pdf)
         IO.File.Delete(pdf)
         Return System.Text.RegularExpressions.Regex.Replace(text, "\s+", " ")
     End Function

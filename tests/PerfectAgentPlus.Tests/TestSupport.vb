@@ -157,4 +157,12 @@ Public Module TestSupport
         Return texts
     End Function
 
+    ''' <summary>The text of a written PDF, as pdftotext -layout reads it.</summary>
+    Public Function PdfText(ByVal path As String) As String
+        Assert.True(IO.File.Exists(path), path)
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & path & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
 End Module
