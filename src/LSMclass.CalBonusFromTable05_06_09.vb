@@ -35,6 +35,7 @@ Partial Public Class LSMclass
         dbread.Read()
         If dbread.HasRows = False Then
             MsgBox("No Vested Bonus in Table Endowment Year =" & Mid(xDOC, 7, 4) & "" & "" & "-" & xpolterm & "-" & xppt & "" & "")
+            VBonDOC = 0
         Else
             VBonDOC = dbread.Item("bonusAmount")
 
@@ -104,6 +105,7 @@ Partial Public Class LSMclass
         dbread = doccmd.ExecuteReader()
         dbread.Read()
         If dbread.HasRows = False Then
+            VBonDOC = 0
         Else
             VBonDOC = dbread.Item("bonusamount")
         End If
@@ -179,6 +181,7 @@ Partial Public Class LSMclass
         dbread.Read()
         If dbread.HasRows = False Then
             MsgBox("No Vested Bonus in Table Jeevan Anurag Year =" & Mid(xDOC, 7, 4) & "" & "" & "-" & xpolterm & "-" & xppt & "" & "")
+            VBonDOC = 0
         Else
             VBonDOC = dbread.Item("bonusAmount")
 

@@ -12,7 +12,7 @@ Imports Perfect_Agent_Plus
 Public Class ReportsCalculatorsTests
     Implements IDisposable
 
-    Private Shared ReadOnly Tables() As String = {"TPrates", "NewPolicyMaster", "bonusrates02", "svtable", "PWBrates102and109"}
+    Private Shared ReadOnly Tables() As String = {"TPrates", "NewPolicyMaster", "bonusrates02", "bonusrates06", "svtable", "PWBrates102and109"}
     Private ReadOnly saved As New Dictionary(Of String, DataTable)
     Private ReadOnly savedCulture As CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Private ReadOnly forms As New List(Of Form)
@@ -338,6 +338,18 @@ Public Class ReportsCalculatorsTests
         LSMclass.CalCulateSLV("133", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
                               Today.ToString("01/MM/yyyy"), "10/05/1980")
         Assert.Equal({10000.0, 9000, 167500}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
+
+        ' Plan 149 started 6 years ago with a bonus row of 400 a thousand (40000 in its maturity, and 14 years at
+        ' 44 a thousand), then one started 5 years ago with no row: none of that 40000 in it; 25000 paid up, at
+        ' 40 % an S.V. of 10000; maturity 100000 and 15 years at 44 a thousand (66000).
+        Execute("insert into bonusrates06 (Bonusamount, commmonth, Commyear, pptfrom, pptto) values (400, ?, ?, 16, 25)",
+                If(Today.Month >= 4, "A", "J"), Today.Year - 6)
+        LSMclass.CalCulateSLV("149", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-6).ToString("01/MM/yyyy"),
+                              Today.ToString("01/MM/yyyy"), "10/05/1980")
+        Assert.Equal(201600.0, LSMclass.MV)
+        LSMclass.CalCulateSLV("149", 20, 20, 100000, 5000, "Yearly", "21", Today.AddYears(-5).ToString("01/MM/yyyy"),
+                              Today.ToString("01/MM/yyyy"), "10/05/1980")
+        Assert.Equal({10000.0, 9000, 166000}, {LSMclass.SV, LSMclass.LV, LSMclass.MV})
 
         ' Plan 48, single premium (33), 5 years into a term of 10, no bonus row: its maturity counts the sum
         ' assured once, 100000 and the 4 years from the next anniversary at plan 88's 40 a thousand (16000).
