@@ -286,9 +286,8 @@ Partial Public Class NOPU
             If CheckBox1.Checked = True Then
                 Exit For
             End If
-            ' Column 2 needs a value in every row, since IndexOf is called on it directly. A "*"
-            ' in it counts as empty.
-            CellValue = DataGridView1.Item(2, i).Value
+            ' Column 2 with no value, or with a "*" in it, counts as empty.
+            CellValue = "" & DataGridView1.Item(2, i).Value
             If CellValue.IndexOf("*") > -1 Then CellValue = " "
             If CellValue = "" Or CellValue = " " Then
                 If CheckBox1.Checked = True Then

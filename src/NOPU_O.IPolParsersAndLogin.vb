@@ -295,8 +295,8 @@ Partial Public Class NOPU_O
             If CheckBox1.Checked = True Then
                 Exit For
             End If
-            ' A cell whose Value is Nothing reaches IndexOf as Nothing and throws.
-            PolSTS = DataGridView1.Item(2, KK).Value
+            ' A cell whose Value is Nothing counts as empty.
+            PolSTS = "" & DataGridView1.Item(2, KK).Value
             ' A status containing "*" is treated as blank, so that row is processed again like an
             ' empty one.
             If PolSTS.IndexOf("*") > -1 Then PolSTS = " "

@@ -179,21 +179,23 @@ Public Class OnlineTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Refresh_FillsANamelessRowFromItsImage()
+    <Theory, InlineData("Meena Joshi", "Meena Joshi"), InlineData("10 07 2019", "")>
+    Public Sub Refresh_FillsANamelessRowFromItsImage(ByVal nameLine As String, ByVal name As String)
         Execute("update NewPolicyMaster set CusName='' where PolicyNumber=?", "H3000002")
         Dim folder As String = Path.Combine(Application.StartupPath, "Policy Images (" & PortalId & ")")
         Directory.CreateDirectory(folder)
         Using b As New Bitmap(400, 200), g As Graphics = Graphics.FromImage(b)
             g.Clear(Color.White)
-            g.DrawString("Meena Joshi" & vbLf & "20(15" & vbLf & "12345.00" & vbLf & "28032025", New Font("DejaVu Sans", 20), Brushes.Black, 10, 10)
+            g.DrawString(nameLine & vbLf & "20(15" & vbLf & "12345.00" & vbLf & "28032025", New Font("DejaVu Sans", 20), Brushes.Black, 10, 10)
             b.Save(Path.Combine(folder, "H3000002.jpg"), Imaging.ImageFormat.Jpeg)
         End Using
         Try
             Using f As NOPU = OpenPolicyUpdate()
                 Answering(Sub() Click(f, "Button4"))
+                ' A name line of numbers alone leaves no name, and a second Refresh goes over the row again.
+                Answering(Sub() Click(f, "Button4"))
                 Dim row As DataGridViewRow = CType(Member(f, "DataGridView1"), DataGridView).Rows(0)
-                Assert.Equal("Meena Joshi", row.Cells(2).Value)
+                Assert.Equal(name, "" & row.Cells(2).Value)
                 Assert.Equal("12345", row.Cells(9).Value)
             End Using
         Finally
