@@ -198,12 +198,14 @@ Partial Public Class seltavex189
         G.DrawString(Lines(14), New Font("Arial", CSng(10), FontStyle.Bold), Brushes.Black, New PointF(75, 740))
 
         G.DrawString("PREPARED BY :", New Font("Arial", CSng(11), FontStyle.Bold), Brushes.Black, New PointF(290, 805))
-        ' Rows(0) throws when no AgencyMaster row matches the selected agency code.
+        ' An unknown agency code leaves the agency lines blank.
+        If dt.Rows.Count > 0 Then
         G.DrawString(dt.Rows(0)(0).ToString, New Font("Arial", CSng(10), FontStyle.Bold), Brushes.Black, New PointF(75, 820))
         G.DrawString(dt.Rows(0)(1).ToString, New Font("Arial", CSng(9), FontStyle.Bold), Brushes.Black, New PointF(75, 835))
         G.DrawString(dt.Rows(0)(2).ToString, New Font("Arial", CSng(9), FontStyle.Regular), Brushes.Black, New PointF(75, 855))
         G.DrawString(dt.Rows(0)(3).ToString, New Font("Arial", CSng(9), FontStyle.Regular), Brushes.Black, New PointF(75, 870))
         G.DrawString(dt.Rows(0)(4).ToString, New Font("Arial", CSng(9), FontStyle.Regular), Brushes.Black, New PointF(75, 885))
+        End If
 
         ' Each call overwrites ImageName.jpg in the startup folder, and JPEG saving is lossy.
         a.Save(Application.StartupPath & "\ImageName.jpg", ImageFormat.Jpeg)

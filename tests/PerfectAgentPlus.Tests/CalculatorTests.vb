@@ -362,6 +362,13 @@ Public Class CalculatorTests
 
         Assert.Equal({"File Has Been Successfully Saved..."}, SavingAs(pdf, Sub() f.btnSaveAndshow1.PerformClick()).ToArray())
         Assert.True(Pages(pdf) >= 2)
+
+        ' A blank agency code, which matches no agency, still gives the pension and cash flow of a new price.
+        f.GDComboAgencyCode.Text = ""
+        f.txtSP1.Text = "300000"
+        f.btnCal141.PerformClick()
+        Assert.Equal(300000, CDbl(f.D121.Rows(0).Cells(3).Value))
+        Assert.Equal(Math.Round(300000 * Val(f.txtYlyPenRate1.Text) / 1000), CDbl(f.D121.Rows(1).Cells(4).Value))
     End Sub
 
     <Fact>
