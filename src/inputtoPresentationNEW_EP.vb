@@ -328,7 +328,7 @@ Public Class inputtoPresentationNEW_EP
                     While True
                         If q >= D1.RowCount - 1 Then Exit While
                         q = q + 1
-                        If Not IsNothing(D1.Item(7, m.PFP).Value) Then
+                        If Not IsNothing(D1.Item(7, q).Value) Then
                             If D1.Item(11, q).Value = True Then
                                 LastMulti = q
                                 z1 = z1 + 1

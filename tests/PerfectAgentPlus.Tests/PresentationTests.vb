@@ -611,6 +611,13 @@ Public Class PresentationTests
             Dim serial As Object = chosen.Rows(0)("controlserialnumber")
             Assert.Equal({"A1|501|014|20|20|100000|30|" & serial, "A2|501|014|20|20|100000|30|" & serial}, chosen.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
             Assert.Equal({"A1", "A2"}, Query("select PSRNo1 from combocontrolandPresentationLinker where ComboSerialNumber = ? order by PSRNo1", serial).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+
+            ' One proposal and a blank row below the list ticked: the blank row is not counted, so that plan's own presentation opens.
+            f.D1(11, 1).Value = False
+            f.D1(11, f.D1.RowCount - 2).Value = True
+            Assert.Empty(Answering(Sub() f.btnGenerationPresentation.PerformClick()))
+            Perfect_Agent_Plus.My.MyProject.Forms.GeneratePresentation.logos = New PictureBox()
+            Assert.Equal("N", m.MultiBit)
         End Using
     End Sub
 
